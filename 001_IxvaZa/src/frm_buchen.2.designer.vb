@@ -1,0 +1,53 @@
+Partial Class frm_buchen
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel_menue As System.Windows.Forms.Panel
+    Friend WithEvents btn_Ebene4 As System.Windows.Forms.Button
+    Friend WithEvents btn_Ebene1 As System.Windows.Forms.Button
+    Friend WithEvents btn_Modifikationen As System.Windows.Forms.Button
+    Friend WithEvents btn_Ebene3 As System.Windows.Forms.Button
+    Friend WithEvents btn_fertig As System.Windows.Forms.Button
+    Friend WithEvents btn_Ebene2 As System.Windows.Forms.Button
+    Friend WithEvents btn_abbrechen As System.Windows.Forms.Button
+    Friend WithEvents btn_Artikelliste As System.Windows.Forms.Button
+    Friend WithEvents btn_menue As System.Windows.Forms.Button
+    Friend WithEvents Panel_titel As System.Windows.Forms.Panel
+    Friend WithEvents lbl_Titel As System.Windows.Forms.Label
+    Friend WithEvents btn_Start As System.Windows.Forms.Button
+    Friend WithEvents Panel_Touchtasten As System.Windows.Forms.Panel
+    Friend WithEvents btn2 As System.Windows.Forms.Button
+    Friend WithEvents btn1 As System.Windows.Forms.Button
+    Friend WithEvents btn4 As System.Windows.Forms.Button
+    Friend WithEvents btn3 As System.Windows.Forms.Button
+    Friend WithEvents btn_Gebuchtes As System.Windows.Forms.Button
+    Friend WithEvents btn18 As System.Windows.Forms.Button
+    Friend WithEvents btn17 As System.Windows.Forms.Button
+    Friend WithEvents btn16 As System.Windows.Forms.Button
+    Friend WithEvents btn15 As System.Windows.Forms.Button
+    Friend WithEvents btn14 As System.Windows.Forms.Button
+    Friend WithEvents btn13 As System.Windows.Forms.Button
+    Friend WithEvents btn12 As System.Windows.Forms.Button
+    Friend WithEvents btn11 As System.Windows.Forms.Button
+    Friend WithEvents btn10 As System.Windows.Forms.Button
+    Friend WithEvents btn9 As System.Windows.Forms.Button
+    Friend WithEvents btn8 As System.Windows.Forms.Button
+    Friend WithEvents btn7 As System.Windows.Forms.Button
+    Friend WithEvents btn6 As System.Windows.Forms.Button
+    Friend WithEvents btn5 As System.Windows.Forms.Button
+    Friend WithEvents btn_SchnellEbene4 As System.Windows.Forms.Button
+    Friend WithEvents btn_Tastenansicht As System.Windows.Forms.Button
+    Friend WithEvents btn_modifikation As System.Windows.Forms.Button
+    Friend WithEvents btn_Storno As System.Windows.Forms.Button
+    Friend WithEvents ListBox_Buchung As System.Windows.Forms.ListBox
+    Friend WithEvents InputPanel1 As Microsoft.WindowsCE.Forms.InputPanel
+    Friend WithEvents ListBox_Artikel As System.Windows.Forms.ListBox
+    Friend WithEvents Panel_Sitzplatz As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btn_AlleZeigen As System.Windows.Forms.Button
+    Friend WithEvents btn_Platz10 As System.Windows.Forms.Button
+    Friend WithEvents btn_Platz9 As System.Windows.Forms.Button
+    Friend WithEvents btn_Platz8 As System.Windows.Forms.Button
+    Friend WithEvents btn_Platz7 As System.Windows.Forms.Button
+    Friend WithEvents btn_Platz6 As System.Windows.Forms.Button
+    Friend WithEvents btn_Platz5 As System.Windows.Forms.Button
+End Class

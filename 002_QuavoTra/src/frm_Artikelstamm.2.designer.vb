@@ -1,0 +1,49 @@
+Partial Class frm_Artikelstamm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lbl_preis2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Preis2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Preis1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_EAN As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Artikelbezeichnung As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Artikelnummer As System.Windows.Forms.TextBox
+    Friend WithEvents btn_verlassen As System.Windows.Forms.Button
+    Friend WithEvents btn_sucheloeschen As System.Windows.Forms.Button
+    Friend WithEvents listview_Artikel As System.Windows.Forms.ListView
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_suche As System.Windows.Forms.TextBox
+    Friend WithEvents Label_Artikelanzahl As System.Windows.Forms.Label
+    Friend WithEvents btn_neuerArtikel As System.Windows.Forms.Button
+    Friend WithEvents btn_loeschen As System.Windows.Forms.Button
+    Friend WithEvents TextBox_Preis4 As TextBox
+    Friend WithEvents lbl_preis4 As Label
+    Friend WithEvents TextBox_Preis3 As TextBox
+    Friend WithEvents lbl_preis3 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents ComboBox_Steuer4 As ComboBox
+    Friend WithEvents ComboBox_Steuer3 As ComboBox
+    Friend WithEvents ComboBox_Steuer2 As ComboBox
+    Friend WithEvents ComboBox_Steuer1 As ComboBox
+    Friend WithEvents TextBox_EK As TextBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents ComboBox_Steuer6 As ComboBox
+    Friend WithEvents ComboBox_Steuer5 As ComboBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents TextBox_Preis6 As TextBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents TextBox_Preis5 As TextBox
+    Friend WithEvents lbl_preis5 As Label
+    Friend WithEvents Label21 As Label
+    Friend WithEvents ComboBox_Speisenfolge As ComboBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents ComboBox_Artikelgruppe As ComboBox
+    Friend WithEvents Label22 As Label
+    Friend WithEvents CheckBox_VariablerVerkaufspreis As CheckBox
+    Friend WithEvents CheckBox_Gutschein As CheckBox
+    Friend WithEvents CheckBox_BelegdruckGlobal As CheckBox
+    Friend WithEvents ComboBox_Bondrucker2 As ComboBox
+End Class

@@ -1,0 +1,57 @@
+Partial Class frm_Artikelstamm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_Bondrucker1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents btn_DruckerStapelzuweisung As System.Windows.Forms.Button
+    Friend WithEvents CheckBox_Modifikator As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox_Allergene As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox_LagerstandAufArtikeltaste As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox_Lager3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Lager1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Lager2 As System.Windows.Forms.TextBox
+    Friend WithEvents ComboBox_Lieferant As System.Windows.Forms.ComboBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents btn_rezeptur As System.Windows.Forms.Button
+    Friend WithEvents ListView_Rezeptur As System.Windows.Forms.ListView
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Mindestlagerstand As System.Windows.Forms.TextBox
+    Friend WithEvents btn_speichern As System.Windows.Forms.Button
+    Friend WithEvents ComboBox_Gebinde As System.Windows.Forms.ComboBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Shopreihung As System.Windows.Forms.TextBox
+    Friend WithEvents btn_Druckerzuweisung1 As System.Windows.Forms.Button
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Folgeartikel As System.Windows.Forms.TextBox
+    Friend WithEvents btn_Folgeartikel As System.Windows.Forms.Button
+    Friend WithEvents btn_zwingend As System.Windows.Forms.Button
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_FolgeartikelOpt As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_StaffelProzente As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_StaffelMenge As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents btn_Uebernehmen As System.Windows.Forms.Button
+    Friend WithEvents PictureBox_Produktfoto As System.Windows.Forms.PictureBox
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents btn_bildaendern As System.Windows.Forms.Button
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Panel_Alergene As System.Windows.Forms.Panel
+    Friend WithEvents btn_AllergeneSchliessen As System.Windows.Forms.Button
+    Friend WithEvents ListView_Allergene As System.Windows.Forms.ListView
+    Friend WithEvents btn_Druckerzuweisung2 As System.Windows.Forms.Button
+    Friend WithEvents CheckBox_NurFolgeArtikel As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel_Modifikatoren As System.Windows.Forms.Panel
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents ListView_Modifikatoren As System.Windows.Forms.ListView
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents TextBox_spanne As System.Windows.Forms.TextBox
+    Friend WithEvents ContextMenuArtikelstammliste As ContextMenuStrip
+End Class

@@ -1,0 +1,52 @@
+Partial Class frm_FlexXTasten
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Panel0 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents listview_ebenen As System.Windows.Forms.ListView
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_NameEbene As System.Windows.Forms.TextBox
+    Friend WithEvents Panel_Touchtasten As System.Windows.Forms.Panel
+    Friend WithEvents ComboBox_ArtikelAuswahl As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_beschriftung As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Beschriftung As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_artikel As System.Windows.Forms.Label
+    Friend WithEvents CheckBox_sichtbar As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_aktiv As System.Windows.Forms.CheckBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_Tastenart As System.Windows.Forms.ComboBox
+    Friend WithEvents btn_Schriftart As System.Windows.Forms.Button
+    Friend WithEvents btn_Tastenfarbe As System.Windows.Forms.Button
+    Friend WithEvents btn_icon As System.Windows.Forms.Button
+    Friend WithEvents CheckBox_NurSonderberechtigung2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_nurManager As System.Windows.Forms.CheckBox
+    Friend WithEvents ComboBox_Sprungebene As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox_Zielbereich As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_sprungebene As System.Windows.Forms.Label
+    Friend WithEvents TextBox_menge As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_menge As System.Windows.Forms.Label
+    Friend WithEvents btn_vorschau As System.Windows.Forms.Button
+    Friend WithEvents btn_loeschen As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_hoehe As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox_breite As System.Windows.Forms.ComboBox
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents lbl_ebenenid As System.Windows.Forms.Label
+    Friend WithEvents btn_speichern As System.Windows.Forms.Button
+    Friend WithEvents btn_ebeneloeschen As System.Windows.Forms.Button
+    Friend WithEvents ComboBox_Funktionsauswahl As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel_Farben As System.Windows.Forms.Panel
+    Friend WithEvents Farbpanel4 As System.Windows.Forms.Panel
+    Friend WithEvents Farbpanel6 As System.Windows.Forms.Panel
+    Friend WithEvents Farbpanel5 As System.Windows.Forms.Panel
+    Friend WithEvents Farbpanel3 As System.Windows.Forms.Panel
+    Friend WithEvents Farbpanel2 As System.Windows.Forms.Panel
+    Friend WithEvents Farbpanel1 As System.Windows.Forms.Panel
+    Friend WithEvents FontDialog1 As System.Windows.Forms.FontDialog
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+End Class

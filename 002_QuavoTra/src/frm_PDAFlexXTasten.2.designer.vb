@@ -1,0 +1,54 @@
+Partial Class frm_PDAFlexXTasten
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btn_ebene4 As System.Windows.Forms.Button
+    Friend WithEvents btn_Stammgast As System.Windows.Forms.Button
+    Friend WithEvents btn_ebene1 As System.Windows.Forms.Button
+    Friend WithEvents btn_Tischnamen As System.Windows.Forms.Button
+    Friend WithEvents btn_eigeneTische As System.Windows.Forms.Button
+    Friend WithEvents btn_ebene3 As System.Windows.Forms.Button
+    Friend WithEvents btn_ebene2 As System.Windows.Forms.Button
+    Friend WithEvents btn_verlassen As System.Windows.Forms.Button
+    Friend WithEvents btn_Tischnummern As System.Windows.Forms.Button
+    Friend WithEvents Panel_menue As System.Windows.Forms.Panel
+    Friend WithEvents Panel_Vorschau As System.Windows.Forms.Panel
+    Friend WithEvents Panel_PDATitelHintergrund As System.Windows.Forms.Panel
+    Friend WithEvents btn_menue As System.Windows.Forms.Button
+    Friend WithEvents lbl_Titel As System.Windows.Forms.Label
+    Friend WithEvents btn_schließen As System.Windows.Forms.Button
+    Friend WithEvents TextBox_Artikelnummer As System.Windows.Forms.TextBox
+    Friend WithEvents ComboBox_Funktionsauswahl As System.Windows.Forms.ComboBox
+    Friend WithEvents btn_ebeneloeschen As System.Windows.Forms.Button
+    Friend WithEvents btn_speichern As System.Windows.Forms.Button
+    Friend WithEvents btn_loeschen As System.Windows.Forms.Button
+    Friend WithEvents TextBox_menge As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_menge As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_Sprungebene As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_sprungebene As System.Windows.Forms.Label
+    Friend WithEvents CheckBox_DoppeltGrosseTasten As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_nurManager As System.Windows.Forms.CheckBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_Tastenart As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox_ArtikelAuswahl As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_beschriftung As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Beschriftung As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_artikel As System.Windows.Forms.Label
+    Friend WithEvents Panel_Farben As System.Windows.Forms.Panel
+    Friend WithEvents Farbpanel4 As System.Windows.Forms.Panel
+    Friend WithEvents Farbpanel6 As System.Windows.Forms.Panel
+    Friend WithEvents Farbpanel5 As System.Windows.Forms.Panel
+    Friend WithEvents Farbpanel3 As System.Windows.Forms.Panel
+    Friend WithEvents Farbpanel2 As System.Windows.Forms.Panel
+    Friend WithEvents Farbpanel1 As System.Windows.Forms.Panel
+    Friend WithEvents btn_Tastenfarbe As System.Windows.Forms.Button
+    Friend WithEvents ComboBox_Ebenenauswahl As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_EbenenName As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_LinkTaste As System.Windows.Forms.ComboBox
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents Panel_PDATouchTasten As System.Windows.Forms.Panel
+    Friend WithEvents btn2 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,4 @@
+Partial Class frm_SystemSetup
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class frm_backoffice
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents DateiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DatensicherungDurchführenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GrundeinstellungenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArtikelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManagerBeendenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AuswertungenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BelegnachdruckeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BewegungsdatenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SonderfunktionenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HilfeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btn_Touchscreentasten As System.Windows.Forms.Button
+    Friend WithEvents btn_Artikelstamm As System.Windows.Forms.Button
+    Friend WithEvents btn_ErweiterteBelegsuche As System.Windows.Forms.Button
+    Friend WithEvents btn_aenderungsprotokoll As System.Windows.Forms.Button
+    Friend WithEvents btn_Tagesabschluss As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents btn_TouchscreentastenPDA As System.Windows.Forms.Button
+    Friend WithEvents btn_Rechnungslayout As System.Windows.Forms.Button
+    Friend WithEvents btn_Druckerkonfiguration As System.Windows.Forms.Button
+    Friend WithEvents btn_System As System.Windows.Forms.Button
+    Friend WithEvents btn_Zahlarten As System.Windows.Forms.Button
+    Friend WithEvents btn_Preisebenen As System.Windows.Forms.Button
+    Friend WithEvents BedienerberichtToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RechnungNachdruckenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DatenträgerbereitstellungNachGDPduUnd131BAOToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OnlineHandbuchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UpdateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FernwartungToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LagerstandsverwaltungToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeriennummerÄndernToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents btn_benutzer As System.Windows.Forms.Button
+    Friend WithEvents btn_Kundendaten As System.Windows.Forms.Button
+    Friend WithEvents btn_Tische As System.Windows.Forms.Button
+    Friend WithEvents btn_grafischerTischplan As System.Windows.Forms.Button
+    Friend WithEvents btn_PDATischplan As System.Windows.Forms.Button
+    Friend WithEvents DatenImportUndExportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuchungenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents KundenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TagesbeginnTagesendeÄndernToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TischEntsperrenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+End Class

@@ -1,0 +1,51 @@
+Partial Class frm_backoffice
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LagerstandslisteInventurlisteDruckenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LagerzugangLagerumbuchungToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FolderBrowserDialog1 As FolderBrowserDialog
+    Friend WithEvents GutschriftErstellenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ArtikeletikettenDruckenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As ToolStripMenuItem
+    Friend WithEvents KundenumsatzauswertungToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem15 As ToolStripMenuItem
+    Friend WithEvents EFSTAKonfigurierenab2016VerfügbarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Panel_Sicherung As Panel
+    Friend WithEvents lbl_Sicherungstext As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents ProgressBar_Sicherung As ProgressBar
+    Friend WithEvents ToolStripMenuItem16 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem18 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem14 As ToolStripMenuItem
+    Friend WithEvents NullbelegStartbelegMonatsbelegJahresbelegDruckenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PrintDialog1 As PrintDialog
+    Friend WithEvents OffenePostenVerwaltungToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MitarbeiterBonierberichtToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem19 As ToolStripMenuItem
+    Friend WithEvents ArtikelgruppenberichtToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BFImportToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Label8 As Label
+    Friend WithEvents pic_bonitflexX As PictureBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents PictureBox4 As PictureBox
+    Friend WithEvents PictureBox5 As PictureBox
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents PictureBox6 As PictureBox
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents TSEModulUndEFSTAKonfigurierenDToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents HotelsoftwareToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ZahlungsterminalToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KüchendisplayFerndisplayToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KundenmonitorWerbemonitorToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BarcodescannerToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GastroOnlineShopToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents Chart_BackofficeUnten As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents PictureBox_ChartAktualisieren As PictureBox
+End Class

@@ -1,0 +1,52 @@
+Partial Class frm_belegsuche
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox_belegnummer As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Rechnungsnummer As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_bedienername As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label_enddatum As System.Windows.Forms.Label
+    Friend WithEvents Label_startdatum As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_Jahr As System.Windows.Forms.ComboBox
+    Friend WithEvents RadioButton_mehrere As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton_jahr As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton_einzelner As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton_komplett As System.Windows.Forms.RadioButton
+    Friend WithEvents btn_loeschen As System.Windows.Forms.Button
+    Friend WithEvents btn_suchen As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents MonthCalendar1 As System.Windows.Forms.MonthCalendar
+    Friend WithEvents TextBox_logeintrag As System.Windows.Forms.TextBox
+    Friend WithEvents Panel_Tabelle As System.Windows.Forms.Panel
+    Friend WithEvents DataGridView_Umsaetze As System.Windows.Forms.DataGridView
+    Friend WithEvents btn_TabelleArtikelumsaetze As System.Windows.Forms.Button
+    Friend WithEvents btn_verlassen As System.Windows.Forms.Button
+    Friend WithEvents TextBox_tischnummer As System.Windows.Forms.TextBox
+    Friend WithEvents btn_TabelleRechnungen As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_STisch As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_SRechnungsnummer As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_SBuchungsnummer As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_Tagab As System.Windows.Forms.ComboBox
+    Friend WithEvents DateTimePicker_bis As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DateTimePicker_von As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DateTimePicker_DateBis As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DateTimePicker_DateVon As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btn_TagabLeeren As System.Windows.Forms.Button
+    Friend WithEvents Label_Archiv As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_Datenbank As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBox_Listmodus As System.Windows.Forms.CheckBox
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ComboBox_bediener As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel_Zeitraum As System.Windows.Forms.Panel
+    Friend WithEvents Button_SortierungClose As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox_SucheNachTischNummer As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox_SucheNachBuchungsNr As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox_SucheNachRechnungsnummer As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,54 @@
+Partial Class frm_buchen
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btn_Speisenfolge7 As System.Windows.Forms.Button
+    Friend WithEvents btn_mit As System.Windows.Forms.Button
+    Friend WithEvents btn_artikelabwaehlen As System.Windows.Forms.Button
+    Friend WithEvents btn_ohne As System.Windows.Forms.Button
+    Friend WithEvents btn_vorschauschliessen As System.Windows.Forms.Button
+    Friend WithEvents Panel_TischTeilung As System.Windows.Forms.Panel
+    Friend WithEvents btn_TischTeilAbbrechen As System.Windows.Forms.Button
+    Friend WithEvents btn_TischTeil10 As System.Windows.Forms.Button
+    Friend WithEvents btn_TischTeil9 As System.Windows.Forms.Button
+    Friend WithEvents btn_TischTeil8 As System.Windows.Forms.Button
+    Friend WithEvents btn_TischTeil7 As System.Windows.Forms.Button
+    Friend WithEvents btn_TischTeil6 As System.Windows.Forms.Button
+    Friend WithEvents btn_TischTeil5 As System.Windows.Forms.Button
+    Friend WithEvents btn_TischTeil4 As System.Windows.Forms.Button
+    Friend WithEvents btn_TischTeil3 As System.Windows.Forms.Button
+    Friend WithEvents btn_TischTeil2 As System.Windows.Forms.Button
+    Friend WithEvents btn_TischTeil1 As System.Windows.Forms.Button
+    Friend WithEvents btn_TischTeil0 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Label_ As System.Windows.Forms.Label
+    Friend WithEvents btn_komma As System.Windows.Forms.Button
+    Friend WithEvents btn_0 As System.Windows.Forms.Button
+    Friend WithEvents btn_3 As System.Windows.Forms.Button
+    Friend WithEvents btn_2 As System.Windows.Forms.Button
+    Friend WithEvents btn_1 As System.Windows.Forms.Button
+    Friend WithEvents btn_6 As System.Windows.Forms.Button
+    Friend WithEvents btn_5 As System.Windows.Forms.Button
+    Friend WithEvents btn_4 As System.Windows.Forms.Button
+    Friend WithEvents btn_9 As System.Windows.Forms.Button
+    Friend WithEvents btn_8 As System.Windows.Forms.Button
+    Friend WithEvents btn_7 As System.Windows.Forms.Button
+    Friend WithEvents Panel_Splitt As System.Windows.Forms.Panel
+    Friend WithEvents btn_SplittSchliessen As System.Windows.Forms.Button
+    Friend WithEvents btn_TeilmengenAnzeigen As System.Windows.Forms.Button
+    Friend WithEvents lbl_ziel As System.Windows.Forms.Label
+    Friend WithEvents lbl_quelle As System.Windows.Forms.Label
+    Friend WithEvents ListView_rechts As System.Windows.Forms.ListView
+    Friend WithEvents ListView_links As System.Windows.Forms.ListView
+    Friend WithEvents btnr_10 As System.Windows.Forms.Button
+    Friend WithEvents btnr_9 As System.Windows.Forms.Button
+    Friend WithEvents btnr_8 As System.Windows.Forms.Button
+    Friend WithEvents btnr_7 As System.Windows.Forms.Button
+    Friend WithEvents btnr_1 As System.Windows.Forms.Button
+    Friend WithEvents btnr_0 As System.Windows.Forms.Button
+    Friend WithEvents btnr_6 As System.Windows.Forms.Button
+    Friend WithEvents btnr_5 As System.Windows.Forms.Button
+    Friend WithEvents btnr_4 As System.Windows.Forms.Button
+    Friend WithEvents btnr_3 As System.Windows.Forms.Button
+    Friend WithEvents btnr_2 As System.Windows.Forms.Button
+    Friend WithEvents btnl_10 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,55 @@
+Partial Class frm_buchen
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnl_9 As System.Windows.Forms.Button
+    Friend WithEvents btnl_8 As System.Windows.Forms.Button
+    Friend WithEvents btnl_7 As System.Windows.Forms.Button
+    Friend WithEvents btnl_1 As System.Windows.Forms.Button
+    Friend WithEvents btnl_0 As System.Windows.Forms.Button
+    Friend WithEvents btnl_6 As System.Windows.Forms.Button
+    Friend WithEvents btnl_5 As System.Windows.Forms.Button
+    Friend WithEvents btnl_4 As System.Windows.Forms.Button
+    Friend WithEvents btnl_3 As System.Windows.Forms.Button
+    Friend WithEvents btnl_2 As System.Windows.Forms.Button
+    Friend WithEvents PictureBox_PfeilRechts As System.Windows.Forms.PictureBox
+    Friend WithEvents lbl_rechts As System.Windows.Forms.Label
+    Friend WithEvents lbl_links As System.Windows.Forms.Label
+    Friend WithEvents btn_AufZielTischVerschieben As System.Windows.Forms.Button
+    Friend WithEvents PictureBox_Pfeillinks As System.Windows.Forms.PictureBox
+    Friend WithEvents Button51 As System.Windows.Forms.Button
+    Friend WithEvents Button50 As System.Windows.Forms.Button
+    Friend WithEvents Button49 As System.Windows.Forms.Button
+    Friend WithEvents Button48 As System.Windows.Forms.Button
+    Friend WithEvents Button47 As System.Windows.Forms.Button
+    Friend WithEvents Button46 As System.Windows.Forms.Button
+    Friend WithEvents Button45 As System.Windows.Forms.Button
+    Friend WithEvents Button44 As System.Windows.Forms.Button
+    Friend WithEvents Button43 As System.Windows.Forms.Button
+    Friend WithEvents Button41 As System.Windows.Forms.Button
+    Friend WithEvents Button28 As System.Windows.Forms.Button
+    Friend WithEvents TextBox_MengeZielTisch As System.Windows.Forms.TextBox
+    Friend WithEvents Button27 As System.Windows.Forms.Button
+    Friend WithEvents btn_weniger As System.Windows.Forms.Button
+    Friend WithEvents btn_mehr As System.Windows.Forms.Button
+    Friend WithEvents btn_lock As System.Windows.Forms.Button
+    Friend WithEvents pic_xXunten1 As System.Windows.Forms.PictureBox
+    Friend WithEvents btn_tastatur As System.Windows.Forms.Button
+    Friend WithEvents Panel_Allergiker As System.Windows.Forms.Panel
+    Friend WithEvents ListView_Allergiker As System.Windows.Forms.ListView
+    Friend WithEvents lbl_Allergikersuche_Untertitel As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_Allergen4 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox_Allergen3 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox_Allergen2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox_Allergen1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_TitelAllergikersuche As System.Windows.Forms.Label
+    Friend WithEvents btn_allergikerabbrechen As System.Windows.Forms.Button
+    Friend WithEvents btn_allergikerbuchen As System.Windows.Forms.Button
+    Friend WithEvents CheckBox_Allergikerleer As System.Windows.Forms.CheckBox
+    Friend WithEvents lbl_MehrWenigerMultiplikator As System.Windows.Forms.Label
+    Friend WithEvents RichTextBox_kundemmemo As System.Windows.Forms.RichTextBox
+    Friend WithEvents lbl_Info2 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox_TSE As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel_TSESignierung As System.Windows.Forms.Panel
+    Friend WithEvents pic_bonitflexX As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox_HappyHour As PictureBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class frm_hauptform
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button_Plan5 As System.Windows.Forms.Button
+    Friend WithEvents Button_Plan4 As System.Windows.Forms.Button
+    Friend WithEvents Button_Plan3 As System.Windows.Forms.Button
+    Friend WithEvents Button_Plan2 As System.Windows.Forms.Button
+    Friend WithEvents Button_Plan1 As System.Windows.Forms.Button
+    Friend WithEvents Button_offenetische As System.Windows.Forms.Button
+    Friend WithEvents Panel_Tastenfeld As System.Windows.Forms.Panel
+    Friend WithEvents btn_Ok As System.Windows.Forms.Button
+    Friend WithEvents btn_0 As System.Windows.Forms.Button
+    Friend WithEvents btn_9 As System.Windows.Forms.Button
+    Friend WithEvents btn_8 As System.Windows.Forms.Button
+    Friend WithEvents btn_7 As System.Windows.Forms.Button
+    Friend WithEvents btn_6 As System.Windows.Forms.Button
+    Friend WithEvents btn_5 As System.Windows.Forms.Button
+    Friend WithEvents btn_4 As System.Windows.Forms.Button
+    Friend WithEvents btn_3 As System.Windows.Forms.Button
+    Friend WithEvents btn_2 As System.Windows.Forms.Button
+    Friend WithEvents btn_1 As System.Windows.Forms.Button
+    Friend WithEvents lbl_datum As System.Windows.Forms.Label
+    Friend WithEvents Timer_Uhrzeit As System.Windows.Forms.Timer
+    Friend WithEvents lbl_status As System.Windows.Forms.Label
+    Friend WithEvents Picture_Fingerprint As System.Windows.Forms.PictureBox
+    Friend WithEvents btn_focus As System.Windows.Forms.Button
+    Friend WithEvents Panel_TischlisteManuell As System.Windows.Forms.Panel
+    Friend WithEvents btn_EingabeLoeschen As System.Windows.Forms.Button
+    Friend WithEvents btn_TischOeffnen As System.Windows.Forms.Button
+    Friend WithEvents Button16 As System.Windows.Forms.Button
+    Friend WithEvents Button15 As System.Windows.Forms.Button
+    Friend WithEvents Button14 As System.Windows.Forms.Button
+    Friend WithEvents Button13 As System.Windows.Forms.Button
+    Friend WithEvents Button12 As System.Windows.Forms.Button
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
+    Friend WithEvents btn_benutzer8 As System.Windows.Forms.Button
+    Friend WithEvents btn_benutzer7 As System.Windows.Forms.Button
+    Friend WithEvents btn_benutzer6 As System.Windows.Forms.Button
+    Friend WithEvents btn_benutzer5 As System.Windows.Forms.Button
+    Friend WithEvents btn_benutzer4 As System.Windows.Forms.Button
+    Friend WithEvents btn_benutzer3 As System.Windows.Forms.Button
+    Friend WithEvents btn_benutzer2 As System.Windows.Forms.Button
+    Friend WithEvents btn_benutzer1 As System.Windows.Forms.Button
+    Friend WithEvents Panel_Kundenkarte As System.Windows.Forms.Panel
+    Friend WithEvents lbl_KunuSumme As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents lbl_KunuNummer As System.Windows.Forms.Label
+    Friend WithEvents lbl_KunuAdresse As System.Windows.Forms.Label
+    Friend WithEvents lbl_KunuName As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,52 @@
+Partial Class frm_hauptform
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btn_KundenkarteSchliessen As Button
+    Friend WithEvents lbl_KunuPunkte As Label
+    Friend WithEvents btn_KundenkarteSofortverkauf As Button
+    Friend WithEvents PictureBox_Fiskalmodul As PictureBox
+    Friend WithEvents Button_Abmelden As Button
+    Friend WithEvents Panel_Oben As Panel
+    Friend WithEvents pic_bonitflexX As PictureBox
+    Friend WithEvents Panel_Uhrzeit As Panel
+    Friend WithEvents Button_Berichte As Button
+    Friend WithEvents Button_Funktionen As Button
+    Friend WithEvents Panel_Berichte As Panel
+    Friend WithEvents Button_Berichte_Lagerzugang As Button
+    Friend WithEvents Button_Berichte_Lagerstandliste As Button
+    Friend WithEvents Button_Berichte_Mitarbeiterbericht As Button
+    Friend WithEvents Button_Berichte_Tagesbericht As Button
+    Friend WithEvents Panel_Funktionen As Panel
+    Friend WithEvents Button_Funktionen_Infobeleg As Button
+    Friend WithEvents Button_Funktionen_ArbeitszeitAbmelden As Button
+    Friend WithEvents Button_Funktionen_ArbeitszeiAnmelden As Button
+    Friend WithEvents Button_Funktionen_Nachdruck As Button
+    Friend WithEvents Button_Funktionen_Beenden As Button
+    Friend WithEvents Button_Funktionen_Backoffice As Button
+    Friend WithEvents Button_Funktion_TischUmsetzen As Button
+    Friend WithEvents Button_Funktionen_Terminplaner As Button
+    Friend WithEvents Button_Funktionen_Rechnung As Button
+    Friend WithEvents ContextMenuStrip_Tischplan As ContextMenuStrip
+    Friend WithEvents TischplanBearbeitenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TischeBearbeitenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Panel_ObenMitte As Panel
+    Friend WithEvents Panel_Unten_Mitte As Panel
+    Friend WithEvents Label_Tischnummer As Label
+    Friend WithEvents TischbuttonGrößeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KleinToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GroßToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Button_NurEigeneTischeAnzeigen As Button
+    Friend WithEvents Button_StammgaesteAnzeigen As Button
+    Friend WithEvents Panel_Fiscal As Panel
+    Friend WithEvents Button_Kontrollbeleg As Button
+    Friend WithEvents Button_FiscalSchliessen As Button
+    Friend WithEvents PictureBox_Fiscal As PictureBox
+    Friend WithEvents Label_Fiscalzeile3 As Label
+    Friend WithEvents Label_Fiscalzeile2 As Label
+    Friend WithEvents Label_Fiscalzeile1 As Label
+    Friend WithEvents Label_FiscalTitel As Label
+    Friend WithEvents Button_Betriebsuebersicht As Button
+    Friend WithEvents Panel_Mergeport As Panel
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents Label_ArtDerMergePortBestellungen As Label
+End Class
