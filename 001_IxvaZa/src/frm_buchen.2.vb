@@ -64,7 +64,7 @@ Partial Public Class frm_buchen
         Me.TextBox_Artikelsuche.Visible = False
     End Sub
 
-    Private Sub frm_buchen_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frm_buchen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'rasch noch vorgabewert einsetzen für wenn WIP ist und man noch vor dem modus einsteigt
         SplittMengenVorgabe = 1

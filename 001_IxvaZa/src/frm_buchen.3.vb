@@ -183,19 +183,19 @@ End Sub
 #End Region
 
 #Region "BeschriftungMultiline"
-    <System.Runtime.InteropServices.DllImport("Coredll.dll")> _
-    Private Shared Function GetCapture() As IntPtr
-    End Function
-    <System.Runtime.InteropServices.DllImport("Coredll.dll")> _
-    Private Shared Function GetWindowLong(ByVal hWnd As IntPtr, ByVal nIndex As Integer) As Integer
-    End Function
-    <System.Runtime.InteropServices.DllImport("Coredll.dll")> _
-    Private Shared Function SetWindowLong(ByVal hWnd As IntPtr, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
-    End Function
+    ' <System.Runtime.InteropServices.DllImport("Coredll.dll")> _
+    ' Private Shared Function GetCapture() As IntPtr
+    ' End Function
+    ' <System.Runtime.InteropServices.DllImport("Coredll.dll")> _
+    ' Private Shared Function GetWindowLong(ByVal hWnd As IntPtr, ByVal nIndex As Integer) As Integer
+    ' End Function
+    ' <System.Runtime.InteropServices.DllImport("Coredll.dll")> _
+    ' Private Shared Function SetWindowLong(ByVal hWnd As IntPtr, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
+    ' End Function
 
 
-    Private Const GWL_STYLE As Integer = (-16)
-    Private Const BS_MULTILINE As Integer = &H2000
+    ' Private Const GWL_STYLE As Integer = (-16)
+    ' Private Const BS_MULTILINE As Integer = &H2000
 
     Public Sub TastenMultiLine(ByVal Element As Control)
         Dim childHandle As IntPtr

@@ -350,7 +350,7 @@ Partial Public Class frm_buchen
     End Sub
 
 
-    Private Sub TextBox_Artikelsuche_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox_Artikelsuche_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Artikelsuche.LostFocus
 
         InputPanel1.Enabled = False
 

@@ -1,4 +1,4 @@
-Public Class frm_manager
+Partial Public Class frm_manager
 
     Dim TestAktiv As Boolean = False
 

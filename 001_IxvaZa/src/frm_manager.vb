@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Net.Sockets
 
-Public Class frm_manager
+Partial Public Class frm_manager
     Private connector As TcpClient
     Private mstream As NetworkStream
     Private mrd As StreamReader
@@ -56,9 +56,9 @@ Public Class frm_manager
 
     End Sub
 
-    Private Sub frm_manager_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    ' Private Sub frm_manager_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-    End Sub
+    ' End Sub
 
     Private Sub frm_manager_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
 

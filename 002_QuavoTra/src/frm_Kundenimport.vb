@@ -477,7 +477,7 @@ Public Class frm_Kundenimport
             KundenInfo.KarteAktiv = False
             ' The card number is the last 10 characters of "1111111111" plus the customer number,
             ' so "42" becomes "1111111142".
-            KundenInfo.Kartennummer = Right("1111111111" & KundenInfo.Kundennummer, 10)
+            KundenInfo.Kartennummer = Strings.Right("1111111111" & KundenInfo.Kundennummer, 10)
             KundenInfo.Kontostand = 0
             KundenInfo.Kredit = False
             KundenInfo.Kredithoehe = 0

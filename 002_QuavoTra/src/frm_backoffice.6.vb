@@ -111,7 +111,7 @@ Partial Public Class frm_backoffice
                             Artikelgruppen(Zeile).Reserve = ""
                         Next
 
-                        Dim myFarbcombinationen As String() = Split(myColorSchemes.Item(My.Settings.StandardFarbSchema), ",", , vbText)
+                        Dim myFarbcombinationen As String() = Split(myColorSchemes(My.Settings.StandardFarbSchema), ",", , vbTextCompare)
                         Dim FarbenPosition As Integer = 0
                         For i As Integer = 1 To MaxArtikelGruppenEver
                             If Not Artikelgruppen(i).Name = "" Then

@@ -215,7 +215,7 @@ Partial Public Class frm_buchen
                         ' also selbst codierte Barcodes mit 13 Stellen, die mit dem Preispräfix beginnen:
                         ' ab Stelle 3 die Artikelnummer (5 oder 4 Stellen)
                         ' Stelle 8 - 12 Preis mit Komma (EURO mit Cent – das Komma fällt weg)
-                        If TastaturPuffer.ToString.Length = 13 And Left(TastaturPuffer.ToString, 2) = My.Settings.EANPreisPraefix Then
+                        If TastaturPuffer.ToString.Length = 13 And Strings.Left(TastaturPuffer.ToString, 2) = My.Settings.EANPreisPraefix Then
                             Dim ArtNr As Integer = 0
                             If My.Settings.EANPreis4 = False Then
                                 ArtNr = CInt(Mid(TastaturPuffer.ToString, 3, 5))
@@ -239,7 +239,7 @@ Partial Public Class frm_buchen
                             ' prüfen ob es sich um einen eingescannten Artikel mit Gewichtskennzeichnung handelt
                             ' Stelle 8 - 12 Gewicht in Gramm
 
-                        ElseIf TastaturPuffer.ToString.Length = 13 And Left(TastaturPuffer.ToString, 2) = My.Settings.EANGewichtPraefix Then
+                        ElseIf TastaturPuffer.ToString.Length = 13 And Strings.Left(TastaturPuffer.ToString, 2) = My.Settings.EANGewichtPraefix Then
                             Dim ArtNr As Integer = 0
                             If My.Settings.EANGewicht4 = False Then
                                 ArtNr = CInt(Mid(TastaturPuffer.ToString, 3, 5))
@@ -260,7 +260,7 @@ Partial Public Class frm_buchen
                             TischArtikelListe(LetzteBuchungsPosition).Zusatztext = My.Settings.Waehrungskuerzel & " " & FormatNumber(TischArtikelListe(LetzteBuchungsPosition).Normalpreis, 2) & " / kg"
                             ZeigeModifizierenUndStornoButton(LetzteBuchungsPosition)
                             ZeigeArtikelListe()
-                        ElseIf TastaturPuffer.ToString.Length = 13 And Left(TastaturPuffer.ToString, 2) = My.Settings.EANMengePraefix Then
+                        ElseIf TastaturPuffer.ToString.Length = 13 And Strings.Left(TastaturPuffer.ToString, 2) = My.Settings.EANMengePraefix Then
                             Dim ArtNr As Integer = 0
                             If My.Settings.EANGewicht4 = False Then
                                 ArtNr = CInt(Mid(TastaturPuffer.ToString, 3, 5))
@@ -454,7 +454,7 @@ Partial Public Class frm_buchen
                         ' Bareingang zu einer Rechnung
                         ' zunächst ermitteln wo das R steht
                         Dim Pos_r As Integer = InStr(UCase(TastaturPuffer.ToString), "R")
-                        Dim net As String = Right(TastaturPuffer.ToString, TastaturPuffer.ToString.Length - Pos_r)
+                        Dim net As String = Strings.Right(TastaturPuffer.ToString, TastaturPuffer.ToString.Length - Pos_r)
                         Dim preis As Double = CDbl(Mid(TastaturPuffer.ToString, 4, Pos_r - 4)) / 100
                         AktuelleBuchungsPosition = BucheArtikel("FIS", 1, -1, "", 0)
                         ' dieser Artikel muss einen Normalpreis und einen Normalsteuersatz haben, der Steuersatz

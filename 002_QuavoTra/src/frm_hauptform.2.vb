@@ -18,9 +18,7 @@ Partial Public Class frm_hauptform
     Dim KundenanzeigeZeit As Integer = 0
     Dim BatterieStandAusleseZeit As Integer = 0
 
-    Private Const LVM_SETICONSPACING As Int32 = 4149
 
-    Public Declare Function PostMessage Lib "user32" Alias "PostMessageA" (ByVal hwnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As Long
 
     Public Sub New()
         InitializeComponent()

@@ -66,7 +66,7 @@ Partial Public Class frm_hauptform
                         Me.Enabled = False
                         Tischnummer = DirectCast(sender, Control).Name
                         'lief im Leeren, deshalb Tischprüfung
-                        If Tischliste(Tischnummer).Gesperrt() Then
+                        If Tischliste(Tischnummer).Gesperrt Then
                             MsgBox("Dieser Tisch ist durch " & Tischliste(Tischnummer).GesperrtDurch & " gesperrt")
                             Tischnummer = 0
                             Me.Enabled = True
@@ -99,7 +99,7 @@ Partial Public Class frm_hauptform
                         Panel_Funktionen.Visible = False
                         Me.Enabled = False
                         Tischnummer = DirectCast(sender, Control).Name
-                        If Tischliste(Tischnummer).Gesperrt() Then
+                        If Tischliste(Tischnummer).Gesperrt Then
                             MsgBox("Dieser Tisch ist durch " & Tischliste(Tischnummer).GesperrtDurch & " gesperrt")
                             Tischnummer = 0
                             Me.Enabled = True
@@ -150,7 +150,7 @@ Partial Public Class frm_hauptform
                         'Tisch umsetzen von
 
                         Tischnummer = DirectCast(sender, Control).Name
-                        If Tischliste(Tischnummer).Gesperrt() Then
+                        If Tischliste(Tischnummer).Gesperrt Then
                             MessageboxSelf("Dieser Tisch ist durch " & Tischliste(Tischnummer).GesperrtDurch & " gesperrt", "Nicht möglich", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             ZielTischUmsetzen = 0
                             WarteAufTischKlick = 0
@@ -191,7 +191,7 @@ Partial Public Class frm_hauptform
                             Exit Sub
                         End If
 
-                        If Tischliste(ZielTischUmsetzen).Gesperrt() Then
+                        If Tischliste(ZielTischUmsetzen).Gesperrt Then
                             MessageboxSelf("Dieser Tisch ist durch " & Tischliste(ZielTischUmsetzen).GesperrtDurch & " gesperrt", "Nicht möglich", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             ZielTischUmsetzen = 0
                             WarteAufTischKlick = 0

@@ -15,7 +15,6 @@ Imports QuavoTra.mdl_tse_connector
 Imports QuavoTra.mdl_swissbit
 Imports QuavoTra.MDL_MergePortOrder
 Imports System.Drawing.Text
-Imports QuavoTra.My.Resources
 Imports System.Threading
 Imports System.Drawing.Imaging
 Imports QuavoTra.frm_hauptform_Init

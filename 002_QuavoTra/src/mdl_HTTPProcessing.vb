@@ -312,11 +312,11 @@ Module MDL_HTTPProcessing
         Case 0
           TischListe &= HTML_TableListTD_GREEN.Replace("#TABLE#", i.ToString).Replace("'", """").Replace("#TABLELABEL#", vorgabe & i.ToString)
         Case 1
-          If Tischliste(i).Summe <> 0 Then RS = " | " & FormatNumber(Tischliste(i).Summe, 2)
+          If mdl_Hauptmodul.Tischliste(i).Summe <> 0 Then RS = " | " & FormatNumber(mdl_Hauptmodul.Tischliste(i).Summe, 2)
           TischListe &= HTML_TableListTD_GOLD.Replace("#TABLE#", i.ToString).Replace("'", """").Replace("#TABLELABEL#", vorgabe & i.ToString & RS)
 
         Case 2
-          If Tischliste(i).Summe <> 0 Then RS = " | " & FormatNumber(Tischliste(i).Summe, 2)
+          If mdl_Hauptmodul.Tischliste(i).Summe <> 0 Then RS = " | " & FormatNumber(mdl_Hauptmodul.Tischliste(i).Summe, 2)
           TischListe &= HTML_TableListTD_RED.Replace("#TABLE#", i.ToString).Replace("'", """").Replace("#TABLELABEL#", vorgabe & i.ToString & RS)
 
       End Select
@@ -328,10 +328,10 @@ Module MDL_HTTPProcessing
         Case 0
           TischListe &= HTML_TableListTD_GREEN.Replace("#TABLE#", (i + 1).ToString).Replace("'", """").Replace("#TABLELABEL#", vorgabe & (i + 1).ToString & RS)
         Case 1
-          If Tischliste(i + 1).Summe <> 0 Then RS = " | " & FormatNumber(Tischliste(i + 1).Summe, 2)
+          If mdl_Hauptmodul.Tischliste(i + 1).Summe <> 0 Then RS = " | " & FormatNumber(mdl_Hauptmodul.Tischliste(i + 1).Summe, 2)
           TischListe &= HTML_TableListTD_GOLD.Replace("#TABLE#", (i + 1).ToString).Replace("'", """").Replace("#TABLELABEL#", vorgabe & (i + 1).ToString & RS)
         Case 2
-          If Tischliste(i + 1).Summe <> 0 Then RS = " | " & FormatNumber(Tischliste(i + 1).Summe, 2)
+          If mdl_Hauptmodul.Tischliste(i + 1).Summe <> 0 Then RS = " | " & FormatNumber(mdl_Hauptmodul.Tischliste(i + 1).Summe, 2)
           TischListe &= HTML_TableListTD_RED.Replace("#TABLE#", (i + 1).ToString).Replace("'", """").Replace("#TABLELABEL#", vorgabe & (i + 1).ToString & RS)
       End Select
 

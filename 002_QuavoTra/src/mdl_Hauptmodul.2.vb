@@ -22,12 +22,12 @@ Partial Public Module mdl_Hauptmodul
     Public BedienerIndex As Integer
 
     Public SchluesselAbziehenIgnorieren As Boolean
-    Public SchluesselAbziehcode() As String
+    Public SchluesselAbziehcode(4) As String
 
     Public KundenListe() As KundenStructure
     Public MaxBedienerAnzahlEver As Integer
     Public Bediener() As BedienerStructure
-    Public Tischplan() As TischplanStructure
+    Public Tischplan(5) As TischplanStructure
     Public Programmseriennummer As SeriennumStruct
     Public Touchtasten() As TouchtastenStruct
     Public Touchebenen() As TouchEbenenStruct

@@ -13,10 +13,10 @@ Partial Public Module mdl_Hauptmodul
     ''' <summary>
     ''' Holds six invoice texts, indexes 0 to 5, one per FTXT file.
     ''' </summary>
-    Public RTFTexteFuerRechnungen() As String
+    Public RTFTexteFuerRechnungen(5) As String
 
     'Datensammler:
-    Public Speisenfolgen() As String
+    Public Speisenfolgen(10) As String
     Public MengenstaffelAktiv As Boolean
 
     'Ferndisplay-Programm:

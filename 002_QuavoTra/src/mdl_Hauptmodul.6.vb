@@ -17,7 +17,7 @@ Partial Module mdl_Hauptmodul
     Public NoMailOutput As Boolean
     Public AdminLogfile As String
 
-    Public VariableProduktVersion As String
+    Public VariableProduktVersion As String = "Version 07.07.2021"
 
     Public DemoModus As Boolean
 
@@ -32,7 +32,7 @@ Partial Module mdl_Hauptmodul
 
         '23.12.2023
         'B.F.P.Simple Calendar
-        System.IO.File.WriteAllBytes(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BFPSimpleCalendar.exe"), My.Resources.Simple_Calendar)
+        If Not System.IO.File.Exists(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BFPSimpleCalendar.exe")) Then System.IO.File.WriteAllBytes(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BFPSimpleCalendar.exe"), My.Resources.Simple_Calendar)
 
         If Not System.IO.File.Exists(System.IO.Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "AnyDesk Fernwartung.exe")) Then
             System.IO.File.WriteAllBytes(System.IO.Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "AnyDesk Fernwartung.exe"), My.Resources.fernwartung1)
@@ -177,7 +177,7 @@ Partial Module mdl_Hauptmodul
         Next
     End Sub
 
-    Sub BGW_Touchbeep_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Sub BGW_Touchbeep_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BGW_Touchbeep.DoWork
         While Not StopTouchBeep
             MacheBeep = False
             TouchBeepStatus = GetAsyncKeyState(1)
@@ -210,7 +210,7 @@ Partial Module mdl_Hauptmodul
         Beep(TonHoehe, 150)
     End Sub
 
-    Sub BGW_AdminLog_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Sub BGW_AdminLog_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BGW_AdminLog.DoWork
         Dim neueMail(10) As String
         Dim LogReader As System.IO.StreamReader
         Dim LogText As String
@@ -252,7 +252,7 @@ Partial Module mdl_Hauptmodul
         End Try
     End Sub
 
-    Sub BGW_USB_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Sub BGW_USB_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BGW_USB.DoWork
         Dim NumberOfTSEs, NumberOfUSBLizenzModule, NumberOfUSBReader As Integer
         Dim usbDevices As List(Of USBDeviceInfo)
         Device_Read_Ready = False

@@ -1,6 +1,5 @@
 Option Compare Text
 
-Imports System.Windows.Forms.DataVisualization.Charting
 Imports DPUruNet
 Imports IDEALSoftware.VpeProfessional
 
