@@ -5,31 +5,29 @@ Namespace Global.DPUruNet
 
     Public Class Constants
         Public Enum ResultCode
-            DP_SUCCESS = 0
-            DP_DEVICE_FAILURE = 96075807
-            DP_OPACK_ERR = 96075822
+            DP_SUCCESS
+            DP_OPACK_ERR
         End Enum
         Public Enum ReaderStatuses
-            DP_STATUS_READY = 0
-            DP_STATUS_BUSY = 1
-            DP_STATUS_NEED_CALIBRATION = 2
+            DP_STATUS_READY
+            DP_STATUS_BUSY
+            DP_STATUS_NEED_CALIBRATION
         End Enum
         Public Enum CaptureQuality
-            DP_QUALITY_GOOD = 0
-            DP_QUALITY_CANCELED = 2
+            DP_QUALITY_CANCELED
         End Enum
         Public Enum CaptureProcessing
-            DP_IMG_PROC_DEFAULT = 0
+            DP_IMG_PROC_DEFAULT
         End Enum
         Public Enum CapturePriority
-            DP_PRIORITY_COOPERATIVE = 2
+            DP_PRIORITY_COOPERATIVE
         End Enum
         Public Class Formats
             Public Enum Fid
-                ANSI = &H1B0401
+                ANSI
             End Enum
             Public Enum Fmd
-                ANSI = &H1B0001
+                ANSI
             End Enum
         End Class
     End Class
@@ -55,18 +53,16 @@ Namespace Global.DPUruNet
 
     Public Class DataResult(Of T)
         Public Property Data As T
-        Public Property ResultCode As Constants.ResultCode = Constants.ResultCode.DP_DEVICE_FAILURE
     End Class
 
     Public Class CaptureResult
         Public Property Data As Fid
         Public Property Quality As Constants.CaptureQuality
-        Public Property ResultCode As Constants.ResultCode = Constants.ResultCode.DP_DEVICE_FAILURE
+        Public Property ResultCode As Constants.ResultCode = Constants.ResultCode.DP_OPACK_ERR
     End Class
 
     Public Class CompareResult
         Public Property Score As Integer = Integer.MaxValue
-        Public Property ResultCode As Constants.ResultCode = Constants.ResultCode.DP_DEVICE_FAILURE
     End Class
 
     Public Class Comparison
@@ -101,16 +97,16 @@ Namespace Global.DPUruNet
         Private Sub New()
         End Sub
         Public Function Open(ByVal Prioritaet As Constants.CapturePriority) As Constants.ResultCode
-            Return Constants.ResultCode.DP_DEVICE_FAILURE
+            Return Constants.ResultCode.DP_OPACK_ERR
         End Function
         Public Function GetStatus() As Constants.ResultCode
-            Return Constants.ResultCode.DP_DEVICE_FAILURE
+            Return Constants.ResultCode.DP_OPACK_ERR
         End Function
         Public Function Calibrate() As Constants.ResultCode
-            Return Constants.ResultCode.DP_DEVICE_FAILURE
+            Return Constants.ResultCode.DP_OPACK_ERR
         End Function
         Public Function CaptureAsync(ByVal Format As Constants.Formats.Fid, ByVal Verarbeitung As Constants.CaptureProcessing, ByVal Aufloesung As Integer) As Constants.ResultCode
-            Return Constants.ResultCode.DP_DEVICE_FAILURE
+            Return Constants.ResultCode.DP_OPACK_ERR
         End Function
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub

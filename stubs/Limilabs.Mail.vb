@@ -35,7 +35,7 @@ Namespace Global.Limilabs.Mail
             Dim m As New Mail, Ordner As String = Path.Combine(Path.GetTempPath(), "mail_" & Guid.NewGuid.ToString("N"))
             Using n As New MailMessage
                 n.From = From(0).Adresse
-                For Each b In ReplyTo : n.ReplyToList.Add(b.Adresse) : Next
+                If ReplyTo.Count > 0 Then n.Headers("Reply-To") = String.Join(", ", ReplyTo.Select(Function(b) b.Adresse.ToString))
                 For Each b In [To] : n.To.Add(b.Adresse) : Next
                 For Each b In Cc : n.CC.Add(b.Adresse) : Next
                 For Each b In Bcc : n.Bcc.Add(b.Adresse) : Next

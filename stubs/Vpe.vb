@@ -26,8 +26,8 @@ Namespace Global.IDEALSoftware.VpeProfessional
             PageWidth
         End Enum
         Public Enum PrintOptions
-            PrintAll = 0
-            NoAutoPageDims = 4
+            PrintAll
+            NoAutoPageDims
         End Enum
         Public Enum BarcodeType
             Code128
@@ -49,51 +49,16 @@ Namespace Global.IDEALSoftware.VpeProfessional
         End Class
         Private Seiten As New List(Of List(Of Eintrag))
 
-        Public Property TextAlignment As TextAlignment
-        Public Property BarcodeAlignment As BarcodeAlignment
-        Public Property TextBold As Boolean
-        Public Property TextItalic As Boolean
-        Public Property TextStrikeOut As Boolean
-        Public Property TextUnderline As Boolean
-        Public Property TextUnderlined As Boolean
-        Public Property PenSize As Double
-        Public Property PenColor As Color = Color.Black
-        Public Property FontSize As Double = 10
-        Public Property nHeight As Double
-        Public Property PageWidth As Double = 21.0
-        Public Property PageHeight As Double = 29.7
-        Public Property DevPaperWidth As Double
-        Public Property DevPaperHeight As Double
-        Public Property DevPaperFormat As PageFormat
-        Public Property DevPhysPageHeight As Double = 297
-        Public Property DevCopies As Integer = 1
-        Public Property Device As String = ""
-        Public Property StatusText As String = ""
-        Public Property SaveFileName As String = ""
-        Public Property BorderStyle As BorderStyle
-        Public Property PrintOptions As PrintOptions
-        Public Property ScaleMode As ScaleMode
-        Public Property PreviewScale As Double
-        Public Property PrintScale As Double
-        Public Property ScalePercent As Integer = 100
-        Public Property ToolBar As Boolean
-        Public Property StatusBar As Boolean
-        Public Property Rulers As Boolean
-        Public Property PageScroller As Boolean
-        Public Property GridVisible As Boolean
-        Public Property ExternalWindow As Boolean
-        Public Property PreviewWithScrollers As Boolean
-        Public Property tbAbout As Boolean
-        Public Property tbClose As Boolean
-        Public Property tbGrid As Boolean
-        Public Property tbHelp As Boolean
-        Public Property tbMail As Boolean
-        Public Property tbNavigate As Boolean
-        Public Property tbOpen As Boolean
-        Public Property tbPrint As Boolean
-        Public Property tbPrintSetup As Boolean
-        Public Property tbSave As Boolean
-        Public Property tbScale As Boolean
+        ' Plain settings the callers set; the text output uses TextAlignment, TextBold and FontSize.
+        Public TextAlignment As TextAlignment, BarcodeAlignment As BarcodeAlignment, BorderStyle As BorderStyle
+        Public TextBold, TextItalic, TextStrikeOut, TextUnderline, TextUnderlined As Boolean
+        Public PenSize, nHeight, DevPaperWidth, DevPaperHeight, PreviewScale, PrintScale As Double
+        Public PenColor As Color = Color.Black, FontSize As Double = 10, PageWidth As Double = 21.0, PageHeight As Double = 29.7
+        Public DevPaperFormat As PageFormat, DevPhysPageHeight As Double = 297, DevCopies As Integer = 1, ScalePercent As Integer = 100
+        Public Device As String = "", StatusText As String = "", SaveFileName As String = ""
+        Public PrintOptions As PrintOptions, ScaleMode As ScaleMode
+        Public ToolBar, StatusBar, Rulers, PageScroller, GridVisible, ExternalWindow, PreviewWithScrollers As Boolean
+        Public tbAbout, tbClose, tbGrid, tbHelp, tbMail, tbNavigate, tbOpen, tbPrint, tbPrintSetup, tbSave, tbScale As Boolean
 
         Private _PageFormat As PageFormat = PageFormat.A4
         Public Property PageFormat As PageFormat
@@ -183,26 +148,19 @@ Namespace Global.IDEALSoftware.VpeProfessional
         End Sub
 
         Public Sub Preview()
-            Visible = True
-            Invalidate()
             If IsOpen Then Schreibe(Path.Combine(Ausgabeordner(), If(SaveFileName = "", "Vorschau.txt", SaveFileName)))
         End Sub
-        Public Function PrintDoc(ByVal MitDialog As Boolean) As Boolean
-            If Not IsOpen Then Return False
+        Public Sub PrintDoc(ByVal MitDialog As Boolean)
+            If Not IsOpen Then Return
             Dim Name As String = "Druck_" & Device & "_" & Now.ToString("yyyyMMdd_HHmmss_fff") & ".txt"
             For Each c As Char In Path.GetInvalidFileNameChars()
                 Name = Name.Replace(c, "_"c)
             Next
-            For i As Integer = 1 To Math.Max(1, DevCopies)
-                Schreibe(Path.Combine(Ausgabeordner(), If(i = 1, Name, i & "_" & Name)))
-            Next
-            Return True
-        End Function
-        Public Function WriteDoc(ByVal Datei As String) As Boolean
-            If Not IsOpen Then Return False
-            Schreibe(Datei)
-            Return True
-        End Function
+            Schreibe(Path.Combine(Ausgabeordner(), Name))
+        End Sub
+        Public Sub WriteDoc(ByVal Datei As String)
+            If IsOpen Then Schreibe(Datei)
+        End Sub
 
         Private Shared Function Ausgabeordner() As String
             Dim o As String = Path.Combine(Path.GetTempPath(), "VPE_Ausgabe")
@@ -213,7 +171,7 @@ Namespace Global.IDEALSoftware.VpeProfessional
         Private Sub Schreibe(ByVal Datei As String)
             Dim d As String = Path.GetDirectoryName(Path.GetFullPath(Datei))
             If d <> "" Then Directory.CreateDirectory(d)
-            If Datei.EndsWith(".pdf", StringComparison.OrdinalIgnoreCase) Then SchreibePdf(Datei) Else File.WriteAllText(Datei, AlsText(), Encoding.UTF8)
+            If Datei.EndsWith(".pdf", StringComparison.OrdinalIgnoreCase) Then SchreibePdf(Datei) Else File.WriteAllText(Datei, AlsText(), New UTF8Encoding(False))
         End Sub
 
         ' Text: rows by height, columns at 5 characters per cm, right and centered text placed in its box.
@@ -287,18 +245,6 @@ Namespace Global.IDEALSoftware.VpeProfessional
                 Next
                 Schreib("trailer << /Size " & (Objekte.Count + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF")
             End Using
-        End Sub
-
-        ' The preview shows the first page's text.
-        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-            MyBase.OnPaint(e)
-            If Not IsOpen Then Return
-            Dim f As Double = Width / Math.Max(PageWidth, 1)
-            For Each t As Eintrag In Seiten(0)
-                Using fo As New Font("Arial", CSng(Math.Max(1, t.Groesse * f / 28.35)))
-                    e.Graphics.DrawString(t.Text, fo, Brushes.Black, CSng(t.X1 * f), CSng(t.Y1 * f))
-                End Using
-            Next
         End Sub
     End Class
 

@@ -3,6 +3,8 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build tests/Tests.vbproj -c Release -nologo -v q
-export MONO_IOMAP=all LANG=de_DE.UTF-8 LC_ALL=de_DE.UTF-8
 RUNNER=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe
+export MONO_IOMAP=all LANG=de_DE.UTF-8
+# a fresh home for the settings (user.config) and the Desktop folder InstalliereDlls writes to
+export HOME=$(mktemp -d); mkdir -p "$HOME/Desktop"
 xvfb-run -a mono "$RUNNER" tests/bin/Release/net48/Tests.dll -parallel none "$@"

@@ -61,7 +61,7 @@ Public Class frm_GastAuswertung
     End Sub
 
     Private Sub btn_drucken_Click(sender As Object, e As EventArgs) Handles btn_drucken.Click
-        DruckeListeA4Universal(ListView_Auswertung, "Kundenumsätze " & DateTimePicker_von.Value.ToShortDateString & " - " & DateTimePicker_bis.Value.ToShortDateString & " (" & lbl_Summe.Text & ")", "", 0.04, 9)
+        DruckeListeA4Universal(ListView_Auswertung, "Kundenumsätze " & DateTimePicker_von.Value.ToShortDateString & " - " & DateTimePicker_bis.Value.ToShortDateString, lbl_Summe.Text, 0.04, 9)
     End Sub
 
     Private Sub btn_schliessen_Click(sender As Object, e As EventArgs) Handles btn_schliessen.Click

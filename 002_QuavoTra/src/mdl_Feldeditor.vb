@@ -19,7 +19,7 @@ Module mdl_Feldeditor
                 Case TypeCode.Boolean
                     Feld = New CheckBox With {.AutoSize = True}
                 Case TypeCode.String, TypeCode.Int32, TypeCode.Int64, TypeCode.Double
-                    Feld = New TextBox With {.Width = 260, .Multiline = fi.Name.EndsWith("memo"), .ScrollBars = ScrollBars.Vertical}
+                    Feld = New TextBox With {.Width = 220, .Multiline = fi.Name.EndsWith("memo"), .ScrollBars = ScrollBars.Vertical}
                     If fi.Name.EndsWith("memo") Then Feld.Height = 90
                 Case Else
                     Continue For
@@ -48,18 +48,20 @@ Module mdl_Feldeditor
     ''' Daten ist die geboxte Struktur; sie wird verändert zurückgegeben. Zahlen werden nach der eingestellten Kultur gelesen.
     ''' </summary>
     Public Function FelderLesen(Ziel As Control, Daten As Object) As Object
+        ' Als ValueType gehalten, weil Visual Basic eine als Object übergebene Struktur bei jeder Übergabe kopiert.
+        Dim Box As ValueType = CType(Daten, ValueType)
         For Each Feld As Control In Ziel.Controls
             Dim fi As FieldInfo = TryCast(Feld.Tag, FieldInfo)
             If fi Is Nothing Then Continue For
             If TypeOf Feld Is CheckBox Then
-                fi.SetValue(Daten, DirectCast(Feld, CheckBox).Checked)
+                fi.SetValue(Box, DirectCast(Feld, CheckBox).Checked)
             ElseIf fi.FieldType Is GetType(String) Then
-                fi.SetValue(Daten, Feld.Text)
+                fi.SetValue(Box, Feld.Text)
             Else
-                fi.SetValue(Daten, Convert.ChangeType(If(Trim(Feld.Text) = "", "0", Trim(Feld.Text)), fi.FieldType))
+                fi.SetValue(Box, Convert.ChangeType(If(Trim(Feld.Text) = "", "0", Trim(Feld.Text)), fi.FieldType))
             End If
         Next
-        Return Daten
+        Return Box
     End Function
 
 End Module

@@ -15,9 +15,9 @@ Partial Public Module mdl_Hauptmodul
     Public IstTerminalserver As Boolean
     Public OnlineVerlaengert As Boolean
     Public KundenNummerDerzeitAngemeldet As String
-    Public FlexX_Datenverzeichnis As String
+    Public FlexX_Datenverzeichnis As String = ""
 
-    Public MaxTastenProEbene As Integer
+    Public Const MaxTastenProEbene As Integer = 100
 
     Public BedienerIndex As Integer
 
@@ -25,8 +25,8 @@ Partial Public Module mdl_Hauptmodul
     Public SchluesselAbziehcode(4) As String
 
     Public KundenListe() As KundenStructure
-    Public MaxBedienerAnzahlEver As Integer
-    Public Bediener() As BedienerStructure
+    Public MaxBedienerAnzahlEver As Integer = 200
+    Public Bediener(MaxBedienerAnzahlEver) As BedienerStructure
     Public Tischplan(5) As TischplanStructure
     Public Programmseriennummer As SeriennumStruct
     Public Touchtasten() As TouchtastenStruct

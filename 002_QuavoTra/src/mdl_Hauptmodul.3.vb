@@ -17,19 +17,19 @@ Partial Public Module mdl_Hauptmodul
     Public Zimmer() As ZimmerStructure
 
     ' Drucker (Belege)
-    Public MaxDruckFormularAnzahl As Integer
+    Public MaxDruckFormularAnzahl As Integer = 29
     Public DruckFormular() As DruckFormularStructure
 
     ' Zahlungsarten 
-    Public MaxZahlungsartenAnzahl As Integer
+    Public MaxZahlungsartenAnzahl As Integer = 200
     Public Zahlungsarten() As ZahlungsartenStructure
 
     ' Preise 
-    Public MaxPreisebenenAnzahl As Integer
+    Public MaxPreisebenenAnzahl As Integer = 100
     Public Preisebenen() As PreisebenenStructure
 
     ' Happy Hour 
-    Public MaxHappyHourAnzahl As Integer
+    Public MaxHappyHourAnzahl As Integer = 100
     Public HappyHour() As HappyHourStructure
 
 

@@ -34,11 +34,11 @@ Partial Public Module mdl_Hauptmodul
     Public Artikelliste() As ArtikelStructure
 
     'Tischartikel:
-    Public MaxArtikelAufTischEver As Integer
+    Public MaxArtikelAufTischEver As Integer = 1000
 
     Public TischArtikelListe() As TischArtikelStructure       'liest Buchungen eines Tisches aus
     Public HilfsTischArtikelListe() As TischArtikelStructure  'Hilfsliste für interne Verarbeitung der akt. Buchung
-    Public Tischliste() As TischStructure
+    Public Tischliste(2000) As TischStructure
 
 
 

@@ -28,13 +28,13 @@ Partial Public Module mdl_Hauptmodul
 
     Public GastroShopDaten() As GastroShopStruct
 
-    Public ZVTKonfigDaten() As ZVTStruct
+    Public ZVTKonfigDaten(1) As ZVTStruct
 
     Public MobileDeviceLizenzen() As MobDevStructure
 
     Public Umsaetze As UmsaetzeStructure
 
-    Public MaxArtikelGruppenEver As Integer
+    Public MaxArtikelGruppenEver As Integer = 200
     Public Artikelgruppen() As ArtikelGruppenStructure
 
     Public MaxTischAnzahlEver As Integer

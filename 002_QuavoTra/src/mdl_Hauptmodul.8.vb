@@ -140,7 +140,7 @@ Partial Public Module mdl_Hauptmodul
     Public LetzteEFSTA_DE_TransaktionsID As String
 
     'Artikel, Preise, Lager
-    Public MaxArtikelAnzahlEver As Integer
+    Public MaxArtikelAnzahlEver As Integer = 5000
     Public ArtikelSucheSQLGlobal As String
     Public ArtikelSortierungSQLGlobal As String
     Public GlobalSuchArtikel As String
@@ -151,7 +151,7 @@ Partial Public Module mdl_Hauptmodul
     Public Lagerzugang() As LagerZugangsStructure
     Public Rezepturen() As RezepturenStructure
     Public AlleRezepturartikel() As RezepturenStructure1
-    Public MaxRezepturenEver As Integer
+    Public MaxRezepturenEver As Integer = 100
     Public MaxRezepturenLoaded As Integer
     Public MaxRezepturArtikelLoaded As Integer
     Public VariablerPreisArtikelIndex As Integer
@@ -189,7 +189,7 @@ Partial Public Module mdl_Hauptmodul
     Public RS232_Comport As String
 
     'Tische und Tischpläne
-    Public MaxErlaubteTischButtons As Integer
+    Public MaxErlaubteTischButtons As Integer = 200
     Public MaxVisibleTischButtons As Integer
     Public ErsterAngezeigterTischAufListe As Integer
     Public LetzterAngezeigterTischAufListe As Integer

@@ -22,7 +22,7 @@ Partial Public Module mdl_Hauptmodul
             ' "S-1-5-21-42-7-1013" becomes "S524273" and then "000S524273". The zero padding
             ' survives because zeros are stripped before it is added. This runs only while the
             ' setting is empty.
-            Dim Computername = System.Security.Principal.WindowsIdentity.GetCurrent().User.Value
+            Dim Computername = If(Environment.OSVersion.Platform = PlatformID.Unix, "S-1-22-1-" & System.Security.Principal.WindowsIdentity.GetCurrent().Token.ToString, System.Security.Principal.WindowsIdentity.GetCurrent().User.Value)
             Computername = Replace(Computername, "-", "")
             Computername = Replace(Computername, " ", "")
             Computername = Replace(Computername, "0", "")
@@ -62,7 +62,7 @@ Partial Public Module mdl_Hauptmodul
 
         ' BaseDirectory ends with a backslash, so it is compared against "C:\QUAVOTRA\". Any path
         ' containing "\DEBUG" is exempt.
-        If AppDomain.CurrentDomain.BaseDirectory.ToUpper() <> "C:\QUAVOTRA\" And AppDomain.CurrentDomain.BaseDirectory.ToUpper.Contains("\DEBUG") = False Then
+        If AppDomain.CurrentDomain.BaseDirectory.ToUpper() <> "C:\QUAVOTRA\" And AppDomain.CurrentDomain.BaseDirectory.ToUpper.Replace("/", "\").Contains("\DEBUG") = False Then
             Dim dr_vbnocurrentdir As DialogResult = MessageboxSelf("ACHTUNG: TorleVia FlexX PRO darf ausschließlich aus dem Ordner C:\QuavoTra\ gestartet werden (direkt oder per Verknüpfung).", ".EXE Datei liegt in falschem Ordner", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End
         End If

@@ -522,9 +522,9 @@ Namespace My
                 Me("DualDisplaySchriftart") = value
             End Set
         End Property
-        <UserScopedSetting(), DefaultSettingValue("20")> Public Property DualDisplaySchriftgroesse As Double
+        <UserScopedSetting(), DefaultSettingValue("20")> Public Property DualDisplaySchriftgroesse As Single
             Get
-                Return CType(Me("DualDisplaySchriftgroesse"), Double)
+                Return CType(Me("DualDisplaySchriftgroesse"), Single)
             End Get
             Set
                 Me("DualDisplaySchriftgroesse") = value
@@ -1042,9 +1042,9 @@ Namespace My
                 Me("FerndisplayFarbe4") = value
             End Set
         End Property
-        <UserScopedSetting(), DefaultSettingValue("14")> Public Property FerndisplayFontGroesse As Double
+        <UserScopedSetting(), DefaultSettingValue("14")> Public Property FerndisplayFontGroesse As Single
             Get
-                Return CType(Me("FerndisplayFontGroesse"), Double)
+                Return CType(Me("FerndisplayFontGroesse"), Single)
             End Get
             Set
                 Me("FerndisplayFontGroesse") = value
@@ -1560,6 +1560,14 @@ Namespace My
             End Get
             Set
                 Me("ListModusFill") = value
+            End Set
+        End Property
+        <UserScopedSetting(), DefaultSettingValue("http://127.0.0.1:8078/lizenzabgleich")> Public Property LizenzServerURL As String
+            Get
+                Return CType(Me("LizenzServerURL"), String)
+            End Get
+            Set
+                Me("LizenzServerURL") = value
             End Set
         End Property
         <UserScopedSetting(), DefaultSettingValue("2001")> Public Property MaxTischAnzahlEver As Integer
@@ -2218,6 +2226,14 @@ Namespace My
                 Me("SMSPeriode") = value
             End Set
         End Property
+        <UserScopedSetting(), DefaultSettingValue("http://127.0.0.1:8077/api/sms")> Public Property SMSServerURL As String
+            Get
+                Return CType(Me("SMSServerURL"), String)
+            End Get
+            Set
+                Me("SMSServerURL") = value
+            End Set
+        End Property
         <UserScopedSetting(), DefaultSettingValue("False")> Public Property SMSTagab As Boolean
             Get
                 Return CType(Me("SMSTagab"), Boolean)
@@ -2290,9 +2306,9 @@ Namespace My
                 Me("StandardSchriftartBold") = value
             End Set
         End Property
-        <UserScopedSetting(), DefaultSettingValue("10")> Public Property StandardSchriftartGroesse As Double
+        <UserScopedSetting(), DefaultSettingValue("10")> Public Property StandardSchriftartGroesse As Single
             Get
-                Return CType(Me("StandardSchriftartGroesse"), Double)
+                Return CType(Me("StandardSchriftartGroesse"), Single)
             End Get
             Set
                 Me("StandardSchriftartGroesse") = value

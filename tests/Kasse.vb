@@ -1,0 +1,105 @@
+Imports System.Globalization
+Imports System.IO.Compression
+Imports QuavoTra
+
+' Der Start der Kasse hinter den Lizenz-, Dongle- und Versionsprüfungen: was Sub main (mdl_Hauptmodul.vb) danach tut,
+' mit den Routinen des Programms in derselben Reihenfolge, in einem frischen temporären Datenordner.
+' Der Demodaten-Import geht wie frm_importexport.DemoArtikelEinspielen("Restaurant") vor (das danach das Programm beendet).
+Public Module Kasse
+    Public Daten As String
+
+    Friend ReadOnly Property Einstellungen As QuavoTra.My.MySettings
+        Get
+            Return QuavoTra.My.MySettings.Default
+        End Get
+    End Property
+
+    ' Eine SQL-Anweisung auf eine Datenbank des Datenordners, über den OleDb-Ersatz der Kasse (stubs/OleDb.vb;
+    ' spät gebunden, weil er im Testprojekt neben dem System.Data.OleDb des Frameworks steht); gibt ExecuteScalar zurück.
+    Public Function Abfrage(datei As String, sql As String, ParamArray werte() As Object) As Object
+        Dim asm = GetType(mdl_Hauptmodul).Assembly
+        Dim verbindung As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Daten & datei & ";")
+        verbindung.Open()
+        Try
+            Dim befehl As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbCommand"), sql, verbindung)
+            For Each w In werte
+                befehl.Parameters.AddWithValue("?", w)
+            Next
+            Return befehl.ExecuteScalar()
+        Finally
+            verbindung.Close()
+        End Try
+    End Function
+
+    Public Sub Starte()
+        If Daten IsNot Nothing Then Return
+        Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
+        AblaufDatum = DateTime.Parse(AblaufDatumString)
+        Allergene(15) = "keine"
+        ReDim MDL_EFSTADE.EFSTA_D_TRA(1)
+        ReDim MDL_EFSTADE.EFSTA_D_TRA(1).Tag_Label(11)
+        ReDim MDL_EFSTADE.EFSTA_D_TRA(1).Tag_Value(11)
+        DemoModus = PruefeDongle()
+
+        Daten = Path.Combine(Path.GetTempPath(), "kasse_" & Guid.NewGuid.ToString("N")) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(Daten)
+        FlexX_Datenverzeichnis = Daten
+        Einstellungen.FlexX_Datenverzeichnis = Daten
+        For Each ordner In {"Touch", "Tische", "Touch_Alternativ_1", "Touch_Alternativ_2", "Temp", "PDF", "Download", "Produktfotos", "ZVT_Logs", "GastroShop"}
+            Directory.CreateDirectory(Daten & ordner)
+        Next
+
+        ' Demodaten "Restaurant" einspielen, wie frm_importexport es tut (Land Österreich, die Voreinstellung)
+        File.WriteAllBytes(Path.Combine(Daten, "Download", "Restaurant.zip"), QuavoTra.My.Resources.Resources.DemoDaten1)
+        Dim temp = Path.Combine(Daten, "Temp", "DemoDaten")
+        ZipFile.ExtractToDirectory(Path.Combine(Daten, "Download", "Restaurant.zip"), temp)
+        mdl_AllgemeineFunktionen.DirectoryCopy(temp, Daten, True)
+        Einstellungen.MaxTischAnzahlEver = 200
+        Einstellungen.Handelskassenmodus = 0
+        Einstellungen.Steuersatz1 = 10 : Einstellungen.Steuersatz2 = 20 : Einstellungen.Steuersatz3 = 0 : Einstellungen.Steuersatz4 = 13
+
+        SchluesselAbziehcode(1) = "OUT" : SchluesselAbziehcode(2) = "000000" : SchluesselAbziehcode(3) = "000"
+        SchluesselAbziehcode(4) = Einstellungen.SchluesselAbziehCodeIndividuell
+        Steuersatz(1) = Einstellungen.Steuersatz1 : Steuersatz(2) = Einstellungen.Steuersatz2
+        Steuersatz(3) = Einstellungen.Steuersatz3 : Steuersatz(4) = Einstellungen.Steuersatz4
+        Steuersatz(0) = 99
+        SteuerFlag(0) = "X" : SteuerFlag(1) = "B" : SteuerFlag(2) = "A" : SteuerFlag(3) = "D"
+        SteuerFlag(4) = "C" : SteuerFlag(5) = "D" : SteuerFlag(6) = "E" : SteuerFlag(7) = "F"
+        Speisenfolgen(1) = ""
+
+        LadeRTFTexteFuerRechnungen()
+        LadeDruckFormulare()
+        LadeBonLayout()
+        LadeBedienerDatenbank("")
+        MaxTischAnzahlEver = Einstellungen.MaxTischAnzahlEver
+        TischDatenbankPruefen()
+        LadeTischDatenbank(0)
+        TischplanLaden()
+
+        LadeArtikelDatenbank(0, "")
+        PruefeSteuersaetze()
+        LadeArtikelgruppen()
+        UeberPruefeArtikelgruppenAufKorrekteSteuersaetze()
+        LadePreisEbenen()
+        LadeHappyHour()
+        LadeZahlungsarten()
+        PruefeObArtikelFISExistiert()
+
+        ErstelleDatenbank(Daten & "Protokoll.bfp", DatenbankPasswort, AenderungsProtokoll, "Protokoll")
+        ErstelleDatenbank(Daten & "Kassenbuch.bfp", DatenbankPasswort, Kassenbuchstruktur, "kassenbuch")
+        ErstelleDatenbank(Daten & "Umsaetze.bfp", DatenbankPasswort, Umsaetze, "Umsaetze")
+        ErstelleDatenbankTabelle(Daten & "Umsaetze.bfp", DatenbankPasswort, UmsaetzeRechnungen, "Umsaetze", "Rechnungen")
+        ErstelleDatenbankTabelle(Daten & "Umsaetze.bfp", DatenbankPasswort, UmsaetzeRechnungsnummer, "Umsaetze", "Rechnungsnummer")
+        ErstelleDatenbankTabelle(Daten & "Umsaetze.bfp", DatenbankPasswort, UmsaetzeTagesAbschluesse, "Umsaetze", "Tagesabschluesse")
+        Abfrage("Umsaetze.bfp", "INSERT INTO Rechnungsnummer (Rechnungsnummer, AnzahlPersonen) values (0, 0);")
+        PruefeSystemzeitUndDatenbank()
+        ErstelleDatenbank(Daten & "Ferndisplay.bfp", "", Ferndisplay, "Ferndisplay")
+        ErstelleDatenbank(Daten & "Lagerzugang.bfp", "", LagerzugangDB, "Lagerzugang")
+        ErstelleDatenbank(Daten & "Gast.bfp", "", KundenInfo, "Gast")
+        ErstelleDatenbank(Daten & "Zeiterfassung.bfp", "", ZeiterfassungTemp, "Zeiterfassung")
+        LadeMobileLizenzen()
+        AdminLogfile = Path.Combine(Daten, "dbcache.dll")
+        Handelskassenmodus = Einstellungen.Handelskassenmodus
+        LadeZVTEinstellungen()
+    End Sub
+End Module
