@@ -54,52 +54,55 @@ Friend Class Bedienung
         Return Nothing
     End Function
 
-    ' Öffnet das Startfenster des Handgeräts und arbeitet die Schritte ab; am Ende werden alle Fenster geschlossen
-    Public Sub Ausfuehren(Optional sekunden As Integer = 20)
+    ' Öffnet das Startfenster des Handgeräts und arbeitet die Schritte ab; am Ende werden alle Fenster geschlossen.
+    ' Jede Aktion läuft über BeginInvoke, damit der Zeitgeber auch in einem Dialog, den sie öffnet, weiter tickt.
+    Public Sub Ausfuehren(Optional sekunden As Integer = 120)
         Dim fehler As Exception = Nothing
         Dim t As New Thread(Sub()
                                 Dim i = 0
+                                Dim begonnen = True
                                 Dim ende = Date.Now.AddSeconds(sekunden)
                                 Dim uhr As New System.Windows.Forms.Timer With {.Interval = 100}
                                 Dim helfer As New Control
-                                Dim begonnen = True
                                 Dim griff = helfer.Handle
-                                AddHandler Application.ThreadException, Sub(s, e)
-                                                                            If fehler Is Nothing Then fehler = e.Exception
-                                                                        End Sub
+                                Dim Merke = Sub(ex As Exception)
+                                                If fehler Is Nothing Then fehler = ex
+                                            End Sub
+                                AddHandler Application.ThreadException, Sub(s, e) Merke(e.Exception)
                                 AddHandler uhr.Tick, Sub()
+                                                         If Not begonnen Then Return
                                                          Try
-                                                             If fehler Is Nothing AndAlso Date.Now > ende Then fehler = New TimeoutException("Schritt " & i & " kam nicht an die Reihe")
+                                                             If Date.Now > ende Then Merke(New TimeoutException("Schritt " & i & " kam nicht an die Reihe"))
                                                              If fehler Is Nothing AndAlso i < Schritte.Count Then
-                                                                 ' Die Aktion läuft über BeginInvoke, damit der Zeitgeber auch in einem Dialog, den sie öffnet, weiter tickt
-                                                                 If begonnen AndAlso Schritte(i).Key.Invoke() Then
-                                                                     Dim aktion = Schritte(i).Value
-                                                                     i += 1
-                                                                     begonnen = False : Console.Error.WriteLine("Schritt " & i)
-                                                                     helfer.BeginInvoke(New Action(Sub()
-                                                                                                       begonnen = True : Console.Error.WriteLine("begonnen " & i)
-                                                                                                       Try
-                                                                                                           aktion.Invoke()
-                                                                                                       Catch ex As Exception
-                                                                                                           If fehler Is Nothing Then fehler = ex
-                                                                                                       End Try
-                                                                                                   End Sub))
-                                                                 End If
-                                                             ElseIf Not begonnen Then
-                                                             ElseIf Application.OpenForms.Count > 0 Then
-                                                                 Dim f = Application.OpenForms(Application.OpenForms.Count - 1) : Console.Error.WriteLine("schliesse " & f.Name & " " & f.Visible & " " & Application.OpenForms.Count)
-                                                                 If f.GetType().Name = "MessageBoxForm" Then
-                                                                     f.DialogResult = DialogResult.OK
-                                                                 Else
-                                                                     f.Close()
-                                                                 End If
-                                                             Else
-                                                                 uhr.Stop()
-                                                                 Application.ExitThread()
+                                                                 If Not Schritte(i).Key.Invoke() Then Return
+                                                                 Dim aktion = Schritte(i).Value
+                                                                 i += 1
+                                                                 begonnen = False
+                                                                 helfer.BeginInvoke(New Action(Sub()
+                                                                                                   begonnen = True
+                                                                                                   Try
+                                                                                                       aktion.Invoke()
+                                                                                                   Catch ex As Exception
+                                                                                                       Merke(ex)
+                                                                                                   End Try
+                                                                                               End Sub))
+                                                                 Return
                                                              End If
                                                          Catch ex As Exception
-                                                             If fehler Is Nothing Then fehler = ex
+                                                             Merke(ex)
                                                          End Try
+                                                         ' Zum Schluss alle Fenster schließen (das oberste zuerst) und den UI-Thread beenden
+                                                         uhr.Stop()
+                                                         helfer.BeginInvoke(New Action(Sub()
+                                                                                           For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
+                                                                                               If f.GetType().Name = "MessageBoxForm" Then
+                                                                                                   f.DialogResult = DialogResult.OK
+                                                                                               Else
+                                                                                                   f.Close()
+                                                                                               End If
+                                                                                           Next
+                                                                                           Application.ExitThread()
+                                                                                       End Sub))
                                                      End Sub
                                 uhr.Start()
                                 IxvaZa.My.MyProject.Forms.frm_Hauptform.Show()

@@ -441,7 +441,7 @@ Programmfortfuehren:
     Public Sub TischplanSpeichern()
         ' FlexX_Datenverzeichnis must end with a path separator, because "touch" is appended
         ' directly. FileMode.Create replaces an existing file.
-        Dim objFileStream As New FileStream(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TischplanMain.bfpdat", FileMode.Create, FileAccess.Write)
+        Dim objFileStream As New FileStream(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TischplanMain.bfpdat", FileMode.Create, FileAccess.Write)
         Call Serialize(objFileStream, Tischplan)
         objFileStream.Dispose()
     End Sub
@@ -449,7 +449,7 @@ Programmfortfuehren:
 
         ' With no file, only entries 1 to 5 of the existing array get defaults, so Tischplan must
         ' already hold index 5. Nothing is saved here.
-        If Not System.IO.File.Exists(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TischplanMain.bfpdat") Then          'Wenn DATEN plan  nichtvorhanden dann neu anlegen
+        If Not System.IO.File.Exists(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TischplanMain.bfpdat") Then          'Wenn DATEN plan  nichtvorhanden dann neu anlegen
             Tischplan(1).Beschriftung = "Restaurant"
             Tischplan(2).Beschriftung = "Cafe"
             Tischplan(3).Beschriftung = "Bar"
@@ -466,7 +466,7 @@ Programmfortfuehren:
 
 
 
-        Dim objFileStream As New FileStream(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TischplanMain.bfpdat", FileMode.Open, FileAccess.Read)
+        Dim objFileStream As New FileStream(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TischplanMain.bfpdat", FileMode.Open, FileAccess.Read)
         ' The array takes the length stored in the file.
         Tischplan = Deserialize(Of TischplanStructure())(objFileStream)
         objFileStream.Dispose()
@@ -477,7 +477,7 @@ Programmfortfuehren:
         ' array replaces this one with the file's length.
         ReDim Touchebenen(201)    '200 Ebenen ... 180 mit Tasten ... 20 Opionsnebenen
 
-        If Not System.IO.File.Exists(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TouchEbenenMain.bfpdat") Then          'Wenn DATEN plan  nichtvorhanden dann neu anlegen
+        If Not System.IO.File.Exists(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TouchEbenenMain.bfpdat") Then          'Wenn DATEN plan  nichtvorhanden dann neu anlegen
             ErstelleDemoTouchEbenen()
 
             ' Demo levels are written to disk first, so the next start loads them from file.
@@ -487,7 +487,7 @@ Programmfortfuehren:
         Else
 
             'OEffnet Ebenen
-            Dim objFileStream As New FileStream(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TouchEbenenMain.bfpdat", FileMode.Open, FileAccess.Read)
+            Dim objFileStream As New FileStream(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TouchEbenenMain.bfpdat", FileMode.Open, FileAccess.Read)
             Touchebenen = Deserialize(Of TouchEbenenStruct())(objFileStream)
 
             objFileStream.Dispose()
@@ -499,11 +499,11 @@ Programmfortfuehren:
         ' Replaced by the file's array when one exists. Demo keys are not saved here, unlike demo
         ' levels.
         ReDim Touchtasten(MaxTastenProEbene + 1)
-        If Not System.IO.File.Exists(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TouchEbene" & ebene & ".bfpdat") Then          'Wenn DATEN plan  nichtvorhanden dann neu anlegen
+        If Not System.IO.File.Exists(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TouchEbene" & ebene & ".bfpdat") Then          'Wenn DATEN plan  nichtvorhanden dann neu anlegen
             ErstelleDemoTouchTasten(ebene)
         Else
             'OEffnet Ebenen
-            Dim objFileStream As New FileStream(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TouchEbene" & ebene & ".bfpdat", FileMode.Open, FileAccess.Read)
+            Dim objFileStream As New FileStream(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TouchEbene" & ebene & ".bfpdat", FileMode.Open, FileAccess.Read)
             Touchtasten = Deserialize(Of TouchtastenStruct())(objFileStream)
 
             objFileStream.Dispose()
@@ -513,7 +513,7 @@ Programmfortfuehren:
 
         ' One file per level, named TouchEbene plus the level number, matching
         ' LadeTouchscreenTasten.
-        Dim objFileStream As New FileStream(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TouchEbene" & Ebene & ".bfpdat", FileMode.Create, FileAccess.Write)
+        Dim objFileStream As New FileStream(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TouchEbene" & Ebene & ".bfpdat", FileMode.Create, FileAccess.Write)
         Call Serialize(objFileStream, Touchtasten)
         objFileStream.Dispose()
     End Sub
@@ -521,7 +521,7 @@ Programmfortfuehren:
     Public Sub SpeichereTouchscreenEbenen()
 
 
-        Dim objFileStream As New FileStream(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TouchEbenenMain.bfpdat", FileMode.Create, FileAccess.Write)
+        Dim objFileStream As New FileStream(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TouchEbenenMain.bfpdat", FileMode.Create, FileAccess.Write)
         Call Serialize(objFileStream, Touchebenen)
         objFileStream.Dispose()
     End Sub
