@@ -183,8 +183,14 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly Vergleiche As String() = {"=", "<>", "<", ">", "<=", ">="}
         Private Const Iso As String = "yyyy-MM-dd HH:mm:ss"
 
+        ' File names are found without case, as on Windows (the code opens both Artikel.bfp and artikel.bfp).
         Friend Function Dateiname(Verbindungstext As String) As String
-            Return Regex.Match(Verbindungstext, "Data Source\s*=\s*([^;]*)", RegexOptions.IgnoreCase).Groups(1).Value.Trim().Replace("\"c, Path.DirectorySeparatorChar)
+            Dim Datei = Regex.Match(Verbindungstext, "Data Source\s*=\s*([^;]*)", RegexOptions.IgnoreCase).Groups(1).Value.Trim().Replace("\"c, Path.DirectorySeparatorChar)
+            Dim Ordner = Path.GetDirectoryName(Datei)
+            If Ordner = "" Then Ordner = "."
+            If Not Directory.Exists(Ordner) Then Return Datei
+            Dim Gefunden = Directory.GetFiles(Ordner).FirstOrDefault(Function(d) String.Equals(Path.GetFileName(d), Path.GetFileName(Datei), StringComparison.OrdinalIgnoreCase))
+            Return If(Gefunden, Datei)
         End Function
 
         Friend Function Tabelle(Quelle As OleDbCommand) As DataTable

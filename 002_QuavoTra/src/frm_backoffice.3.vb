@@ -414,7 +414,7 @@ TAGABSCHLUSS_NEU: TagabNeustart = 0
         Me.Visible = False
         frm_Finanzexport.ShowDialog()
 
-        Me.Visible = False
+        Me.Visible = True
     End Sub
     Private Sub TagesbeginnTagesendeÄndernToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TagesbeginnTagesendeÄndernToolStripMenuItem.Click
         FRM_BuchungsTagBeginnt.ShowDialog()

@@ -29,7 +29,7 @@ Partial Public Module mdl_Hauptmodul
     Public Bediener(MaxBedienerAnzahlEver) As BedienerStructure
     Public Tischplan(5) As TischplanStructure
     Public Programmseriennummer As SeriennumStruct
-    Public Touchtasten() As TouchtastenStruct
+    Public Touchtasten(MaxTastenProEbene + 1) As TouchtastenStruct
     Public Touchebenen() As TouchEbenenStruct
     ''' <summary>
     ''' Any other process whose name contains the program name and whose window title contains
