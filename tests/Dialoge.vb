@@ -46,7 +46,7 @@ Public Module Dialoge
             If i >= 0 Then
                 Dim a = Antworten(i)
                 Antworten.RemoveAt(i)
-                a.Value(f)
+                a.Value.Invoke(f)
                 Return
             ElseIf TypeOf f Is FRM_Messagebox Then
                 Dim m = CType(f, FRM_Messagebox)

@@ -1,6 +1,54 @@
 Imports System.Threading
 Imports IxvaZa
 
+' Der PDA-Server der Kasse (002, Startart "pda"), hinter den Startprüfungen wie in Kasse.Starte: Sub main lädt die
+' PDA-Touchtasten und zeigt frm_PDAUeberwachung; das Fenster läuft hier auf einem eigenen UI-Thread, weil das Handgerät
+' beim Senden auf die Antwort wartet. Das Handgerät wird an der Kasse mit seiner Hardware-ID eingetragen (frm_PDA),
+' die PDA-Tasten der ersten Seite belegt wie im Tasteneditor (frm_PDAFlexXTasten).
+Friend Module PdaServer
+    Public Port As Integer
+
+    Public Sub Starte()
+        If Port <> 0 Then Return
+        Kasse.Starte()
+        Port = IxvaZaTests.FreierPort()
+        QuavoTra.My.MySettings.Default.TCPPort = Port
+        QuavoTra.mdl_TCP.Serveradresse = "127.0.0.1"
+        QuavoTra.mdl_TCP.ServerPort = Port
+
+        mdl_Hauptmodul.LadeSettings()
+        QuavoTra.LadeMobileLizenzen()
+        QuavoTra.MobileDeviceLizenzen(0).HardwareID = CLng(mdl_Hauptmodul.DeviceHardwareID)
+        QuavoTra.SpeichereMobileLizenzen()
+
+        Dim bereit As New ManualResetEvent(False)
+        Dim t As New Thread(Sub()
+                                Dim tasten = QuavoTra.My.MyProject.Forms.frm_PDAFlexXTasten
+                                tasten.LadeTouchscreenTastenPDA()
+                                tasten.LadeTouchscreenEbenenPDA()
+                                Taste(1, "Wiener Schnitzel", "11", 0, "")
+                                Taste(2, "Bier 0,5 l", "3", 0, "")
+                                Taste(3, "Infobeleg", "", 3, "Z001 Infobeleg")
+                                tasten.SpeichereTouchscreenTastenPDA()
+                                Dim f = QuavoTra.My.MyProject.Forms.frm_PDAUeberwachung
+                                AddHandler f.Shown, Sub() bereit.Set()
+                                Application.Run(f)
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        If Not bereit.WaitOne(60000) Then Throw New TimeoutException("PDA-Server der Kasse startet nicht")
+    End Sub
+
+    Private Sub Taste(nr As Integer, beschriftung As String, artikel As String, art As Integer, unterart As String)
+        QuavoTra.PDAFlexXTasten(nr).Tastenbeschriftung = beschriftung
+        QuavoTra.PDAFlexXTasten(nr).Artikelnummer = artikel
+        QuavoTra.PDAFlexXTasten(nr).Funktionsart = art
+        QuavoTra.PDAFlexXTasten(nr).Funktionsunterart = unterart
+        QuavoTra.PDAFlexXTasten(nr).Menge = 1
+    End Sub
+End Module
+
 ' 001 (Handheld): Bedienung wie ein Kellner, Fenster für Fenster. Eine Bedienung läuft auf einem eigenen UI-Thread;
 ' ein Zeitgeber arbeitet die Schritte ab, auch während modaler Dialoge (ShowDialog, MsgBox).
 Friend Class Bedienung
@@ -18,6 +66,27 @@ Friend Class Bedienung
         Return Dann(Function() Bereit(fenster, knopf), Sub() CType(Element(fenster, knopf), Button).PerformClick())
     End Function
 
+    ' Klickt die Taste des Fensters mit dieser Beschriftung (z.B. eine Touchtaste)
+    Public Function KlickText(fenster As String, text As String) As Bedienung
+        Return Dann(Function() Bedienung.Fenster(fenster) IsNot Nothing AndAlso MeldungsFenster() Is Nothing AndAlso MitText(fenster, text) IsNot Nothing, Sub() MitText(fenster, text).PerformClick())
+    End Function
+
+    Public Shared Function MitText(fenster As String, text As String) As Button
+        For Each b In Alle(Bedienung.Fenster(fenster)).OfType(Of Button)()
+            If b.Text = text AndAlso b.Visible AndAlso b.Enabled Then Return b
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Iterator Function Alle(c As Control) As IEnumerable(Of Control)
+        For Each k As Control In c.Controls
+            Yield k
+            For Each kk In Alle(k)
+                Yield kk
+            Next
+        Next
+    End Function
+
     Public Function Tippe(fenster As String, feld As String, text As String) As Bedienung
         Return Dann(Function() Bereit(fenster, feld), Sub() Element(fenster, feld).Text = text)
     End Function
@@ -26,7 +95,7 @@ Friend Class Bedienung
     Public Function Meldung(Optional antwort As DialogResult = DialogResult.OK) As Bedienung
         Return Dann(Function() MeldungsFenster() IsNot Nothing, Sub()
                                                                      Dim f = MeldungsFenster()
-                                                                     Meldungen.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                                                     Meldungen.Add(MeldungsText(f))
                                                                      f.DialogResult = antwort
                                                                  End Sub)
     End Function
@@ -47,6 +116,10 @@ Friend Class Bedienung
         Return f IsNot Nothing AndAlso f.Enabled AndAlso f.Controls.Find(name, True)(0).Enabled AndAlso MeldungsFenster() Is Nothing
     End Function
 
+    Public Shared Function MeldungsText(f As Form) As String
+        Return CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+    End Function
+
     Public Shared Function MeldungsFenster() As Form
         For Each f As Form In Application.OpenForms
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then Return f
@@ -58,21 +131,25 @@ Friend Class Bedienung
     ' Jede Aktion läuft über BeginInvoke, damit der Zeitgeber auch in einem Dialog, den sie öffnet, weiter tickt.
     Public Sub Ausfuehren(Optional sekunden As Integer = 120)
         Dim fehler As Exception = Nothing
+        Dim fertig As New ManualResetEvent(False)
         Dim t As New Thread(Sub()
                                 Dim i = 0
                                 Dim begonnen = True
+                                Dim laufend As New List(Of Integer)
                                 Dim ende = Date.Now.AddSeconds(sekunden)
                                 Dim uhr As New System.Windows.Forms.Timer With {.Interval = 100}
                                 Dim helfer As New Control
+                                Dim kontext As New ApplicationContext
                                 Dim griff = helfer.Handle
                                 Dim Merke = Sub(ex As Exception)
                                                 If fehler Is Nothing Then fehler = ex
                                             End Sub
                                 AddHandler Application.ThreadException, Sub(s, e) Merke(e.Exception)
                                 AddHandler uhr.Tick, Sub()
-                                                         If Not begonnen Then Return
+                                                         ' Weiter erst, wenn die letzte Aktion fertig ist oder ein neues Fenster (Dialog, Meldung) geöffnet hat
+                                                         If Not begonnen OrElse (laufend.Count > 0 AndAlso Application.OpenForms.Count <= laufend(laufend.Count - 1)) Then Return
                                                          Try
-                                                             If Date.Now > ende Then Merke(New TimeoutException("Schritt " & i & " kam nicht an die Reihe"))
+                                                             If Date.Now > ende Then Merke(New TimeoutException("Schritt " & i & " kam nicht an die Reihe; offen: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name & If(f Is MeldungsFenster(), " """ & MeldungsText(f) & """", "")))))
                                                              If fehler Is Nothing AndAlso i < Schritte.Count Then
                                                                  If Not Schritte(i).Key.Invoke() Then Return
                                                                  Dim aktion = Schritte(i).Value
@@ -80,11 +157,13 @@ Friend Class Bedienung
                                                                  begonnen = False
                                                                  helfer.BeginInvoke(New Action(Sub()
                                                                                                    begonnen = True
+                                                                                                   laufend.Add(Application.OpenForms.Count)
                                                                                                    Try
                                                                                                        aktion.Invoke()
                                                                                                    Catch ex As Exception
                                                                                                        Merke(ex)
                                                                                                    End Try
+                                                                                                   laufend.RemoveAt(laufend.Count - 1)
                                                                                                End Sub))
                                                                  Return
                                                              End If
@@ -101,16 +180,19 @@ Friend Class Bedienung
                                                                                                    f.Close()
                                                                                                End If
                                                                                            Next
-                                                                                           Application.ExitThread()
+                                                                                           kontext.ExitThread()
+                                                                                           fertig.Set()
                                                                                        End Sub))
                                                      End Sub
                                 uhr.Start()
                                 IxvaZa.My.MyProject.Forms.frm_Hauptform.Show()
-                                Application.Run()
+                                Application.Run(kontext)
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)
+        ' Unter Mono endet die Nachrichtenschleife nach einem modalen Dialog nicht immer; der Test wartet daher auf das Ende der Schritte
+        t.IsBackground = True
         t.Start()
-        t.Join()
+        If Not fertig.WaitOne((sekunden + 60) * 1000) Then Throw New TimeoutException("Bedienung hängt")
         If fehler IsNot Nothing Then Throw New Exception("Bedienung fehlgeschlagen: " & fehler.ToString, fehler)
     End Sub
 End Class
@@ -177,6 +259,56 @@ Public Class IxvaZaTests
         Assert.Equal("DEVICE03", mdl_Hauptmodul.ProgrammSettings.GeraeteID)
         Assert.Equal(port, mdl_Hauptmodul.ProgrammSettings.Portnummer)
     End Sub
+
+    ' Anmelden mit Code, Start lädt alles von der Kasse, Tisch 5 öffnen, zwei Artikel buchen, Fertig sendet den Tisch,
+    ' in der Tischübersicht den Infobeleg für Tisch 5 drucken, abmelden
+    <Fact>
+    Public Sub Tisch_Oeffnen_ZweiArtikelBuchen_Senden_Infobeleg()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim drucke = Druckausgaben()
+        Dim titel = "", liste As New List(Of String)
+        Dim b As New Bedienung
+        b.Tippe("frm_Hauptform", "TextBox_Benutzerkennung", "111") _
+         .Klick("frm_Hauptform", "btn_anmelden") _
+         .Klick("frm_Tischuebersicht", "btn_Nr5") _
+         .Klick("frm_Tischuebersicht", "btn_ok") _
+         .KlickText("frm_buchen", "Wiener Schnitzel") _
+         .KlickText("frm_buchen", "Bier 0,5 l") _
+         .Dann(Function() Bereit("frm_buchen"), Sub()
+                                                    titel = Bedienung.Element("frm_buchen", "lbl_Titel").Text
+                                                    liste.AddRange(CType(Bedienung.Element("frm_buchen", "ListBox_Buchung"), ListBox).Items.Cast(Of String))
+                                                End Sub) _
+         .Klick("frm_buchen", "btn_menue") _
+         .Klick("frm_buchen", "btn_fertig") _
+         .Klick("frm_Tischuebersicht", "btn_Nr5") _
+         .Klick("frm_Tischuebersicht", "btn_Infobeleg") _
+         .Dann(Function() Druckausgaben().Count > drucke.Count) _
+         .Klick("frm_Tischuebersicht", "btn_menue") _
+         .Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Contains("Tisch: 5", titel)
+        Assert.Equal(3, liste.Count)
+        Assert.Contains("Wiener Schnitzel", liste(0))
+        Assert.Contains("Bier 0,5 l", liste(1))
+        Assert.Contains("GESAMTSUMME: 19,10", liste(2))
+        ' An der Kasse: Tisch 5 ist belegt und hält beide Artikel; der Infobeleg ist gedruckt
+        QuavoTra.LadeTischDatenbank(0)
+        Assert.True(QuavoTra.Tischliste(5).belegt)
+        QuavoTra.LadeTischInhalt(5, True)
+        Dim gebucht = QuavoTra.TischArtikelListe.Where(Function(z) z.Bezeichnung <> "").Select(Function(z) z.Bezeichnung).ToList
+        Assert.Equal({"Wiener Schnitzel", "Bier 0,5 l"}, gebucht)
+        Dim beleg = IO.File.ReadAllText(Druckausgaben().Except(drucke).Single)
+        Assert.Contains("Wiener Schnitzel", beleg)
+        Assert.Contains("Bier 0,5 l", beleg)
+    End Sub
+
+    Friend Shared Function Druckausgaben() As List(Of String)
+        Dim ordner = IO.Path.Combine(IO.Path.GetTempPath(), "VPE_Ausgabe")
+        If Not IO.Directory.Exists(ordner) Then Return New List(Of String)
+        Return IO.Directory.GetFiles(ordner).ToList
+    End Function
 
     Private Shared Function Bereit(fenster As String) As Boolean
         Dim f = Bedienung.Fenster(fenster)

@@ -34,7 +34,7 @@ Public Class FRM_FlexXTastenAutomatisch
         ' Pages 0 to 3 are kept. Every generated page file from 4 upward is removed, so stale
         ' overflow pages from an earlier run can't survive.
         For i = 4 To 200
-            If IO.File.Exists(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TouchEbene" & i.ToString & ".bfpdat") Then IO.File.Delete(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TouchEbene" & i.ToString & ".bfpdat")
+            If IO.File.Exists(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TouchEbene" & i.ToString & ".bfpdat") Then IO.File.Delete(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TouchEbene" & i.ToString & ".bfpdat")
         Next
 
         'kummer halt alle Daten der möglichen FlexX Anzahl von Tasten neu ein - nur zur Sicherheit

@@ -30,7 +30,7 @@ Module MDL_SmartHauptmodul
     Public listener As HttpListener
     Public mainThread As Threading.Thread
     Public Const basePath As String = "api_v1"
-    Public Const baseDirectory As String = "C:\quavotra\SmartWSRV"
+    Public Const baseDirectory As String = "c:/QuavoTra/SmartWSRV"
     Public validExtensions() As String = {".HTM", ".HTML", ".JPG", ".PNG", ".GIF", ".CSS", ".CMD"}
     Public GlobalSmartSyncStatusMeldung As String
     Public GlobaleSmartSyncIP As String

@@ -959,7 +959,7 @@ Public Class frm_GrafischerTischplan
         Me.Cursor = Cursors.WaitCursor
 
         Me.BackgroundImage = Nothing
-        Tischplan(AktiverPlanInBearbeitung).BildDateiName = FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\Tischplan" & AktiverPlanInBearbeitung & ".png"
+        Tischplan(AktiverPlanInBearbeitung).BildDateiName = FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\Tischplan" & AktiverPlanInBearbeitung & ".png"
         TischplanAlsBMPSpeichern()
         TischplanSpeichern()
         Me.Cursor = Cursors.Default
@@ -1124,13 +1124,13 @@ Public Class frm_GrafischerTischplan
         Try
             ' The old PNG is deleted first and then rewritten. If either step fails, the element
             ' data is still saved by the caller, as the message says.
-            System.IO.File.Delete(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\Tischplan" & AktiverPlanInBearbeitung & ".png")
-            bmp.Save(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\Tischplan" & AktiverPlanInBearbeitung & ".png", System.Drawing.Imaging.ImageFormat.Png)
+            System.IO.File.Delete(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\Tischplan" & AktiverPlanInBearbeitung & ".png")
+            Using Datei = File.Create(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\Tischplan" & AktiverPlanInBearbeitung & ".png") : bmp.Save(Datei, System.Drawing.Imaging.ImageFormat.Png) : End Using
             bmp.Dispose()
         Catch
             Me.BackgroundImage = Nothing
             Me.FormBorderStyle = Backup_Borderstyle
-            MessageboxSelf("Die Datei '" & FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\Tischplan" & AktiverPlanInBearbeitung & ".png' ist noch in Verwendung. Bitte TorleVia FlexX PRO und dann die Erstellung erneut versuchen. Die geänderten Elemente bleiben gespeichert!", "In Verwendung", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageboxSelf("Die Datei '" & FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\Tischplan" & AktiverPlanInBearbeitung & ".png' ist noch in Verwendung. Bitte TorleVia FlexX PRO und dann die Erstellung erneut versuchen. Die geänderten Elemente bleiben gespeichert!", "In Verwendung", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
         ' Runs whether or not the save succeeded, so the editor controls always come back.
         Panel_Werkzeugleiste.Visible = True
@@ -1156,7 +1156,7 @@ Public Class frm_GrafischerTischplan
         TischplanElementeSpeichern(AktiverPlanInBearbeitung)
 
 
-        Tischplan(AktiverPlanInBearbeitung).BildDateiName = FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\Tischplan" & AktiverPlanInBearbeitung & ".png"
+        Tischplan(AktiverPlanInBearbeitung).BildDateiName = FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\Tischplan" & AktiverPlanInBearbeitung & ".png"
 
 
         TischplanSpeichern()
@@ -1179,7 +1179,7 @@ Public Class frm_GrafischerTischplan
         ' The file name is built from data directory, touch layout and plan number, e.g. layout 2,
         ' plan 3 gives "touch2\Tischplan3.bfpdat". FileMode.Create overwrites the previous file.
         ' All 201 entries are written, including the unused slot 0.
-        Dim myFileStream As New FileStream(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\Tischplan" & Plan.ToString & ".bfpdat", FileMode.Create, FileAccess.Write)
+        Dim myFileStream As New FileStream(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\Tischplan" & Plan.ToString & ".bfpdat", FileMode.Create, FileAccess.Write)
         Serialize(myFileStream, TischplanElemente)
         myFileStream.Dispose()
     End Sub
@@ -1192,8 +1192,8 @@ Public Class frm_GrafischerTischplan
         ' Starts from 201 empty entries, so a missing file yields an empty plan rather than the
         ' previously loaded one.
         ReDim TischplanElemente(200)
-        If Not File.Exists(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\Tischplan" & Plan.ToString & ".bfpdat") Then Exit Sub
-        Dim myFileStream As New FileStream(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\Tischplan" & Plan.ToString & ".bfpdat", FileMode.Open, FileAccess.Read)
+        If Not File.Exists(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\Tischplan" & Plan.ToString & ".bfpdat") Then Exit Sub
+        Dim myFileStream As New FileStream(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\Tischplan" & Plan.ToString & ".bfpdat", FileMode.Open, FileAccess.Read)
         ' Replaces the array as a whole, so its length comes from the file.
         TischplanElemente = Deserialize(Of TischplanElementeStructure())(myFileStream)
         myFileStream.Dispose()

@@ -229,12 +229,12 @@ Partial Public Class frm_PDAFlexXTasten
     Public Sub LadeTouchscreenEbenenPDA()
         ' Indices 1 to 200 are used. A loaded file replaces this array with one of its own length.
         ReDim PDAEbenen(201)
-        If File.Exists(Path.Combine(FlexX_Datenverzeichnis, "touch", "PDATouchEbenen.bfpdat")) = False Then
+        If File.Exists(Path.Combine(FlexX_Datenverzeichnis, "Touch", "PDATouchEbenen.bfpdat")) = False Then
             ' With no file, only level 1 gets a name, and the file is written at once.
             PDAEbenen(1).EbeneName = "Start"
             SpeichereTouchscreenEbenenPDA()
         Else
-            Dim fs As New FileStream(Path.Combine(FlexX_Datenverzeichnis, "touch", "PDATouchEbenen.bfpdat"), FileMode.Open, FileAccess.Read)
+            Dim fs As New FileStream(Path.Combine(FlexX_Datenverzeichnis, "Touch", "PDATouchEbenen.bfpdat"), FileMode.Open, FileAccess.Read)
             PDAEbenen = Deserialize(Of PDAEbenenStructure())(fs)
             fs.Dispose()
         End If
@@ -243,24 +243,24 @@ Partial Public Class frm_PDAFlexXTasten
     Public Sub LadeTouchscreenTastenPDA()
         ' 200 levels times 18 buttons use indices 1 to 3600.
         ReDim PDAFlexXTasten(3601)
-        If File.Exists(Path.Combine(FlexX_Datenverzeichnis, "touch", "PDATouchTasten.bfpdat")) = False Then
+        If File.Exists(Path.Combine(FlexX_Datenverzeichnis, "Touch", "PDATouchTasten.bfpdat")) = False Then
             ErstelleDemoTouchTastenPDA()
             SpeichereTouchscreenTastenPDA()
         Else
-            Dim fs As New FileStream(Path.Combine(FlexX_Datenverzeichnis, "touch", "PDATouchTasten.bfpdat"), FileMode.Open, FileAccess.Read)
+            Dim fs As New FileStream(Path.Combine(FlexX_Datenverzeichnis, "Touch", "PDATouchTasten.bfpdat"), FileMode.Open, FileAccess.Read)
             PDAFlexXTasten = Deserialize(Of PDATouchStructure())(fs)
             fs.Dispose()
         End If
     End Sub
     Public Sub SpeichereTouchscreenTastenPDA()
         ' FileMode.Create overwrites any existing file with the current array.
-        Dim fs As New FileStream(Path.Combine(FlexX_Datenverzeichnis, "touch", "PDATouchTasten.bfpdat"), FileMode.Create, FileAccess.Write)
+        Dim fs As New FileStream(Path.Combine(FlexX_Datenverzeichnis, "Touch", "PDATouchTasten.bfpdat"), FileMode.Create, FileAccess.Write)
         Serialize(fs, PDAFlexXTasten)
         fs.Dispose()
     End Sub
 
     Public Sub SpeichereTouchscreenEbenenPDA()
-        Dim fs As New FileStream(Path.Combine(FlexX_Datenverzeichnis, "touch", "PDATouchEbenen.bfpdat"), FileMode.Create, FileAccess.Write)
+        Dim fs As New FileStream(Path.Combine(FlexX_Datenverzeichnis, "Touch", "PDATouchEbenen.bfpdat"), FileMode.Create, FileAccess.Write)
         Serialize(fs, PDAEbenen)
         fs.Dispose()
     End Sub

@@ -299,7 +299,7 @@ Farbpanel1.Click, Farbpanel6.Click, Farbpanel5.Click, Farbpanel3.Click, Farbpane
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
 
-    Private Sub frm_PDAFlexXTasten_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frm_PDAFlexXTasten_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Dim scount As Object
         scount = 0

@@ -14,7 +14,7 @@ Public Class frm_PDAGrafischerTischplan
     Dim Greifpunkt As Point
 
     Function PDATischplanDatei(Plan As Integer) As String
-        Return FlexX_Datenverzeichnis & "touch\PDATischplan" & Plan.ToString & ".bfpdat"
+        Return FlexX_Datenverzeichnis & "Touch\PDATischplan" & Plan.ToString & ".bfpdat"
     End Function
 
     Sub PDATischplanElementeLaden(ByVal Plan As Integer)

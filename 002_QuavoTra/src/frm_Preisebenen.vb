@@ -33,7 +33,7 @@ Public Class frm_Preisebenen
         Dim i As Integer
         ComboBox_Artikelgruppen.Items.Clear()
         For i = 1 To MaxArtikelGruppenEver - 1
-            ComboBox_Artikelgruppen.Items.Add(Artikelgruppen(i).Name)
+            ComboBox_Artikelgruppen.Items.Add(Artikelgruppen(i).Name & "")
         Next i
 
         ComboBox_Preisebene.Items.Clear()

@@ -248,7 +248,7 @@ Partial Public Class frm_backoffice
                 ' Paths here are built by plain concatenation, so FlexX_Datenverzeichnis must end
                 ' with a path separator. Layers 1 to 200 are checked, and a missing file is
                 ' skipped.
-                If IO.File.Exists(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TouchEbene" & ebene.ToString & ".bfpdat") Then IO.File.Delete(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TouchEbene" & ebene.ToString & ".bfpdat")
+                If IO.File.Exists(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TouchEbene" & ebene.ToString & ".bfpdat") Then IO.File.Delete(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TouchEbene" & ebene.ToString & ".bfpdat")
                 ' Only layers 1 to 3 get demo keys back, so layers 4 to 200 stay empty after the
                 ' reset.
                 If ebene < 4 Then
@@ -262,7 +262,7 @@ Partial Public Class frm_backoffice
             ErstelleDemoTouchEbenen()
             SpeichereTouchscreenEbenen()
             'Löschen der Datei TouchEbenenMain.bfpdat
-            If IO.File.Exists(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TouchEbenenMain.bfpdat") Then IO.File.Delete(FlexX_Datenverzeichnis & "touch" & My.Settings.TouchLayout & "\TouchEbenenMain.bfpdat")
+            If IO.File.Exists(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TouchEbenenMain.bfpdat") Then IO.File.Delete(FlexX_Datenverzeichnis & "Touch" & My.Settings.TouchLayout & "\TouchEbenenMain.bfpdat")
 
             SchreibeFunktionenAufEbene28()
             ErrorLog("Manuelles löschen aller Touchtasten", False)

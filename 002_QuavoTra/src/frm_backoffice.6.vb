@@ -86,7 +86,7 @@ Partial Public Class frm_backoffice
 
                         Next
                         'Tischplan WICHTIG, da Tischplandateiname neu initialisiert
-                        Dim DateiStream2 As New FileStream(FlexX_Datenverzeichnis & "touch\PDATischplan" & Tischnummer.ToString & ".bfpdat", FileMode.Create, FileAccess.Write) 'creating a new File
+                        Dim DateiStream2 As New FileStream(FlexX_Datenverzeichnis & "Touch\PDATischplan" & Tischnummer.ToString & ".bfpdat", FileMode.Create, FileAccess.Write) 'creating a new File
                         Serialize(DateiStream2, TischplanElemente)
                         DateiStream2.Dispose
                     End If
@@ -138,7 +138,7 @@ Partial Public Class frm_backoffice
                             counter += 1
 
                         Next
-                        Dim DateiStream2 As New FileStream(Path.Combine(FlexX_Datenverzeichnis, "touch", "PDATouchEbenen.bfpdat"), FileMode.Create, FileAccess.Write) 'creating a new File
+                        Dim DateiStream2 As New FileStream(Path.Combine(FlexX_Datenverzeichnis, "Touch", "PDATouchEbenen.bfpdat"), FileMode.Create, FileAccess.Write) 'creating a new File
                         Serialize(DateiStream2, PDAEbenen)
                         DateiStream2.Dispose()
                     End If
@@ -172,7 +172,7 @@ Partial Public Class frm_backoffice
                             PDAFlexXTasten(Zeile).nurSonderberechtigung2 = lines(counter)
                             counter += 1
                         Next
-                        Dim DateiStream2 As New FileStream(Path.Combine(FlexX_Datenverzeichnis, "touch", "PDATouchTasten.bfpdat"), FileMode.Create, FileAccess.Write) 'creating a new File
+                        Dim DateiStream2 As New FileStream(Path.Combine(FlexX_Datenverzeichnis, "Touch", "PDATouchTasten.bfpdat"), FileMode.Create, FileAccess.Write) 'creating a new File
                         Serialize(DateiStream2, PDAFlexXTasten)
                         DateiStream2.Dispose()
                     End If
@@ -222,7 +222,7 @@ Partial Public Class frm_backoffice
                             counter += 1
                         Next
                         'Tischplan WICHTIG, da Tischplandateiname neu initialisiert
-                        Dim DateiStream2 As New FileStream(FlexX_Datenverzeichnis & "touch\Tischplan" & Tischnummer.ToString & ".bfpdat", FileMode.Create, FileAccess.Write) 'creating a new File
+                        Dim DateiStream2 As New FileStream(FlexX_Datenverzeichnis & "Touch\Tischplan" & Tischnummer.ToString & ".bfpdat", FileMode.Create, FileAccess.Write) 'creating a new File
                         Serialize(DateiStream2, TischplanElemente)
                         DateiStream2.Dispose
 

@@ -22,9 +22,9 @@ Partial Public Module mdl_Hauptmodul
     Public BedienerIndex As Integer
 
     Public SchluesselAbziehenIgnorieren As Boolean
-    Public SchluesselAbziehcode(4) As String
+    Public SchluesselAbziehcode(5) As String
 
-    Public KundenListe() As KundenStructure
+    Public KundenListe(1) As KundenStructure
     Public MaxBedienerAnzahlEver As Integer = 200
     Public Bediener(MaxBedienerAnzahlEver) As BedienerStructure
     Public Tischplan(5) As TischplanStructure

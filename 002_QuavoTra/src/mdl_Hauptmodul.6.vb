@@ -85,7 +85,7 @@ Partial Module mdl_Hauptmodul
             'OMEGA 161: Nachträgliche Prüfung ob schon ein Gutschein Artikelgruppe vorhanden ist.
             gutscheinVorhanden = False
             For Zaehler = 1 To MaxArtikelGruppenEver
-                If Artikelgruppen(Zaehler).Name.Contains("Gutschein") Then gutscheinVorhanden = True
+                If (Artikelgruppen(Zaehler).Name & "").Contains("Gutschein") Then gutscheinVorhanden = True
             Next
             'Wenn nein, die nächste freie Artikelgruppe für diesen Zweck adaptieren
             If Not gutscheinVorhanden Then
