@@ -122,12 +122,12 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
     End Class
     Public Class DataPoint
         Public Property AxisLabel As String
-        Public Property YWert As Double
+        Public Property YValues As Double()
     End Class
     Public Class DataPointCollection
         Inherits List(Of DataPoint)
         Public Function AddXY(xValue As Object, ParamArray yValue() As Object) As Integer
-            Add(New DataPoint With {.AxisLabel = CStr(xValue), .YWert = CDbl(yValue(0))})
+            Add(New DataPoint With {.AxisLabel = CStr(xValue), .YValues = {CDbl(yValue(0))}})
             Return Count - 1
         End Function
     End Class
@@ -174,7 +174,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
             Dim y = 2.0F
             For Each s In Series
                 For Each p In s.Points
-                    e.Graphics.DrawString(p.AxisLabel & ": " & p.YWert.ToString, Font, New SolidBrush(s.Color), 2, y)
+                    e.Graphics.DrawString(p.AxisLabel & ": " & p.YValues(0).ToString, Font, New SolidBrush(s.Color), 2, y)
                     y += Font.Height
                 Next
             Next

@@ -103,24 +103,24 @@ Namespace Global.IDEALSoftware.VpeProfessional
         Public Sub PerformAutoScale()
         End Sub
 
-        ' Places text; with y2 = VFREE the height follows from the font size and the lines the text needs.
+        ' Places text; nHeight is the height of the box just written (with y2 = VFREE from the font size and the lines the text needs).
         Public Sub WriteBox(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double, ByVal Text As String)
             If Not IsOpen Then OpenDoc()
             Text = If(Text, "")
             Seiten(Seiten.Count - 1).Add(New Eintrag With {.X1 = x1, .Y1 = y1, .X2 = x2, .Groesse = FontSize, .Text = Text, .Ausrichtung = TextAlignment, .Fett = TextBold})
             If y2 <> VFREE Then
-                nHeight = y2
+                nHeight = y2 - y1
             Else
                 Dim Zeilenhoehe As Double = FontSize * 0.0353 * 1.2, Zeichen As Double = Math.Max(1, (x2 - x1) / (FontSize * 0.0353 * 0.5))
                 Dim Zeilen As Integer = 0
                 For Each z As String In Text.Replace(vbCrLf, vbLf).Split(CChar(vbLf))
                     Zeilen += CInt(Math.Max(1, Math.Ceiling(z.Length / Zeichen)))
                 Next
-                nHeight = y1 + Zeilen * Zeilenhoehe
+                nHeight = Zeilen * Zeilenhoehe
             End If
         End Sub
         Public Sub Line(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double)
-            nHeight = y2
+            nHeight = y2 - y1
         End Sub
         Public Sub Picture(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double, ByVal Datei As String)
             If y2 = VFREE Then
@@ -132,7 +132,7 @@ Namespace Global.IDEALSoftware.VpeProfessional
                 Catch
                 End Try
             End If
-            nHeight = y2
+            nHeight = y2 - y1
         End Sub
         Public Sub Barcode(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double, ByVal Typ As BarcodeType, ByVal Code As String, ByVal Zusatz As String)
             Dim a As TextAlignment = TextAlignment

@@ -46,9 +46,11 @@ Public Module Dialoge
             If i >= 0 Then
                 Dim a = Antworten(i)
                 Antworten.RemoveAt(i)
-                a.Value.Invoke(f)
+                f.Tag = "beantwortet"
+                ' nach dem Tick ausführen: ein Timer tickt unter Mono nicht, solange sein Tick läuft (Folgedialoge)
+                f.BeginInvoke(a.Value, f)
                 Return
-            ElseIf TypeOf f Is FRM_Messagebox Then
+            ElseIf TypeOf f Is FRM_Messagebox AndAlso f.Tag IsNot "beantwortet" Then
                 Dim m = CType(f, FRM_Messagebox)
                 For Each b In {m.Button_OK, m.Button_No, m.Button_Cancel}
                     If b.Visible Then b.PerformClick() : Return

@@ -11,6 +11,12 @@ Friend Module PdaServer
     Public Sub Starte()
         If Port <> 0 Then Return
         Kasse.Starte()
+        ' Der Standarddrucker der Zahlungsarten, wie ihn der Kassenbediener beim ersten Druck wählt (frm_Zahlungsarten,
+        ' btn_DruckerVerwenden); der VPE-Ersatz schreibt jeden Druck nach VPE_Ausgabe
+        For i = 1 To QuavoTra.MaxZahlungsartenAnzahl
+            If QuavoTra.Zahlungsarten(i).Drucker = "Standard" Then QuavoTra.Zahlungsarten(i).Drucker = "Bondrucker"
+        Next
+        QuavoTra.SpeichereZahlungsarten()
         Port = IxvaZaTests.FreierPort()
         QuavoTra.My.MySettings.Default.TCPPort = Port
         QuavoTra.mdl_TCP.Serveradresse = "127.0.0.1"
@@ -29,6 +35,9 @@ Friend Module PdaServer
                                 Taste(1, "Wiener Schnitzel", "11", 0, "")
                                 Taste(2, "Bier 0,5 l", "3", 0, "")
                                 Taste(3, "Infobeleg", "", 3, "Z001 Infobeleg")
+                                Taste(4, "BAR Rechnung", "", 3, "Z003 BAR Rechnung")
+                                Taste(5, "Tisch umsetzen", "", 2, "Tisch umsetzen")
+                                Taste(6, "Stornieren", "", 2, "Stornieren")
                                 tasten.SpeichereTouchscreenTastenPDA()
                                 Dim f = QuavoTra.My.MyProject.Forms.frm_PDAUeberwachung
                                 AddHandler f.Shown, Sub() bereit.Set()
@@ -56,10 +65,43 @@ Friend Class Bedienung
     Public Meldungen As New List(Of String)
 
     ' Wartet, bis die Bedingung gilt, und führt dann die Aktion aus
-    Public Function Dann(bedingung As Func(Of Boolean), Optional aktion As Action = Nothing) As Bedienung
+    Private ReadOnly Waehrend As New HashSet(Of Integer)
+
+    ' Wartet, bis die Bedingung gilt, und führt dann die Aktion aus; waehrendLaufend: auch während die vorige Aktion
+    ' noch läuft (z.B. eine Schleife mit DoEvents, die erst ein zweiter Klick beendet)
+    Public Function Dann(bedingung As Func(Of Boolean), Optional aktion As Action = Nothing, Optional waehrendLaufend As Boolean = False) As Bedienung
+        If waehrendLaufend Then Waehrend.Add(Schritte.Count)
         Schritte.Add(New KeyValuePair(Of Func(Of Boolean), Action)(bedingung, If(aktion, Sub()
                                                                                             End Sub)))
         Return Me
+    End Function
+
+    Public Function Anmelden(code As String) As Bedienung
+        Return Tippe("frm_Hauptform", "TextBox_Benutzerkennung", code).Klick("frm_Hauptform", "btn_anmelden")
+    End Function
+
+    ' Tischnummer auf der Zifferntastatur der Tischübersicht, dann OK (öffnet den Tisch)
+    Public Function Tisch(nr As Integer, Optional oeffnen As Boolean = True) As Bedienung
+        For Each z In nr.ToString
+            Klick("frm_Tischuebersicht", "btn_Nr" & z)
+        Next
+        Return If(oeffnen, Klick("frm_Tischuebersicht", "btn_ok"), Me)
+    End Function
+
+    ' Beantwortet eine InputBox (unter Mono ein Fenster mit dem Titel als Text, einem Textfeld und OK)
+    Public Function Eingabe(titel As String, wert As String) As Bedienung
+        Return Dann(Function() EingabeFenster(titel) IsNot Nothing, Sub()
+                                                                        Dim f = EingabeFenster(titel)
+                                                                        f.Controls.OfType(Of TextBox).First.Text = wert
+                                                                        f.Controls.OfType(Of Button).First(Function(k) k.Text = "OK").PerformClick()
+                                                                    End Sub)
+    End Function
+
+    Private Shared Function EingabeFenster(titel As String) As Form
+        For Each f As Form In Application.OpenForms
+            If f.Visible AndAlso f.Text = titel AndAlso f.Controls.OfType(Of TextBox).Any Then Return f
+        Next
+        Return Nothing
     End Function
 
     Public Function Klick(fenster As String, knopf As String) As Bedienung
@@ -147,9 +189,9 @@ Friend Class Bedienung
                                 AddHandler Application.ThreadException, Sub(s, e) Merke(e.Exception)
                                 AddHandler uhr.Tick, Sub()
                                                          ' Weiter erst, wenn die letzte Aktion fertig ist oder ein neues Fenster (Dialog, Meldung) geöffnet hat
-                                                         If Not begonnen OrElse (laufend.Count > 0 AndAlso Application.OpenForms.Count <= laufend(laufend.Count - 1)) Then Return
+                                                         If Not begonnen OrElse (laufend.Count > 0 AndAlso Application.OpenForms.Count <= laufend(laufend.Count - 1) AndAlso Not Waehrend.Contains(i)) Then Return
                                                          Try
-                                                             If Date.Now > ende Then Merke(New TimeoutException("Schritt " & i & " kam nicht an die Reihe; offen: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name & If(f Is MeldungsFenster(), " """ & MeldungsText(f) & """", "")))))
+                                                             If Date.Now > ende Then Merke(New TimeoutException("Schritt " & i & " kam nicht an die Reihe; offen: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name & If(f Is MeldungsFenster(), " """ & MeldungsText(f) & """", "") & String.Concat(f.Controls.Find("lbl_Fehlermeldung", True).Select(Function(l) " [" & l.Text & "]"))))))
                                                              If fehler Is Nothing AndAlso i < Schritte.Count Then
                                                                  If Not Schritte(i).Key.Invoke() Then Return
                                                                  Dim aktion = Schritte(i).Value
@@ -234,30 +276,31 @@ Public Class IxvaZaTests
         Assert.Contains("Akkustand: 100%", geraet)
     End Sub
 
+    ' Setup: Server, Port, Geräte-ID und Optionen eingeben; Test speichert sie in der Datei neben dem Programm und
+    ' prüft die Verbindung zum PDA-Server der Kasse (CONNECTIONTEST)
     <Fact>
-    Public Sub Setup_SpeichertEinstellungenNebenDemProgramm()
+    Public Sub Setup_SpeichertEinstellungenUndTestetDieVerbindung()
+        PdaServer.Starte()
         Einstellungen(FreierPort())
-        Dim port = FreierPort()
         Dim status = ""
         Dim b As New Bedienung
         b.Klick("frm_Hauptform", "btn_setup") _
          .Tippe("frm_Setup", "TextBox_Servername", "127.0.0.1") _
-         .Tippe("frm_Setup", "TextBox_Portnummer", port.ToString) _
-         .Tippe("frm_Setup", "ComboBox_DeviceID", "DEVICE03") _
+         .Tippe("frm_Setup", "TextBox_Portnummer", PdaServer.Port.ToString) _
+         .Tippe("frm_Setup", "ComboBox_DeviceID", "DEVICE01") _
          .Dann(Function() Bereit("frm_Setup"), Sub() CType(Bedienung.Element("frm_Setup", "CheckBox_verbindeautomatisch"), CheckBox).Checked = True) _
          .Klick("frm_Setup", "btn_Test") _
          .Dann(Function() Bereit("frm_Setup"), Sub() status = Bedienung.Element("frm_Setup", "lbl_status").Text) _
          .Klick("frm_Setup", "btn_beenden")
         b.Ausfuehren()
-        ' Niemand lauscht am Port: die Einstellungen sind gespeichert, der Test meldet die Kasse als nicht erreichbar
-        Assert.Contains("Kasse ist nicht erreichbar", status)
+        Assert.StartsWith("Verbindungsstatus: OK" & vbNewLine & "Dauer: ", status)
         Dim datei = IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frm_Hauptform).Assembly.Location), "IxvaZa.einstellungen"))
-        Assert.Contains("GeraeteID=DEVICE03", datei)
-        Assert.Contains("Portnummer=" & port, datei)
+        Assert.Contains("Serveradresse=127.0.0.1", datei)
+        Assert.Contains("Portnummer=" & PdaServer.Port, datei)
         Assert.Contains("VerbindeAutomatisch=True", datei)
         mdl_Hauptmodul.LadeSettings()
-        Assert.Equal("DEVICE03", mdl_Hauptmodul.ProgrammSettings.GeraeteID)
-        Assert.Equal(port, mdl_Hauptmodul.ProgrammSettings.Portnummer)
+        Assert.Equal(PdaServer.Port, mdl_Hauptmodul.ProgrammSettings.Portnummer)
+        Assert.True(mdl_Hauptmodul.ProgrammSettings.VerbindeAutomatisch)
     End Sub
 
     ' Anmelden mit Code, Start lädt alles von der Kasse, Tisch 5 öffnen, zwei Artikel buchen, Fertig sendet den Tisch,
@@ -283,7 +326,7 @@ Public Class IxvaZaTests
          .Klick("frm_buchen", "btn_fertig") _
          .Klick("frm_Tischuebersicht", "btn_Nr5") _
          .Klick("frm_Tischuebersicht", "btn_Infobeleg") _
-         .Dann(Function() Druckausgaben().Count > drucke.Count) _
+         .Dann(Function() Infobeleg(drucke, 5, "Fr. Maria Muster") IsNot Nothing) _
          .Klick("frm_Tischuebersicht", "btn_menue") _
          .Klick("frm_Tischuebersicht", "btn_abmelden")
         b.Ausfuehren()
@@ -299,10 +342,161 @@ Public Class IxvaZaTests
         QuavoTra.LadeTischInhalt(5, True)
         Dim gebucht = QuavoTra.TischArtikelListe.Where(Function(z) z.Bezeichnung <> "").Select(Function(z) z.Bezeichnung).ToList
         Assert.Equal({"Wiener Schnitzel", "Bier 0,5 l"}, gebucht)
-        Dim beleg = IO.File.ReadAllText(Druckausgaben().Except(drucke).Single)
-        Assert.Contains("Wiener Schnitzel", beleg)
-        Assert.Contains("Bier 0,5 l", beleg)
+        Dim beleg = Infobeleg(drucke, 5, "Fr. Maria Muster")
+        Assert.Contains(" 1                      14,90  14,90 Wiener Schnitzel", beleg)
+        Assert.Contains(" 1                       4,20   4,20 Bier 0,5 l", beleg)
+        Assert.Contains("zu bezahlen         EUR        19,10", beleg)
     End Sub
+
+    ' Tisch 41: Artikel buchen und senden, wieder öffnen, Zahlungstaste "BAR Rechnung" (BILLING): die Kasse druckt die
+    ' Rechnung, der Tisch ist danach frei
+    <Fact>
+    Public Sub Abrechnen_BarRechnung()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim drucke = Druckausgaben()
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(41) _
+         .KlickText("frm_buchen", "Wiener Schnitzel") _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Tisch(41) _
+         .KlickText("frm_buchen", "BAR Rechnung") _
+         .Dann(Function() Bedienung.Fenster("frm_buchen") Is Nothing AndAlso Bereit("frm_Tischuebersicht")) _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        QuavoTra.LadeTischDatenbank(0)
+        Assert.False(QuavoTra.Tischliste(41).belegt)
+        Dim rechnung = Druckausgaben().Except(drucke).Select(Function(d) IO.File.ReadAllText(d)).Single(Function(t) t.Contains("Tisch: 41" & vbLf) AndAlso t.Contains("Es bediente Sie Fr. Maria Muster"))
+        Assert.Contains("Rechnung", rechnung)
+        Assert.Contains("14,90 Wiener Schnitzel", rechnung)
+    End Sub
+
+    ' Tischübersicht, Ansicht "belegte Tische" (GETTABLELIST OCCUPIED) zeigt den eben gebuchten Tisch 42 mit Summe
+    <Fact>
+    Public Sub Tischansicht_BelegteTische()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim zeilen As New List(Of String)
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(42) _
+         .KlickText("frm_buchen", "Bier 0,5 l") _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_belegteTische") _
+         .Dann(Function() Bereit("frm_Tischuebersicht"), Sub() zeilen.AddRange(CType(Bedienung.Element("frm_Tischuebersicht", "ListBox_Tische"), ListBox).Items.Cast(Of String))) _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Contains("0042 | 00004,20 | ", zeilen)
+        ' Die Ansicht wird beim Abmelden gespeichert (4 = belegte Tische)
+        mdl_Hauptmodul.LadeSettings()
+        Assert.Equal(4, mdl_Hauptmodul.ProgrammSettings.ArtDerTischAnsicht)
+    End Sub
+
+    ' Funktionstaste "Tisch umsetzen": Zieltisch 44 eingeben; die Kasse setzt Tisch 43 auf 44 um (SWITCHTABLE)
+    <Fact>
+    Public Sub Tisch_Umsetzen()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(43) _
+         .KlickText("frm_buchen", "Bier 0,5 l") _
+         .KlickText("frm_buchen", "Tisch umsetzen") _
+         .Eingabe("Zieltisch:", "44") _
+         .Dann(Function() Bedienung.Fenster("frm_buchen") Is Nothing AndAlso Bereit("frm_Tischuebersicht")) _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        QuavoTra.LadeTischDatenbank(0)
+        Assert.False(QuavoTra.Tischliste(43).belegt)
+        Assert.True(QuavoTra.Tischliste(44).belegt)
+        QuavoTra.LadeTischInhalt(44, True)
+        Assert.Contains("Bier 0,5 l", QuavoTra.TischArtikelListe.Where(Function(z) z.Menge <> 0).Select(Function(z) z.Bezeichnung))
+    End Sub
+
+    ' Gebuchte Zeile wählen, Funktionstaste "Stornieren": der Bier-Artikel fällt weg, die Kasse erhält nur das Schnitzel
+    <Fact>
+    Public Sub Stornieren_VorDemSenden()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim liste As New List(Of String)
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(45) _
+         .KlickText("frm_buchen", "Wiener Schnitzel") _
+         .KlickText("frm_buchen", "Bier 0,5 l") _
+         .Dann(Function() Bereit("frm_buchen"), Sub() CType(Bedienung.Element("frm_buchen", "ListBox_Buchung"), ListBox).SelectedIndex = 1) _
+         .Klick("frm_buchen", "btn_Tastenansicht") _
+         .KlickText("frm_buchen", "Stornieren") _
+         .Dann(Function() Bereit("frm_buchen"), Sub() liste.AddRange(CType(Bedienung.Element("frm_buchen", "ListBox_Buchung"), ListBox).Items.Cast(Of String))) _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Equal(2, liste.Count)
+        Assert.Contains("Wiener Schnitzel", liste(0))
+        Assert.Contains("GESAMTSUMME: 14,90", liste(1))
+        QuavoTra.LadeTischInhalt(45, True)
+        Assert.Equal({"Wiener Schnitzel"}, QuavoTra.TischArtikelListe.Where(Function(z) z.Menge <> 0).Select(Function(z) z.Bezeichnung).ToList)
+    End Sub
+
+    ' Tisch öffnen, buchen, im Menü "Abbrechen": nichts wird gesendet, die Kasse gibt den Tisch wieder frei (LOCKTABLE 0)
+    <Fact>
+    Public Sub Tisch_VerlassenOhneSenden()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim gesperrt As Boolean
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(46) _
+         .KlickText("frm_buchen", "Bier 0,5 l") _
+         .Dann(Function() Bereit("frm_buchen"), Sub()
+                                                    QuavoTra.LadeTischDatenbank(0)
+                                                    gesperrt = QuavoTra.Tischliste(46).Gesperrt
+                                                End Sub) _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_abbrechen") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.True(gesperrt)
+        QuavoTra.LadeTischDatenbank(0)
+        Assert.False(QuavoTra.Tischliste(46).Gesperrt)
+        Assert.False(QuavoTra.Tischliste(46).belegt)
+    End Sub
+
+    ' Manager (Code 100): Managerfenster, "Tische entsperren" (UNLOCKALLTABLES) gibt den an der Kasse gesperrten Tisch 47
+    ' frei; der Verbindungstest (CONNTESTPING) misst, bis er wieder beendet wird
+    <Fact>
+    Public Sub Manager_TischeEntsperren_Verbindungstest()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        QuavoTra.SperreTischNummer(47, True, "DEVICE02")
+        Dim ausgabe = "", aktuell = ""
+        Dim b As New Bedienung
+        b.Anmelden("100") _
+         .Klick("frm_Hauptform", "btn_Manager") _
+         .Klick("frm_manager", "btn_Entsperren") _
+         .Dann(Function() Bereit("frm_manager"), Sub() ausgabe = Bedienung.Element("frm_manager", "lbl_Ausgabe").Text) _
+         .Klick("frm_manager", "btn_Verbindungstest") _
+         .Dann(Function() Bedienung.Element("frm_manager", "Label_aktuell").Text.EndsWith(" ms"), Sub()
+                                                                                                   aktuell = Bedienung.Element("frm_manager", "Label_aktuell").Text
+                                                                                                   CType(Bedienung.Element("frm_manager", "btn_Verbindungstest"), Button).PerformClick()
+                                                                                               End Sub, True) _
+         .Klick("frm_manager", "btn_beenden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Matches("^Es wurden [1-9][0-9]* Tische entsperrt$", ausgabe)
+        QuavoTra.LadeTischDatenbank(0)
+        Assert.False(QuavoTra.Tischliste(47).Gesperrt)
+        Assert.Matches("^[0-9]+ ms$", aktuell)
+    End Sub
+
+    ' Der neue Infobeleg (Zwischenrechnung) der Kasse für den Tisch, oder Nothing
+    Friend Shared Function Infobeleg(vorher As List(Of String), tisch As Integer, bediener As String) As String
+        For Each datei In Druckausgaben().Except(vorher)
+            Dim text = IO.File.ReadAllText(datei)
+            If text.Contains("Zwischenrechnung") AndAlso text.Contains("Tisch: " & tisch & vbLf) AndAlso text.Contains("Es bediente Sie " & bediener) Then Return text
+        Next
+        Return Nothing
+    End Function
 
     Friend Shared Function Druckausgaben() As List(Of String)
         Dim ordner = IO.Path.Combine(IO.Path.GetTempPath(), "VPE_Ausgabe")

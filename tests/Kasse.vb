@@ -35,7 +35,8 @@ Public Module Kasse
         If Daten IsNot Nothing Then Return
         Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
         AblaufDatum = DateTime.Parse(AblaufDatumString)
-        Allergene(15) = "keine"
+        Dim namen = {"glutenhaltiges Getreide", "Krebstiere", "Ei", "Fisch", "Erdnuss", "Soja", "Milch oder Laktose", "Schalenfrüchte", "Sellerie", "Senf", "Sesam", "Schwefeldiosxid und Sulfite", "Lupinen", "Weichtiere", "keine"}
+        For i = 1 To 15 : Allergene(i) = namen(i - 1) : Next
         ReDim MDL_EFSTADE.EFSTA_D_TRA(1)
         ReDim MDL_EFSTADE.EFSTA_D_TRA(1).Tag_Label(11)
         ReDim MDL_EFSTADE.EFSTA_D_TRA(1).Tag_Value(11)
@@ -65,7 +66,8 @@ Public Module Kasse
         Steuersatz(0) = 99
         SteuerFlag(0) = "X" : SteuerFlag(1) = "B" : SteuerFlag(2) = "A" : SteuerFlag(3) = "D"
         SteuerFlag(4) = "C" : SteuerFlag(5) = "D" : SteuerFlag(6) = "E" : SteuerFlag(7) = "F"
-        Speisenfolgen(1) = ""
+        Dim folgen = {"", "kalte Vorspeise", "Suppe", "warme Vorspeise", "Zwischengericht", "Sorbet", "Hauptgericht", "Eis", "Dessert", "Käse"}
+        For i = 1 To 10 : Speisenfolgen(i) = folgen(i - 1) : Next
 
         LadeRTFTexteFuerRechnungen()
         LadeDruckFormulare()

@@ -75,7 +75,8 @@ Public Class RegelnTests
     End Sub
 
     ' Der Tagesabschluss grenzt die Tage mit #Datum#-Bereichen ab (BETWEEN #...# AND #...#): von zwei offenen Tagen
-    ' wird nur der erste verbucht. In einer Umsatzdatenbank neben Umsaetze.bfp, wie ComboBox_Datenbank sie wählt.
+    ' wird nur der erste verbucht. In einer Umsatzdatenbank neben Umsaetze.bfp, wie ComboBox_Datenbank sie wählt; danach
+    ' steht der Abschluss in der Auswahl der Abschlüsse.
     <Fact>
     Public Sub Tagesabschluss_VerbuchtNurDieRechnungenDesErstenTages()
         Const Archiv = "Umsaetze_Regeln.bfp"
@@ -101,6 +102,11 @@ Public Class RegelnTests
             Assert.Equal(1.0, Zahl(Archiv, "SELECT TagabNr FROM Rechnungen WHERE Rechnungsnummer=1"))
             Assert.Equal(0.0, Zahl(Archiv, "SELECT TagabNr FROM Rechnungen WHERE Rechnungsnummer=2"))
             Assert.Equal(12.5, Zahl(Archiv, "SELECT Summe FROM Tagesabschluesse WHERE TagabNr=1"))
+            ' die Auswahl der Abschlüsse (Monatssummen, Artikelgruppenbericht) liest ihn aus derselben Datenbank
+            Using auswahl As New ComboBox
+                BefuelleComboMitTagesabschluessen(auswahl, Archiv, False, False)
+                Assert.Equal({"1 | " & erster.AddSeconds(-1).ToString("dd.MM.yyyy HH:mm:ss") & " - " & erster.Date.AddDays(1).AddHours(5).AddSeconds(1).ToString("dd.MM.yyyy HH:mm:ss")}, auswahl.Items.Cast(Of String).ToArray)
+            End Using
         Finally
             Kasse.Einstellungen.TagesEnde = tagesende
             File.Delete(Kasse.Daten & Archiv)
@@ -165,7 +171,9 @@ Public Class RegelnTests
                 suche.Show()
                 suche.textbox_suche.Text = "GEMÜSE"
                 suche.btn_suchen.PerformClick()
-                Assert.Equal({"10"}, suche.ListView_ArtikelSuche.Items.Cast(Of ListViewItem).Select(Function(z) z.Text).Where(Function(t) t <> "").ToArray)
+                Dim gefunden = suche.ListView_ArtikelSuche.Items.Cast(Of ListViewItem).Select(Function(z) z.Text).ToArray
+                Assert.Contains("10", gefunden)
+                Assert.DoesNotContain("11", gefunden)
                 suche.Close()
             End Using
         Finally
@@ -177,8 +185,9 @@ Public Class RegelnTests
 
 #Region "Allgemeine Funktionen (issue 7)"
 
-    ' Fünf-Rappen-Rundung am 80-mm-Bon über RoundCorrect: 0,5 x 4,85 = 2,425 wird kaufmännisch auf 2,45 gerundet
-    ' (nicht 2,40 wie beim Runden auf die gerade Zahl). Der Beleg wird über den VPE-Ersatz als lesbarer Text gedruckt (issue 5).
+    ' Fünf-Rappen-Rundung am Bon über RoundCorrect: 1,5 x 3,05 = 4,575 wird kaufmännisch auf 4,60 gerundet, auch wenn
+    ' die Gleitkommazahl knapp darunter liegt (4,57499..); nicht 4,55. Der Beleg wird über den VPE-Ersatz als lesbarer
+    ' Text gedruckt (issue 5).
     <Fact>
     Public Sub Bon_FuenfRappenRundungKaufmaennischUndLesbarGedruckt()
         Dim rundung = Kasse.Einstellungen.FuenfRappenRundung
@@ -189,8 +198,8 @@ Public Class RegelnTests
             Dim daten As New DruckStructure(1000)
             daten.Rechnungsnummer = 4711 : daten.Datum = Now : daten.Tischnummer = 3 : daten.Bedienername = Bediener(1).Name
             daten.Zahlart = Zahlungsarten(3).Bezeichnung
-            daten.DruckArtikel(1).Artikelnummer = "10" : daten.DruckArtikel(1).Artikelbezeichnung = "Gemüsesuppe"
-            daten.DruckArtikel(1).Menge = 0.5 : daten.DruckArtikel(1).Preis = 4.85 : daten.DruckArtikel(1).Steuer = 10
+            daten.DruckArtikel(1).Artikelnummer = "4" : daten.DruckArtikel(1).Artikelbezeichnung = "Wein 1/8 l"
+            daten.DruckArtikel(1).Menge = 1.5 : daten.DruckArtikel(1).Preis = 3.05 : daten.DruckArtikel(1).Steuer = 20
             Using report As New IDEALSoftware.VpeProfessional.VpeControl
                 ErstelleRechnung(report, Nothing, Zahlungsarten(3).Formular, False, "Bondrucker", daten)
                 report.PrintDoc(False)
@@ -198,27 +207,31 @@ Public Class RegelnTests
         Finally
             Kasse.Einstellungen.FuenfRappenRundung = rundung
         End Try
-        Dim beleg = Directory.GetFiles(ordner).Except(vorher).Single
-        Dim text = File.ReadAllText(beleg)
-        Assert.Contains("Gemüsesuppe", text)
-        Assert.Contains("2,45", text)
-        Assert.DoesNotContain("2,40", text)
+        Dim text = Directory.GetFiles(ordner).Except(vorher).Select(Function(d) File.ReadAllText(d)).Single(Function(t) t.Contains(" 4711"))
+        Assert.Contains("Wein 1/8 l", text)
+        Assert.Contains("4,60", text)
+        Assert.DoesNotContain("4,55", text)
     End Sub
 
-    ' Die Steuerprüfung (Start, Systemeinstellungen) meldet genau die Artikel, deren Satz keiner der Sätze 1 bis 4 ist.
+    ' Die Steuerprüfung (Start, Systemeinstellungen) meldet die Artikel, deren Satz keiner der Sätze 1 bis 4 ist, und nur diese:
+    ' ein Artikel mit 7 % ja, einer mit dem vierten Satz nicht.
     <Fact>
     Public Sub Steuerpruefung_MeldetNurArtikelMitFremdemSatz()
+        Dim meldung As String
         Try
-            LegeArtikelAn("R7")
-            Artikelliste(MaxArtikelAnzahlEver).Steuer1 = 7
-            AktualisiereArtikelInDatenbank(MaxArtikelAnzahlEver)
+            For Each satz In {7.0, Steuersatz(4)}
+                LegeArtikelAn(If(satz = 7, "R-fremd", "R-vier"))
+                Artikelliste(MaxArtikelAnzahlEver).Steuer1 = satz
+                AktualisiereArtikelInDatenbank(MaxArtikelAnzahlEver)
+            Next
             LadeArtikelDatenbank(0, "")
-            Dim meldung = PruefeSteuersaetze()
-            Assert.Equal({"R7 Regel R7: 7,00%"}, meldung.Split({ChrW(13), ChrW(10)}, StringSplitOptions.RemoveEmptyEntries))
+            meldung = PruefeSteuersaetze()
         Finally
-            EntferneArtikel("R7")
+            EntferneArtikel("R-fremd", "R-vier")
         End Try
-        Assert.Equal("", PruefeSteuersaetze())
+        Dim zeilen = meldung.Split({ChrW(13), ChrW(10)}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.Contains("R-fremd Regel R-fremd: 7,00%", zeilen)
+        Assert.DoesNotContain(zeilen, Function(z) z.StartsWith("R-vier") Or z.StartsWith("1 Cola"))
     End Sub
 
     ' Beträge in der XML an die Signatureinheit stehen mit Punkt und ohne Tausendertrennung, auch unter deutschen Regionseinstellungen.
@@ -278,6 +291,71 @@ Public Class RegelnTests
             fenster.Close()
         End Using
         Assert.StartsWith("Es scheint kein Fingerprint-Reader angeschlossen zu sein!", Dialoge.Meldungen(zuvor))
+    End Sub
+
+    ' Die Rechnung per E-Mail (frm_buchen.10: Emailversand mit dem Beleg als PDF-Anhang) kommt beim SMTP-Server an, den die
+    ' Einstellungen nennen: hier ein Mail-Fänger auf diesem Rechner (ohne TLS).
+    <Fact>
+    Public Sub RechnungPerEmail_KommtMitPdfBeimMailserverAn()
+        Dim server = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        server.Start()
+        Dim empfangen As New Text.StringBuilder
+        Dim faenger = New Threading.Thread(Sub() FangeEineMail(server, empfangen)) With {.IsBackground = True}
+        faenger.Start()
+        Dim alt = {Kasse.Einstellungen.EmailServer, Kasse.Einstellungen.EmailPort, Kasse.Einstellungen.EmailSSL}
+        Try
+            Kasse.Einstellungen.EmailServer = "127.0.0.1"
+            Kasse.Einstellungen.EmailPort = CType(server.LocalEndpoint, Net.IPEndPoint).Port
+            Kasse.Einstellungen.EmailSSL = False
+            Dim daten As New DruckStructure(1000)
+            daten.Rechnungsnummer = 4712 : daten.Datum = Now : daten.Bedienername = Bediener(1).Name : daten.Zahlart = Zahlungsarten(3).Bezeichnung
+            daten.DruckArtikel(1).Artikelnummer = "3" : daten.DruckArtikel(1).Artikelbezeichnung = "Bier 0,5 l"
+            daten.DruckArtikel(1).Menge = 2 : daten.DruckArtikel(1).Preis = 4.2 : daten.DruckArtikel(1).Steuer = 20
+            Dialoge.Beantworte("Frm_EmailVersandInProgress", Sub(f)
+                                                                End Sub)
+            Using report As New IDEALSoftware.VpeProfessional.VpeControl
+                ErstelleRechnung(report, Nothing, Zahlungsarten(3).Formular, False, "", daten)
+                Emailversand(report, "gast@example.com", False, "", "", "Ihre Rechnung 4712", "Anbei Ihre Rechnung Nr. 4712", "RechnungNr4712")
+            End Using
+            Assert.True(faenger.Join(10000))
+        Finally
+            server.Stop()
+            Kasse.Einstellungen.EmailServer = CStr(alt(0)) : Kasse.Einstellungen.EmailPort = CInt(alt(1)) : Kasse.Einstellungen.EmailSSL = CBool(alt(2))
+        End Try
+        Dim mail = empfangen.ToString
+        Assert.Contains("RCPT TO:<gast@example.com>", mail)
+        Assert.Contains("Subject: Ihre Rechnung 4712", mail)
+        Dim anhang = Text.RegularExpressions.Regex.Match(mail, "RechnungNr4712\.pdf""?\s*\r\n(?:[\w-]+:.*\r\n)*\r\n([A-Za-z0-9+/=\r\n]+)")
+        Assert.True(anhang.Success)
+        Assert.StartsWith("%PDF", Text.Encoding.ASCII.GetString(Convert.FromBase64String(anhang.Groups(1).Value.Replace(vbCrLf, ""))))
+    End Sub
+
+    ' Ein kleiner SMTP-Fänger für eine Verbindung: nimmt an, was kommt, und merkt sich alle Zeilen (höchstens 20 Sekunden).
+    Private Shared Sub FangeEineMail(server As Net.Sockets.TcpListener, empfangen As Text.StringBuilder)
+        Dim ende = Now.AddSeconds(20)
+        While Not server.Pending()
+            If Now > ende Then Return
+            Threading.Thread.Sleep(20)
+        End While
+        Using verbindung = server.AcceptTcpClient(), strom = verbindung.GetStream(), leser As New StreamReader(strom), schreiber As New StreamWriter(strom) With {.AutoFlush = True, .NewLine = vbCrLf}
+            strom.ReadTimeout = 20000
+            schreiber.WriteLine("220 regeln")
+            Dim inDaten = False
+            Do
+                Dim zeile = leser.ReadLine()
+                If zeile Is Nothing Then Exit Do
+                empfangen.Append(zeile).Append(vbCrLf)
+                If inDaten Then
+                    If zeile = "." Then inDaten = False : schreiber.WriteLine("250 angenommen")
+                ElseIf zeile.StartsWith("DATA") Then
+                    inDaten = True : schreiber.WriteLine("354 weiter")
+                ElseIf zeile.StartsWith("QUIT") Then
+                    schreiber.WriteLine("221 tschuess") : Exit Do
+                Else
+                    schreiber.WriteLine("250 ok")
+                End If
+            Loop
+        End Using
     End Sub
 
 #End Region

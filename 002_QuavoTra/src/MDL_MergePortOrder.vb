@@ -420,7 +420,7 @@ Module MDL_MergePortOrder
                     ' Without a start date, the call fetches without a date filter.
                     If StartDatum = Nothing Then
 
-                        Neu = Await HTC.GetStringAsync(New Uri("https://ordering.mergeport.com/v4/pos/orders"))
+                        Neu = Await HTC.GetStringAsync(New Uri(My.Settings.MergePortURL))
 
                     Else
 
@@ -430,7 +430,7 @@ Module MDL_MergePortOrder
                         Dim datumBis As DateTime = StartDatum.AddMinutes(1438)
 
                         'startKey= 2025-1-28T00:00:01Z & dateTo = 2025-02-01 00:00:00.000 z
-                        StartKeyUrl = "https://ordering.mergeport.com/v4/pos/orders?dateFrom=" & StartDatum.ToString("yyyy-MM-ddT00:00:01Z") & "&dateTo=" & datumBis.ToString("yyyy-MM-ddT23:59:59Z")
+                        StartKeyUrl = My.Settings.MergePortURL & "?dateFrom=" & StartDatum.ToString("yyyy-MM-ddT00:00:01Z") & "&dateTo=" & datumBis.ToString("yyyy-MM-ddT23:59:59Z")
 
                         ' The start key from the previous list response continues paging from
                         ' where that page ended.
@@ -442,7 +442,7 @@ Module MDL_MergePortOrder
 
                 Else
                     ' Normale AktiveBestellungen bestellungen abholen
-                    Neu = Await HTC.GetStringAsync(New Uri("https://ordering.mergeport.com/v4/pos/orders?filter=active"))
+                    Neu = Await HTC.GetStringAsync(New Uri(My.Settings.MergePortURL & "?filter=active"))
 
                 End If
 
@@ -469,7 +469,7 @@ Module MDL_MergePortOrder
             HTC.DefaultRequestHeaders.Add("Authorization", My.Settings.MergePortAPI)
             HTC.Timeout = New TimeSpan(0, 0, 5)
 
-            Dim Neu As String = Await HTC.GetStringAsync(New Uri("https://ordering.mergeport.com/v4/pos/orders/" & OrderID))
+            Dim Neu As String = Await HTC.GetStringAsync(New Uri(My.Settings.MergePortURL & "/" & OrderID))
 
             Global_Mergeport_Response = Neu
 
@@ -517,7 +517,7 @@ Module MDL_MergePortOrder
             HTC.Timeout = New TimeSpan(0, 0, 5)
 
             HTC_Content = New StringContent(Neu, Encoding.UTF8, "application/json")
-            Dim Ergebnis As HttpResponseMessage = Await HTC.PostAsync(New Uri("https://ordering.mergeport.com/v4/pos/orders/" & OrderID), HTC_Content)
+            Dim Ergebnis As HttpResponseMessage = Await HTC.PostAsync(New Uri(My.Settings.MergePortURL & "/" & OrderID), HTC_Content)
             Global_Mergeport_Response = Await Ergebnis.Content.ReadAsStringAsync
 
         End Using

@@ -143,7 +143,7 @@ Partial Public Class frm_FerndisplayHauptForm
 
                             '************ Logeinträge wie Fotos und Videos ermöglichen *******************************
                             If Strings.Left(FerndisplayBuchungen(i).Logeintrag, 2) = "#!" And FerndisplayBuchungen(i).Ausgestrichen = False Then
-                                .SubItems(2).Tag = Path.Combine(FlexX_Datenverzeichnis, "temp", Strings.Right(FerndisplayBuchungen(i).Logeintrag, FerndisplayBuchungen(i).Logeintrag.Length - 2)) & ".jpg"
+                                .SubItems(2).Tag = Path.Combine(FlexX_Datenverzeichnis, "Temp", Strings.Right(FerndisplayBuchungen(i).Logeintrag, FerndisplayBuchungen(i).Logeintrag.Length - 2)) & ".jpg"
                                 DoWasser = True
                             End If
 

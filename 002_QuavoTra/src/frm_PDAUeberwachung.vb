@@ -847,7 +847,7 @@ Public Class frm_PDAUeberwachung
 
                 HandschriftlichBildName = "B" & PDATischnummer.ToString & "_" & PDAValue2
 
-                Dim BildOrdner As String = Path.Combine(FlexX_Datenverzeichnis, "temp")
+                Dim BildOrdner As String = Path.Combine(FlexX_Datenverzeichnis, "Temp")
                 Dim BildPfad As String = Path.Combine(BildOrdner, HandschriftlichBildName & ".jpg")
 
                 If LiegtImOrdner(BildOrdner, BildPfad) Then

@@ -252,7 +252,7 @@ Partial Public Class frm_buchen
                             If Not LetzteBuchungsPosition = -1 Then
                                 TischArtikelListe(LetzteBuchungsPosition).Bezeichnung = "DEMO " & TischArtikelListe(LetzteBuchungsPosition).Bezeichnung
                             End If
-                            TischArtikelListe(LetzteBuchungsPosition).Menge += 1
+                            If Not LetzteBuchungsPosition = -1 Then TischArtikelListe(LetzteBuchungsPosition).Menge += 1
                         End If
                     End If
                     '################################################3 DEMO Ende ##############################################

@@ -569,7 +569,7 @@ Public Module mdl_AllgemeineFunktionen
             If Breiten(i) <= 0 Then Continue For
             Report.TextAlignment = Ausrichtungen(i)
             Report.WriteBox(Links, Oben, Links + Breiten(i), VpeControl.VFREE, If(i < Texte.Length, Texte(i), ""))
-            Unten = Math.Max(Unten, Report.nHeight)
+            Unten = Math.Max(Unten, Oben + Report.nHeight)
             Links += Breiten(i)
         Next
         Report.TextAlignment = TextAlignment.Left
@@ -606,11 +606,11 @@ Public Module mdl_AllgemeineFunktionen
         Report.SetFont("Arial", 14)
         Report.TextBold = True
         Report.WriteBox(1, 1, Report.PageWidth - 1, VpeControl.VFREE, Titel)
-        Dim y As Double = Report.nHeight
+        Dim y As Double = 1 + Report.nHeight
         Report.SetFont("Arial", 10)
         Report.TextBold = False
-        If Untertitel <> "" Then Report.WriteBox(1, y, Report.PageWidth - 1, VpeControl.VFREE, Untertitel) : y = Report.nHeight
-        Report.WriteBox(1, y, Report.PageWidth - 1, VpeControl.VFREE, "gedruckt am " & Now.ToString) : y = Report.nHeight + 0.3
+        If Untertitel <> "" Then Report.WriteBox(1, y, Report.PageWidth - 1, VpeControl.VFREE, Untertitel) : y += Report.nHeight
+        Report.WriteBox(1, y, Report.PageWidth - 1, VpeControl.VFREE, "gedruckt am " & Now.ToString) : y += Report.nHeight + 0.3
         Report.SetFont("Arial", Schriftgroesse)
         Report.TextBold = True
         y = SchreibeZeile(Report, 1, y, Breiten, Kopf, Ausrichtungen) + 0.1
@@ -682,10 +682,11 @@ Public Module mdl_AllgemeineFunktionen
         Dim Kopf As String = "Zeitraum: " & Von.ToString & " - " & Bis.ToString & vbCrLf & "Datenbank: " & Datenbank
         If Bedienernummer > 0 And Bedienernummer <= UBound(Bediener) Then Kopf &= vbCrLf & "Mitarbeiter: " & Bediener(Bedienernummer).Name
         If NurGutscheine Then Kopf &= vbCrLf & "nur Gutscheine"
-        Report.WriteBox(Links, Report.nHeight, Links + Seitenbreite, VpeControl.VFREE, Kopf)
+        Dim Oben As Double = 1 + Report.nHeight
+        Report.WriteBox(Links, Oben, Links + Seitenbreite, VpeControl.VFREE, Kopf)
         Report.SetFont("Arial", If(AufBonDrucker, 6, 8))
         Report.TextBold = True
-        Dim y As Double = SchreibeZeile(Report, Links, Report.nHeight + 0.3, Breiten, Spalten, Ausrichtungen) + 0.1
+        Dim y As Double = SchreibeZeile(Report, Links, Oben + Report.nHeight + 0.3, Breiten, Spalten, Ausrichtungen) + 0.1
         Report.TextBold = False
 
         Dim Gesamtsumme As Double = 0
@@ -736,7 +737,7 @@ Public Module mdl_AllgemeineFunktionen
         Report.TextAlignment = TextAlignment.Center
         Report.WriteBox(0, RenderHoehe + 0.2, Papierbreite, VpeControl.VFREE, "Zahlen mit Code (QR-Code)")
         Report.TextAlignment = TextAlignment.Left
-        Return DruckeQrCode(Report, Report.nHeight + 0.1, Papierbreite, My.Settings.QRCodeSize, Inhalt)
+        Return DruckeQrCode(Report, RenderHoehe + 0.2 + Report.nHeight + 0.1, Papierbreite, My.Settings.QRCodeSize, Inhalt)
     End Function
 
     ''' <summary>Erstellt den QR-Code als Bild im PDF-Ordner (QRCode.png) und zeigt ihn an.</summary>

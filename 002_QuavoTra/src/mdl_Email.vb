@@ -41,9 +41,9 @@ Module MDL_Email
         'SSL/TLS DNS name: smtp.ionos.de
         'Benutzername: (Nur die Adresse, nicht das Passwort)
         'Passwort: (Passwort für den Email-Account
-        Dim mailServer As String = "smtp.ionos.de"
-        Dim port As Integer = 465
-        Dim ssl As Boolean = True
+        Dim mailServer As String = My.Settings.EmailServer
+        Dim port As Integer = My.Settings.EmailPort
+        Dim ssl As Boolean = My.Settings.EmailSSL
         Dim mailUser As String = "reports@mailservice.example"
         Dim mailPasswort As String = "<SMTP_PASSWORD>"
 
@@ -186,9 +186,9 @@ Module MDL_Email
 		'SSL/TLS DNS name: smtp.ionos.de
 		'Benutzername: (Nur die Adresse, nicht das Passwort)
 		'Passwort: (Passwort für den Email-Account
-		Dim mailServer As String = "smtp.ionos.de"
-		Dim port As Integer = 465
-		Dim ssl As Boolean = True
+		Dim mailServer As String = My.Settings.EmailServer
+		Dim port As Integer = My.Settings.EmailPort
+		Dim ssl As Boolean = My.Settings.EmailSSL
 		Dim mailUser As String = "reports@mailservice.example"
 		Dim mailPasswort As String = "<SMTP_PASSWORD>"
 
@@ -198,7 +198,7 @@ Module MDL_Email
 		Dim pdfFile As String 'Für den PDF Anhang
 
 		'Pdf Anhang bereitstellen
-		pdfFile = IO.Path.Combine(My.Settings.FlexX_Datenverzeichnis, "temp", AnhangName & ".pdf")
+		pdfFile = IO.Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", AnhangName & ".pdf")
 		If Not OhneAnhang Then ReportInhalt.WriteDoc(pdfFile) 'Export PDF
 		' The PDF is attached only when OhneAnhang is False and the file exists afterwards. With
 		' OhneAnhang set, an older PDF of the same name is not attached.

@@ -49,7 +49,7 @@ Partial Public Module mdl_Hauptmodul
     'Steuern, Allergene
     Public Steuersatz(4) As Double
     Public SteuerFlag(7) As String
-    Public Allergene(15) As String
+    Public Allergene(20) As String
     Public SteuersatzSammlung() As SteuerStruct
     Public ArtikelgruppenSammlung() As ArtGruStruct
 

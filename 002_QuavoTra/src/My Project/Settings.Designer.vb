@@ -770,6 +770,30 @@ Namespace My
                 Me("EmailEmpfaenger") = value
             End Set
         End Property
+        <UserScopedSetting(), DefaultSettingValue("465")> Public Property EmailPort As Integer
+            Get
+                Return CType(Me("EmailPort"), Integer)
+            End Get
+            Set
+                Me("EmailPort") = value
+            End Set
+        End Property
+        <UserScopedSetting(), DefaultSettingValue("127.0.0.1")> Public Property EmailServer As String
+            Get
+                Return CType(Me("EmailServer"), String)
+            End Get
+            Set
+                Me("EmailServer") = value
+            End Set
+        End Property
+        <UserScopedSetting(), DefaultSettingValue("True")> Public Property EmailSSL As Boolean
+            Get
+                Return CType(Me("EmailSSL"), Boolean)
+            End Get
+            Set
+                Me("EmailSSL") = value
+            End Set
+        End Property
         <UserScopedSetting(), DefaultSettingValue("")> Public Property EmailTextZusatz As String
             Get
                 Return CType(Me("EmailTextZusatz"), String)
@@ -1616,6 +1640,14 @@ Namespace My
             End Get
             Set
                 Me("MergePortAPI") = value
+            End Set
+        End Property
+        <UserScopedSetting(), DefaultSettingValue("http://127.0.0.1:8079/v4/pos/orders")> Public Property MergePortURL As String
+            Get
+                Return CType(Me("MergePortURL"), String)
+            End Get
+            Set
+                Me("MergePortURL") = value
             End Set
         End Property
         <UserScopedSetting(), DefaultSettingValue("0")> Public Property MergePortArtikelSteuersatz As Double

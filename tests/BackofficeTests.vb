@@ -1,0 +1,583 @@
+Imports QuavoTra
+
+' Back office (frm_backoffice): Tische und Touch-Layout einrichten, Stammdaten. Jeder Test öffnet das Backoffice wie die
+' Kasse (Funktionen → Backoffice), drückt dessen Knopf/Menüpunkt und bedient das geöffnete Fenster.
+Public Class BackofficeTests
+
+    ' Zeigt das Backoffice, führt klick aus (das öffnet modal "fenster"), bedient das Fenster mit aktion und schließt es.
+    Private Shared Sub ImBackoffice(klick As Action(Of frm_backoffice), fenster As String, aktion As Action(Of Form))
+        Kasse.Starte()
+        Dim fehler As Exception = Nothing, gesehen = False
+        ' Unter Mono läuft der Zeitgeber von Dialoge nicht wieder, solange sein Tick läuft: die Bedienung wird daher
+        ' hinter den Tick gestellt, damit Meldungen, die sie öffnet, beantwortet werden.
+        Dialoge.Beantworte(fenster, Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
+                                                                               gesehen = True
+                                                                               Try
+                                                                                   aktion(f)
+                                                                               Catch ex As Exception
+                                                                                   fehler = ex
+                                                                               End Try
+                                                                               f.Close()
+                                                                           End Sub)))
+        ' angemeldet wie an der Hauptmaske: das Backoffice öffnet nur ein Bediener mit Managerrecht
+        Dim bedienerVorher = BedienerIndex
+        BedienerIndex = Array.FindIndex(Bediener, Function(b) b.ManagerRecht)
+        Dim bo = QuavoTra.My.MyProject.Forms.frm_backoffice
+        bo.Show()
+        Try
+            klick(bo)
+        Finally
+            bo.Close()
+            BedienerIndex = bedienerVorher
+        End Try
+        If fehler IsNot Nothing Then Throw New Exception(fehler.ToString)
+        Assert.True(gesehen, fenster & " wurde nicht geöffnet")
+    End Sub
+
+    Private Shared Function Feld(f As Form, name As String) As Control
+        Return f.Controls.Find(name, True)(0)
+    End Function
+
+    ' Löst ein geschütztes Ereignis (OnMouseDown, OnKeyUp ...) eines Steuerelements aus, wie es die Maus/Tastatur täte.
+    Private Shared Sub Ereignis(c As Control, methode As String, e As EventArgs)
+        c.GetType().GetMethod(methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
+    <Fact>
+    Public Sub Tischsetup_setzt_Praefix_fuer_Tischbereich()
+        ImBackoffice(Sub(bo) bo.btn_Tische.PerformClick(), "frm_TischSetup",
+                     Sub(f)
+                         Feld(f, "TextBox_ErsterTisch").Text = "150"
+                         Feld(f, "TextBox_LetzterTisch").Text = "152"
+                         Feld(f, "TextBox_Prefix").Text = "Terrasse"
+                         Dialoge.Klicke("Button_Yes")
+                         CType(Feld(f, "btn_TischeSetPfefix"), Button).PerformClick()
+                     End Sub)
+        Assert.Equal("Terrasse 151", Kasse.Abfrage("Tische.bfp", "SELECT NameBildschirm FROM Tische WHERE ID=151"))
+    End Sub
+
+    <Fact>
+    Public Sub GrafischerTischplan_speichert_Element_und_Bild()
+        ImBackoffice(Sub(bo) bo.btn_grafischerTischplan.PerformClick(), "frm_GrafischerTischplan",
+                     Sub(f)
+                         Dim tp = CType(f, frm_GrafischerTischplan)
+                         tp.btn_Plan5.PerformClick()
+                         Ereignis(tp.Panel_100, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                         Dim nummer = TablePanelArray(tp.AktuellesPanelElement).Controls.OfType(Of TextBox).First
+                         nummer.Text = "12"
+                         Ereignis(nummer, "OnKeyUp", New KeyEventArgs(Keys.D2))
+                         tp.btn_speichern.PerformClick()
+                     End Sub)
+        Assert.True(File.Exists(Kasse.Daten & "Touch/Tischplan5.png"))
+        Dim tp2 As New frm_GrafischerTischplan
+        tp2.TischplanElementeLaden(5)
+        Assert.Contains(TischplanElemente, Function(el) el.Aktiv AndAlso el.Tischnummer = 12)
+        TischplanLaden()
+        Assert.EndsWith("Tischplan5.png", Tischplan(5).BildDateiName)
+    End Sub
+
+    <Fact>
+    Public Sub PDATischplan_speichert_neuen_Tisch()
+        ImBackoffice(Sub(bo) bo.btn_PDATischplan.PerformClick(), "frm_PDAGrafischerTischplan",
+                     Sub(f)
+                         Dim tp = CType(f, frm_PDAGrafischerTischplan)
+                         tp.ComboBox_Plan.SelectedIndex = 3
+                         tp.btn_neu.PerformClick()
+                         tp.NumericUpDown_Tischnummer.Value = 7
+                         tp.btn_speichern.PerformClick()
+                     End Sub)
+        QuavoTra.My.MyProject.Forms.frm_PDAGrafischerTischplan.PDATischplanElementeLaden(4)
+        Assert.Contains(TischplanElemente, Function(el) el.Aktiv AndAlso el.Tischnummer = 7)
+        Assert.Contains("Der PDA-Tischplan 4 wurde gespeichert.", Dialoge.Meldungen)
+    End Sub
+
+    <Fact>
+    Public Sub Touchtasten_belegt_Taste_mit_Artikel()
+        Dim artikel = Artikelliste(1)
+        ImBackoffice(Sub(bo) bo.btn_Touchscreentasten.PerformClick(), "frm_FlexXTasten",
+                     Sub(f)
+                         Dim ft = CType(f, frm_FlexXTasten)
+                         ft.listview_ebenen.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "20").Selected = True
+                         CType(ft.Panel_Touchtasten.Controls.Find("1", False)(0), Button).PerformClick()
+                         ft.ComboBox_Tastenart.SelectedIndex = 0
+                         ft.ComboBox_ArtikelAuswahl.Text = artikel.Artikelnummer & " | " & artikel.Artikelbezeichnung
+                         ft.TextBox_Beschriftung.Text = "Testtaste"
+                         ft.btn_speichern.PerformClick()
+                     End Sub)
+        LadeTouchscreenTasten(20)
+        Assert.Equal("Testtaste", Touchtasten(1).Beschriftung)
+        Assert.Equal(artikel.Artikelnummer, Touchtasten(1).Artikelnummer)
+    End Sub
+
+    <Fact>
+    Public Sub PDATouchtasten_belegt_Taste_mit_Artikel()
+        Dim artikel = Artikelliste(2)
+        ImBackoffice(Sub(bo) bo.btn_TouchscreentastenPDA.PerformClick(), "frm_PDAFlexXTasten",
+                     Sub(f)
+                         Dim ft = CType(f, frm_PDAFlexXTasten)
+                         ft.ComboBox_Ebenenauswahl.SelectedIndex = 9
+                         ft.btn3.PerformClick()
+                         ft.ComboBox_Tastenart.SelectedIndex = 0
+                         ft.ComboBox_ArtikelAuswahl.Text = ft.ComboBox_ArtikelAuswahl.Items(1).ToString
+                         ft.btn_speichern.PerformClick()
+                     End Sub)
+        QuavoTra.My.MyProject.Forms.frm_PDAFlexXTasten.LadeTouchscreenTastenPDA()
+        Assert.Equal(artikel.Artikelnummer, PDAFlexXTasten(9 * 18 + 3).Artikelnummer)
+        Assert.Equal(artikel.Artikelbezeichnung, PDAFlexXTasten(9 * 18 + 3).Tastenbeschriftung)
+    End Sub
+
+    <Fact>
+    Public Sub Tische_entsperren_hebt_Sperre_auf_und_schliesst_Backoffice()
+        Kasse.Starte()
+        Assert.True(SperreTischNummer(153, True, "Station 2"))
+        Assert.True(CBool(Kasse.Abfrage("Tische.bfp", "SELECT Gesperrt FROM Tische WHERE ID=153")))
+        Dim bo = QuavoTra.My.MyProject.Forms.frm_backoffice
+        bo.Show()
+        Dialoge.Klicke("Button_Yes")
+        bo.TischEntsperrenToolStripMenuItem.PerformClick()
+        Assert.False(CBool(Kasse.Abfrage("Tische.bfp", "SELECT Gesperrt FROM Tische WHERE ID=153")))
+        Assert.False(bo.Visible)
+        Assert.Contains(Dialoge.Meldungen, Function(m) m.StartsWith("Die Buchungen wurden entsperrt."))
+    End Sub
+
+    <Fact>
+    Public Sub Bediener_anlegen_speichern_und_loeschen()
+        ImBackoffice(Sub(bo) bo.btn_benutzer.PerformClick(), "frm_BenutzerSetup",
+                     Sub(f)
+                         Dim bs = CType(f, frm_BenutzerSetup)
+                         bs.btn_neu.PerformClick()
+                         Feld(f, "Feld_Name").Text = "Testkellner"
+                         Feld(f, "Feld_AnmeldeCode1").Text = "4711"
+                         bs.btn_speichern.PerformClick()
+                         Assert.Equal("4711", Kasse.Abfrage("User.bfp", "SELECT AnmeldeCode1 FROM Bediener WHERE Name=?", "Testkellner"))
+                         ' wieder löschen (der Platz bleibt leer und gesperrt), damit die anderen Tests die Bediener vorfinden wie zuvor
+                         Dialoge.Klicke("Button_Yes")
+                         bs.btn_loeschen.PerformClick()
+                     End Sub)
+        Assert.Equal(0, CInt(Kasse.Abfrage("User.bfp", "SELECT COUNT(*) FROM Bediener WHERE Name=?", "Testkellner")))
+    End Sub
+
+    <Fact>
+    Public Sub Kunde_neu_anlegen_und_speichern()
+        ImBackoffice(Sub(bo) bo.btn_Kundendaten.PerformClick(), "frm_gast",
+                     Sub(f)
+                         Dim g = CType(f, frm_gast)
+                         g.btn_neu.PerformClick()
+                         Feld(f, "Feld_Nachname").Text = "Backofficehuber"
+                         Feld(f, "Feld_Ort").Text = "Wien"
+                         g.btn_speichern.PerformClick()
+                     End Sub)
+        Assert.Equal("Wien", Kasse.Abfrage("Gast.bfp", "SELECT Ort FROM Gast WHERE Nachname=?", "Backofficehuber"))
+    End Sub
+
+    <Fact>
+    Public Sub Zahlungsart_anlegen_speichern_und_loeschen()
+        ImBackoffice(Sub(bo) bo.btn_Zahlarten.PerformClick(), "frm_Zahlungsarten",
+                     Sub(f)
+                         Dim z = CType(f, frm_Zahlungsarten)
+                         z.ListView_Zahlungsarten.Items(9).Selected = True
+                         z.TextBox_Bezeichnung.Text = "Gutschein Test"
+                         z.TextBox_Prozente.Text = "12,5"
+                         z.CheckBox_OffenePosten.Checked = True
+                         z.btn_speichern.PerformClick()
+                         LadeZahlungsarten()
+                         Assert.Equal("Gutschein Test*", Zahlungsarten(10).Bezeichnung)
+                         Assert.Equal(12.5, Zahlungsarten(10).Prozentabzug)
+                         z.btn_loeschen.PerformClick()
+                     End Sub)
+        LadeZahlungsarten()
+        Assert.Equal("", Zahlungsarten(10).Bezeichnung)
+        Assert.Equal("Bar Rechnung mit Druckerwahl", Zahlungsarten(9).Bezeichnung)
+    End Sub
+
+    <Fact>
+    Public Sub Preisebene_mit_HappyHour_gilt_jetzt()
+        Dim preisebeneVorher = GlobalPreisEbene, aktivJetzt = -1
+        ImBackoffice(Sub(bo) bo.btn_Preisebenen.PerformClick(), "frm_Preisebenen",
+                     Sub(f)
+                         Dim p = CType(f, frm_Preisebenen)
+                         p.ListView_Preisebenen.Items(19).Selected = True
+                         p.TextBox_Bezeichnung.Text = "Testebene"
+                         p.ComboBox_Berechnung.SelectedIndex = 5
+                         p.TextBox_prozent.Text = "15"
+                         p.btn_speichernPreisebene.PerformClick()
+                         p.ListView_HappyHour.Items(9).Selected = True
+                         p.ComboBox_Preisebene.SelectedIndex = 19
+                         For Each c In {p.CheckBox_aktiv, p.CheckBox_Mo, p.CheckBox_Di, p.CheckBox_Mi, p.CheckBox_Do, p.CheckBox_Fr, p.CheckBox_Sa, p.CheckBox_So}
+                             c.Checked = True
+                         Next
+                         p.DateTimePickerStart.Value = DateTime.Parse("01.01.2021 00:00")
+                         p.DateTimePickerEnd.Value = DateTime.Parse("01.01.2021 23:59")
+                         p.btn_speichernHappy.PerformClick()
+                         LadePreisEbenen()
+                         Assert.Equal(15.0, Preisebenen(20).Prozentabzug)
+                         aktivJetzt = IstGeradeHappyHour()
+                         ' wieder entfernen, damit die Buchungstests die Normalpreise vorfinden
+                         p.btn_loeschenHappy.PerformClick()
+                         p.btn_loeschenPreisebene.PerformClick()
+                     End Sub)
+        GlobalPreisEbene = preisebeneVorher
+        Assert.Equal(20, aktivJetzt)
+        LadePreisEbenen()
+        Assert.Equal("", Preisebenen(20).Bezeichnung)
+    End Sub
+
+    <Fact>
+    Public Sub Geplante_Preise_ersetzen_Normalpreis()
+        Kasse.Starte()
+        LadeArtikelDatenbank(0, "")
+        Dim i = Enumerable.Range(1, MaxArtikelAnzahlLoaded).Last(Function(k) Artikelliste(k).Artikelnummer <> "" AndAlso Artikelliste(k).Artikelnummer <> "FIS")
+        Dim vorher = Artikelliste(i)
+        Artikelliste(i).Preis4 = 9.9
+        Artikelliste(i).Steuer4 = vorher.Steuer1
+        AktualisiereArtikelInDatenbank(i)
+        Try
+            ImBackoffice(Sub(bo) bo.GeplantePreiseEinspielenToolStripMenuItem.PerformClick(), "frm_Preisplanung",
+                         Sub(f)
+                             Dialoge.Klicke("Button_Yes")
+                             CType(f, frm_Preisplanung).Button_NormalpreisKopieren.PerformClick()
+                         End Sub)
+            Assert.Equal(9.9, CDbl(Kasse.Abfrage("Artikel.bfp", "SELECT Preis1 FROM Artikel WHERE Artikelnummer=?", vorher.Artikelnummer)))
+            Assert.Contains("Abgeschlossen", Dialoge.Meldungen)
+        Finally
+            LadeArtikelDatenbank(0, "")
+            Artikelliste(i).Preis1 = vorher.Preis1
+            Artikelliste(i).Preis4 = 0
+            AktualisiereArtikelInDatenbank(i)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Drucker_hinzufuegen_und_entfernen()
+        Dim gefunden = False
+        ImBackoffice(Sub(bo) bo.btn_Druckerkonfiguration.PerformClick(), "frm_drucker",
+                     Sub(f)
+                         Dim d = CType(f, frm_drucker)
+                         d.TextBox_Druckername.Text = "Testdrucker Bar"
+                         d.btn_hinzufuegen.PerformClick()
+                         LadeBonLayout()
+                         gefunden = DruckerHardware.Any(Function(h) h.Druckername = "Testdrucker Bar" AndAlso h.aktiv)
+                         d.ListView_Drucker.Items.Cast(Of ListViewItem).First(Function(it) it.Text = "Testdrucker Bar").Selected = True
+                         d.btn_entfernen.PerformClick()
+                     End Sub)
+        Assert.True(gefunden)
+        LadeBonLayout()
+        Assert.DoesNotContain(DruckerHardware, Function(h) h.Druckername = "Testdrucker Bar")
+    End Sub
+
+    <Fact>
+    Public Sub Rechnungslayout_speichert_Fusstext()
+        Kasse.Starte()
+        Dim vorher = RTFTexteFuerRechnungen(1)
+        Try
+            ImBackoffice(Sub(bo) bo.btn_Rechnungslayout.PerformClick(), "frm_Rechnungslayout",
+                         Sub(f)
+                             Dim r = CType(f, frm_Rechnungslayout)
+                             r.ComboBox_Text.SelectedIndex = 1
+                             r.TextBox_Text.Text = "Danke für Ihren Besuch im Backoffice"
+                             r.btn_speichern.PerformClick()
+                         End Sub)
+            RTFTexteFuerRechnungen(1) = ""
+            LadeRTFTexteFuerRechnungen()
+            Assert.Equal("Danke für Ihren Besuch im Backoffice", RTFTexteFuerRechnungen(1))
+        Finally
+            RTFTexteFuerRechnungen(1) = vorher
+            SchreibeRTFTexteFuerRechnungen()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Artikelstamm_neuer_Artikel_speichern_und_loeschen()
+        Dim gespeichert As Object = Nothing
+        ImBackoffice(Sub(bo) bo.btn_Artikelstamm.PerformClick(), "frm_Artikelstamm",
+                     Sub(f)
+                         Dim a = CType(f, frm_Artikelstamm)
+                         Ereignis(a, "OnActivated", EventArgs.Empty)
+                         a.btn_neuerArtikel.PerformClick()
+                         a.TextBox_Artikelnummer.Text = "9901"
+                         a.TextBox_Artikelbezeichnung.Text = "Backoffice-Limo"
+                         a.ComboBox_Artikelgruppe.Text = "Getränke"
+                         a.TextBox_Preis1.Text = "3,5"
+                         a.btn_speichern.PerformClick()
+                         gespeichert = Kasse.Abfrage("Artikel.bfp", "SELECT Preis1 FROM Artikel WHERE Artikelnummer=?", "9901")
+                         Dialoge.Klicke("Button_Yes")
+                         a.btn_loeschen.PerformClick()
+                     End Sub)
+        Assert.Equal(3.5, CDbl(gespeichert))
+        Assert.Equal(0, CInt(Kasse.Abfrage("Artikel.bfp", "SELECT COUNT(*) FROM Artikel WHERE Artikelnummer=?", "9901")))
+    End Sub
+
+    <Fact>
+    Public Sub Rezeptur_fuer_Artikel_anlegen()
+        Kasse.Starte()
+        ' ein Artikel und eine Zutat (Rezepturartikel haben ein Gebinde), angelegt mit der Routine des Programms
+        LadeArtikelDatenbank(0, "")
+        Dim frei = MaxArtikelAnzahlLoaded
+        Artikelliste(frei) = New ArtikelStructure With {.Artikelnummer = "9911", .Artikelbezeichnung = "Hauslimonade", .Artikelgruppe = "Getränke", .Preis1 = 3}
+        Artikelliste(frei + 1) = New ArtikelStructure With {.Artikelnummer = "9912", .Artikelbezeichnung = "Zitronensirup", .Artikelgruppe = "Getränke", .Gebinde = "Liter"}
+        AktualisiereArtikelInDatenbank(frei)
+        AktualisiereArtikelInDatenbank(frei + 1)
+        Try
+            ImBackoffice(Sub(bo) bo.btn_Artikelstamm.PerformClick(), "frm_Artikelstamm",
+                         Sub(f)
+                             Dim a = CType(f, frm_Artikelstamm)
+                             Ereignis(a, "OnActivated", EventArgs.Empty)
+                             a.listview_Artikel.SelectedItems.Clear()
+                             a.listview_Artikel.Items.Cast(Of ListViewItem).First(Function(z) z.SubItems(1).Text = "9911").Selected = True
+                             Dialoge.Beantworte("frm_Rezepturen", Sub(r) r.BeginInvoke(New MethodInvoker(
+                                 Sub()
+                                     Dim rz = CType(r, frm_Rezepturen)
+                                     rz.ComboBox_Artikel.SelectedItem = "Zitronensirup"
+                                     rz.ComboBox_Lager.Text = "1"
+                                     rz.TextBox_Menge.Text = "20"
+                                     rz.btn_speichern.PerformClick()
+                                     r.Close()
+                                 End Sub)))
+                             a.btn_rezeptur.PerformClick()
+                         End Sub)
+            Assert.Equal(20.0, CDbl(Kasse.Abfrage("Artikel.bfp", "SELECT RezepturMenge FROM Rezepturen WHERE Artikelnummer=? AND RezepturArtikelnummer=?", "9911", "9912")))
+        Finally
+            For Each nr In {"9911", "9912"}
+                LoescheRezepturKomplett(nr)
+                LoescheArtikelAusDerDatenbank(nr)
+            Next
+            LadeArtikelDatenbank(0, "")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Mehrfachbearbeitung_speichert_geaenderten_Preis()
+        Kasse.Starte()
+        LadeArtikelDatenbank(0, "")
+        Dim i = Enumerable.Range(1, MaxArtikelAnzahlLoaded).Last(Function(k) Artikelliste(k).Artikelnummer <> "" AndAlso Artikelliste(k).Artikelnummer <> "FIS")
+        Dim vorher = Artikelliste(i)
+        Try
+            ImBackoffice(Sub(bo) bo.ToolStripMenuItem5.PerformClick(), "FRM_ArtikelMehrfachbearbeitung",
+                         Sub(f)
+                             Dim m = CType(f, FRM_ArtikelMehrfachbearbeitung)
+                             m.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = vorher.Artikelnummer).Cells(3).Value = 7.7
+                             m.btn_Speichern.PerformClick()
+                         End Sub)
+            Assert.Equal(7.7, CDbl(Kasse.Abfrage("Artikel.bfp", "SELECT Preis1 FROM Artikel WHERE Artikelnummer=?", vorher.Artikelnummer)))
+        Finally
+            LadeArtikelDatenbank(0, "")
+            Artikelliste(i).Preis1 = vorher.Preis1
+            AktualisiereArtikelInDatenbank(i)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Artikelimport_aus_CSV_legt_Artikel_an()
+        Kasse.Starte()
+        Dim datei = Path.Combine(Kasse.Daten, "Temp", "artikel_import.csv")
+        File.WriteAllText(datei, "Artikelnummer;Artikelbezeichnung;Preis1;Artikelgruppe" & vbCrLf & "9921;Apfelsaft gespritzt;3,20;Getränke" & vbCrLf, Text.Encoding.Default)
+        Try
+            ImBackoffice(Sub(bo) bo.ToolStripMenuItem15.PerformClick(), "frm_Artikelimport",
+                         Sub(f)
+                             Dim im = CType(f, frm_Artikelimport)
+                             im.TextBox_CSVDatei.Text = datei
+                             im.btn_Testimport.PerformClick()
+                             im.btn_import.PerformClick()
+                         End Sub)
+            Assert.Equal(3.2, CDbl(Kasse.Abfrage("Artikel.bfp", "SELECT Preis1 FROM Artikel WHERE Artikelnummer=?", "9921")))
+            Assert.Equal("Apfelsaft gespritzt", Kasse.Abfrage("Artikel.bfp", "SELECT Artikelbezeichnung FROM Artikel WHERE Artikelnummer=?", "9921"))
+            Assert.Contains("1 Artikel wurden importiert.", Dialoge.Meldungen)
+        Finally
+            LoescheArtikelAusDerDatenbank("9921")
+            LadeArtikelDatenbank(0, "")
+        End Try
+    End Sub
+
+    ' Kein Menü des Programms öffnet frm_Kundenimport (JOBS.md); der Test bedient das Fenster selbst.
+    <Fact>
+    Public Sub Kundenimport_aus_CSV_fuegt_Kunden_an()
+        Kasse.Starte()
+        Dim datei = Path.Combine(Kasse.Daten, "Temp", "kunden_import.csv")
+        File.WriteAllText(datei, "Vorname;Nachname;Ort" & vbCrLf & "Anna;Importhuber;Graz" & vbCrLf, Text.Encoding.Default)
+        Dim f As New frm_Kundenimport
+        f.Show()
+        f.TextBox_CSVDatei.Text = datei
+        f.btn_Testimport.PerformClick()
+        For Each spalte In {"Nachname", "Ort"}
+            f.ListBox2.SelectedItem = spalte
+            f.ComboBox_Datensatz.Text = spalte
+            f.btn_zuordnen.PerformClick()
+        Next
+        f.CheckBox_anfuegen.Checked = True
+        f.btn_import.PerformClick()
+        Assert.Equal("Graz", Kasse.Abfrage("Gast.bfp", "SELECT Ort FROM Gast WHERE Nachname=?", "Importhuber"))
+    End Sub
+
+    <Fact>
+    Public Sub Systemsetup_Artikelgruppe_anlegen_und_loeschen()
+        Dim angelegt = False
+        ImBackoffice(Sub(bo) bo.btn_System.PerformClick(), "frm_SystemSetup",
+                     Sub(f)
+                         Dim s = CType(f, frm_SystemSetup)
+                         s.Button_Menue_Artikelgruppen.PerformClick()
+                         s.ListView_Artikelgruppen.SelectedItems.Clear()
+                         s.btn_neu.PerformClick()
+                         s.TextBox_Name.Text = "Cocktails"
+                         s.btn_hinzufügen.PerformClick()
+                         LadeArtikelgruppen()
+                         angelegt = Artikelgruppen.Any(Function(g) g.Name = "Cocktails")
+                         s.ListView_Artikelgruppen.Items.Cast(Of ListViewItem).First(Function(z) z.SubItems(1).Text = "Cocktails").Selected = True
+                         s.btn_loeschen.PerformClick()
+                     End Sub)
+        Assert.True(angelegt)
+        LadeArtikelgruppen()
+        Assert.DoesNotContain(Artikelgruppen, Function(g) g.Name = "Cocktails")
+    End Sub
+
+    ' Die Kundenanzeige am COM-Port lässt sich hier nicht betreiben (keine serielle Schnittstelle; ein Pseudoterminal
+    ' lehnt das Setzen von DTR/RTS ab, das Monos SerialPort.Open verlangt). Geprüft wird die virtuelle Anzeige derselben Einstellung.
+    <Fact>
+    Public Sub Kundenanzeige_virtuell_zeigt_Begruessung()
+        Kasse.Starte()
+        Dim e = Kasse.Einstellungen
+        Dim vorher = {e.KundenDisplayArt.ToString, e.KundenDisplayZeile1}
+        Dim zeile1 = ""
+        Try
+            ImBackoffice(Sub(bo) bo.btn_System.PerformClick(), "frm_SystemSetup",
+                         Sub(f)
+                             Dim s = CType(f, frm_SystemSetup)
+                             s.Button_MenueKundenanzeige.PerformClick()
+                             s.ComboBox_hardware.SelectedIndex = 4
+                             s.textbox_KundenanzeigeZeile1.Text = "Willkommen"
+                             s.Button_KundenanzeigeTestenSpeichern.PerformClick()
+                             Dim anzeige = QuavoTra.My.MyProject.Forms.FRM_VirtuelleKundenanzeige
+                             If anzeige.Visible Then zeile1 = anzeige.Label_Zeile1.Text
+                         End Sub)
+            Assert.Equal("Willkommen".PadRight(20), zeile1)
+            Assert.Equal(4, e.KundenDisplayArt)
+        Finally
+            QuavoTra.My.MyProject.Forms.FRM_VirtuelleKundenanzeige.Close()
+            e.KundenDisplayAktiv = False
+            e.KundenDisplayArt = CInt(vorher(0)) : e.KundenDisplayZeile1 = vorher(1)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Kundenmonitor_einschalten_zeigt_Standardtext()
+        Kasse.Starte()
+        Dim e = Kasse.Einstellungen, textVorher = e.DualDisplayStandardtext1
+        Dim gezeigt = "", aktiv = False
+        Try
+            ImBackoffice(Sub(bo) bo.KundenmonitorWerbemonitorToolStripMenuItem.PerformClick(), "frm_KundenmonitorKonfig",
+                         Sub(f)
+                             Dim k = CType(f, frm_KundenmonitorKonfig)
+                             k.TextBox_StandardText1.Text = "Herzlich willkommen"
+                             Ereignis(k.TextBox_StandardText1, "OnKeyUp", New KeyEventArgs(Keys.N))
+                             k.CheckBox_aktiv.Checked = False
+                             Ereignis(k.CheckBox_aktiv, "OnClick", EventArgs.Empty)
+                             Dim dd = QuavoTra.My.MyProject.Forms.frm_Dualdisplay
+                             aktiv = e.DualDisplayAktiv
+                             If dd.Visible Then gezeigt = dd.lbl_Standardtext1.Text
+                             Ereignis(k.CheckBox_aktiv, "OnClick", EventArgs.Empty)
+                         End Sub)
+            Assert.True(aktiv)
+            Assert.Equal("Herzlich willkommen", gezeigt)
+            Assert.False(QuavoTra.My.MyProject.Forms.frm_Dualdisplay.Visible)
+        Finally
+            e.DualDisplayStandardtext1 = textVorher
+            e.DualDisplayAktiv = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Barcodes_Preispraefix_speichern()
+        Kasse.Starte()
+        Dim e = Kasse.Einstellungen, vorher = e.EANPreisPraefix
+        Try
+            ImBackoffice(Sub(bo) bo.BarcodescannerToolStripMenuItem.PerformClick(), "frm_BarCode",
+                         Sub(f)
+                             Dim b = CType(f, frm_BarCode)
+                             b.TextBox_EANPreisPraefix.Text = "28"
+                             b.btn_speichern.PerformClick()
+                         End Sub)
+            Assert.Equal("28", e.EANPreisPraefix)
+            Assert.Contains("System.String;EANPreisPraefix;28", File.ReadAllLines(Path.Combine(Kasse.Daten, e.Stationskennung & ".config")))
+        Finally
+            e.EANPreisPraefix = vorher
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Garderobenmodus_speichern()
+        Kasse.Starte()
+        Dim e = Kasse.Einstellungen, vorher = e.GarderobenText
+        Try
+            ImBackoffice(Sub(bo) bo.ToolStripMenuItem1.PerformClick(), "frm_GarderobenKassenModus",
+                         Sub(f)
+                             Dim g = CType(f, frm_GarderobenKassenModus)
+                             g.CheckBox_Garderobentextandrucken.Checked = True
+                             g.TextBox_GarderobenText.Text = "Garderobe - bitte Marke aufbewahren"
+                             g.btn_speichern.PerformClick()
+                         End Sub)
+            Assert.True(e.Garderobentextandrucken)
+            Assert.Equal("Garderobe - bitte Marke aufbewahren", e.GarderobenText)
+        Finally
+            e.Garderobentextandrucken = False
+            e.GarderobenText = vorher
+        End Try
+    End Sub
+
+    ' Die Lizenzprüfung bleibt in Kraft: eine Nummer außerhalb der vergebenen Bereiche wird abgelehnt, die Kasse bleibt Demo.
+    <Fact>
+    Public Sub Lizenzverwaltung_lehnt_falsche_Seriennummer_ab()
+        Kasse.Starte()
+        Dim e = Kasse.Einstellungen, vorher = e.Programmseriennummer, titel = "", nummerVorher = Programmseriennummer
+        Try
+            ImBackoffice(Sub(bo)
+                             bo.SeriennummerÄndernToolStripMenuItem.PerformClick()
+                             titel = bo.Text
+                         End Sub, "frm_SeriennummerEingabe",
+                         Sub(f)
+                             Dim s = CType(f, frm_SeriennummerEingabe)
+                             s.TextBox_1.Text = "12345" : s.TextBox_2.Text = "12345678" : s.TextBox_3.Text = "12"
+                             s.btn_Lizenzaktivieren.PerformClick()
+                         End Sub)
+            Assert.Contains("Die eingegebene Nutzungslizenznummer ist falsch!", Dialoge.Meldungen)
+            Assert.Equal("11111-11111111-11", e.Programmseriennummer)
+            Assert.True(DemoModus)
+            Assert.Contains("| Demoversion", titel)
+        Finally
+            e.Programmseriennummer = vorher
+            Programmseriennummer = nummerVorher
+        End Try
+    End Sub
+
+    ' Das Backoffice zeigt beim Öffnen die Artikel des Tages als Diagramm (ZeigeArtikelChart); mit Umsatz von heute.
+    <Fact>
+    Public Sub Backoffice_zeigt_Tagesumsatz_im_Diagramm()
+        Kasse.Starte()
+        Dim bo = QuavoTra.My.MyProject.Forms.frm_backoffice
+        bo.Show()
+        Dim umsatzVorher = CDbl(bo.Label_AuswertungsUmsatz.Text)
+        bo.Close()
+        Kasse.Abfrage("Umsaetze.bfp", "INSERT INTO Umsaetze (Bezeichnung, Steuer, Verkaufspreis, Einkaufspreis, Menge, Datum) VALUES (?, ?, ?, ?, ?, ?)", "Diagrammtest Magnum", 20.0, 36.0, 1.0, 2.0, Now)
+        bo = QuavoTra.My.MyProject.Forms.frm_backoffice
+        Try
+            bo.Show()
+            Assert.True(bo.Chart_BackofficeUnten.Visible)
+            Assert.Contains(bo.Chart_BackofficeUnten.Series("Umsätze").Points, Function(p) p.AxisLabel = "Diagrammtest Magnum (2)" AndAlso p.YValues(0) = 72)
+            Assert.Equal(umsatzVorher + 72, CDbl(bo.Label_AuswertungsUmsatz.Text), 2)
+        Finally
+            bo.Close()
+            Kasse.Abfrage("Umsaetze.bfp", "DELETE FROM Umsaetze WHERE Bezeichnung=?", "Diagrammtest Magnum")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Systemsetup_Datenbankwartung_verdichtet_alle_Datenbanken()
+        Kasse.Starte()
+        ImBackoffice(Sub(bo) bo.btn_System.PerformClick(), "frm_SystemSetup",
+                     Sub(f)
+                         Dim s = CType(f, frm_SystemSetup)
+                         s.Button_Menue_Sonstiges.PerformClick()
+                         s.btn_Datenbankwartung.PerformClick()
+                     End Sub)
+        Assert.Contains("Die Datenbankoptimierung wurde abgeschlossen", Dialoge.Meldungen)
+        Assert.True(CInt(Kasse.Abfrage("Artikel.bfp", "SELECT COUNT(*) FROM Artikel")) > 0)
+    End Sub
+End Class

@@ -1,0 +1,511 @@
+Imports System.Drawing
+Imports System.Reflection
+Imports QuavoTra
+
+' Kasse (002): Hauptschirm frm_hauptform (Anmelden, Tische, Funktionen) und Buchungsmaske frm_buchen,
+' jeweils über die Tasten, die ein Bediener drückt. Tische 41 bis 56 gehören diesen Tests.
+Public Class KasseBuchenTests
+    Private Shared ReadOnly Property Haupt As frm_hauptform
+        Get
+            Return QuavoTra.My.MyProject.Forms.frm_hauptform
+        End Get
+    End Property
+
+    ' Meldet den Bediener mit seinem Code an der Tastatur des Hauptschirms an (Administrator 100, Maria Muster 111).
+    ' Jeder Test beginnt mit dem Tastenzähler des Demomodus wie nach einem Programmstart (13. und 31. Buchung sperren die Taste).
+    Private Shared Sub Anmelden(Optional code As String = "100")
+        Kasse.Starte()
+        DemoTastenZaehler = 0
+        If Not Haupt.Visible Then Haupt.Show()
+        For Each z In code
+            CType(Haupt.Controls.Find("btn_" & z, True)(0), Button).PerformClick()
+        Next
+        Haupt.btn_Ok.PerformClick()
+    End Sub
+
+    ' Öffnet den Tisch über die Nummerneingabe des Hauptschirms. Jede Aktion läuft in einer Öffnung der
+    ' Buchungsmaske (die Kasse öffnet sie nach dem Verschieben für den Zieltisch wieder); bleibt die Maske
+    ' offen, wird der Tisch mit "Abbrechen" verlassen.
+    Private Shared Sub ImTisch(tisch As Integer, ParamArray aktionen() As Action(Of frm_buchen))
+        Dim fehler As Exception = Nothing
+        For Each aktion In aktionen
+            Dim a = aktion
+            Dialoge.Beantworte("frm_buchen", Sub(f)
+                                                 Try
+                                                     a(CType(f, frm_buchen))
+                                                 Catch ex As Exception
+                                                     If fehler Is Nothing Then fehler = ex
+                                                 End Try
+                                                 If f.Visible Then Taste(f, "Abbrechen")
+                                                 If f.Visible Then f.Close()
+                                             End Sub)
+        Next
+        Haupt.Label_Tischnummer.Text = tisch.ToString
+        Haupt.btn_TischOeffnen.PerformClick()
+        If fehler IsNot Nothing Then Throw New Exception("in der Buchungsmaske", fehler)
+    End Sub
+
+    ' Drückt die sichtbare Taste mit dieser Beschriftung.
+    Private Shared Sub Taste(f As Control, beschriftung As String)
+        Dim t = Alle(f).OfType(Of Button).FirstOrDefault(Function(x) x.Visible AndAlso x.Text = beschriftung)
+        If t Is Nothing Then Throw New Exception("Taste '" & beschriftung & "' fehlt: " & String.Join("|", Alle(f).OfType(Of Button).Where(Function(x) x.Visible).Select(Function(x) x.Text)))
+        t.PerformClick()
+    End Sub
+
+    Private Shared Function Alle(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Alle(x)))
+    End Function
+
+    ' Tippt an der Tastatur (Scanner) und schließt mit Enter ab.
+    Private Shared Sub Tippe(f As Form, text As String)
+        Dim art = BindingFlags.NonPublic Or BindingFlags.Instance
+        For Each z In text
+            GetType(Control).GetMethod("OnKeyPress", art).Invoke(f, {New KeyPressEventArgs(z)})
+        Next
+        GetType(Control).GetMethod("OnKeyUp", art).Invoke(f, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
+    ' Klickt einen Tisch in der Tischliste des Hauptschirms an.
+    Private Shared Sub TischKlick(tisch As Integer)
+        For seite = 1 To 10
+            Dim knopf = Function(name As String) Alle(Haupt).OfType(Of Button).FirstOrDefault(Function(x) x.Visible AndAlso x.Name = name)
+            Dim t = knopf(tisch.ToString)
+            If t IsNot Nothing Then t.PerformClick() : Return
+            ' weiterblättern, am Ende zurück zur ersten Seite
+            If knopf(">>").Enabled Then knopf(">>").PerformClick() Else knopf("T1<<").PerformClick()
+        Next
+        Throw New Exception("Tisch " & tisch & " nicht in der Tischliste")
+    End Sub
+
+    ' Legt auf Ebene 1 (Bereich 1, immer sichtbar) eine Artikeltaste an, wie der Tasteneditor es tut.
+    Private Shared Sub ArtikelTaste(artikelnummer As String, beschriftung As String)
+        Kasse.Starte()
+        LadeTouchscreenTasten(1)
+        Dim n = Array.FindIndex(Touchtasten, Function(t) t.Beschriftung = beschriftung)
+        If n < 1 Then n = Array.FindIndex(Touchtasten, 10, Function(t) t.Beschriftung = "")
+        Touchtasten(n).FunktionsArt = 0 : Touchtasten(n).Artikelnummer = artikelnummer : Touchtasten(n).Zielebene = -1
+        Touchtasten(n).Beschriftung = beschriftung : Touchtasten(n).Visible = True : Touchtasten(n).Menge = 1
+        SpeichereTouchscreenTasten(1)
+    End Sub
+
+    Private Shared Function Zahl(datei As String, sql As String, ParamArray werte() As Object) As Double
+        Dim r = Kasse.Abfrage(datei, sql, werte)
+        Return If(r Is Nothing OrElse IsDBNull(r), 0, CDbl(r))
+    End Function
+
+    ' Was der VPE-Ersatz seit "vorher" gedruckt hat (Druck_<Gerät>_<Zeit>.txt im Ordner VPE_Ausgabe), als Text.
+    Private Shared Function Ausdrucke() As String()
+        Dim ordner = Path.Combine(Path.GetTempPath(), "VPE_Ausgabe")
+        Return If(Directory.Exists(ordner), Directory.GetFiles(ordner, "Druck_*"), {})
+    End Function
+
+    Private Shared Function NeueAusdrucke(vorher As String(), Optional drucker As String = "") As String()
+        Return Ausdrucke().Except(vorher).Where(Function(d) Path.GetFileName(d).StartsWith("Druck_" & drucker)).OrderBy(Function(d) d).Select(Function(d) File.ReadAllText(d)).ToArray()
+    End Function
+
+    ' Legt einen Stammkunden mit aktiver Kundenkarte und Punktekonto an (wie frm_gast "speichern").
+    Private Shared Sub Kunde(nummer As String)
+        Kasse.Starte()
+        KundenInfo = New KundenStructure With {.Kundennummer = nummer, .Vorname = "Erika", .Nachname = "Kunde" & nummer, .Kartennummer = "K" & nummer,
+            .KarteAktiv = True, .PunkteSystemAktiv = True, .Punktestand = 100, .EinPunktProXEuro = 1, .EinEuroProXPunkte = 10}
+        AktualisiereKundeInDatenbank(nummer)
+        KundenInfo = Nothing
+    End Sub
+
+    ' Schließt das nächste Fenster dieses Namens. Ein Close, das in die DoEvents eines Form_Load fällt, verliert Mono
+    ' (das Fenster bleibt offen, DialogResult None): dann wird im nächsten Tick nachgefasst.
+    Private Shared Sub Schliesse(fenster As String, Optional gesehen As List(Of String) = Nothing)
+        Dialoge.Beantworte(fenster, Sub(f)
+                                        If gesehen IsNot Nothing Then gesehen.Add(f.Name)
+                                        f.Close()
+                                        If f.Visible AndAlso f.DialogResult = DialogResult.None Then Schliesse(fenster)
+                                    End Sub)
+    End Sub
+
+    ' Hauptschirm: eine Taste des Funktionen-Menüs.
+    Private Shared Sub Funktion(knopf As Button)
+        Haupt.Button_Funktionen.PerformClick()
+        knopf.PerformClick()
+    End Sub
+
+    ' issue 11: der Start der Kasse (Sub main zeigt frm_hauptform) - anmelden und Tisch 1 öffnen.
+    <Fact>
+    Public Sub AnmeldenUndTisch1Oeffnen()
+        Anmelden("100")
+        Assert.Equal("Administrator" & vbNewLine & "abmelden", Haupt.Button_Abmelden.Text)
+        Dim titel = ""
+        ImTisch(1, Sub(f) titel = f.Text)
+        Assert.Contains("Tisch: 1.0 | Benutzer: Administrator", titel)
+        Haupt.Button_Abmelden.PerformClick()
+        Assert.Equal(0, BedienerIndex)
+        Assert.Equal("bitte anmelden", Haupt.Button_Abmelden.Text)
+    End Sub
+
+    ' Schnellanmeldung: eine Taste je Bediener ohne Managerrecht; ohne Tischanmeldung öffnet sie den Tisch mit der
+    ' Nummer des Bedieners.
+    <Fact>
+    Public Sub SchnellanmeldungMitBedienerTaste()
+        Anmelden()
+        Dim beenden = Kasse.Einstellungen.Beendenberechtigung
+        Kasse.Einstellungen.Beendenberechtigung = False
+        Haupt.Close()
+        Kasse.Einstellungen.Beendenberechtigung = beenden
+        Kasse.Einstellungen.SchnelleBenutzerumschaltung = True
+        Dim titel = ""
+        Try
+            Haupt.Show()
+            Dialoge.Beantworte("frm_buchen", Sub(f)
+                                                 titel = f.Text
+                                                 Taste(f, "Abbrechen")
+                                             End Sub)
+            Taste(Haupt, "Fr. Maria Muster")
+        Finally
+            Kasse.Einstellungen.SchnelleBenutzerumschaltung = False
+        End Try
+        Assert.Contains("Tisch: 2.0 | Benutzer: Fr. Maria Muster", titel)
+        Assert.False(Alle(Haupt).OfType(Of Button).Any(Function(b) b.Visible AndAlso b.Text = "Administrator"))
+    End Sub
+
+    <Fact>
+    Public Sub ArtikelPerTasteUndPluBuchenUndFertig()
+        ArtikelTaste("1", "Cola")
+        Anmelden()
+        ImTisch(41, Sub(f)
+                        Taste(f, "Cola")
+                        Tippe(f, "11")
+                        Taste(f, "FERTIG")
+                    End Sub)
+        Assert.Equal(1.0, Zahl("Protokoll.bfp", "SELECT SUM(Menge) FROM Protokoll WHERE Tisch = 41 AND PLU = '1'"))
+        Assert.Equal(14.9, Zahl("Protokoll.bfp", "SELECT SUM(Summe) FROM Protokoll WHERE Tisch = 41 AND PLU = '11'"))
+        Assert.True(File.Exists(Kasse.Daten & "Tische" & Path.DirectorySeparatorChar & "41.bfpdat"))
+        LadeTischDatenbank(41)
+        Assert.Equal(18.4, Tischliste(41).Summe, 2)
+    End Sub
+
+    <Fact>
+    Public Sub FertigDrucktKuechenbonUndSchreibtFerndisplay()
+        ArtikelTaste("10", "Suppe")
+        Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET Bondrucker1 = ?, Bondrucker2 = ? WHERE Artikelnummer = '10'", "Kueche", "Ferndisplay 1")
+        Dim alt = DruckerHardware(0)
+        DruckerHardware(0).Druckername = "Kueche" : DruckerHardware(0).aktiv = True : DruckerHardware(0).Kopien = 1 : DruckerHardware(0).Skalierung = 100
+        DruckerHardware(0).SchriftartGross = New Font("Verdana", 14, FontStyle.Bold) : DruckerHardware(0).SchriftartKlein = New Font("Verdana", 12)
+        DruckerHardware(0).Tischnummer = True : DruckerHardware(0).ArtikelAnzahl = True
+        Kasse.Einstellungen.Belegdruck = True
+        Dim vorher = Ausdrucke()
+        Try
+            Anmelden()
+            ImTisch(42, Sub(f)
+                            Taste(f, "Suppe")
+                            Taste(f, "Suppe")
+                            Taste(f, "FERTIG")
+                        End Sub)
+        Finally
+            Kasse.Einstellungen.Belegdruck = False
+            DruckerHardware(0) = alt
+            Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET Bondrucker1 = '', Bondrucker2 = '' WHERE Artikelnummer = '10'")
+        End Try
+        Dim bon = Assert.Single(NeueAusdrucke(vorher, "Kueche_"))
+        Assert.Contains("Tisch: 42", bon)
+        Assert.Contains("Gemüsesuppe", bon)
+        Assert.Equal(2.0, Zahl("Ferndisplay.bfp", "SELECT SUM(Menge) FROM Ferndisplay WHERE Tisch = 42 AND PLU = '10'"))
+    End Sub
+
+    <Fact>
+    Public Sub MengePreisStornoUndModifikator()
+        ArtikelTaste("1", "Cola")
+        ArtikelTaste("11", "Schnitzel")
+        Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET Modifikator = True WHERE Artikelnummer = '12'")
+        Try
+            Anmelden()
+            ImTisch(43, Sub(f)
+                            Taste(f, "Cola")
+                            Dim block = f.Panel_Ziffernblock.Visible
+                            If Not block Then f.btn_zahlenblock.PerformClick()
+                            f.btn_Plus1Stueck.PerformClick()
+                            f.btn_Plus1Stueck.PerformClick()
+                            If Not block Then f.btn_zahlenblock.PerformClick()
+                            f.btn_storno.PerformClick()
+                            Dialoge.Beantworte("frm_Preiseingabe", Sub(p)
+                                                                       CType(p, frm_Preiseingabe).textbox_preis.Text = "3,00"
+                                                                       CType(p, frm_Preiseingabe).btn_ok.PerformClick()
+                                                                   End Sub)
+                            Taste(f, "Preis ändern")
+                            Taste(f, "Schnitzel")
+                            f.btn_modifizieren.PerformClick()
+                            f.btn_ohne.PerformClick()
+                            f.ListView_Modifikatoren.Items(0).Selected = True
+                            GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.ListView_Modifikatoren, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                            Taste(f, "FERTIG")
+                        End Sub)
+        Finally
+            Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET Modifikator = False WHERE Artikelnummer = '12'")
+        End Try
+        Assert.Equal(2.0, Zahl("Protokoll.bfp", "SELECT Menge FROM Protokoll WHERE Tisch = 43 AND PLU = '1'"))
+        Assert.Equal(3.0, Zahl("Protokoll.bfp", "SELECT Preis FROM Protokoll WHERE Tisch = 43 AND PLU = '1'"))
+        Assert.Equal(-1.0, Zahl("Protokoll.bfp", "SELECT Menge FROM Protokoll WHERE Tisch = 43 AND PLU = '12'"))
+        Assert.Equal("ohne Apfelstrudel", Kasse.Abfrage("Protokoll.bfp", "SELECT Bezeichnung FROM Protokoll WHERE Tisch = 43 AND PLU = '12'"))
+    End Sub
+
+    <Fact>
+    Public Sub ArtikelAufZielTischVerschieben()
+        ArtikelTaste("1", "Cola")
+        ArtikelTaste("11", "Schnitzel")
+        Anmelden()
+        ImTisch(44, Sub(f)
+                        Taste(f, "Cola")
+                        Taste(f, "Schnitzel")
+                        Taste(f, "FERTIG")
+                    End Sub)
+        Dim ziel = ""
+        ImTisch(44, Sub(f)
+                        Taste(f, "Tisch Splitten")
+                        Dim zeile = f.ListView_links.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text.Contains("Schnitzel"))
+                        zeile.Selected = True
+                        f.TextBox_MengeZielTisch.Text = "45"
+                        f.btn_AufZielTischVerschieben.PerformClick()
+                    End Sub, Sub(f)
+                                 f.btn_TischTeil1.PerformClick()
+                                 ziel = f.Text
+                             End Sub)
+        Assert.Contains("Tisch: 45.1", ziel)
+        LadeTischDatenbank(44)
+        Assert.Equal(3.5, Tischliste(44).Summe, 2)
+        LadeTischInhalt(45, True)
+        Dim verschoben = TischArtikelListe.First(Function(z) z.Artikelnummer = "11")
+        Assert.Equal(1, verschoben.Untertisch)
+        LadeTischInhalt(44, True)
+        Assert.DoesNotContain(TischArtikelListe, Function(z) z.Artikelnummer = "11")
+    End Sub
+
+    <Fact>
+    Public Sub TischAnAnderenBedienerUebergeben()
+        ArtikelTaste("1", "Cola")
+        Anmelden()
+        ImTisch(46, Sub(f)
+                        Taste(f, "Cola")
+                        Taste(f, "Alle Funktionen")
+                        Dialoge.Beantworte("frm_tischuebergabe", Sub(u)
+                                                                     Dim t = CType(u, frm_tischuebergabe)
+                                                                     t.listview_Benutzer.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "Hans Beispiel").Selected = True
+                                                                     t.btn_buchen.PerformClick()
+                                                                 End Sub)
+                        Taste(f, "Tisch übergeben")
+                    End Sub)
+        LadeTischDatenbank(46)
+        Assert.Equal("Hans Beispiel", Tischliste(46).BedienerName)
+        Assert.Equal(1.0, Zahl("Protokoll.bfp", "SELECT SUM(Menge) FROM Protokoll WHERE Tisch = 46 AND Bediener = 'Hans Beispiel'"))
+    End Sub
+
+    <Fact>
+    Public Sub AllergikerSucheUndArtikelinfo()
+        ArtikelTaste("12", "Strudel")
+        Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET AllergeneInfo = ? WHERE Artikelnummer = '12'", "Ei, Milch oder Laktose")
+        Dim liste As String() = Nothing
+        Try
+            Anmelden()
+            ImTisch(47, Sub(f)
+                            Taste(f, "Alle Funktionen")
+                            Taste(f, "Artikelinfo")
+                            Taste(f, "Strudel")
+                            Taste(f, "Allergiker Artikelsuche")
+                            f.ComboBox_Allergen1.SelectedItem = "Ei"
+                            liste = f.ListView_Allergiker.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+                            f.ListView_Allergiker.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "11").Selected = True
+                            f.btn_allergikerbuchen.PerformClick()
+                            f.btn_allergikerabbrechen.PerformClick()
+                            Taste(f, "FERTIG")
+                        End Sub)
+        Finally
+            Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET AllergeneInfo = '' WHERE Artikelnummer = '12'")
+        End Try
+        Assert.Contains(Dialoge.Meldungen, Function(m) m.StartsWith("Artikelinformation zu Apfelstrudel") AndAlso m.Contains("Allergene: Ei, Milch oder Laktose"))
+        Assert.DoesNotContain("12", liste)
+        Assert.Contains("11", liste)
+        Assert.Equal(1.0, Zahl("Protokoll.bfp", "SELECT SUM(Menge) FROM Protokoll WHERE Tisch = 47 AND PLU = '11'"))
+    End Sub
+
+    <Fact>
+    Public Sub KundeZuordnenKarteAufladenPunkteEinloesen()
+        Kunde("4801")
+        Anmelden()
+        Dim titel = ""
+        ImTisch(48, Sub(f)
+                        Taste(f, "Alle Funktionen")
+                        Dialoge.Beantworte("frm_gast", Sub(g)
+                                                           Dim k = CType(g, frm_gast)
+                                                           k.ListView_Kunden.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "4801").Selected = True
+                                                           k.btn_uebernehmen.PerformClick()
+                                                       End Sub)
+                        Taste(f, "Kundeninfo einfügen")
+                        titel = f.Text
+                        Dialoge.Beantworte("frm_Preiseingabe", Sub(p) CType(p, frm_Preiseingabe).btn_Preis2.PerformClick())
+                        Taste(f, "Kundenkarten aufladen")
+                        Dialoge.Klicke("Button_OK", "50")
+                        Taste(f, "Punkte einlösen")
+                        Taste(f, "FERTIG")
+                    End Sub)
+        Assert.Contains("Stammgast: Erika Kunde4801", titel)
+        Assert.Contains("Punkte: 100", titel)
+        Assert.Equal(20.0, Zahl("Protokoll.bfp", "SELECT Summe FROM Protokoll WHERE Tisch = 48 AND PLU = 'KKSUM'"))
+        Assert.Equal(-5.0, Zahl("Protokoll.bfp", "SELECT Summe FROM Protokoll WHERE Tisch = 48 AND PLU = 'KKPUNKT'"))
+    End Sub
+
+    <Fact>
+    Public Sub PreisebeneTaste()
+        Anmelden()
+        Dim titel = ""
+        ImTisch(50, Sub(f)
+                        Taste(f, "Alle Funktionen")
+                        Taste(f, "10% Rabatt")
+                        titel = f.Text
+                        Tippe(f, "11")
+                        Taste(f, "FERTIG")
+                    End Sub)
+        Assert.Contains("Preisebene: 10% Rabatt", titel)
+        Assert.Equal(13.41, Zahl("Protokoll.bfp", "SELECT Preis FROM Protokoll WHERE Tisch = 50 AND PLU = '11'"), 2)
+    End Sub
+
+    <Fact>
+    Public Sub ZwischenrechnungDrucken()
+        ArtikelTaste("11", "Schnitzel")
+        Anmelden()
+        Dim vorher = Ausdrucke()
+        ImTisch(51, Sub(f)
+                        Taste(f, "Schnitzel")
+                        Taste(f, "Schnitzel")
+                        Dialoge.Beantworte("frm_Zahlungsarten", Sub(z) CType(z, frm_Zahlungsarten).Button1.PerformClick())
+                        Taste(f, "Infobeleg")
+                        Taste(f, "FERTIG")
+                    End Sub)
+        Dim beleg = Assert.Single(NeueAusdrucke(vorher))
+        Assert.Contains("Wiener Schnitzel", beleg)
+        Assert.Contains("29,80", beleg)
+    End Sub
+
+    ' "alle belegten Tische zeigen" (Manager: alle belegten, sonst die eigenen) blendet freie Tische aus.
+    <Fact>
+    Public Sub NurBelegteTischeAnzeigen()
+        ArtikelTaste("1", "Cola")
+        Anmelden()
+        ImTisch(49, Sub(f)
+                        Taste(f, "Cola")
+                        Taste(f, "FERTIG")
+                    End Sub)
+        Haupt.Button_NurEigeneTischeAnzeigen.PerformClick()
+        Dim tische = Alle(Haupt).OfType(Of Button).Where(Function(b) b.Visible AndAlso IsNumeric(b.Name)).Select(Function(b) CInt(b.Name)).ToList()
+        Haupt.Button_offenetische.PerformClick()
+        Assert.Contains(49, tische)
+        Assert.DoesNotContain(40, tische)
+        LadeTischDatenbank(0)
+        Assert.All(tische, Sub(t) Assert.True(Tischliste(t).belegt))
+    End Sub
+
+    <Fact>
+    Public Sub TischUmsetzenUeberFunktionen()
+        ArtikelTaste("1", "Cola")
+        Anmelden()
+        ImTisch(52, Sub(f)
+                        Taste(f, "Cola")
+                        Taste(f, "FERTIG")
+                    End Sub)
+        Funktion(Haupt.Button_Funktion_TischUmsetzen)
+        TischKlick(52)
+        TischKlick(53)
+        LadeTischDatenbank(0)
+        Assert.False(Tischliste(52).belegt)
+        Assert.True(Tischliste(53).belegt)
+        Assert.Equal(3.5, Tischliste(53).Summe, 2)
+        LadeTischInhalt(53, True)
+        Assert.Equal("Cola 0,5 l", TischArtikelListe(1).Bezeichnung)
+    End Sub
+
+    <Fact>
+    Public Sub InfobelegUndRechnungAusDerTischliste()
+        ArtikelTaste("11", "Schnitzel")
+        Anmelden()
+        For Each t In {54, 55}
+            ImTisch(t, Sub(f)
+                           Taste(f, "Schnitzel")
+                           Taste(f, "FERTIG")
+                       End Sub)
+        Next
+        Dim vorher = Ausdrucke()
+        Funktion(Haupt.Button_Funktionen_Infobeleg)
+        Dialoge.Beantworte("frm_Zahlungsarten", Sub(z) z.Close())
+        TischKlick(54)
+        Assert.Contains("Wiener Schnitzel", Assert.Single(NeueAusdrucke(vorher)))
+        LadeTischDatenbank(54)
+        Assert.True(Tischliste(54).belegt)
+
+        Funktion(Haupt.Button_Funktionen_Rechnung)
+        Dialoge.Beantworte("frm_Zahlungsarten", Sub(z) z.Close())
+        TischKlick(55)
+        Assert.Equal(14.9, Zahl("Umsaetze.bfp", "SELECT SUM(SummeBar) FROM Rechnungen WHERE Tisch = 55"), 2)
+        LadeTischDatenbank(55)
+        Assert.False(Tischliste(55).belegt)
+    End Sub
+
+    <Fact>
+    Public Sub NachdruckBerichteUndArbeitszeit()
+        Anmelden()
+        Dim geoeffnet As New List(Of String)
+        For Each fenster In {"frm_rechnungsnachdruck", "frm_tagesabschluss", "frm_bedienerabrechnung", "frm_LagerStandListe", "frm_Lagerzugang"}
+            Schliesse(fenster, geoeffnet)
+        Next
+        ' der Tagesbericht fragt beim ersten Mal nach dem Ende des Buchungstags
+        Dim tagesende = Kasse.Einstellungen.TagesEnde
+        Dialoge.Beantworte("FRM_BuchungsTagBeginnt", Sub(b) CType(b, FRM_BuchungsTagBeginnt).btn_festlegen.PerformClick())
+        Funktion(Haupt.Button_Funktionen_Nachdruck)
+        For Each knopf In {Haupt.Button_Berichte_Tagesbericht, Haupt.Button_Berichte_Mitarbeiterbericht, Haupt.Button_Berichte_Lagerstandliste, Haupt.Button_Berichte_Lagerzugang}
+            Haupt.Button_Berichte.PerformClick()
+            knopf.PerformClick()
+        Next
+        Kasse.Einstellungen.TagesEnde = tagesende
+        Assert.Equal({"frm_rechnungsnachdruck", "frm_tagesabschluss", "frm_bedienerabrechnung", "frm_LagerStandListe", "frm_Lagerzugang"}, geoeffnet)
+
+        Funktion(Haupt.Button_Funktionen_ArbeitszeiAnmelden)
+        Assert.Equal(1.0, Zahl("Zeiterfassung.bfp", "SELECT COUNT(*) FROM Zeiterfassung WHERE BedienerNummer = 1 AND Angemeldet = 1"))
+        Funktion(Haupt.Button_Funktionen_ArbeitszeitAbmelden)
+        Assert.Equal(0.0, Zahl("Zeiterfassung.bfp", "SELECT COUNT(*) FROM Zeiterfassung WHERE BedienerNummer = 1 AND Angemeldet = 1"))
+        Assert.Equal(0, BedienerIndex)
+    End Sub
+
+    <Fact>
+    Public Sub BeendenNurMitBerechtigung()
+        Anmelden()
+        Dim h = Haupt
+        Dim beenden = Kasse.Einstellungen.Beendenberechtigung
+        Kasse.Einstellungen.Beendenberechtigung = True
+        Try
+            Dialoge.Klicke("Button_OK", "111")
+            Funktion(Haupt.Button_Funktionen_Beenden)
+            Assert.True(h.Visible)
+            h.Width = 1100
+            Dialoge.Klicke("Button_OK", "100")
+            Funktion(Haupt.Button_Funktionen_Beenden)
+            Assert.True(h.IsDisposed)
+        Finally
+            Kasse.Einstellungen.Beendenberechtigung = beenden
+        End Try
+        Assert.Equal(1100, Kasse.Einstellungen.Fensterbreite)
+    End Sub
+
+    ' Demomodus (kein Dongle): die 13. Buchung über eine Artikeltaste sperrt die Taste; ist es die erste Buchung seit dem
+    ' Öffnen des Tisches, bleibt die Maske bedienbar und der Artikel gebucht.
+    <Fact>
+    Public Sub DemoSperrtTasteBeiDer13Buchung()
+        ArtikelTaste("5", "Kaffee")
+        Anmelden()
+        Assert.True(DemoModus)
+        Dim text = ""
+        ImTisch(56, Sub(f)
+                        DemoTastenZaehler = 12
+                        Dim knopf = Alle(f).OfType(Of Button).First(Function(b) b.Visible AndAlso b.Text = "Kaffee")
+                        knopf.PerformClick()
+                        text = knopf.Text
+                        Taste(f, "FERTIG")
+                    End Sub)
+        Assert.Equal("DEMO deaktiviert", text)
+        Assert.Equal("Kaffee", Kasse.Abfrage("Protokoll.bfp", "SELECT Bezeichnung FROM Protokoll WHERE Tisch = 56"))
+    End Sub
+End Class
