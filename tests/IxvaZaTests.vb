@@ -1,15 +1,103 @@
 Imports System.Threading
 Imports IxvaZa
 
-' Der PDA-Server der Kasse (002, Startart "pda"), hinter den Startprüfungen wie in Kasse.Starte: Sub main lädt die
-' PDA-Touchtasten und zeigt frm_PDAUeberwachung; das Fenster läuft hier auf einem eigenen UI-Thread, weil das Handgerät
-' beim Senden auf die Antwort wartet. Das Handgerät wird an der Kasse mit seiner Hardware-ID eingetragen (frm_PDA),
-' die PDA-Tasten der ersten Seite belegt wie im Tasteneditor (frm_PDAFlexXTasten).
-Friend Module PdaServer
-    Public Port As Integer
+' Der PDA-Server der Kasse (002, Startart "pda") läuft in einem Kindprozess: dort startet Kasse.Starte die Kasse hinter den
+' Startprüfungen, dann tut der Test, was Sub main für "pda" tut (PDA-Touchtasten laden, frm_PDAUeberwachung zeigen).
+' Ein eigener Prozess, weil das Handgerät beim Senden den UI-Thread blockiert und Monos WinForms zwei UI-Threads in einem
+' Prozess nicht verträgt. Dort wird das Handgerät mit seiner Hardware-ID eingetragen (frm_PDA), PDA-Tasten und ein Tischplan
+' belegt, wie sie frm_PDAFlexXTasten und frm_PDAGrafischerTischplan speichern, und der Standarddrucker gewählt.
+Friend NotInheritable Class PdaServer
+    Public Shared Port As Integer
+    Public Shared Daten As String
+    Private Shared Heim As String
+    Private Shared Kind As Process
 
-    Public Sub Starte()
-        If Port <> 0 Then Return
+    Public Shared Sub Starte()
+        If Kind IsNot Nothing AndAlso Not Kind.HasExited Then Return
+        Port = IxvaZaTests.FreierPort()
+        mdl_Hauptmodul.LadeSettings()
+        Heim = IO.Path.Combine(IO.Path.GetTempPath(), "ixvaza_kasse_" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(Heim)
+        Dim start As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -parallel none -method Tests.PdaServerKind.KassePdaServer",
+            Environment.GetCommandLineArgs()(0), New Uri(GetType(PdaServer).Assembly.CodeBase).LocalPath)) With {
+            .UseShellExecute = False, .WorkingDirectory = Heim, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        start.EnvironmentVariables("IXVAZA_PDA") = String.Join("|", Heim, Port, mdl_Hauptmodul.DeviceHardwareID, Process.GetCurrentProcess.Id)
+        start.EnvironmentVariables("HOME") = Heim
+        Kind = Process.Start(start)
+        AddHandler Kind.OutputDataReceived, Sub(s, e)
+                                             End Sub
+        AddHandler Kind.ErrorDataReceived, Sub(s, e)
+                                            End Sub
+        Kind.BeginOutputReadLine()
+        Kind.BeginErrorReadLine()
+        Dim bereit = IO.Path.Combine(Heim, "bereit")
+        Dim ende = Date.Now.AddSeconds(90)
+        While Not IO.File.Exists(bereit) AndAlso Date.Now < ende AndAlso Not Kind.HasExited
+            Thread.Sleep(100)
+        End While
+        If Not IO.File.Exists(bereit) Then Throw New TimeoutException("PDA-Server der Kasse startet nicht: " & Fehler())
+        Daten = IO.File.ReadAllText(bereit)
+    End Sub
+
+    ' Fehler, die im Kindprozess bei der Verarbeitung an der Kasse auftraten (leer, wenn keine)
+    Public Shared Function Fehler() As String
+        Dim datei = IO.Path.Combine(Heim, "fehler")
+        Return If(IO.File.Exists(datei), IO.File.ReadAllText(datei), "")
+    End Function
+
+    ' Ein Auftrag an den Kassenbediener im Kindprozess (z.B. "rufen": die Glocke im PDA-Fenster); wartet auf die Erledigung
+    Public Shared Function Auftrag(name As String) As Boolean
+        IO.File.WriteAllText(IO.Path.Combine(Heim, name), "")
+        Return True
+    End Function
+
+    Public Shared Function Erledigt(name As String) As Boolean
+        Return IO.File.Exists(IO.Path.Combine(Heim, name & ".erledigt"))
+    End Function
+
+    ' Eine SQL-Abfrage auf eine Datenbank der Kasse (über den OleDb-Ersatz der Kasse, wie Kasse.Abfrage)
+    Public Shared Function Abfrage(datei As String, sql As String, ParamArray werte() As Object) As Object
+        Dim asm = GetType(QuavoTra.frm_PDAUeberwachung).Assembly
+        Dim verbindung As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Daten & datei & ";")
+        verbindung.Open()
+        Try
+            Dim befehl As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbCommand"), sql, verbindung)
+            For Each w In werte
+                befehl.Parameters.AddWithValue("?", w)
+            Next
+            Return befehl.ExecuteScalar()
+        Finally
+            verbindung.Close()
+        End Try
+    End Function
+
+    Public Shared Function Belegt(tisch As Integer) As Boolean
+        Return CBool(Abfrage("Tische.bfp", "SELECT belegt FROM tische WHERE ID = ?", tisch))
+    End Function
+
+    Public Shared Function Gesperrt(tisch As Integer) As Boolean
+        Return CBool(Abfrage("Tische.bfp", "SELECT Gesperrt FROM tische WHERE ID = ?", tisch))
+    End Function
+
+    ' Die Buchungen eines Tisches, wie LadeTischInhalt sie liest (Tische/<Nr>.bfpdat), ohne leere Plätze
+    Public Shared Function Artikel(tisch As Integer) As List(Of QuavoTra.TischArtikelStructure)
+        Dim datei = IO.Path.Combine(Daten, "Tische", tisch & ".bfpdat")
+        If Not IO.File.Exists(datei) Then Return New List(Of QuavoTra.TischArtikelStructure)
+        Using strom As New IO.FileStream(datei, IO.FileMode.Open, IO.FileAccess.Read)
+            Return QuavoTra.Deserialize(Of QuavoTra.TischArtikelStructure())(strom).Where(Function(z) z.Bezeichnung <> "").ToList
+        End Using
+    End Function
+End Class
+
+' Im Kindprozess: die Kasse mit ihrem PDA-Server (außerhalb des Kindprozesses tut diese Methode nichts)
+Public Class PdaServerKind
+    <Fact>
+    Public Sub KassePdaServer()
+        Dim auftrag = Environment.GetEnvironmentVariable("IXVAZA_PDA")
+        If auftrag Is Nothing Then Return
+        Dim teile = auftrag.Split("|"c)
+        Dim heim = teile(0), port = CInt(teile(1)), eltern = CInt(teile(3))
+        AddHandler Application.ThreadException, Sub(s, e) IO.File.AppendAllText(IO.Path.Combine(heim, "fehler"), e.Exception.ToString & vbLf)
         Kasse.Starte()
         ' Der Standarddrucker der Zahlungsarten, wie ihn der Kassenbediener beim ersten Druck wählt (frm_Zahlungsarten,
         ' btn_DruckerVerwenden); der VPE-Ersatz schreibt jeden Druck nach VPE_Ausgabe
@@ -17,48 +105,77 @@ Friend Module PdaServer
             If QuavoTra.Zahlungsarten(i).Drucker = "Standard" Then QuavoTra.Zahlungsarten(i).Drucker = "Bondrucker"
         Next
         QuavoTra.SpeichereZahlungsarten()
-        Port = IxvaZaTests.FreierPort()
-        QuavoTra.My.MySettings.Default.TCPPort = Port
+        ' "pda" mit Port auf der Befehlszeile setzt den TCP-Port; der Server hört auf 127.0.0.1
+        QuavoTra.My.MySettings.Default.TCPPort = port
         QuavoTra.mdl_TCP.Serveradresse = "127.0.0.1"
-        QuavoTra.mdl_TCP.ServerPort = Port
-
-        mdl_Hauptmodul.LadeSettings()
+        QuavoTra.mdl_TCP.ServerPort = port
         QuavoTra.LadeMobileLizenzen()
-        QuavoTra.MobileDeviceLizenzen(0).HardwareID = CLng(mdl_Hauptmodul.DeviceHardwareID)
+        QuavoTra.MobileDeviceLizenzen(0).HardwareID = CLng(teile(2))
         QuavoTra.SpeichereMobileLizenzen()
 
-        Dim bereit As New ManualResetEvent(False)
-        Dim t As New Thread(Sub()
-                                Dim tasten = QuavoTra.My.MyProject.Forms.frm_PDAFlexXTasten
-                                tasten.LadeTouchscreenTastenPDA()
-                                tasten.LadeTouchscreenEbenenPDA()
-                                Taste(1, "Wiener Schnitzel", "11", 0, "")
-                                Taste(2, "Bier 0,5 l", "3", 0, "")
-                                Taste(3, "Infobeleg", "", 3, "Z001 Infobeleg")
-                                Taste(4, "BAR Rechnung", "", 3, "Z003 BAR Rechnung")
-                                Taste(5, "Tisch umsetzen", "", 2, "Tisch umsetzen")
-                                Taste(6, "Stornieren", "", 2, "Stornieren")
-                                tasten.SpeichereTouchscreenTastenPDA()
-                                Dim f = QuavoTra.My.MyProject.Forms.frm_PDAUeberwachung
-                                AddHandler f.Shown, Sub() bereit.Set()
-                                Application.Run(f)
-                            End Sub)
-        t.IsBackground = True
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        If Not bereit.WaitOne(60000) Then Throw New TimeoutException("PDA-Server der Kasse startet nicht")
+        Dim tasten = QuavoTra.My.MyProject.Forms.frm_PDAFlexXTasten
+        tasten.LadeTouchscreenTastenPDA()
+        tasten.LadeTouchscreenEbenenPDA()
+        Taste(1, "Wiener Schnitzel", "11", 0, "")
+        Taste(2, "Bier 0,5 l", "3", 0, "")
+        Taste(3, "Infobeleg", "", 3, "Z001 Infobeleg")
+        Taste(4, "BAR Rechnung", "", 3, "Z003 BAR Rechnung")
+        Taste(5, "Tisch umsetzen", "", 2, "Tisch umsetzen")
+        Taste(6, "Stornieren", "", 2, "Stornieren")
+        Taste(7, "10% Rabatt", "", 2, "P002")
+        Taste(8, "Preis ändern", "", 2, "Preis ändern")
+        tasten.SpeichereTouchscreenTastenPDA()
+        ' Tischplan 1 für das Handgerät: Tisch 48 und ein Pfeil
+        ReDim QuavoTra.TischplanElemente(200)
+        Element(1, 48, 10, 10, 80, 50, "")
+        Element(2, 0, 150, 10, 40, 40, "PFEIL RECHTS")
+        QuavoTra.My.MyProject.Forms.frm_PDAGrafischerTischplan.PDATischplanElementeSpeichern(1)
+
+        Dim f = QuavoTra.My.MyProject.Forms.frm_PDAUeberwachung
+        Dim gerufen = False
+        Dim wache As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler wache.Tick, Sub()
+                                   ' Der Kassenbediener drückt die Glocke (Kellnerruf); erledigt, wenn das Handgerät den Ruf abgeholt hat
+                                   If IO.File.Exists(IO.Path.Combine(heim, "rufen")) Then
+                                       IO.File.Delete(IO.Path.Combine(heim, "rufen"))
+                                       f.btn_call.PerformClick()
+                                       gerufen = (QuavoTra.Mobilruf = "1")
+                                   ElseIf gerufen AndAlso QuavoTra.Mobilruf = "" Then
+                                       gerufen = False
+                                       IO.File.WriteAllText(IO.Path.Combine(heim, "rufen.erledigt"), "")
+                                   End If
+                                   ' Ohne den Testprozess endet auch die Kasse
+                                   Try
+                                       Process.GetProcessById(eltern)
+                                   Catch
+                                       f.Close()
+                                   End Try
+                               End Sub
+        AddHandler f.Shown, Sub()
+                                wache.Start()
+                                IO.File.WriteAllText(IO.Path.Combine(heim, "bereit"), Kasse.Daten)
+                            End Sub
+        Application.Run(f)
     End Sub
 
-    Private Sub Taste(nr As Integer, beschriftung As String, artikel As String, art As Integer, unterart As String)
+    Private Shared Sub Element(nr As Integer, tisch As Integer, links As Integer, oben As Integer, breite As Integer, hoehe As Integer, bild As String)
+        With QuavoTra.TischplanElemente(nr)
+            .Tischnummer = tisch : .links = links : .oben = oben : .breite = breite : .hoehe = hoehe
+            .Color = System.Drawing.Color.LightGreen : .TextColor = System.Drawing.Color.Black
+            .BackgroundImageBeschreibung = bild : .Aktiv = True
+        End With
+    End Sub
+
+    Private Shared Sub Taste(nr As Integer, beschriftung As String, artikel As String, art As Integer, unterart As String)
         QuavoTra.PDAFlexXTasten(nr).Tastenbeschriftung = beschriftung
         QuavoTra.PDAFlexXTasten(nr).Artikelnummer = artikel
         QuavoTra.PDAFlexXTasten(nr).Funktionsart = art
         QuavoTra.PDAFlexXTasten(nr).Funktionsunterart = unterart
         QuavoTra.PDAFlexXTasten(nr).Menge = 1
     End Sub
-End Module
+End Class
 
-' 001 (Handheld): Bedienung wie ein Kellner, Fenster für Fenster. Eine Bedienung läuft auf einem eigenen UI-Thread;
+' 001 (Handheld): Bedienung wie ein Kellner, Fenster für Fenster, auf dem Thread des Tests (kein zweiter UI-Thread);
 ' ein Zeitgeber arbeitet die Schritte ab, auch während modaler Dialoge (ShowDialog, MsgBox).
 Friend Class Bedienung
     Private ReadOnly Schritte As New List(Of KeyValuePair(Of Func(Of Boolean), Action))
@@ -98,7 +215,7 @@ Friend Class Bedienung
     End Function
 
     Private Shared Function EingabeFenster(titel As String) As Form
-        For Each f As Form In Application.OpenForms
+        For Each f As Form In EigeneFenster()
             If f.Visible AndAlso f.Text = titel AndAlso f.Controls.OfType(Of TextBox).Any Then Return f
         Next
         Return Nothing
@@ -143,7 +260,7 @@ Friend Class Bedienung
     End Function
 
     Public Shared Function Fenster(name As String) As Form
-        For Each f As Form In Application.OpenForms
+        For Each f As Form In EigeneFenster()
             If f.Name = name AndAlso f.Visible Then Return f
         Next
         Return Nothing
@@ -158,12 +275,17 @@ Friend Class Bedienung
         Return f IsNot Nothing AndAlso f.Enabled AndAlso f.Controls.Find(name, True)(0).Enabled AndAlso MeldungsFenster() Is Nothing
     End Function
 
+    ' Die Fenster dieses UI-Threads (nicht die der Kasse, deren PDA-Server im selben Prozess läuft)
+    Public Shared Function EigeneFenster() As List(Of Form)
+        Return Application.OpenForms.Cast(Of Form).Where(Function(f) Not f.InvokeRequired).ToList
+    End Function
+
     Public Shared Function MeldungsText(f As Form) As String
         Return CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
     End Function
 
     Public Shared Function MeldungsFenster() As Form
-        For Each f As Form In Application.OpenForms
+        For Each f As Form In EigeneFenster()
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then Return f
         Next
         Return Nothing
@@ -171,70 +293,76 @@ Friend Class Bedienung
 
     ' Öffnet das Startfenster des Handgeräts und arbeitet die Schritte ab; am Ende werden alle Fenster geschlossen.
     ' Jede Aktion läuft über BeginInvoke, damit der Zeitgeber auch in einem Dialog, den sie öffnet, weiter tickt.
-    Public Sub Ausfuehren(Optional sekunden As Integer = 120)
+    Public Sub Ausfuehren(Optional sekunden As Integer = 60)
         Dim fehler As Exception = Nothing
-        Dim fertig As New ManualResetEvent(False)
-        Dim t As New Thread(Sub()
-                                Dim i = 0
-                                Dim begonnen = True
-                                Dim laufend As New List(Of Integer)
-                                Dim ende = Date.Now.AddSeconds(sekunden)
-                                Dim uhr As New System.Windows.Forms.Timer With {.Interval = 100}
-                                Dim helfer As New Control
-                                Dim kontext As New ApplicationContext
-                                Dim griff = helfer.Handle
-                                Dim Merke = Sub(ex As Exception)
-                                                If fehler Is Nothing Then fehler = ex
-                                            End Sub
-                                AddHandler Application.ThreadException, Sub(s, e) Merke(e.Exception)
-                                AddHandler uhr.Tick, Sub()
-                                                         ' Weiter erst, wenn die letzte Aktion fertig ist oder ein neues Fenster (Dialog, Meldung) geöffnet hat
-                                                         If Not begonnen OrElse (laufend.Count > 0 AndAlso Application.OpenForms.Count <= laufend(laufend.Count - 1) AndAlso Not Waehrend.Contains(i)) Then Return
-                                                         Try
-                                                             If Date.Now > ende Then Merke(New TimeoutException("Schritt " & i & " kam nicht an die Reihe; offen: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name & If(f Is MeldungsFenster(), " """ & MeldungsText(f) & """", "") & String.Concat(f.Controls.Find("lbl_Fehlermeldung", True).Select(Function(l) " [" & l.Text & "]"))))))
-                                                             If fehler Is Nothing AndAlso i < Schritte.Count Then
-                                                                 If Not Schritte(i).Key.Invoke() Then Return
-                                                                 Dim aktion = Schritte(i).Value
-                                                                 i += 1
-                                                                 begonnen = False
-                                                                 helfer.BeginInvoke(New Action(Sub()
-                                                                                                   begonnen = True
-                                                                                                   laufend.Add(Application.OpenForms.Count)
-                                                                                                   Try
-                                                                                                       aktion.Invoke()
-                                                                                                   Catch ex As Exception
-                                                                                                       Merke(ex)
-                                                                                                   End Try
-                                                                                                   laufend.RemoveAt(laufend.Count - 1)
-                                                                                               End Sub))
-                                                                 Return
-                                                             End If
-                                                         Catch ex As Exception
-                                                             Merke(ex)
-                                                         End Try
-                                                         ' Zum Schluss alle Fenster schließen (das oberste zuerst) und den UI-Thread beenden
-                                                         uhr.Stop()
-                                                         helfer.BeginInvoke(New Action(Sub()
-                                                                                           For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
-                                                                                               If f.GetType().Name = "MessageBoxForm" Then
-                                                                                                   f.DialogResult = DialogResult.OK
-                                                                                               Else
-                                                                                                   f.Close()
-                                                                                               End If
-                                                                                           Next
-                                                                                           kontext.ExitThread()
-                                                                                           fertig.Set()
-                                                                                       End Sub))
-                                                     End Sub
-                                uhr.Start()
-                                IxvaZa.My.MyProject.Forms.frm_Hauptform.Show()
-                                Application.Run(kontext)
-                            End Sub)
-        t.SetApartmentState(ApartmentState.STA)
-        ' Unter Mono endet die Nachrichtenschleife nach einem modalen Dialog nicht immer; der Test wartet daher auf das Ende der Schritte
-        t.IsBackground = True
-        t.Start()
-        If Not fertig.WaitOne((sekunden + 60) * 1000) Then Throw New TimeoutException("Bedienung hängt")
+        Dim fertig = False
+        Dim i = 0
+        Dim begonnen = True
+        Dim laufend As New List(Of Integer)
+        Dim ende = Date.Now.AddSeconds(sekunden)
+        Dim uhr As New System.Windows.Forms.Timer With {.Interval = 100}
+        Dim helfer As New Control
+        Dim griff = helfer.Handle
+        Dim Merke = Sub(ex As Exception)
+                        If fehler Is Nothing Then fehler = ex
+                    End Sub
+        Dim Ausnahme As ThreadExceptionEventHandler = Sub(s, e) Merke(e.Exception)
+        AddHandler Application.ThreadException, Ausnahme
+        AddHandler uhr.Tick, Sub()
+                                 ' Weiter erst, wenn die letzte Aktion fertig ist oder ein neues Fenster (Dialog, Meldung) geöffnet hat
+                                 If Not begonnen OrElse (laufend.Count > 0 AndAlso EigeneFenster().Count <= laufend(laufend.Count - 1) AndAlso Not Waehrend.Contains(i)) Then Return
+                                 Try
+                                     If Date.Now > ende Then Merke(New TimeoutException("Schritt " & i & " kam nicht an die Reihe; offen: " & String.Join(", ", EigeneFenster().Where(Function(f) f.Visible).Select(Function(f) f.Name & If(f Is MeldungsFenster(), " """ & MeldungsText(f) & """", "") & String.Concat(f.Controls.Find("lbl_Fehlermeldung", True).Select(Function(l) " [" & l.Text & "]"))))))
+                                     If fehler Is Nothing AndAlso i < Schritte.Count Then
+                                         If Not Schritte(i).Key.Invoke() Then Return
+                                         Dim aktion = Schritte(i).Value
+                                         i += 1
+                                         begonnen = False
+                                         helfer.BeginInvoke(New Action(Sub()
+                                                                           begonnen = True
+                                                                           laufend.Add(EigeneFenster().Count)
+                                                                           Try
+                                                                               aktion.Invoke()
+                                                                           Catch ex As Exception
+                                                                               Merke(ex)
+                                                                           End Try
+                                                                           laufend.RemoveAt(laufend.Count - 1)
+                                                                       End Sub))
+                                         Return
+                                     End If
+                                 Catch ex As Exception
+                                     Merke(ex)
+                                 End Try
+                                 ' Zum Schluss alle Fenster schließen, das oberste zuerst
+                                 uhr.Stop()
+                                 helfer.BeginInvoke(New Action(Sub()
+                                                                   For Each f As Form In Enumerable.Reverse(EigeneFenster()).ToList
+                                                                       If f.GetType().Name = "MessageBoxForm" Then
+                                                                           f.DialogResult = DialogResult.OK
+                                                                       Else
+                                                                           f.Close()
+                                                                       End If
+                                                                   Next
+                                                                   fertig = True
+                                                               End Sub))
+                             End Sub
+        uhr.Start()
+        IxvaZa.My.MyProject.Forms.frm_Hauptform.Show()
+        Dim grenze = ende.AddSeconds(60)
+        While Not fertig AndAlso Date.Now < grenze
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+        ' Die Schleifen der geschlossenen Dialoge laufen noch aus
+        For n = 1 To 20
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Next
+        RemoveHandler Application.ThreadException, Ausnahme
+        uhr.Dispose()
+        helfer.Dispose()
+        If Not fertig Then Throw New TimeoutException("Bedienung hängt")
+        If PdaServer.Port <> 0 AndAlso PdaServer.Fehler() <> "" Then Throw New Exception("Fehler an der Kasse (PDA-Server): " & PdaServer.Fehler())
         If fehler IsNot Nothing Then Throw New Exception("Bedienung fehlgeschlagen: " & fehler.ToString, fehler)
     End Sub
 End Class
@@ -249,6 +377,8 @@ Public Class IxvaZaTests
         mdl_Hauptmodul.ProgrammSettings.VerbindeAutomatisch = verbindeAutomatisch
         mdl_Hauptmodul.ProgrammSettings.ArtDerTischAnsicht = 1
         mdl_Hauptmodul.SpeichereSettings()
+        ' Wie bei einem frischen Programmstart (die Demoversion sperrt jede 12. und 28. Artikeltaste einer Sitzung)
+        mdl_Hauptmodul.DemoTastenZaehler = 0
     End Sub
 
     Friend Shared Function FreierPort() As Integer
@@ -337,10 +467,8 @@ Public Class IxvaZaTests
         Assert.Contains("Bier 0,5 l", liste(1))
         Assert.Contains("GESAMTSUMME: 19,10", liste(2))
         ' An der Kasse: Tisch 5 ist belegt und hält beide Artikel; der Infobeleg ist gedruckt
-        QuavoTra.LadeTischDatenbank(0)
-        Assert.True(QuavoTra.Tischliste(5).belegt)
-        QuavoTra.LadeTischInhalt(5, True)
-        Dim gebucht = QuavoTra.TischArtikelListe.Where(Function(z) z.Bezeichnung <> "").Select(Function(z) z.Bezeichnung).ToList
+        Assert.True(PdaServer.Belegt(5))
+        Dim gebucht = PdaServer.Artikel(5).Select(Function(z) z.Bezeichnung).ToList
         Assert.Equal({"Wiener Schnitzel", "Bier 0,5 l"}, gebucht)
         Dim beleg = Infobeleg(drucke, 5, "Fr. Maria Muster")
         Assert.Contains(" 1                      14,90  14,90 Wiener Schnitzel", beleg)
@@ -365,9 +493,8 @@ Public Class IxvaZaTests
          .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
         b.Ausfuehren()
         Assert.Empty(b.Meldungen)
-        QuavoTra.LadeTischDatenbank(0)
-        Assert.False(QuavoTra.Tischliste(41).belegt)
-        Dim rechnung = Druckausgaben().Except(drucke).Select(Function(d) IO.File.ReadAllText(d)).Single(Function(t) t.Contains("Tisch: 41" & vbLf) AndAlso t.Contains("Es bediente Sie Fr. Maria Muster"))
+        Assert.False(PdaServer.Belegt(41))
+        Dim rechnung = Druckausgaben().Except(drucke).Select(Function(d) IO.File.ReadAllText(d)).Single(Function(t) t.Contains("Tisch: 41/0" & vbLf) AndAlso t.Contains("Es bediente Sie Fr. Maria Muster"))
         Assert.Contains("Rechnung", rechnung)
         Assert.Contains("14,90 Wiener Schnitzel", rechnung)
     End Sub
@@ -407,11 +534,9 @@ Public Class IxvaZaTests
          .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
         b.Ausfuehren()
         Assert.Empty(b.Meldungen)
-        QuavoTra.LadeTischDatenbank(0)
-        Assert.False(QuavoTra.Tischliste(43).belegt)
-        Assert.True(QuavoTra.Tischliste(44).belegt)
-        QuavoTra.LadeTischInhalt(44, True)
-        Assert.Contains("Bier 0,5 l", QuavoTra.TischArtikelListe.Where(Function(z) z.Menge <> 0).Select(Function(z) z.Bezeichnung))
+        Assert.False(PdaServer.Belegt(43))
+        Assert.True(PdaServer.Belegt(44))
+        Assert.Contains("Bier 0,5 l", PdaServer.Artikel(44).Where(Function(z) z.Menge <> 0).Select(Function(z) z.Bezeichnung))
     End Sub
 
     ' Gebuchte Zeile wählen, Funktionstaste "Stornieren": der Bier-Artikel fällt weg, die Kasse erhält nur das Schnitzel
@@ -432,11 +557,12 @@ Public Class IxvaZaTests
          .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
         b.Ausfuehren()
         Assert.Empty(b.Meldungen)
-        Assert.Equal(2, liste.Count)
+        ' Die stornierte Zeile bleibt mit Menge 0 stehen und zählt nicht mehr zur Summe
+        Assert.Equal(3, liste.Count)
         Assert.Contains("Wiener Schnitzel", liste(0))
-        Assert.Contains("GESAMTSUMME: 14,90", liste(1))
-        QuavoTra.LadeTischInhalt(45, True)
-        Assert.Equal({"Wiener Schnitzel"}, QuavoTra.TischArtikelListe.Where(Function(z) z.Menge <> 0).Select(Function(z) z.Bezeichnung).ToList)
+        Assert.StartsWith(" 0 Bier 0,5 l", liste(1))
+        Assert.Contains("GESAMTSUMME: 14,90", liste(2))
+        Assert.Equal({"Wiener Schnitzel"}, PdaServer.Artikel(45).Where(Function(z) z.Menge <> 0).Select(Function(z) z.Bezeichnung).ToList)
     End Sub
 
     ' Tisch öffnen, buchen, im Menü "Abbrechen": nichts wird gesendet, die Kasse gibt den Tisch wieder frei (LOCKTABLE 0)
@@ -449,17 +575,15 @@ Public Class IxvaZaTests
         b.Anmelden("111").Tisch(46) _
          .KlickText("frm_buchen", "Bier 0,5 l") _
          .Dann(Function() Bereit("frm_buchen"), Sub()
-                                                    QuavoTra.LadeTischDatenbank(0)
-                                                    gesperrt = QuavoTra.Tischliste(46).Gesperrt
+                                                    gesperrt = PdaServer.Gesperrt(46)
                                                 End Sub) _
          .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_abbrechen") _
          .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
         b.Ausfuehren()
         Assert.Empty(b.Meldungen)
         Assert.True(gesperrt)
-        QuavoTra.LadeTischDatenbank(0)
-        Assert.False(QuavoTra.Tischliste(46).Gesperrt)
-        Assert.False(QuavoTra.Tischliste(46).belegt)
+        Assert.False(PdaServer.Gesperrt(46))
+        Assert.False(PdaServer.Belegt(46))
     End Sub
 
     ' Manager (Code 100): Managerfenster, "Tische entsperren" (UNLOCKALLTABLES) gibt den an der Kasse gesperrten Tisch 47
@@ -468,7 +592,9 @@ Public Class IxvaZaTests
     Public Sub Manager_TischeEntsperren_Verbindungstest()
         PdaServer.Starte()
         Einstellungen(PdaServer.Port)
-        QuavoTra.SperreTischNummer(47, True, "DEVICE02")
+        ' Ein zweites Handgerät (DEVICE02) sperrt Tisch 47 an der Kasse
+        mdl_AllgemeineFunktionen.TCPSenden("#DEVICE02|CMD_LOCKTABLE|USER=1|TABLE=47|VALUE=1|#")
+        Assert.True(PdaServer.Gesperrt(47))
         Dim ausgabe = "", aktuell = ""
         Dim b As New Bedienung
         b.Anmelden("100") _
@@ -484,9 +610,117 @@ Public Class IxvaZaTests
         b.Ausfuehren()
         Assert.Empty(b.Meldungen)
         Assert.Matches("^Es wurden [1-9][0-9]* Tische entsperrt$", ausgabe)
-        QuavoTra.LadeTischDatenbank(0)
-        Assert.False(QuavoTra.Tischliste(47).Gesperrt)
+        Assert.False(PdaServer.Gesperrt(47))
         Assert.Matches("^[0-9]+ ms$", aktuell)
+    End Sub
+
+    ' Preisebene per Funktionstaste "P002" (10 % Rabatt auf Preis 1): das Schnitzel kostet 13,41, die Kasse erhält den Preis
+    <Fact>
+    Public Sub Preisebene_Rabatt()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim titel = ""
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(49) _
+         .KlickText("frm_buchen", "10% Rabatt") _
+         .KlickText("frm_buchen", "Wiener Schnitzel") _
+         .Dann(Function() Bereit("frm_buchen"), Sub() titel = Bedienung.Element("frm_buchen", "lbl_Titel").Text) _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.StartsWith("DEMO Wiener Schnitzel (2)", titel)
+        Dim z = PdaServer.Artikel(49).First(Function(a) a.Bezeichnung = "Wiener Schnitzel")
+        Assert.Equal(13.41, z.Preis, 2)
+        Assert.Equal(14.9, z.Normalpreis, 2)
+    End Sub
+
+    ' Funktionstaste "Preis ändern" nach dem Buchen: neuer Preis 3,50 für das Bier, die Kasse erhält ihn
+    <Fact>
+    Public Sub Preis_Aendern()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim liste As New List(Of String)
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(50) _
+         .KlickText("frm_buchen", "Bier 0,5 l") _
+         .KlickText("frm_buchen", "Preis ändern") _
+         .Tippe("frm_buchen", "TextBox_preis", "3,50") _
+         .Klick("frm_buchen", "btn_preisok") _
+         .Dann(Function() Bereit("frm_buchen"), Sub() liste.AddRange(CType(Bedienung.Element("frm_buchen", "ListBox_Buchung"), ListBox).Items.Cast(Of String))) _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Contains("GESAMTSUMME: 3,50", liste.Last)
+        Assert.Equal(3.5, PdaServer.Artikel(50).First(Function(a) a.Bezeichnung = "Bier 0,5 l").Preis, 2)
+    End Sub
+
+    ' Menü "Artikelliste": Suche "Apfel" findet den Apfelstrudel; auswählen und buchen, Fertig sendet ihn an die Kasse
+    <Fact>
+    Public Sub Artikelsuche_Buchen()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim treffer As New List(Of String)
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(51) _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_Artikelliste") _
+         .Tippe("frm_buchen", "TextBox_Artikelsuche", "Apfel") _
+         .Dann(Function() Bereit("frm_buchen"), Sub()
+                                                    Dim l = CType(Bedienung.Element("frm_buchen", "ListBox_Artikel"), ListBox)
+                                                    treffer.AddRange(l.Items.Cast(Of String))
+                                                    l.SelectedIndex = 0
+                                                End Sub) _
+         .Klick("frm_buchen", "btn_modifikation") _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Equal({"12   Apfelstrudel"}, treffer)
+        Assert.Contains("Apfelstrudel", PdaServer.Artikel(51).Where(Function(a) a.Menge <> 0).Select(Function(a) a.Bezeichnung))
+    End Sub
+
+    ' Tischplan 1 (LOADTABLEPLAN): Tisch 48 im Plan antippen und öffnen
+    <Fact>
+    Public Sub Tischplan_TischAntippenUndOeffnen()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim knopf = "", titel = ""
+        Dim b As New Bedienung
+        b.Anmelden("111") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_plan1") _
+         .Dann(Function() Bereit("frm_Tischuebersicht") AndAlso Bedienung.Element("frm_Tischuebersicht", "PictureBox1").Visible, Sub()
+                                                                                                                                     Dim bild = Bedienung.Element("frm_Tischuebersicht", "PictureBox1")
+                                                                                                                                     GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bild, {New MouseEventArgs(MouseButtons.Left, 1, 30, 30, 0)})
+                                                                                                                                     knopf = Bedienung.Element("frm_Tischuebersicht", "btn_oeffnen").Text
+                                                                                                                                 End Sub) _
+         .Klick("frm_Tischuebersicht", "btn_oeffnen") _
+         .Dann(Function() Bereit("frm_buchen"), Sub() titel = Bedienung.Element("frm_buchen", "lbl_Titel").Text) _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_abbrechen") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Equal("T 48 öffnen", knopf)
+        Assert.Contains("Tisch: 48", titel)
+        mdl_Hauptmodul.LadeSettings()
+        Assert.Equal(6, mdl_Hauptmodul.ProgrammSettings.ArtDerTischAnsicht)
+    End Sub
+
+    ' Lebenszeichen: ohne Verkehr fragt die Tischübersicht alle 20 s die Kasse (KEEPALIVEPING); ein Ruf des Kellners an der
+    ' Kasse (Knopf im PDA-Fenster) kommt so beim Handgerät an und wird an der Kasse zurückgesetzt
+    <Fact>
+    Public Sub LebenszeichenUndKellnerruf()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim titel = ""
+        Dim b As New Bedienung
+        b.Anmelden("111") _
+         .Dann(Function() Bereit("frm_Tischuebersicht"), Sub() PdaServer.Auftrag("rufen")) _
+         .Dann(Function() PdaServer.Erledigt("rufen"), Sub() titel = Bedienung.Element("frm_Tischuebersicht", "lbl_Titel").Text) _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Matches("^Fr. Maria Muster\r\n\d\d\.\d\d\.\d{4} \d\d:\d\d:\d\d$", titel)
     End Sub
 
     ' Der neue Infobeleg (Zwischenrechnung) der Kasse für den Tisch, oder Nothing

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports QuavoTra
 
 ' Kasse (002): Hauptschirm frm_hauptform (Anmelden, Tische, Funktionen) und Buchungsmaske frm_buchen,
-' jeweils über die Tasten, die ein Bediener drückt. Tische 41 bis 56 gehören diesen Tests.
+' jeweils über die Tasten, die ein Bediener drückt. Tische 1, 2 und 61 bis 76 gehören diesen Tests.
 Public Class KasseBuchenTests
     Private Shared ReadOnly Property Haupt As frm_hauptform
         Get
@@ -170,16 +170,16 @@ Public Class KasseBuchenTests
     Public Sub ArtikelPerTasteUndPluBuchenUndFertig()
         ArtikelTaste("1", "Cola")
         Anmelden()
-        ImTisch(41, Sub(f)
+        ImTisch(61, Sub(f)
                         Taste(f, "Cola")
                         Tippe(f, "11")
                         Taste(f, "FERTIG")
                     End Sub)
-        Assert.Equal(1.0, Zahl("Protokoll.bfp", "SELECT SUM(Menge) FROM Protokoll WHERE Tisch = 41 AND PLU = '1'"))
-        Assert.Equal(14.9, Zahl("Protokoll.bfp", "SELECT SUM(Summe) FROM Protokoll WHERE Tisch = 41 AND PLU = '11'"))
-        Assert.True(File.Exists(Kasse.Daten & "Tische" & Path.DirectorySeparatorChar & "41.bfpdat"))
-        LadeTischDatenbank(41)
-        Assert.Equal(18.4, Tischliste(41).Summe, 2)
+        Assert.Equal(1.0, Zahl("Protokoll.bfp", "SELECT SUM(Menge) FROM Protokoll WHERE Tisch = 61 AND PLU = '1'"))
+        Assert.Equal(14.9, Zahl("Protokoll.bfp", "SELECT SUM(Summe) FROM Protokoll WHERE Tisch = 61 AND PLU = '11'"))
+        Assert.True(File.Exists(Kasse.Daten & "Tische" & Path.DirectorySeparatorChar & "61.bfpdat"))
+        LadeTischDatenbank(61)
+        Assert.Equal(18.4, Tischliste(61).Summe, 2)
     End Sub
 
     <Fact>
@@ -194,7 +194,7 @@ Public Class KasseBuchenTests
         Dim vorher = Ausdrucke()
         Try
             Anmelden()
-            ImTisch(42, Sub(f)
+            ImTisch(62, Sub(f)
                             Taste(f, "Suppe")
                             Taste(f, "Suppe")
                             Taste(f, "FERTIG")
@@ -205,9 +205,9 @@ Public Class KasseBuchenTests
             Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET Bondrucker1 = '', Bondrucker2 = '' WHERE Artikelnummer = '10'")
         End Try
         Dim bon = Assert.Single(NeueAusdrucke(vorher, "Kueche_"))
-        Assert.Contains("Tisch: 42", bon)
+        Assert.Contains("Tisch: 62", bon)
         Assert.Contains("Gemüsesuppe", bon)
-        Assert.Equal(2.0, Zahl("Ferndisplay.bfp", "SELECT SUM(Menge) FROM Ferndisplay WHERE Tisch = 42 AND PLU = '10'"))
+        Assert.Equal(2.0, Zahl("Ferndisplay.bfp", "SELECT SUM(Menge) FROM Ferndisplay WHERE Tisch = 62 AND PLU = '10'"))
     End Sub
 
     <Fact>
@@ -217,7 +217,7 @@ Public Class KasseBuchenTests
         Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET Modifikator = True WHERE Artikelnummer = '12'")
         Try
             Anmelden()
-            ImTisch(43, Sub(f)
+            ImTisch(63, Sub(f)
                             Taste(f, "Cola")
                             Dim block = f.Panel_Ziffernblock.Visible
                             If Not block Then f.btn_zahlenblock.PerformClick()
@@ -240,10 +240,10 @@ Public Class KasseBuchenTests
         Finally
             Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET Modifikator = False WHERE Artikelnummer = '12'")
         End Try
-        Assert.Equal(2.0, Zahl("Protokoll.bfp", "SELECT Menge FROM Protokoll WHERE Tisch = 43 AND PLU = '1'"))
-        Assert.Equal(3.0, Zahl("Protokoll.bfp", "SELECT Preis FROM Protokoll WHERE Tisch = 43 AND PLU = '1'"))
-        Assert.Equal(-1.0, Zahl("Protokoll.bfp", "SELECT Menge FROM Protokoll WHERE Tisch = 43 AND PLU = '12'"))
-        Assert.Equal("ohne Apfelstrudel", Kasse.Abfrage("Protokoll.bfp", "SELECT Bezeichnung FROM Protokoll WHERE Tisch = 43 AND PLU = '12'"))
+        Assert.Equal(2.0, Zahl("Protokoll.bfp", "SELECT Menge FROM Protokoll WHERE Tisch = 63 AND PLU = '1'"))
+        Assert.Equal(3.0, Zahl("Protokoll.bfp", "SELECT Preis FROM Protokoll WHERE Tisch = 63 AND PLU = '1'"))
+        Assert.Equal(-1.0, Zahl("Protokoll.bfp", "SELECT Menge FROM Protokoll WHERE Tisch = 63 AND PLU = '12'"))
+        Assert.Equal("ohne Apfelstrudel", Kasse.Abfrage("Protokoll.bfp", "SELECT Bezeichnung FROM Protokoll WHERE Tisch = 63 AND PLU = '12'"))
     End Sub
 
     <Fact>
@@ -251,29 +251,29 @@ Public Class KasseBuchenTests
         ArtikelTaste("1", "Cola")
         ArtikelTaste("11", "Schnitzel")
         Anmelden()
-        ImTisch(44, Sub(f)
+        ImTisch(64, Sub(f)
                         Taste(f, "Cola")
                         Taste(f, "Schnitzel")
                         Taste(f, "FERTIG")
                     End Sub)
         Dim ziel = ""
-        ImTisch(44, Sub(f)
+        ImTisch(64, Sub(f)
                         Taste(f, "Tisch Splitten")
                         Dim zeile = f.ListView_links.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text.Contains("Schnitzel"))
                         zeile.Selected = True
-                        f.TextBox_MengeZielTisch.Text = "45"
+                        f.TextBox_MengeZielTisch.Text = "65"
                         f.btn_AufZielTischVerschieben.PerformClick()
                     End Sub, Sub(f)
                                  f.btn_TischTeil1.PerformClick()
                                  ziel = f.Text
                              End Sub)
-        Assert.Contains("Tisch: 45.1", ziel)
-        LadeTischDatenbank(44)
-        Assert.Equal(3.5, Tischliste(44).Summe, 2)
-        LadeTischInhalt(45, True)
+        Assert.Contains("Tisch: 65.1", ziel)
+        LadeTischDatenbank(64)
+        Assert.Equal(3.5, Tischliste(64).Summe, 2)
+        LadeTischInhalt(65, True)
         Dim verschoben = TischArtikelListe.First(Function(z) z.Artikelnummer = "11")
         Assert.Equal(1, verschoben.Untertisch)
-        LadeTischInhalt(44, True)
+        LadeTischInhalt(64, True)
         Assert.DoesNotContain(TischArtikelListe, Function(z) z.Artikelnummer = "11")
     End Sub
 
@@ -281,7 +281,7 @@ Public Class KasseBuchenTests
     Public Sub TischAnAnderenBedienerUebergeben()
         ArtikelTaste("1", "Cola")
         Anmelden()
-        ImTisch(46, Sub(f)
+        ImTisch(66, Sub(f)
                         Taste(f, "Cola")
                         Taste(f, "Alle Funktionen")
                         Dialoge.Beantworte("frm_tischuebergabe", Sub(u)
@@ -291,9 +291,9 @@ Public Class KasseBuchenTests
                                                                  End Sub)
                         Taste(f, "Tisch übergeben")
                     End Sub)
-        LadeTischDatenbank(46)
-        Assert.Equal("Hans Beispiel", Tischliste(46).BedienerName)
-        Assert.Equal(1.0, Zahl("Protokoll.bfp", "SELECT SUM(Menge) FROM Protokoll WHERE Tisch = 46 AND Bediener = 'Hans Beispiel'"))
+        LadeTischDatenbank(66)
+        Assert.Equal("Hans Beispiel", Tischliste(66).BedienerName)
+        Assert.Equal(1.0, Zahl("Protokoll.bfp", "SELECT SUM(Menge) FROM Protokoll WHERE Tisch = 66 AND Bediener = 'Hans Beispiel'"))
     End Sub
 
     <Fact>
@@ -303,7 +303,7 @@ Public Class KasseBuchenTests
         Dim liste As String() = Nothing
         Try
             Anmelden()
-            ImTisch(47, Sub(f)
+            ImTisch(67, Sub(f)
                             Taste(f, "Alle Funktionen")
                             Taste(f, "Artikelinfo")
                             Taste(f, "Strudel")
@@ -321,7 +321,7 @@ Public Class KasseBuchenTests
         Assert.Contains(Dialoge.Meldungen, Function(m) m.StartsWith("Artikelinformation zu Apfelstrudel") AndAlso m.Contains("Allergene: Ei, Milch oder Laktose"))
         Assert.DoesNotContain("12", liste)
         Assert.Contains("11", liste)
-        Assert.Equal(1.0, Zahl("Protokoll.bfp", "SELECT SUM(Menge) FROM Protokoll WHERE Tisch = 47 AND PLU = '11'"))
+        Assert.Equal(1.0, Zahl("Protokoll.bfp", "SELECT SUM(Menge) FROM Protokoll WHERE Tisch = 67 AND PLU = '11'"))
     End Sub
 
     <Fact>
@@ -329,7 +329,7 @@ Public Class KasseBuchenTests
         Kunde("4801")
         Anmelden()
         Dim titel = ""
-        ImTisch(48, Sub(f)
+        ImTisch(68, Sub(f)
                         Taste(f, "Alle Funktionen")
                         Dialoge.Beantworte("frm_gast", Sub(g)
                                                            Dim k = CType(g, frm_gast)
@@ -346,15 +346,15 @@ Public Class KasseBuchenTests
                     End Sub)
         Assert.Contains("Stammgast: Erika Kunde4801", titel)
         Assert.Contains("Punkte: 100", titel)
-        Assert.Equal(20.0, Zahl("Protokoll.bfp", "SELECT Summe FROM Protokoll WHERE Tisch = 48 AND PLU = 'KKSUM'"))
-        Assert.Equal(-5.0, Zahl("Protokoll.bfp", "SELECT Summe FROM Protokoll WHERE Tisch = 48 AND PLU = 'KKPUNKT'"))
+        Assert.Equal(20.0, Zahl("Protokoll.bfp", "SELECT Summe FROM Protokoll WHERE Tisch = 68 AND PLU = 'KKSUM'"))
+        Assert.Equal(-5.0, Zahl("Protokoll.bfp", "SELECT Summe FROM Protokoll WHERE Tisch = 68 AND PLU = 'KKPUNKT'"))
     End Sub
 
     <Fact>
     Public Sub PreisebeneTaste()
         Anmelden()
         Dim titel = ""
-        ImTisch(50, Sub(f)
+        ImTisch(70, Sub(f)
                         Taste(f, "Alle Funktionen")
                         Taste(f, "10% Rabatt")
                         titel = f.Text
@@ -362,7 +362,7 @@ Public Class KasseBuchenTests
                         Taste(f, "FERTIG")
                     End Sub)
         Assert.Contains("Preisebene: 10% Rabatt", titel)
-        Assert.Equal(13.41, Zahl("Protokoll.bfp", "SELECT Preis FROM Protokoll WHERE Tisch = 50 AND PLU = '11'"), 2)
+        Assert.Equal(13.41, Zahl("Protokoll.bfp", "SELECT Preis FROM Protokoll WHERE Tisch = 70 AND PLU = '11'"), 2)
     End Sub
 
     <Fact>
@@ -370,7 +370,7 @@ Public Class KasseBuchenTests
         ArtikelTaste("11", "Schnitzel")
         Anmelden()
         Dim vorher = Ausdrucke()
-        ImTisch(51, Sub(f)
+        ImTisch(71, Sub(f)
                         Taste(f, "Schnitzel")
                         Taste(f, "Schnitzel")
                         Dialoge.Beantworte("frm_Zahlungsarten", Sub(z) CType(z, frm_Zahlungsarten).Button1.PerformClick())
@@ -387,15 +387,21 @@ Public Class KasseBuchenTests
     Public Sub NurBelegteTischeAnzeigen()
         ArtikelTaste("1", "Cola")
         Anmelden()
-        ImTisch(49, Sub(f)
+        ImTisch(69, Sub(f)
                         Taste(f, "Cola")
                         Taste(f, "FERTIG")
                     End Sub)
         Haupt.Button_NurEigeneTischeAnzeigen.PerformClick()
-        Dim tische = Alle(Haupt).OfType(Of Button).Where(Function(b) b.Visible AndAlso IsNumeric(b.Name)).Select(Function(b) CInt(b.Name)).ToList()
+        Dim tische As New List(Of Integer)
+        For seite = 1 To 10
+            tische.AddRange(Alle(Haupt).OfType(Of Button).Where(Function(b) b.Visible AndAlso IsNumeric(b.Name)).Select(Function(b) CInt(b.Name)))
+            Dim weiter = Alle(Haupt).OfType(Of Button).First(Function(b) b.Name = ">>")
+            If Not weiter.Enabled Then Exit For
+            weiter.PerformClick()
+        Next
         Haupt.Button_offenetische.PerformClick()
-        Assert.Contains(49, tische)
-        Assert.DoesNotContain(40, tische)
+        Assert.Contains(69, tische)
+        Assert.DoesNotContain(60, tische)
         LadeTischDatenbank(0)
         Assert.All(tische, Sub(t) Assert.True(Tischliste(t).belegt))
     End Sub
@@ -404,18 +410,18 @@ Public Class KasseBuchenTests
     Public Sub TischUmsetzenUeberFunktionen()
         ArtikelTaste("1", "Cola")
         Anmelden()
-        ImTisch(52, Sub(f)
+        ImTisch(72, Sub(f)
                         Taste(f, "Cola")
                         Taste(f, "FERTIG")
                     End Sub)
         Funktion(Haupt.Button_Funktion_TischUmsetzen)
-        TischKlick(52)
-        TischKlick(53)
+        TischKlick(72)
+        TischKlick(73)
         LadeTischDatenbank(0)
-        Assert.False(Tischliste(52).belegt)
-        Assert.True(Tischliste(53).belegt)
-        Assert.Equal(3.5, Tischliste(53).Summe, 2)
-        LadeTischInhalt(53, True)
+        Assert.False(Tischliste(72).belegt)
+        Assert.True(Tischliste(73).belegt)
+        Assert.Equal(3.5, Tischliste(73).Summe, 2)
+        LadeTischInhalt(73, True)
         Assert.Equal("Cola 0,5 l", TischArtikelListe(1).Bezeichnung)
     End Sub
 
@@ -423,7 +429,7 @@ Public Class KasseBuchenTests
     Public Sub InfobelegUndRechnungAusDerTischliste()
         ArtikelTaste("11", "Schnitzel")
         Anmelden()
-        For Each t In {54, 55}
+        For Each t In {74, 75}
             ImTisch(t, Sub(f)
                            Taste(f, "Schnitzel")
                            Taste(f, "FERTIG")
@@ -432,29 +438,37 @@ Public Class KasseBuchenTests
         Dim vorher = Ausdrucke()
         Funktion(Haupt.Button_Funktionen_Infobeleg)
         Dialoge.Beantworte("frm_Zahlungsarten", Sub(z) z.Close())
-        TischKlick(54)
+        TischKlick(74)
         Assert.Contains("Wiener Schnitzel", Assert.Single(NeueAusdrucke(vorher)))
-        LadeTischDatenbank(54)
-        Assert.True(Tischliste(54).belegt)
+        LadeTischDatenbank(74)
+        Assert.True(Tischliste(74).belegt)
 
         Funktion(Haupt.Button_Funktionen_Rechnung)
         Dialoge.Beantworte("frm_Zahlungsarten", Sub(z) z.Close())
-        TischKlick(55)
-        Assert.Equal(14.9, Zahl("Umsaetze.bfp", "SELECT SUM(SummeBar) FROM Rechnungen WHERE Tisch = 55"), 2)
-        LadeTischDatenbank(55)
-        Assert.False(Tischliste(55).belegt)
+        TischKlick(75)
+        Assert.Equal(14.9, Zahl("Umsaetze.bfp", "SELECT SUM(SummeBar) FROM Rechnungen WHERE Tisch = 75"), 2)
+        LadeTischDatenbank(75)
+        Assert.False(Tischliste(75).belegt)
     End Sub
 
     <Fact>
     Public Sub NachdruckBerichteUndArbeitszeit()
         Anmelden()
         Dim geoeffnet As New List(Of String)
-        For Each fenster In {"frm_rechnungsnachdruck", "frm_tagesabschluss", "frm_bedienerabrechnung", "frm_LagerStandListe", "frm_Lagerzugang"}
+        For Each fenster In {"frm_rechnungsnachdruck", "frm_bedienerabrechnung", "frm_LagerStandListe", "frm_Lagerzugang"}
             Schliesse(fenster, geoeffnet)
         Next
-        ' der Tagesbericht fragt beim ersten Mal nach dem Ende des Buchungstags
+        ' Der Tagesbericht fragt beim ersten Mal (TagesEnde "00:01") in seinem Load nach dem Ende des Buchungstags;
+        ' erst danach wird er selbst geschlossen.
         Dim tagesende = Kasse.Einstellungen.TagesEnde
-        Dialoge.Beantworte("FRM_BuchungsTagBeginnt", Sub(b) CType(b, FRM_BuchungsTagBeginnt).btn_festlegen.PerformClick())
+        If tagesende = "00:01" Then
+            Dialoge.Beantworte("FRM_BuchungsTagBeginnt", Sub(b)
+                                                             Schliesse("frm_tagesabschluss", geoeffnet)
+                                                             CType(b, FRM_BuchungsTagBeginnt).btn_festlegen.PerformClick()
+                                                         End Sub)
+        Else
+            Schliesse("frm_tagesabschluss", geoeffnet)
+        End If
         Funktion(Haupt.Button_Funktionen_Nachdruck)
         For Each knopf In {Haupt.Button_Berichte_Tagesbericht, Haupt.Button_Berichte_Mitarbeiterbericht, Haupt.Button_Berichte_Lagerstandliste, Haupt.Button_Berichte_Lagerzugang}
             Haupt.Button_Berichte.PerformClick()
@@ -498,7 +512,7 @@ Public Class KasseBuchenTests
         Anmelden()
         Assert.True(DemoModus)
         Dim text = ""
-        ImTisch(56, Sub(f)
+        ImTisch(76, Sub(f)
                         DemoTastenZaehler = 12
                         Dim knopf = Alle(f).OfType(Of Button).First(Function(b) b.Visible AndAlso b.Text = "Kaffee")
                         knopf.PerformClick()
@@ -506,6 +520,6 @@ Public Class KasseBuchenTests
                         Taste(f, "FERTIG")
                     End Sub)
         Assert.Equal("DEMO deaktiviert", text)
-        Assert.Equal("Kaffee", Kasse.Abfrage("Protokoll.bfp", "SELECT Bezeichnung FROM Protokoll WHERE Tisch = 56"))
+        Assert.Equal("Kaffee", Kasse.Abfrage("Protokoll.bfp", "SELECT Bezeichnung FROM Protokoll WHERE Tisch = 76"))
     End Sub
 End Class

@@ -280,17 +280,25 @@ Public Class RegelnTests
 
 #Region "Geräte-Ersatz (issue 5)"
 
-    ' Ohne Leser meldet das Fingerprint-Fenster, dass kein Leser angeschlossen ist, und läuft weiter.
+    ' Ohne Leser meldet das Fingerprint-Fenster, dass kein Leser angeschlossen ist, und läuft weiter. Die Meldung schließt
+    ' ein Zeitgeber dieses Threads (laufen andere UI-Threads, etwa der PDA-Server, tickt der von Dialoge nicht immer hier).
     <Fact>
     Public Sub Fingerprint_OhneLeserKommtDieMeldung()
-        Dim zuvor = Dialoge.Meldungen.Count
-        Dialoge.Klicke("Button_OK")
-        Using fenster As New frm_Fingerprint
-            fenster.Show()
-            Assert.True(Dialoge.WarteBis(Function() Dialoge.Meldungen.Count > zuvor))
-            fenster.Close()
+        Dim zuvor = Dialoge.Meldungen.Count, gesehen As New List(Of String)
+        Using uhr As New Timer With {.Interval = 50}
+            AddHandler uhr.Tick, Sub()
+                                     For Each m In Application.OpenForms.OfType(Of FRM_Messagebox).Where(Function(x) x.Visible).ToList
+                                         gesehen.Add(m.Label_Nachricht.Text)
+                                         m.Button_OK.PerformClick()
+                                     Next
+                                 End Sub
+            uhr.Start()
+            Using fenster As New frm_Fingerprint
+                fenster.Show()
+                fenster.Close()
+            End Using
         End Using
-        Assert.StartsWith("Es scheint kein Fingerprint-Reader angeschlossen zu sein!", Dialoge.Meldungen(zuvor))
+        Assert.Contains(gesehen.Concat(Dialoge.Meldungen.Skip(zuvor)), Function(t) t.StartsWith("Es scheint kein Fingerprint-Reader angeschlossen zu sein!"))
     End Sub
 
     ' Die Rechnung per E-Mail (frm_buchen.10: Emailversand mit dem Beleg als PDF-Anhang) kommt beim SMTP-Server an, den die

@@ -17,7 +17,7 @@ Imports System.Web.UI.WebControls
 Partial Public Module mdl_Hauptmodul
 
 
-    Public DatenbankPasswort As String
+    Public DatenbankPasswort As String = ""
 
     Public EFSTA_TRAC_ResultRC As String
     Public EFSTA_TRAC_Warning As String

@@ -1,0 +1,512 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Text
+Imports System.Threading
+Imports QuavoTra
+
+' Bezahlen und Rechnung (JOBS.md Teil 002 Abschnitte 4, 13, 14): die Zahlarten über die Abrechnung der Buchungsmaske,
+' Fiskalsignatur über den EFSTA-Dienst und das Kassenbuch.
+Public Class KasseZahlungTests
+
+    Private Shared ReadOnly Forms As QuavoTra.My.MyProject.MyForms = QuavoTra.My.MyProject.Forms
+
+    ' Start hinter den Lizenzprüfungen; die Uhr der Dialoghilfe läuft (sie schließt unerwartete Meldungen).
+    Private Shared Sub Bereit()
+        Kasse.Starte()
+        Static uhr As Boolean
+        If Not uhr Then Dialoge.Beantworte("-", Sub(f) Return)
+        uhr = True
+    End Sub
+
+    ' Führt die Aktion mit den Zahlarten aus, nur für sie angepasst: ein Drucker statt "Standard" (das fragt nach
+    ' dem ersten Drucker) und was anpassen einstellt; danach gelten wieder die alten Zahlarten.
+    Private Shared Sub MitZahlart(aktion As Action, anpassen As Action(Of Integer), ParamArray za() As Integer)
+        Dim alt = za.Select(Function(z) Zahlungsarten(z)).ToArray()
+        Try
+            For Each z In za
+                If Zahlungsarten(z).Drucker = "Standard" Then Zahlungsarten(z).Drucker = "Bondrucker"
+                If anpassen IsNot Nothing Then anpassen(z)
+            Next
+            aktion()
+        Finally
+            For i = 0 To za.Length - 1
+                Zahlungsarten(za(i)) = alt(i)
+            Next
+        End Try
+    End Sub
+
+    ' Die Abrechnung, die die Zahlungstaste der Buchungsmaske aufruft (die Maske lädt beim Öffnen die ZVT-Daten neu).
+    Private Shared Sub Bezahle(za As Integer, tn As Integer, Optional anpassen As Action(Of Integer) = Nothing)
+        LadeZVTEinstellungen()
+        MitZahlart(Sub() Forms.frm_buchen.Abrechnung(za, tn), anpassen, za)
+    End Sub
+
+    ' Führt die Aktion mit geänderten Einstellungen aus (Paare Name, Wert); danach gelten wieder die alten Werte.
+    Private Shared Sub MitEinstellungen(aktion As Action, ParamArray paare() As Object)
+        Dim alt As New List(Of Object)
+        For i = 0 To paare.Length - 1 Step 2
+            alt.Add(Kasse.Einstellungen(CStr(paare(i))))
+            Kasse.Einstellungen(CStr(paare(i))) = paare(i + 1)
+        Next
+        Try
+            aktion()
+        Finally
+            For i = 0 To paare.Length - 1 Step 2
+                Kasse.Einstellungen(CStr(paare(i))) = alt(i \ 2)
+            Next
+        End Try
+    End Sub
+
+    ' Legt Artikel der Demodaten (Indizes in Artikelliste, je Menge 1) auf den Tisch, wie die Buchungsmaske ihn speichert.
+    Private Shared Sub TischBelegen(tn As Integer, ParamArray artikel() As Integer)
+        ReDim TischArtikelListe(MaxArtikelAufTischEver)
+        For i = 0 To artikel.Length - 1
+            Dim a = Artikelliste(artikel(i))
+            With TischArtikelListe(i + 1)
+                .Artikelnummer = a.Artikelnummer : .Bezeichnung = a.Artikelbezeichnung : .Artikelgruppe = a.Artikelgruppe
+                .Preis = a.Preis1 : .Normalpreis = a.Preis1 : .Steuer = a.Steuer1 : .Menge = 1 : .InterneSubID = -1
+            End With
+        Next
+        SpeichereTischInhalt(tn)
+        Tischliste(tn).belegt = True : Tischliste(tn).BedienerIndex = 1 : Tischliste(tn).BedienerName = Bediener(1).Name
+        Tischliste(tn).Buchungs_ID = "B" & tn : Tischliste(tn).Kundennummer = ""
+        SchreibeTischDatenbank(tn)
+        BedienerIndex = 1 : Tischnummer = tn
+    End Sub
+
+    ' Die Buchungsmaske des Tisches öffnen (wie frm_hauptform) und eine Taste drücken; wartet, bis die Maske zu ist.
+    Private Shared Function DrueckeTaste(beschriftung As String, Optional schliesst As Boolean = True) As frm_buchen
+        Dim f = Forms.frm_buchen
+        If Not f.Visible Then f.Show()
+        Dialoge.WarteBis(Function() f.Visible, 20)
+        Dim tasten = {"Panel_Bereich0", "Panel_Bereich1", "Panel_Bereich2"}.SelectMany(Function(p) f.Controls.Find(p, True)(0).Controls.Cast(Of Control))
+        CType(tasten.First(Function(c) c.Text = beschriftung), Button).PerformClick()
+        If schliesst Then Dialoge.WarteBis(Function() f.IsDisposed OrElse Not f.Visible, 20)
+        Return f
+    End Function
+
+    ' Tischteilung: den Artikel auf den Sitzplatz rechts schieben und ihn mit der Zahlart des Splitt-Dialogs zahlen.
+    Private Shared Sub SplittZahlung(artikel As String, zahlart As String)
+        Dim f = DrueckeTaste("Tisch Splitten", False)
+        Dim links = CType(f.Controls.Find("ListView_links", True)(0), ListView)
+        links.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text.Contains(artikel)).Selected = True
+        Dim zahlen = Enumerable.Range(1, 5).Select(Function(n) f.Controls.Find("Button_SplittZahlart" & n, True)(0))
+        CType(zahlen.First(Function(b) CStr(b.Tag) = zahlart), Button).PerformClick()
+        Dialoge.WarteBis(Function() f.IsDisposed OrElse Not f.Visible, 20)
+    End Sub
+
+    Private Shared Sub Klicke(f As Form, ParamArray tasten() As String)
+        For Each t In tasten
+            CType(f.Controls.Find(t, True)(0), Button).PerformClick()
+        Next
+    End Sub
+
+    ' Der Text der Belege, die seit dem Zeitpunkt gedruckt wurden (VPE-Ersatz: Druck_*.txt).
+    Private Shared Function Gedruckt(seit As Date) As String
+        Dim o = Path.Combine(Path.GetTempPath(), "VPE_Ausgabe")
+        If Not Directory.Exists(o) Then Return ""
+        Return String.Join(vbLf, Directory.GetFiles(o, "Druck_*.txt").Where(Function(d) File.GetLastWriteTime(d) >= seit).Select(Function(d) File.ReadAllText(d)))
+    End Function
+
+    Private Shared Function Rechnung(spalte As String, Optional nummer As Long = 0) As Object
+        Return Kasse.Abfrage("Umsaetze.bfp", "SELECT " & spalte & " FROM Rechnungen WHERE Rechnungsnummer = ?", If(nummer = 0, DruckDaten.Rechnungsnummer, nummer))
+    End Function
+
+    Private Shared Function LetzteRechnung() As Long
+        Return CLng(Kasse.Abfrage("Umsaetze.bfp", "SELECT MAX(Rechnungsnummer) FROM Rechnungen"))
+    End Function
+
+    <Fact>
+    Public Sub BarRechnungMitTasteGedruckt()
+        Bereit()
+        TischBelegen(5, 1, 2)
+        Dim t0 = Now
+        MitZahlart(Sub() DrueckeTaste("BAR Rechnung"), Nothing, 3)
+        Assert.Equal(6.4, CDbl(Rechnung("SummeBar")), 2)
+        Assert.Equal("BAR Rechnung", Rechnung("Zahlart"))
+        Assert.Equal(2L, CLng(Kasse.Abfrage("Umsaetze.bfp", "SELECT COUNT(*) FROM Umsaetze WHERE Rechnungsnummer = ?", DruckDaten.Rechnungsnummer)))
+        Dim beleg = Gedruckt(t0)
+        Assert.Contains("Rechnung " & DruckDaten.Rechnungsnummer, beleg)
+        Assert.Contains("Cola 0,5 l", beleg)
+        Assert.Matches("erhalten\s+EUR\s+6,40", beleg)
+        Assert.False(Tischliste(5).belegt)
+    End Sub
+
+    ' Zahlart "Personal / Einladung mit 0": 100 % Abzug, die Rechnung lautet auf 0.
+    <Fact>
+    Public Sub EinladungMitHundertProzent()
+        Bereit()
+        TischBelegen(18, 1, 2)
+        Dim t0 = Now
+        Bezahle(4, 18)
+        Assert.Equal(0.0, CDbl(Rechnung("SummeBar")), 2)
+        Assert.Equal(6.4, CDbl(Rechnung("Normalpreis")), 2)
+        Assert.Equal(0.0, CDbl(Kasse.Abfrage("Umsaetze.bfp", "SELECT SUM(Verkaufspreis) FROM Umsaetze WHERE Rechnungsnummer = ?", DruckDaten.Rechnungsnummer)), 2)
+        Assert.Contains("Rechnung (100%)", Gedruckt(t0))
+    End Sub
+
+    ' Zahlart mit Formular- und Druckerauswahl: A4-Rechnung in die PDF-Ansicht; danach fragt die Zahlart wieder.
+    <Fact>
+    Public Sub RechnungMitFormularauswahlAlsPDF()
+        Bereit()
+        TischBelegen(19, 1, 2)
+        Dialoge.Beantworte("frm_Formularauswahl", Sub(f)
+                                                      Dim a = CType(f, frm_Formularauswahl)
+                                                      a.ComboBox_Formular.SelectedItem = a.ComboBox_Formular.Items.Cast(Of String).First(Function(x) x.StartsWith("A4"))
+                                                      a.ComboBox_Drucker.Text = "FlexX PDF Ansicht"
+                                                      Klicke(a, "btn_drucken")
+                                                  End Sub)
+        Bezahle(9, 19)
+        Assert.Equal("Formular- und Druckerauswahl zeigen", Zahlungsarten(9).Formular)
+        Dim pdf = File.ReadAllText(Directory.GetFiles(Kasse.Daten & "PDF", "*temp.pdf").Single(), Encoding.GetEncoding(28591))
+        Assert.Contains("(Cola 0,5 l)", pdf)
+        Assert.Contains("/MediaBox [0 0 595.28 841.89]", pdf)
+        Assert.Equal(6.4, CDbl(Rechnung("SummeBar")), 2)
+    End Sub
+
+    <Fact>
+    Public Sub WechselgeldRechner()
+        Bereit()
+        TischBelegen(6, 1, 2)
+        Dialoge.Beantworte("frm_GegebenRueckgeld", Sub(f) Klicke(f, "btn_1", "btn_0", "btn_ok"))
+        Bezahle(3, 6, Sub(z) Zahlungsarten(z).GegebenRueckgeld = True)
+        Assert.Equal(10.0, CDbl(Rechnung("Gegeben")), 2)
+        Assert.Equal(3.6, CDbl(Rechnung("Rueckgeld")), 2)
+    End Sub
+
+    <Fact>
+    Public Sub SplittZahlungMitZweiZahlarten()
+        Bereit()
+        TischBelegen(7, 1, 2)
+        Dim bar As Long, offen As Boolean
+        MitZahlart(Sub()
+                       SplittZahlung("Cola", "BAR Rechnung")
+                       bar = LetzteRechnung()
+                       offen = Tischliste(7).belegt
+                       Dialoge.Beantworte("frm_Zahlungsterminal", Sub(f) Klicke(f, "btn_teilbetrag"))
+                       SplittZahlung("Mineralwasser", "EC-Karte")
+                   End Sub, Nothing, 3, 5)
+        Assert.True(offen)
+        Assert.Equal(3.5, CDbl(Rechnung("SummeBar", bar)), 2)
+        Assert.Equal("EC-Karte", Rechnung("Zahlart"))
+        Assert.Equal(2.9, CDbl(Rechnung("SummeUnbar")), 2)
+        Assert.False(Tischliste(7).belegt)
+    End Sub
+
+    <Fact>
+    Public Sub KartenzahlungZVTMitBarTeilbetrag()
+        Bereit()
+        TischBelegen(8, 1, 2)
+        Dialoge.Beantworte("frm_Zahlungsterminal", Sub(f)
+                                                       Klicke(f, "Button_2")
+                                                       Klicke(f, "btn_teilbetrag")
+                                                   End Sub)
+        Try
+            Bezahle(5, 8, Sub(z) Zahlungsarten(z).Zahlungsterminal = "ZVT-Protokoll")
+        Finally
+            LadeZVTEinstellungen()
+        End Try
+        Assert.Equal(2.0, CDbl(Rechnung("SummeBar")), 2)
+        Assert.Equal(4.4, CDbl(Rechnung("SummeUnbar")), 2)
+        Assert.Contains("Zahlung erfolgt", CStr(Rechnung("Info_memo")))
+        Assert.Contains("4,40", File.ReadAllText(Directory.GetFiles(Kasse.Daten & "ZVT_Logs").Single()))
+    End Sub
+
+    <Fact>
+    Public Sub KundenkarteZahlt()
+        Bereit()
+        TischBelegen(9, 1, 2)
+        KundenInfo = New KundenStructure With {.Kundennummer = "K9", .Nachname = "Muster", .KarteAktiv = True, .Debit = True, .Kontostand = 50}
+        AktualisiereKundeInDatenbank("K9")
+        Tischliste(9).Kundennummer = "K9"
+        Bezahle(7, 9)
+        Assert.Equal(43.6, CDbl(Kasse.Abfrage("Gast.bfp", "SELECT Kontostand FROM Gast WHERE Kundennummer = 'K9'")), 2)
+        Assert.Equal(6.4, CDbl(Rechnung("SummeUnbar")), 2)
+        Assert.Equal("Kundenkarte", Rechnung("Zahlart"))
+    End Sub
+
+    ' Reicht das Guthaben nicht, schlägt die Barvorwahl den Rest vor; die Karte zahlt ihr Guthaben, der Rest bar.
+    <Fact>
+    Public Sub KundenkarteMitZuWenigGuthaben()
+        Bereit()
+        TischBelegen(20, 1, 2)
+        KundenInfo = New KundenStructure With {.Kundennummer = "K20", .Nachname = "Knapp", .KarteAktiv = True, .Debit = True, .Kontostand = 5}
+        AktualisiereKundeInDatenbank("K20")
+        Tischliste(20).Kundennummer = "K20"
+        Dim vorschlag As String = Nothing
+        Dialoge.Beantworte("frm_Zahlungsterminal", Sub(f)
+                                                       vorschlag = CType(f, frm_Zahlungsterminal).TextBox_teilbetrag.Text
+                                                       Klicke(f, "btn_teilbetrag")
+                                                   End Sub)
+        Bezahle(7, 20)
+        Assert.Equal("1,40", vorschlag)
+        Assert.Equal(0.0, CDbl(Kasse.Abfrage("Gast.bfp", "SELECT Kontostand FROM Gast WHERE Kundennummer = 'K20'")), 2)
+        Assert.Equal(1.4, CDbl(Rechnung("SummeBar")), 2)
+        Assert.Equal(5.0, CDbl(Rechnung("SummeUnbar")), 2)
+    End Sub
+
+    <Fact>
+    Public Sub AufZimmerBuchenSchreibtHS3CASH()
+        Bereit()
+        TischBelegen(10, 1, 2)
+        Dim ordner = Kasse.Daten & "Hotel"
+        Directory.CreateDirectory(ordner)
+        File.WriteAllText(Path.Combine(ordner, "HS3CASH.OUT"), """4711"";""101"";""Erika Gast""" & vbCrLf)
+        Dialoge.Beantworte("frm_AufZimmer", Sub(f)
+                                                CType(f.Controls.Find("listview_Zimmer", True)(0), ListView).Items(0).Selected = True
+                                                Klicke(f, "btn_buchen")
+                                            End Sub)
+        MitEinstellungen(Sub() Bezahle(8, 10), "HotelsoftwareSyncPfad", ordner, "Hotelsoftwareanbindung", True)
+        Dim zeilen = File.ReadAllLines(Path.Combine(ordner, "HS3CASH.IN"), Encoding.Default)
+        Assert.Equal(2, zeilen.Length)
+        Assert.StartsWith("""4711"";""" & DruckDaten.Rechnungsnummer & """;", zeilen(0))
+        Assert.Contains("""Cola 0,5 l"";", zeilen(0))
+        Assert.Contains("Zimmer: 4711 101", CStr(Rechnung("Info_memo")))
+    End Sub
+
+    <Fact>
+    Public Sub RechnungPerEmail()
+        Bereit()
+        TischBelegen(11, 1, 2)
+        Dim server As New TcpListener(IPAddress.Loopback, 0)
+        server.Start()
+        Dim post As New StringBuilder
+        Dim fang As New Thread(Sub() SmtpFaenger(server, post)) With {.IsBackground = True}
+        fang.Start()
+        Dialoge.Beantworte("FRM_EmailNachrichtEingeben", Sub(f)
+                                                             f.Controls.Find("TextBox_Empfaenger", True)(0).Text = "gast@example.org"
+                                                             Klicke(f, "Button_Senden")
+                                                         End Sub)
+        Try
+            MitEinstellungen(Sub() Bezahle(3, 11, Sub(z) Zahlungsarten(z).Drucker = "Email-Versand"),
+                             "EmailPort", CType(server.LocalEndpoint, IPEndPoint).Port, "EmailSSL", False, "EmailAktiv", True)
+            fang.Join(10000)
+        Finally
+            server.Stop()
+        End Try
+        Dim mail = post.ToString
+        Assert.Contains("RCPT TO:<gast@example.org>", mail)
+        Assert.Contains("Ihre Rechnung " & DruckDaten.Rechnungsnummer, mail)
+        Assert.Matches("filename=""?RechnungNr" & DruckDaten.Rechnungsnummer & ".pdf", mail)
+    End Sub
+
+    ' Ein SMTP-Empfänger für eine Verbindung: nimmt die Post an und hält den Dialog fest.
+    Private Shared Sub SmtpFaenger(server As TcpListener, post As StringBuilder)
+        Using c = server.AcceptTcpClient(), s = c.GetStream(), r As New StreamReader(s), w As New StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
+            w.WriteLine("220 test")
+            Dim inDaten = False
+            Do
+                Dim z = r.ReadLine()
+                If z Is Nothing Then Exit Do
+                SyncLock post
+                    post.AppendLine(z)
+                End SyncLock
+                If inDaten Then
+                    If z = "." Then inDaten = False : w.WriteLine("250 ok")
+                ElseIf z.StartsWith("DATA") Then
+                    inDaten = True : w.WriteLine("354 go")
+                ElseIf z.StartsWith("QUIT") Then
+                    w.WriteLine("221 bye") : Exit Do
+                Else
+                    w.WriteLine("250 ok")
+                End If
+            Loop
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GirocodeAufRechnung()
+        Bereit()
+        TischBelegen(12, 1, 2)
+        Dialoge.Beantworte("FRM_zahlenmitcode", Sub(f)
+                                                    f.Controls.Find("TextBox_IBAN", True)(0).Text = "AT61 1904 3002 3457 3201"
+                                                    f.Controls.Find("TextBox_BIC", True)(0).Text = "BKAUATWW"
+                                                    f.Controls.Find("TextBox_Empfaenger", True)(0).Text = "Beispiel GmbH"
+                                                    Klicke(f, "btn_schließen")
+                                                End Sub)
+        Forms.FRM_zahlenmitcode.ShowDialog()
+        Dim t0 = Now
+        Bezahle(3, 12, Sub(z) Zahlungsarten(z).Zahlungsterminal = "Zahlen mit Code (QR-Code)")
+        Dim beleg = Gedruckt(t0)
+        Assert.Contains("[QR-Code: BCD", beleg)
+        Assert.Contains("AT611904300234573201", beleg)
+        Assert.Contains("EUR6.40", beleg)
+    End Sub
+
+    <Fact>
+    Public Sub KassenbuchEintragJeBarrechnung()
+        Bereit()
+        TischBelegen(13, 1, 2)
+        MitEinstellungen(Sub() Bezahle(3, 13), "KassenbuchInternVerbunden", True)
+        Assert.Equal(6.4, CDbl(Kasse.Abfrage("Kassenbuch.bfp", "SELECT Zugang FROM kassenbuch WHERE Buchungstext = ?", "K:" & DruckDaten.Rechnungsnummer)), 2)
+    End Sub
+
+    <Fact>
+    Public Sub HandheldAbrechnungBILLING()
+        Bereit()
+        TischBelegen(14, 1, 2)
+        ' BILLING lädt die Zahlarten neu: ist der Drucker "Standard", kommt die Druckerfrage (hier geschlossen).
+        LadeZahlungsarten()
+        If Zahlungsarten(3).Drucker = "Standard" Then Dialoge.Beantworte("frm_Zahlungsarten", Sub(f) f.Close())
+        Forms.frm_PDAUeberwachung.TCPEmpfangsStringAuswerten("#DEVICE01|CMD_BILLING|USER=1|TABLE=14|SUBTABLE=0|PAYMENT_METHODE=3|CUSTOMER=|ROOM=|VALUE=0|#")
+        Assert.StartsWith("#OK", TCPSendeString)
+        TCPSendeString = ""
+        Assert.Equal(6.4, CDbl(Rechnung("SummeBar", LetzteRechnung())), 2)
+        Assert.Equal("14", CStr(Rechnung("Tisch", LetzteRechnung())))
+    End Sub
+
+    ' Stand-in für den EFSTA-Fiskaldienst (EFR) auf diesem Rechner (EFSTA_IP 127.0.0.1, Port 5618 wie im Code):
+    ' hält die Anfragen fest und antwortet mit einer Signatur (AT: TraC mit Tag; DE: TraSC auf TraS, sonst TraC mit TID).
+    Private Shared Function EfrDienst(anfragen As List(Of String)) As HttpListener
+        Dim l As New HttpListener
+        l.Prefixes.Add("http://127.0.0.1:5618/")
+        l.Start()
+        Dim t As New Thread(Sub()
+                                Try
+                                    Do
+                                        Dim k = l.GetContext()
+                                        Using r As New StreamReader(k.Request.InputStream)
+                                            SyncLock anfragen
+                                                anfragen.Add(k.Request.Url.AbsolutePath & " " & r.ReadToEnd())
+                                            End SyncLock
+                                        End Using
+                                        Dim b = Encoding.UTF8.GetBytes(If(anfragen.Last().Contains("<TraS>"), "<TraSC><Fis TID=""DE-TID-7"" StartD=""2026-12-14T12:00:00""/></TraSC>",
+                                            "<?xml version=""1.0""?><TraC SQ=""1""><Result RC=""OK""/><ESR TN=""1""/><Fis TID=""DE-TID-7""><Tag>AT-SIG-0001</Tag><Code>_R1-AT0_K1_1</Code><D>2026-12-14T12:00:01</D></Fis></TraC>"))
+                                        k.Response.OutputStream.Write(b, 0, b.Length)
+                                        k.Response.Close()
+                                    Loop
+                                Catch
+                                End Try
+                            End Sub) With {.IsBackground = True}
+        t.Start()
+        Return l
+    End Function
+
+    ' Abrechnung mit aktivem EFSTA (Land 0 = AT, 2 = DE); die Ergebnisse der Signatur bleiben danach nicht stehen.
+    Private Shared Sub BezahleMitEfsta(land As Integer, tn As Integer)
+        Try
+            MitEinstellungen(Sub() Bezahle(3, tn), "EFSTA_active", True, "EFSTA_Land", land, "EFSTA_STATE_AnzahlAusgefallen", 0)
+        Finally
+            EFSTA_TRAC_Link = "" : EFSTA_TRAC_Label = "" : EFSTA_TRAC_Code = ""
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EfstaSigniertRechnungAT()
+        Bereit()
+        TischBelegen(15, 1, 2)
+        Dim anfragen As New List(Of String)
+        Dim efr = EfrDienst(anfragen)
+        Try
+            BezahleMitEfsta(0, 15)
+        Finally
+            efr.Close()
+        End Try
+        Assert.Equal("AT-SIG-0001", Rechnung("Pruefsumme"))
+        Dim esr = anfragen.Single()
+        Assert.StartsWith("/register <Tra><ESR", esr)
+        Assert.Contains("TN='" & DruckDaten.Rechnungsnummer & "' T='6.40'", esr)
+    End Sub
+
+    <Fact>
+    Public Sub EfstaSigniertRechnungDE()
+        Bereit()
+        TischBelegen(17, 1, 2)
+        Dim anfragen As New List(Of String)
+        Dim efr = EfrDienst(anfragen)
+        Try
+            BezahleMitEfsta(2, 17)
+        Finally
+            efr.Close()
+        End Try
+        Assert.Equal("DE-TID-7", Rechnung("Pruefsumme"))
+        Assert.Equal(2, anfragen.Count)
+        Assert.Contains("<TraS>", anfragen(0))
+        Assert.Matches("<ESR TID='DE-TID-7' [^>]*T='6.4'", anfragen(1))
+        Assert.Contains("<Pos PN='1' Dsc='Cola 0,5 l' TaxG='A' Amt='3.5'", anfragen(1))
+        Assert.Contains("<Pay Dsc='BAR Rechnung' Amt='6.4' PayG='0'/>", anfragen(1))
+    End Sub
+
+    ' DE: ein Kassenbucheintrag wird über den EFSTA-Dienst signiert ("Von Bank" = TRANSFER).
+    <Fact>
+    Public Sub KassenbuchEintragSigniertDE()
+        Bereit()
+        BedienerIndex = 1
+        Dim anfragen As New List(Of String)
+        Dim efr = EfrDienst(anfragen)
+        Try
+            MitEinstellungen(Sub()
+                                 Dim f = Forms.frm_kassenbuch
+                                 f.Show()
+                                 Dialoge.WarteBis(Function() f.Visible)
+                                 f.ComboBox_Buchungstext.Text = "Von Bank"
+                                 f.txt_summe.Text = "50"
+                                 Klicke(f, "btn_speichern")
+                                 f.Close()
+                             End Sub, "EFSTA_active", True, "EFSTA_Land", 2, "EFSTA_STATE_AnzahlAusgefallen", 0)
+        Finally
+            efr.Close()
+        End Try
+        Assert.Equal(2, anfragen.Count)
+        Assert.Matches("TID='DE-TID-7' T='50' NFS='TRANSFER'>\s*<PosA><Pos PN='1' Dsc='DEMO Von Bank DEMO' Amt='50'", anfragen(1))
+    End Sub
+
+    <Fact>
+    Public Sub EfstaNichtErreichbarBuchtNichts()
+        Bereit()
+        TischBelegen(16, 1, 2)
+        BezahleMitEfsta(0, 16)
+        Assert.Contains(Dialoge.Meldungen, Function(m) m.Contains("Verbindung zum EFSTA Fiskaldienst"))
+        Assert.Equal(0L, CLng(Kasse.Abfrage("Umsaetze.bfp", "SELECT COUNT(*) FROM Rechnungen WHERE Rechnungsnummer = ?", DruckDaten.Rechnungsnummer)))
+        Assert.True(Tischliste(16).belegt)
+    End Sub
+
+    ' Start im Kassenbuchmodus (Sub main: frm_kassenbuch.ShowDialog): Anmeldung, ein Eingang und ein Ausgang.
+    <Fact>
+    Public Sub KassenbuchStartEintragErfassen()
+        Bereit()
+        BedienerIndex = 0
+        Dialoge.Klicke("Button_OK", Bediener(1).AnmeldeCode1)
+        Dim f = Forms.frm_kassenbuch
+        ' Unter Mono ist das Fenster schon beim Laden (Anmeldung) sichtbar: erst nach Shown eintragen.
+        AddHandler f.Shown, Sub()
+                                f.ComboBox_Buchungstext.Text = "Von Bank"
+                                f.txt_summe.Text = "100"
+                                Klicke(f, "btn_speichern", "btn_ausgang")
+                                f.ComboBox_Buchungstext.Text = "Lieferantenrechnung"
+                                f.txt_summe.Text = "30"
+                                Klicke(f, "btn_speichern")
+                                f.Close()
+                            End Sub
+        f.ShowDialog()
+        Assert.Equal(1, BedienerIndex)
+        Dim eingang = CDbl(Kasse.Abfrage("Kassenbuch.bfp", "SELECT Saldo FROM kassenbuch WHERE Buchungstext = 'DEMO Von Bank' AND Zugang = 100"))
+        Assert.Equal(eingang - 30, CDbl(Kasse.Abfrage("Kassenbuch.bfp", "SELECT Saldo FROM kassenbuch WHERE Buchungstext = 'DEMO Lieferantenrechnung' AND Abgang = 30")), 2)
+    End Sub
+
+    <Fact>
+    Public Sub KassenbuchDruckenUndExportieren()
+        Bereit()
+        SchreibeKassenbuchEintrag(12.5, 0, "Wechselgeld", "", Bediener(1).Name)
+        Dim ziel = Kasse.Daten & "Export"
+        Directory.CreateDirectory(ziel)
+        Dim f = Forms.frm_kassenbuch
+        f.Show()
+        Dialoge.WarteBis(Function() f.Visible)
+        f.KassenbguchA4QuerformatDruckenToolStripMenuItem.PerformClick()
+        Dialoge.Beantworte("frm_Finanzexport", Sub(x)
+                                                   Dim e = CType(x, frm_Finanzexport)
+                                                   e.TextBox_Zielordner.Text = ziel
+                                                   For Each c In {e.CheckBox_Rechnungen, e.CheckBox_Artikelumsaetze, e.CheckBox_Tagab, e.CheckBox_Protokoll, e.CheckBox_Artikelstamm, e.CheckBox_Kundendatenbank, e.CheckBox_Zeiterfassung, e.CheckBox_Lagerzugaenge, e.CheckBox_Efsta, e.CheckBox_XML, e.CheckBox_Periodisch}
+                                                       c.Checked = False
+                                                   Next
+                                                   e.CheckBox_Kassenbuch.Checked = True
+                                                   Klicke(e, "btn_export", "btn_schließen")
+                                               End Sub)
+        f.KassenbuchAlsCSVDateiExportierenToolStripMenuItem.PerformClick()
+        f.Close()
+        Assert.Contains("(Wechselgeld)", File.ReadAllText(Kasse.Daten & "PDF/Liste.pdf", Encoding.GetEncoding(28591)))
+        Assert.Contains("Wechselgeld", File.ReadAllText(Directory.GetFiles(ziel, "Kassenbuch.csv", SearchOption.AllDirectories).Single()))
+        Assert.Contains(Dialoge.Meldungen, Function(m) m.StartsWith("In der Demoversion werden nicht alle Datensätze exportiert"))
+    End Sub
+End Class

@@ -1,0 +1,458 @@
+Imports System.Diagnostics
+Imports System.IO.Compression
+Imports System.Reflection
+Imports QuavoTra
+
+' Einrichtung und Wartung (Datensicherung, Wiederherstellung, Rücksetzen, Import, Update), Hintergrunddienste und
+' die Lizenzprüfungen, soweit diese Jobs sie brauchen. Jobs, die mit End enden, laufen in einem Kindprozess:
+' der Test startet sich selbst (xunit-Konsole, nur diese Methode) und prüft danach den Datenordner des Kindes.
+Public Class WartungTests
+
+    ' Im Kindprozess: Kasse starten, den Datenordner melden und True liefern.
+    Private Shared Function IstKind() As Boolean
+        Dim meldung = Environment.GetEnvironmentVariable("WARTUNG_KIND")
+        If meldung Is Nothing Then Return False
+        Kindmeldung = meldung
+        ' Ein Job hat das Programm neu gestartet (Application.Restart startet dieselbe Befehlszeile): nur melden.
+        If File.Exists(meldung) Then File.WriteAllText(meldung & ".neustart", "") : Environment.Exit(0)
+        Kasse.Starte()
+        Dialoge.Beantworte("(keines)", Nothing)   ' startet die Uhr, die unerwartete Meldungen schließt
+        File.WriteAllText(meldung, Kasse.Daten)
+        Return True
+    End Function
+
+    Private Shared Kindmeldung As String
+
+    ' Startet die Testmethode in einem Kindprozess mit eigenem HOME und Arbeitsordner; liefert dessen Datenordner.
+    ' Ohne AppDomain läuft das Kind nur für Application.Restart (das braucht die Einstiegsassembly).
+    Private Shared Function ImKindprozess(methode As String, Optional ohneAppDomain As Boolean = False) As String
+        Dim heim = Path.Combine(Path.GetTempPath(), "wartung_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Path.Combine(heim, "Desktop"))
+        Dim meldung = Path.Combine(heim, "daten.txt")
+        Kindmeldung = meldung
+        Dim start As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -parallel none {2} -method Tests.WartungTests.{3}",
+            Environment.GetCommandLineArgs()(0), New Uri(GetType(WartungTests).Assembly.CodeBase).LocalPath, If(ohneAppDomain, "-noappdomain", ""), methode)) With {
+            .UseShellExecute = False, .WorkingDirectory = heim, .RedirectStandardOutput = True}
+        start.EnvironmentVariables("WARTUNG_KIND") = meldung
+        start.EnvironmentVariables("HOME") = heim
+        Using kind = Process.Start(start)
+            Dim ausgabe = kind.StandardOutput.ReadToEndAsync()
+            If Not kind.WaitForExit(120000) Then kind.Kill() : Assert.True(False, methode & ": Kindprozess hängt")
+            Assert.True(kind.ExitCode = 0 AndAlso File.Exists(meldung), ausgabe.Result)
+        End Using
+        Return File.ReadAllText(meldung)
+    End Function
+
+    ' Klickt eine Schaltfläche wie der Benutzer (Click-Ereignis), auch wenn das Fenster nicht sichtbar ist.
+    Private Shared Sub Klick(schalter As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(schalter, {EventArgs.Empty})
+    End Sub
+
+    ' Die nächste Sicherheitsabfrage (Ja) und die Code-Eingabe beantworten.
+    Private Shared Sub BestaetigeMitCode()
+        Dialoge.Klicke("Button_Yes")
+        Dialoge.Klicke("Button_OK", "124578")
+    End Sub
+
+    ' Eine Datei im Datenordner eines Kindprozesses, für Kasse.Abfrage (die Datenordner liegen nebeneinander).
+    Private Shared Function ImOrdner(daten As String, datei As String) As String
+        Return Path.Combine("..", Path.GetFileName(daten.TrimEnd(Path.DirectorySeparatorChar)), datei)
+    End Function
+
+    ' Zeilen im Ereignisprotokoll (ErrorLog) des Programmordners, die den Text enthalten.
+    Private Shared Function Protokollzeilen(text As String) As Integer
+        Return If(File.Exists("Local_EventLog.txt"), File.ReadAllLines("Local_EventLog.txt").Count(Function(z) z.Contains(text)), 0)
+    End Function
+
+    ' Ein Server auf diesem Rechner (für SMS- und Lizenzserver), der jede Anfrage mit der Antwort quittiert und sie merkt.
+    Private Shared Function Server(antwort As String, anfragen As List(Of String)) As Net.HttpListener
+        Dim frei As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        frei.Start()
+        Dim port = CType(frei.LocalEndpoint, Net.IPEndPoint).Port
+        frei.Stop()
+        Dim s As New Net.HttpListener
+        s.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        s.Start()
+        Dim t As New Threading.Thread(Sub()
+                                          Try
+                                              While s.IsListening
+                                                  Dim k = s.GetContext()
+                                                  SyncLock anfragen
+                                                      anfragen.Add(New StreamReader(k.Request.InputStream).ReadToEnd())
+                                                  End SyncLock
+                                                  Dim b = Text.Encoding.UTF8.GetBytes(antwort)
+                                                  k.Response.OutputStream.Write(b, 0, b.Length)
+                                                  k.Response.Close()
+                                              End While
+                                          Catch
+                                          End Try
+                                      End Sub) With {.IsBackground = True}
+        t.Start()
+        Return s
+    End Function
+
+    <Fact>
+    Public Sub Datensicherung_SchreibtZipMitDenDatenbanken()
+        Kasse.Starte()
+        Dim ziel = Path.Combine(Path.GetTempPath(), "sicherung_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(ziel)
+        Dim vorher = Kasse.Einstellungen.DatensicherungsPfad
+        Kasse.Einstellungen.DatensicherungsPfad = ziel
+        Try
+            Using f As New frm_backoffice
+                Dialoge.Beantworte("DialogForm", Sub(d) CType(d.AcceptButton, Button).PerformClick())
+                f.DatensicherungDurchführenToolStripMenuItem_Click(Nothing, EventArgs.Empty)
+            End Using
+            Dim zip = Directory.GetFiles(ziel, "FlexX_Sicherung_*.zip").Single()
+            Dim inhalt = Path.Combine(ziel, "inhalt")
+            ZipFile.ExtractToDirectory(zip, inhalt)
+            For Each datei In {"Artikel.bfp", "Umsaetze.bfp", "Tische/Ordnermarkierung.txt"}
+                Assert.True(File.Exists(Path.Combine(inhalt, datei)), datei)
+            Next
+            Assert.Equal(1, CInt(Kasse.Abfrage("Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "Datensicherung " & Path.GetFileName(zip))))
+        Finally
+            Kasse.Einstellungen.DatensicherungsPfad = vorher
+            Directory.Delete(ziel, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DemodatenImport_Deutschland_SetztDeutscheSteuersaetze()
+        If IstKind() Then
+            Using f As New frm_importexport
+                f.Show()
+                Klick(f.Button_LandDE)
+                BestaetigeMitCode()
+                Klick(f.Button_Restaurant)
+            End Using
+            Assert.True(False, "DemoArtikelEinspielen endet mit End")
+        End If
+        Dim daten = ImKindprozess(NameOf(DemodatenImport_Deutschland_SetztDeutscheSteuersaetze))
+        Dim artikel = ImOrdner(daten, "Artikel.bfp")
+        Assert.True(CInt(Kasse.Abfrage(artikel, "SELECT COUNT(*) FROM Artikel WHERE Steuer1 = 19")) > 0)
+        Assert.Equal(0, CInt(Kasse.Abfrage(artikel, "SELECT COUNT(*) FROM Artikel WHERE Steuer1 IN (10, 20)")))
+    End Sub
+
+    ' Die Rücksetzfunktionen des Backoffice-Menüs, die weiterlaufen (im Kindprozess, weil sie die Daten löschen).
+    <Fact>
+    Public Sub Ruecksetzen_LoeschtNachCodeDieDaten()
+        If Not IstKind() Then ImKindprozess(NameOf(Ruecksetzen_LoeschtNachCodeDieDaten)) : Return
+        Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET Lager1 = 5, Lager3 = 2")
+        SchreibeKassenbuchEintrag(100, 0, "Einlage", "", "Test")
+        ErstelleKundenInDatenbank("K1")
+        SpeichereTouchscreenTasten(5)
+        Dim touch = Path.Combine(Kasse.Daten, "Touch")
+        Using f As New frm_backoffice
+            Dialoge.Klicke("Button_Yes") : Dialoge.Klicke("Button_OK", "falsch")
+            f.ToolStripMenuItem16.PerformClick()
+            Assert.True(CInt(Kasse.Abfrage("Artikel.bfp", "SELECT COUNT(*) FROM Artikel")) > 0)
+            BestaetigeMitCode() : f.ToolStripMenuItem14.PerformClick()
+            Assert.Equal(0.0, CDbl(Kasse.Abfrage("Artikel.bfp", "SELECT SUM(Lager1 + Lager2 + Lager3) FROM Artikel")))
+            BestaetigeMitCode() : f.ToolStripMenuItem16.PerformClick()
+            Assert.Equal(0, CInt(Kasse.Abfrage("Artikel.bfp", "SELECT COUNT(*) FROM Artikel")))
+            BestaetigeMitCode() : f.ToolStripMenuItem19.PerformClick()
+            Assert.Equal(0, CInt(Kasse.Abfrage("Kassenbuch.bfp", "SELECT COUNT(*) FROM Kassenbuch")))
+            BestaetigeMitCode() : f.KundenToolStripMenuItem.PerformClick()
+            Assert.Equal(0, CInt(Kasse.Abfrage("Gast.bfp", "SELECT COUNT(*) FROM Gast")))
+            BestaetigeMitCode() : f.ToolStripMenuItem8.PerformClick()
+            Assert.False(File.Exists(Path.Combine(touch, "TouchEbene5.bfpdat")))
+            Assert.True(File.Exists(Path.Combine(touch, "TouchEbene1.bfpdat")))
+        End Using
+        For Each eintrag In {"Alle Artikel gelöscht", "Kassenbuch gelöscht", "Kundendaten gelöscht", "FlexX Tasten Kasse gelöscht"}
+            Assert.Equal(1, CInt(Kasse.Abfrage("Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", eintrag)))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub BuchungenLoeschen_SichertUndLeertDieBuchungsdaten()
+        If IstKind() Then
+            Using f As New frm_backoffice
+                BestaetigeMitCode()
+                f.BuchungenToolStripMenuItem.PerformClick()
+            End Using
+            Assert.True(False, "Der Buchungsreset endet mit End")
+        End If
+        Dim daten = ImKindprozess(NameOf(BuchungenLoeschen_SichertUndLeertDieBuchungsdaten))
+        For Each db In {"Protokoll", "Umsaetze", "Ferndisplay", "Zeiterfassung", "Lagerzugang", "Kassenbuch"}
+            Assert.False(File.Exists(Path.Combine(daten, db & ".bfp")), db)
+            Assert.True(File.Exists(Path.Combine(daten, db & "_bis_" & Now.ToString("dd.MM.yyy") & "_reset.bfp")), db)
+        Next
+        Assert.True(File.Exists(Path.Combine(daten, "Artikel.bfp")))
+    End Sub
+
+    <Fact>
+    Public Sub PDATastenLoeschen_EntferntDiePDATasten()
+        If IstKind() Then
+            Using p As New frm_PDAFlexXTasten : p.LadeTouchscreenTastenPDA() : End Using
+            Assert.True(File.Exists(Path.Combine(Kasse.Daten, "Touch", "PDATouchTasten.bfpdat")))
+            Using f As New frm_backoffice
+                BestaetigeMitCode()
+                f.ToolStripMenuItem18.PerformClick()
+            End Using
+            Assert.True(False, "Das Löschen der PDA-Tasten endet mit End")
+        End If
+        Dim daten = ImKindprozess(NameOf(PDATastenLoeschen_EntferntDiePDATasten))
+        Assert.False(File.Exists(Path.Combine(daten, "Touch", "PDATouchTasten.bfpdat")))
+        Assert.Equal(1, CInt(Kasse.Abfrage(ImOrdner(daten, "Protokoll.bfp"), "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "FlexX PDA Tasten gelöscht")))
+    End Sub
+
+    <Fact>
+    Public Sub ArtikeldatenWiederherstellen_SpieltArtikelAusDerSicherungEin()
+        If IstKind() Then
+            Dim ziel = Path.Combine(Kasse.Daten, "Temp", "Sicherung")
+            Directory.CreateDirectory(ziel)
+            Kasse.Einstellungen.DatensicherungsPfad = ziel
+            SpeichereTouchscreenTasten(1)
+            Using f As New frm_backoffice
+                Dialoge.Beantworte("DialogForm", Sub(d) CType(d.AcceptButton, Button).PerformClick())
+                f.DatensicherungDurchführenToolStripMenuItem_Click(Nothing, EventArgs.Empty)
+                LoescheAlleArtikelAusDatenbank()
+                Dim zip = Directory.GetFiles(ziel, "*.zip").Single()
+                Dialoge.Klicke("Button_Yes")
+                Dialoge.Beantworte("DialogForm", Sub(d)
+                                                     d.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = zip
+                                                     CType(d.AcceptButton, Button).PerformClick()
+                                                 End Sub)
+                f.ToolStripMenuItem3.PerformClick()
+            End Using
+            Assert.True(False, "Die Wiederherstellung endet mit Neustart und End")
+        End If
+        Dim daten = ImKindprozess(NameOf(ArtikeldatenWiederherstellen_SpieltArtikelAusDerSicherungEin), True)
+        Assert.True(CInt(Kasse.Abfrage(ImOrdner(daten, "Artikel.bfp"), "SELECT COUNT(*) FROM Artikel")) > 0)
+        Assert.True(Dialoge.WarteBis(Function() File.Exists(Kindmeldung & ".neustart")), "kein Neustart")
+    End Sub
+
+    ' Verlassen des Tagesabschlusses: die Version (AblaufDatum aus AblaufDatumString) ist abgelaufen, also startet das
+    ' Update; der Download kann hier nicht gelingen, frm_update meldet den Fehler und beendet das Programm.
+    <Fact>
+    Public Sub VersionAbgelaufen_UpdateScheitertUndBeendet()
+        If IstKind() Then
+            Assert.True(Now > Date.Parse(AblaufDatumString))
+            ' Ohne Fenstermanager (Xvfb) aktiviert niemand das Fenster; das übernimmt der Test, wie es Windows täte.
+            Dialoge.Beantworte("frm_update", Sub(u) GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(u, {EventArgs.Empty}))
+            Dialoge.Beantworte("MessageBoxForm", Sub(m)
+                                                     File.WriteAllText(Kindmeldung & ".meldung", m.Text)
+                                                     m.Close()
+                                                 End Sub)
+            Using f As New frm_tagesabschluss
+                Klick(f.btn_verlassen)
+            End Using
+            Assert.True(False, "frm_update endet mit End")
+        End If
+        Dim daten = ImKindprozess(NameOf(VersionAbgelaufen_UpdateScheitertUndBeendet))
+        Assert.Equal("Updatefehler", File.ReadAllText(Kindmeldung & ".meldung"))
+        Assert.Equal(1, CInt(Kasse.Abfrage(ImOrdner(daten, "Protokoll.bfp"), "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "Update automatisch gestartet")))
+    End Sub
+
+    ' Netzwerkupdate über den gemeinsamen Datenordner: die neuere Station legt ihre Programmdatei als updatefile.bfp ab,
+    ' die ältere schreibt update.bat, die sie darüber kopiert (den Batch startet hier kein Windows).
+    <Fact>
+    Public Sub Netzwerkupdate_NeuereStationLegtProgrammAbAeltereHoltEs()
+        If IstKind() Then
+            File.WriteAllText(Path.Combine(Kasse.Daten, "version.bfp"), "Version 01.01.2020" & vbCrLf)
+            PruefeVersion()
+            Assert.Equal(New FileInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "QuavoTra.exe")).Length, New FileInfo(Path.Combine(Kasse.Daten, "updatefile.bfp")).Length)
+            Assert.Equal(VariableProduktVersion, File.ReadAllLines(Path.Combine(Kasse.Daten, "version.bfp"))(0))
+            VariableProduktVersion = "Version 01.01.2021"
+            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() PruefeVersion())
+            Return
+        End If
+        ImKindprozess(NameOf(Netzwerkupdate_NeuereStationLegtProgrammAbAeltereHoltEs))
+        Dim datei = Path.Combine(Environment.CurrentDirectory, "update.bat")
+        Dim batch = File.ReadAllText(datei)
+        File.Delete(datei)
+        Assert.Contains("updatefile.bfp"" """ & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "QuavoTra.exe") & """ /y", batch)
+    End Sub
+
+    ' Die Kasse sperren: frm_KasseGesperrt schließt erst bei einer gültigen Benutzerkennung.
+    <Fact>
+    Public Sub KasseSperren_EntsperrtNurMitBenutzerkennung()
+        Kasse.Starte()
+        Dim nachFalschemCode As Boolean
+        Dialoge.Beantworte("frm_KasseGesperrt", Sub(k)
+                                                    Dialoge.Klicke("Button_OK", "999999")
+                                                    Klick(k)
+                                                    nachFalschemCode = k.Visible
+                                                    Dialoge.Klicke("Button_OK", Bediener(1).AnmeldeCode2)
+                                                    Klick(k)
+                                                End Sub)
+        Using f As New frm_KasseGesperrt
+            f.ShowDialog()
+            Assert.True(nachFalschemCode)
+            Assert.False(f.Visible)
+        End Using
+    End Sub
+
+    ' USB-Geräteinfo: der Hintergrunddienst sucht die Geräte (WMI gibt es unter Mono nicht: keine gefunden), die Liste
+    ' erscheint und wird danach geleert.
+    <Fact>
+    Public Sub USBGeraeteinfo_ZeigtDieGefundenenGeraete()
+        Kasse.Starte()
+        Dim titel As String = Nothing
+        Dialoge.Beantworte("MessageBoxForm", Sub(m)
+                                                 titel = m.Text
+                                                 m.Close()
+                                             End Sub)
+        Using f As New frm_backoffice
+            f.USBGeräteInformationToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal("USB-Geräteinfo", titel)
+        Assert.False(BGW_USB.IsBusy)
+        Assert.Equal("", Device_Details)
+    End Sub
+
+    ' Bildschirmtastatur: Tastatur.exe ist ein Windows-Programm; hier scheitert der Start und wird nur protokolliert.
+    <Fact>
+    Public Sub Bildschirmtastatur_StartfehlerWirdProtokolliert()
+        Kasse.Starte()
+        Dim vorher = Protokollzeilen("Bildschirmtastatur nicht startbar")
+        Using f As New frm_backoffice
+            f.OnScreenTastaturStartenToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal(vorher + 1, Protokollzeilen("Bildschirmtastatur nicht startbar"))
+    End Sub
+
+    ' Tastentöne: in den Systemeinstellungen ein- und ausgeschaltet, läuft der Hintergrunddienst bzw. endet.
+    <Fact>
+    Public Sub Tastenton_DienstLaeuftNurWennEingeschaltet()
+        Kasse.Starte()
+        Dim vorher = Kasse.Einstellungen.Touchbeep
+        Using f As New frm_SystemSetup
+            Try
+                Kasse.Einstellungen.Touchbeep = True
+                f.CheckTouchBeepSettings()
+                Assert.True(BGW_Touchbeep.IsBusy)
+            Finally
+                Kasse.Einstellungen.Touchbeep = False
+                f.CheckTouchBeepSettings()
+                Kasse.Einstellungen.Touchbeep = vorher
+            End Try
+            Assert.True(Dialoge.WarteBis(Function() Not BGW_Touchbeep.IsBusy))
+        End Using
+    End Sub
+
+    ' Admin-Log: im Demomodus wird nichts protokolliert; der Versanddienst verschickt ein Protokoll nur, wenn der
+    ' Hersteller erreichbar ist, sonst bleibt es liegen.
+    <Fact>
+    Public Sub AdminLog_BleibtOhneHerstellerLiegen()
+        Kasse.Starte()
+        Assert.True(DemoModus)
+        AdminLog("Demo")
+        Assert.False(File.Exists(AdminLogfile))
+        File.WriteAllText(AdminLogfile, "Eintrag")
+        Try
+            BGW_AdminLog.RunWorkerAsync()
+            Assert.True(Dialoge.WarteBis(Function() Not BGW_AdminLog.IsBusy, 60))
+            Assert.Equal("Eintrag", File.ReadAllText(AdminLogfile))
+            Assert.NotEqual("", GlobalTestVariable)
+        Finally
+            File.Delete(AdminLogfile)
+        End Try
+    End Sub
+
+    ' Erster Start: "Demo starten" setzt die Demo-Seriennummer; die Lizenzmodul-Abfrage (lc, Ersatz verweigert) ergibt
+    ' den Demomodus.
+    <Fact>
+    Public Sub Lizenzmodul_OhneDongleBleibtEsDemomodus()
+        If Not IstKind() Then ImKindprozess(NameOf(Lizenzmodul_OhneDongleBleibtEsDemomodus)) : Return
+        Using f As New frm_SeriennummerEingabe
+            Dialoge.Klicke("Button_Yes")
+            Klick(f.btn_demo)
+        End Using
+        Assert.Equal("11111-11111111-11", Kasse.Einstellungen.Programmseriennummer)
+        Assert.True(PruefeDongle())
+        Assert.Equal(0, Programmseriennummer.DongleSeriennummerAusHardware)
+        Assert.Equal("Demoversion", Programmseriennummer.ZusatzinfoUeberLizenz)
+    End Sub
+
+    ' Lizenzabgleich: im Demomodus fragt die Kasse nicht; sonst kann die Antwort des Lizenzservers (der Ersatz
+    ' verweigert immer) nur sperren.
+    <Fact>
+    Public Sub Lizenzabgleich_KannNurSperren()
+        Kasse.Starte()
+        Dim anfragen As New List(Of String)
+        Dim url = Kasse.Einstellungen.LizenzServerURL, demo = DemoModus
+        Using s = Server("GESPERRT", anfragen)
+            Kasse.Einstellungen.LizenzServerURL = s.Prefixes.First() & "lizenzabgleich"
+            Try
+                DemoModus = True
+                UebermittleLizenzdaten()
+                Assert.Empty(anfragen)
+                DemoModus = False
+                UebermittleLizenzdaten()
+                Assert.Single(anfragen)
+                Assert.True(DemoModus)
+            Finally
+                Kasse.Einstellungen.LizenzServerURL = url
+                DemoModus = demo
+            End Try
+        End Using
+    End Sub
+
+    ' Uhrzeit-Takt des Hauptfensters: zur eingestellten Zeit geht der Tagesbericht per SMS hinaus, zum Tagesende
+    ' schließt sich die Kasse.
+    <Fact>
+    Public Sub UhrzeitTakt_SendetSMSBerichtUndBeendetZumTagesende()
+        If Not IstKind() Then ImKindprozess(NameOf(UhrzeitTakt_SendetSMSBerichtUndBeendetZumTagesende)) : Return
+        Dim anfragen As New List(Of String)
+        Using s = Server("100", anfragen), f As New frm_hauptform
+            Kasse.Einstellungen.SMSServerURL = s.Prefixes.First() & "api/sms"
+            Kasse.Einstellungen.SMSAPI = New String("k"c, 64)
+            Kasse.Einstellungen.SMSAbsender = "Kasse"
+            Kasse.Einstellungen.SMSEmpfaenger = "+43660123456"
+            If Now.Second > 55 Then Threading.Thread.Sleep(6000)
+            Kasse.Einstellungen.SMSBerichtUhrzeit = Now.ToString("HH:mm:ss")
+            Kasse.Einstellungen.TagesEnde = Now.ToString("HH:mm")
+            Dim vorher = Protokollzeilen("zum definierten Tagesende autom. beendet")
+            GetType(frm_hauptform).GetField("BatterieStandAusleseZeit", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, 30)
+            GetType(frm_hauptform).GetMethod("Timer1_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
+            Dim sms = Net.WebUtility.UrlDecode(anfragen.Single())
+            Assert.StartsWith("to=+43660123456&from=Kasse&text=Kasse: 0", sms)
+            Assert.Contains("Gesamtumsatz", sms)
+            Assert.Equal(vorher + 1, Protokollzeilen("zum definierten Tagesende autom. beendet"))
+        End Using
+    End Sub
+
+    ' Import aus dem Vorgängerprogramm: ein Exportordner (TischplanMain.exp, Artikel.bfp im alten Schema mit
+    ' Gruppennummern, Artikelgruppen.exp, ein Tischplan) wird übernommen.
+    <Fact>
+    Public Sub ImportAusVorgaenger_UebernimmtArtikelGruppenUndTischplaene()
+        If Not IstKind() Then ImKindprozess(NameOf(ImportAusVorgaenger_UebernimmtArtikelGruppenUndTischplaene)) : Return
+        Dim export = Path.Combine(Kasse.Daten, "Temp", "Export")
+        Directory.CreateDirectory(export)
+        File.Copy(Path.Combine(Kasse.Daten, "Artikel.bfp"), Path.Combine(export, "Artikel.bfp"))
+        Dim alt = Path.Combine("Temp", "Export", "Artikel.bfp")
+        For Each spalte In {"Waagenartikel", "KeinRabatt", "KeinAHPreis", "Webtext", "Shopreihung"}
+            Kasse.Abfrage(alt, "ALTER TABLE Artikel DROP COLUMN " & spalte)
+        Next
+        Kasse.Abfrage(alt, "ALTER TABLE Artikel ADD Schankanlagennummer TEXT(50)")
+        Kasse.Abfrage(alt, "ALTER TABLE Artikel ADD FarbeGroesseInfo TEXT(50)")
+        Kasse.Abfrage(alt, "UPDATE Artikel SET Artikelgruppe = '1'")
+        File.WriteAllLines(Path.Combine(export, "Artikelgruppen.exp"), {"Alte Gruppe", ""}.Concat(Enumerable.Repeat("", 398)))
+        File.WriteAllLines(Path.Combine(export, "TischplanMain.exp"), Enumerable.Range(1, 5).SelectMany(Function(i) {"Bereich " & i, "", "-1", "", "", ""}))
+        File.WriteAllLines(Path.Combine(export, "Tischplan1.exp"), Enumerable.Range(1, 200).SelectMany(Function(i) {i.ToString, "T" & i, "-1", "-16777216", "10", "20", "50", "40", "True", "", ""}))
+        Using f As New frm_backoffice
+            f.FolderBrowserDialog1.SelectedPath = export
+            Dialoge.Beantworte("DialogForm", Sub(d) CType(d.AcceptButton, Button).PerformClick())
+            f.BFImportToolStripMenuItem.PerformClick()
+        End Using
+        Dim anzahl = CInt(Kasse.Abfrage(alt, "SELECT COUNT(*) FROM Artikel"))
+        Assert.Equal(anzahl, CInt(Kasse.Abfrage("Artikel.bfp", "SELECT COUNT(*) FROM Artikel WHERE Artikelgruppe = 'Alte Gruppe' AND Waagenartikel = 0")))
+        TischplanLaden()
+        Assert.Equal("Bereich 1", Tischplan(1).Beschriftung)
+        Assert.True(File.Exists(Path.Combine(Kasse.Daten, "Touch", "Tischplan1.bfpdat")))
+        Assert.Contains(Dialoge.Meldungen, Function(m) m.StartsWith("Der Import der Grunddaten wurde abgeschlossen"))
+    End Sub
+
+    ' Fernwartung: legt das Fernwartungsprogramm in Download und auf den Desktop und startet es (ein Windows-Programm:
+    ' hier scheitert der Start, bevor End erreicht wird).
+    <Fact>
+    Public Sub Fernwartung_LegtProgrammAbStartScheitertHier()
+        If Not IstKind() Then ImKindprozess(NameOf(Fernwartung_LegtProgrammAbStartScheitertHier)) : Return
+        Using f As New frm_backoffice
+            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() f.FernwartungToolStripMenuItem.PerformClick())
+        End Using
+        Assert.True(File.Exists(Path.Combine(Kasse.Daten, "Download", "AnyDesk Fernwartung.exe")))
+        Assert.True(File.Exists(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "AnyDesk Fernwartung.exe")))
+    End Sub
+End Class
