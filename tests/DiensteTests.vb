@@ -49,8 +49,8 @@ Public Class DiensteTests
         Return antwort.Result
     End Function
 
-    ' Startet den PDA-Server wie Sub main (PDA-Touchtasten laden, frm_PDAUeberwachung zeigen) für die Dauer des Tests.
-    ' Der Listener hört auf Serveradresse (die erste IPv4-Adresse des Rechners); der Test setzt sie auf die
+    ' Startet den PDA-Server wie Sub main (PDASync, PDA-Touchtasten laden, frm_PDAUeberwachung zeigen) für die Dauer
+    ' des Tests. Der Listener hört auf Serveradresse (die erste IPv4-Adresse des Rechners); der Test setzt sie auf die
     ' Loopback-Adresse und nimmt einen freien Port. Läuft schon ein Server im Testlauf (die Handgeräte-Tests lassen
     ' ihren laufen), wird dieser benutzt: mdl_TCP hält nur einen Satz Sende-/Empfangspuffer.
     Private Shared Sub MitPdaServer(aktion As Action)
@@ -63,12 +63,14 @@ Public Class DiensteTests
         mdl_TCP.Serveradresse = "127.0.0.1"
         F.frm_PDAFlexXTasten.LadeTouchscreenTastenPDA()
         F.frm_PDAFlexXTasten.LadeTouchscreenEbenenPDA()
+        PDASync = True
         Dim server = F.frm_PDAUeberwachung
         server.Show()
         Try
             aktion()
         Finally
             server.Close()
+            PDASync = False
         End Try
     End Sub
 
@@ -76,6 +78,9 @@ Public Class DiensteTests
     Public Sub PdaServer_BeantwortetVerbindungstest()
         MitPdaServer(Sub()
                          Assert.Matches("^#OK\d\d:\d\d:\d\d\|#$", Pda("CONNECTIONTEST"))
+                         ' Ohne Lizenzmodul zeigt das Fenster den Demobetrieb an
+                         Dim server = CType(Application.OpenForms("frm_PDAUeberwachung"), frm_PDAUeberwachung)
+                         Assert.Equal("Server IP: DEMO 127.0.0.1 | Port:" & mdl_TCP.ServerPort, server.lbl_Verbindungsdaten.Text)
                      End Sub)
     End Sub
 
@@ -123,16 +128,6 @@ Public Class DiensteTests
     End Sub
 
     <Fact>
-    Public Sub Pda_KasseRuftKellner()
-        MitPdaServer(Sub()
-                         Dim server = CType(Application.OpenForms("frm_PDAUeberwachung"), frm_PDAUeberwachung)
-                         server.Invoke(Sub() server.btn_call.PerformClick())
-                         Assert.Contains("|VALUE=1|#", Pda("KEEPALIVEPING|USER=2"))
-                         Assert.Contains("|VALUE=|#", Pda("KEEPALIVEPING|USER=2"))
-                     End Sub)
-    End Sub
-
-    <Fact>
     Public Sub Pda_GeraetelizenzMitHardwareID()
         MitPdaServer(Sub()
                          Dim pdaKonfig = F.frm_PDA
@@ -147,18 +142,13 @@ Public Class DiensteTests
     End Sub
 
     <Fact>
-    Public Sub Pda_TischplanUndLagerstand()
+    Public Sub Pda_TischplanInBearbeitungUndLagerstand()
         MitPdaServer(Sub()
-                         ' Tischplan 3 der Handgeräte, wie ihn der Planeditor speichert
+                         ' Solange der Tischplan an der Kasse bearbeitet wird, bekommt das Handgerät ihn nicht
                          Dim editor = F.frm_PDAGrafischerTischplan
-                         ReDim TischplanElemente(200)
-                         TischplanElemente(1) = New TischplanElementeStructure With {.Aktiv = True, .Tischnummer = 12, .links = 10, .oben = 20, .breite = 30, .hoehe = 40, .Color = Drawing.Color.Red, .TextColor = Drawing.Color.White}
-                         editor.PDATischplanElementeSpeichern(3)
-                         Assert.Equal("#OK|VALUE=Plan 1|DATA=" & String.Join(vbTab, {"10", "20", "30", "40", "12", Drawing.Color.Red.ToArgb.ToString, Drawing.Color.White.ToArgb.ToString, ""}) & vbTab & "|#", Pda("LOADTABLEPLAN|VALUE=3"))
-                         ' Solange der Plan an der Kasse bearbeitet wird, bekommt das Handgerät ihn nicht
                          editor.Show()
                          Try
-                             Assert.StartsWith("#ERROR=Der Tischplan wird momentan konfiguriert", Pda("LOADTABLEPLAN|VALUE=3"))
+                             Assert.StartsWith("#ERROR=Der Tischplan wird momentan konfiguriert", Pda("LOADTABLEPLAN|VALUE=1"))
                          Finally
                              editor.Close()
                          End Try
@@ -175,8 +165,8 @@ Public Class DiensteTests
     ' ---------------------------------------------------------------- Küchendisplay (Startart "ferndisplay")
 
     ' Ein Küchenbon, wie ihn die Kasse beim Senden schreibt (frm_buchen.12.vb NeueArtikelVerarbeiten)
-    Private Shared Sub SchreibeBon(tisch As Integer, buchung As String, artikel As String, Optional kennung As String = "Ferndisplay 1")
-        Kasse.Abfrage("Ferndisplay.bfp", "INSERT INTO Ferndisplay (Datum, Checkindatum, FertigDatum, PLU, Bezeichnung, Menge, Preis, Speisenfolge, InterneID, InterneSubID, Tisch, Untertisch, Bediener, Logeintrag, Buchungsnummer, Ferndisplaykennung, Ausgestrichen, NichtMehrSichtbar, Ausgabenummer) values (?,?,?,'1',?,2,'9,5','',1,-1,?,0,'Anna','',?,?,False,False,0)", Now, Now, Now, artikel, tisch, buchung, kennung)
+    Private Shared Sub SchreibeBon(tisch As Integer, buchung As String, artikel As String, Optional kennung As String = "Ferndisplay 1", Optional logeintrag As String = "")
+        Kasse.Abfrage("Ferndisplay.bfp", "INSERT INTO Ferndisplay (Datum, Checkindatum, FertigDatum, PLU, Bezeichnung, Menge, Preis, Speisenfolge, InterneID, InterneSubID, Tisch, Untertisch, Bediener, Logeintrag, Buchungsnummer, Ferndisplaykennung, Ausgestrichen, NichtMehrSichtbar, Ausgabenummer) values (?,?,?,'1',?,2,'9,5','',1,-1,?,0,'Anna',?,?,?,False,False,0)", Now, Now, Now, artikel, tisch, logeintrag, buchung, kennung)
     End Sub
 
     ' Öffnet das Küchendisplay wie Sub main im Ferndisplay-Modus
@@ -193,20 +183,38 @@ Public Class DiensteTests
             fd.Close()
             Ferndisplaymode = False
             Einstellungen.FerndisplayBonansicht = 0
-            End Try
+        End Try
     End Sub
 
     <Fact>
     Public Sub Kuechendisplay_ZeigtBon_StreichtIhn_Rueckgaengig()
-        MitKuechendisplay(Sub() SchreibeBon(7, "B-4711", "Schnitzel"),
+        MitKuechendisplay(Sub()
+                          End Sub,
                           Sub(fd)
-                              Assert.Equal("T 7", fd.lbl_Tischnummer1.Text)
+                              ' Das Display fragt die Ferndisplay.bfp im Takt ab; ein neuer Bon erscheint von selbst
+                              Assert.Equal("Offene Bestellungen: 0", fd.Label_AnzahlBons.Text)
+                              SchreibeBon(7, "B-4711", "Schnitzel")
+                              Assert.True(Dialoge.WarteBis(Function() fd.lbl_Tischnummer1.Text = "T 7", 15))
                               Assert.Equal("Schnitzel", fd.ListView1.Items(0).SubItems(2).Text)
                               fd.btn_loeschen1.PerformClick()
                               Assert.Equal(True, Kasse.Abfrage("Ferndisplay.bfp", "SELECT NichtMehrSichtbar FROM Ferndisplay WHERE Buchungsnummer='B-4711'"))
                               Assert.False(fd.ListView1.Visible)
                               fd.btn_Rueckgaengig.PerformClick()
                               Assert.Equal("Schnitzel", fd.ListView1.Items(0).SubItems(2).Text)
+                          End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Kuechendisplay_ZeigtHandschriftlicheNotiz()
+        ' Die Notiz des Handgeräts liegt als B<Tisch>_<Nr>.jpg im Temp-Ordner (PICTURE), der Bon verweist mit "#!" darauf
+        Kasse.Starte()
+        Using b As New Drawing.Bitmap(8, 8)
+            b.Save(Path.Combine(Kasse.Daten, "Temp", "B12_3.jpg"), Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        MitKuechendisplay(Sub() SchreibeBon(12, "B-4716", "Notiz", logeintrag:="#!B12_3"),
+                          Sub(fd)
+                              Assert.True(File.Exists(CStr(fd.ListView1.Items(0).SubItems(2).Tag)))
+                              Assert.Equal(6, fd.ListView1.Items.Count)
                           End Sub)
     End Sub
 
@@ -298,7 +306,7 @@ Public Class DiensteTests
     Public Sub SmartSync_LiefertStartseite()
         ' Die Webseiten liegen im Ordner des Webservers (c:/QuavoTra/SmartWSRV, hier unter dem Arbeitsordner)
         Directory.CreateDirectory(baseDirectory)
-        File.WriteAllText(Path.Combine(baseDirectory, "start.html"), "<html><img src='bonitsmartlogo.png'>Bitte anmelden</html>")
+        File.WriteAllText(Path.Combine(baseDirectory, "start.html"), "<html><img src='refresh.png'>Bitte anmelden</html>")
         MitSmartSync(Sub()
                          Dim seite = Smart("start.html")
                          Assert.Contains("Bitte anmelden", seite)

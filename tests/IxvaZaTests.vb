@@ -723,6 +723,35 @@ Public Class IxvaZaTests
         Assert.Matches("^Fr. Maria Muster\r\n\d\d\.\d\d\.\d{4} \d\d:\d\d:\d\d$", titel)
     End Sub
 
+    ' Änderung eines gebuchten Artikels, "handschriftlich": eine Notiz zeichnen und speichern (PICTURE); die Kasse legt sie als
+    ' B<Tisch>_<Buchung>.jpg ab, das Handgerät merkt sich den Namen an der Buchung und sendet ihn mit dem Tisch
+    <Fact>
+    Public Sub HandschriftlicheNotiz()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim b As New Bedienung
+        Dim Maus = Sub(methode As String, x As Integer, y As Integer)
+                       GetType(Control).GetMethod(methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Bedienung.Element("frm_buchen", "Panel_handschriftlich"), {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+                   End Sub
+        b.Anmelden("111").Tisch(52) _
+         .KlickText("frm_buchen", "Wiener Schnitzel") _
+         .Klick("frm_buchen", "btn_modifikation") _
+         .Klick("frm_buchen", "btn_Handschriftlich") _
+         .Dann(Function() Bereit("frm_buchen"), Sub()
+                                                    Maus("OnMouseDown", 20, 20)
+                                                    Maus("OnMouseMove", 80, 60)
+                                                    Maus("OnMouseMove", 140, 30)
+                                                End Sub) _
+         .Klick("frm_buchen", "btn_HandschriftlichSpeichern") _
+         .Klick("frm_buchen", "btn_AenderungAbbrechen") _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.True(IO.File.Exists(IO.Path.Combine(PdaServer.Daten, "Temp", "B52_1.jpg")))
+        Assert.Equal("B52_1", PdaServer.Artikel(52).First(Function(a) a.Bezeichnung = "Wiener Schnitzel").HandschriftlichBildName)
+    End Sub
+
     ' Der neue Infobeleg (Zwischenrechnung) der Kasse für den Tisch, oder Nothing
     Friend Shared Function Infobeleg(vorher As List(Of String), tisch As Integer, bediener As String) As String
         For Each datei In Druckausgaben().Except(vorher)

@@ -40,6 +40,7 @@ Public Module Kasse
         ReDim MDL_EFSTADE.EFSTA_D_TRA(1)
         ReDim MDL_EFSTADE.EFSTA_D_TRA(1).Tag_Label(11)
         ReDim MDL_EFSTADE.EFSTA_D_TRA(1).Tag_Value(11)
+        Programmseriennummer.Seriennummer = Einstellungen.Programmseriennummer
         DemoModus = PruefeDongle()
 
         Daten = Path.Combine(Path.GetTempPath(), "kasse_" & Guid.NewGuid.ToString("N")) & Path.DirectorySeparatorChar

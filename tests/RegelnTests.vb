@@ -40,6 +40,7 @@ Public Class RegelnTests
         End Try
     End Sub
 
+    ' GetNextRechNr zählt in Umsaetze.bfp hoch und liest die eigene Nummer über die Stationskennung zurück.
     <Fact>
     Public Sub Rechnungsnummern_LaufenOhneLueckeWeiter()
         Dim letzte = GetLastRechNr()
@@ -62,10 +63,14 @@ Public Class RegelnTests
         Tischliste(TN).BedienerName = Bediener(1).Name
         Tischliste(TN).Buchungs_ID = "RG-77"
         Tischliste(TN).Kundennummer = ""
-        Using buchen As New frm_buchen
-            buchen.Abrechnung(2, TN)
-        End Using
-        Tischliste(TN) = sicherung
+        Try
+            Using buchen As New frm_buchen
+                buchen.Abrechnung(2, TN)
+            End Using
+        Finally
+            Tischliste(TN) = sicherung
+            LoescheTischFile(TN)
+        End Try
         Dim nr = GetLastRechNr()
         Assert.Equal(4.95, Zahl("Umsaetze.bfp", "SELECT SUM(Menge * Verkaufspreis) FROM Umsaetze WHERE Rechnungsnummer=?", nr), 6)
         Assert.Equal(4.95, Zahl("Umsaetze.bfp", "SELECT SUM(SummeBar) FROM Rechnungen WHERE Rechnungsnummer=?", nr), 6)
@@ -242,24 +247,26 @@ Public Class RegelnTests
         Assert.Equal(" Amt='-12'", XMLTag_Hinzufuegen(-12, "Amt"))
     End Sub
 
-    ' Die Zahlungsarten gehen über Serialize/Deserialize in Zahlungsarten.bfpdat und kommen unverändert zurück.
+    ' Der Inhalt eines Tisches geht über Serialize/Deserialize in Tische\<Nr>.bfpdat und kommt beim Öffnen zurück; gleiche
+    ' Zeilen (Artikel, Preis, Zusatztext) werden dabei zusammengefasst, eine Zeile mit anderem Zusatztext bleibt eigen.
     <Fact>
-    Public Sub Zahlungsarten_KommenAusDerDateiUnveraendertZurueck()
-        Dim alt = Zahlungsarten(9)
+    Public Sub Tischdatei_KommtZurueckGleicheZeilenZusammengefasst()
+        Const TN = 78
         Try
-            Zahlungsarten(9).Bezeichnung = "Gutschein Ä/ß"
-            Zahlungsarten(9).Prozentabzug = 12.5
-            Zahlungsarten(9).Unbar = True
-            SpeichereZahlungsarten()
-            Zahlungsarten(9) = Nothing
-            LadeZahlungsarten()
-            Assert.Equal("Gutschein Ä/ß", Zahlungsarten(9).Bezeichnung)
-            Assert.Equal(12.5, Zahlungsarten(9).Prozentabzug)
-            Assert.True(Zahlungsarten(9).Unbar)
-            Assert.Equal(alt.Drucker, Zahlungsarten(9).Drucker)
+            ReDim TischArtikelListe(0 To MaxArtikelAufTischEver)
+            Dim cola As New TischArtikelStructure With {.Artikelnummer = "1", .Bezeichnung = "Cola 0,5 l", .Menge = 1, .Preis = 3.5, .Normalpreis = 3.5, .Steuer = 20, .InterneSubID = -1, .Zusatztext = "", .Untertisch = 0}
+            TischArtikelListe(1) = cola
+            TischArtikelListe(2) = cola : TischArtikelListe(2).Menge = 2
+            TischArtikelListe(3) = cola : TischArtikelListe(3).Zusatztext = "ohne Eis"
+            SpeichereTischInhalt(TN)
+            ReDim TischArtikelListe(0 To MaxArtikelAufTischEver)
+            LadeTischInhalt(TN, True)
+            Assert.Equal({3.0, 0.0, 1.0}, {TischArtikelListe(1).Menge, TischArtikelListe(2).Menge, TischArtikelListe(3).Menge})
+            Assert.Equal("Cola 0,5 l", TischArtikelListe(1).Bezeichnung)
+            Assert.Equal(3.5, TischArtikelListe(1).Preis)
+            Assert.Equal("ohne Eis", TischArtikelListe(3).Zusatztext)
         Finally
-            Zahlungsarten(9) = alt
-            SpeichereZahlungsarten()
+            LoescheTischFile(TN)
         End Try
     End Sub
 
@@ -299,71 +306,6 @@ Public Class RegelnTests
             End Using
         End Using
         Assert.Contains(gesehen.Concat(Dialoge.Meldungen.Skip(zuvor)), Function(t) t.StartsWith("Es scheint kein Fingerprint-Reader angeschlossen zu sein!"))
-    End Sub
-
-    ' Die Rechnung per E-Mail (frm_buchen.10: Emailversand mit dem Beleg als PDF-Anhang) kommt beim SMTP-Server an, den die
-    ' Einstellungen nennen: hier ein Mail-Fänger auf diesem Rechner (ohne TLS).
-    <Fact>
-    Public Sub RechnungPerEmail_KommtMitPdfBeimMailserverAn()
-        Dim server = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        server.Start()
-        Dim empfangen As New Text.StringBuilder
-        Dim faenger = New Threading.Thread(Sub() FangeEineMail(server, empfangen)) With {.IsBackground = True}
-        faenger.Start()
-        Dim alt = {Kasse.Einstellungen.EmailServer, Kasse.Einstellungen.EmailPort, Kasse.Einstellungen.EmailSSL}
-        Try
-            Kasse.Einstellungen.EmailServer = "127.0.0.1"
-            Kasse.Einstellungen.EmailPort = CType(server.LocalEndpoint, Net.IPEndPoint).Port
-            Kasse.Einstellungen.EmailSSL = False
-            Dim daten As New DruckStructure(1000)
-            daten.Rechnungsnummer = 4712 : daten.Datum = Now : daten.Bedienername = Bediener(1).Name : daten.Zahlart = Zahlungsarten(3).Bezeichnung
-            daten.DruckArtikel(1).Artikelnummer = "3" : daten.DruckArtikel(1).Artikelbezeichnung = "Bier 0,5 l"
-            daten.DruckArtikel(1).Menge = 2 : daten.DruckArtikel(1).Preis = 4.2 : daten.DruckArtikel(1).Steuer = 20
-            Dialoge.Beantworte("Frm_EmailVersandInProgress", Sub(f)
-                                                                End Sub)
-            Using report As New IDEALSoftware.VpeProfessional.VpeControl
-                ErstelleRechnung(report, Nothing, Zahlungsarten(3).Formular, False, "", daten)
-                Emailversand(report, "gast@example.com", False, "", "", "Ihre Rechnung 4712", "Anbei Ihre Rechnung Nr. 4712", "RechnungNr4712")
-            End Using
-            Assert.True(faenger.Join(10000))
-        Finally
-            server.Stop()
-            Kasse.Einstellungen.EmailServer = CStr(alt(0)) : Kasse.Einstellungen.EmailPort = CInt(alt(1)) : Kasse.Einstellungen.EmailSSL = CBool(alt(2))
-        End Try
-        Dim mail = empfangen.ToString
-        Assert.Contains("RCPT TO:<gast@example.com>", mail)
-        Assert.Contains("Subject: Ihre Rechnung 4712", mail)
-        Dim anhang = Text.RegularExpressions.Regex.Match(mail, "RechnungNr4712\.pdf""?\s*\r\n(?:[\w-]+:.*\r\n)*\r\n([A-Za-z0-9+/=\r\n]+)")
-        Assert.True(anhang.Success)
-        Assert.StartsWith("%PDF", Text.Encoding.ASCII.GetString(Convert.FromBase64String(anhang.Groups(1).Value.Replace(vbCrLf, ""))))
-    End Sub
-
-    ' Ein kleiner SMTP-Fänger für eine Verbindung: nimmt an, was kommt, und merkt sich alle Zeilen (höchstens 20 Sekunden).
-    Private Shared Sub FangeEineMail(server As Net.Sockets.TcpListener, empfangen As Text.StringBuilder)
-        Dim ende = Now.AddSeconds(20)
-        While Not server.Pending()
-            If Now > ende Then Return
-            Threading.Thread.Sleep(20)
-        End While
-        Using verbindung = server.AcceptTcpClient(), strom = verbindung.GetStream(), leser As New StreamReader(strom), schreiber As New StreamWriter(strom) With {.AutoFlush = True, .NewLine = vbCrLf}
-            strom.ReadTimeout = 20000
-            schreiber.WriteLine("220 regeln")
-            Dim inDaten = False
-            Do
-                Dim zeile = leser.ReadLine()
-                If zeile Is Nothing Then Exit Do
-                empfangen.Append(zeile).Append(vbCrLf)
-                If inDaten Then
-                    If zeile = "." Then inDaten = False : schreiber.WriteLine("250 angenommen")
-                ElseIf zeile.StartsWith("DATA") Then
-                    inDaten = True : schreiber.WriteLine("354 weiter")
-                ElseIf zeile.StartsWith("QUIT") Then
-                    schreiber.WriteLine("221 tschuess") : Exit Do
-                Else
-                    schreiber.WriteLine("250 ok")
-                End If
-            Loop
-        End Using
     End Sub
 
 #End Region

@@ -99,11 +99,11 @@ Partial Public Class frm_buchen
 
     ''' <summary>
     ''' Inside this class the bare names Graphics and Pen refer to these fields, not the
-    ''' System.Drawing types. Code here must qualify the type names. Both fields are Nothing until
-    ''' assigned.
+    ''' System.Drawing types. Code here must qualify the type names. Graphics is Nothing until
+    ''' assigned; Pen draws the handwritten strokes in black.
     ''' </summary>
     Private Graphics As Graphics
-    Private Pen As Pen
+    Private Pen As New System.Drawing.Pen(System.Drawing.Color.Black)
     ''' <summary>
     ''' Point is a structure, so this field starts at (0, 0), not Nothing.
     ''' </summary>
