@@ -71,6 +71,13 @@ Public Class BerichteTests
         Return nr
     End Function
 
+    ' Öffnet den Tagesbericht mit eingestelltem Buchungstagende (bei "00:01" fragt sein Load erst danach)
+    Friend Shared Function Tagesbericht() As Form
+        Dim f As Form = Nothing
+        MitEinstellungen(Sub() f = Zeige(Forms.frm_tagesabschluss), "TagesEnde", "05:00")
+        Return f
+    End Function
+
     ' Öffnet ein Formular (sein Load läuft wie bei ShowDialog); Meldungen beantwortet Dialoge
     Friend Shared Function Zeige(Of T As Form)(f As T) As T
         f.Show()
@@ -173,7 +180,7 @@ Public Class BerichteTests
     <Fact>
     Public Sub Tageszwischenbericht_zeigt_offene_Umsaetze_ohne_abzuschliessen()
         Verkaufe(3, "4")
-        Dim f = Zeige(Forms.frm_tagesabschluss)
+        Dim f = Tagesbericht()
         Klick(f, "btn_Zwischenbericht")
         Klick(f, "btn_DruckPDF")
         Assert.Contains("Tageszwischenbericht", TempPdf())
@@ -193,7 +200,7 @@ Public Class BerichteTests
     Public Sub Tagesabschluss_Nachdruck_liest_den_gespeicherten_Abschluss()
         Verkaufe(3, "5")
         Dim nr = Abschluss()
-        Dim f = Zeige(Forms.frm_tagesabschluss)
+        Dim f = Tagesbericht()
         Klick(f, "btn_Nachdruck")
         Dim liste = CType(Feld(f, "ComboBox_Nachdruck"), ComboBox)
         liste.SelectedIndex = liste.Items.Cast(Of String).ToList.FindIndex(Function(s) s.StartsWith(nr & " |"))

@@ -11,6 +11,11 @@ Public Module Dialoge
     ' Merkt eine Antwort für das nächste sichtbare Fenster mit diesem Namen (Form.Name oder Klassenname) vor.
     Public Sub Beantworte(fenster As String, antwort As Action(Of Form))
         Antworten.Add(New KeyValuePair(Of String, Action(Of Form))(fenster, antwort))
+        Starte()
+    End Sub
+
+    ' Startet den Timer (Kasse.Starte tut es), damit auch eine unerwartete erste Meldung geschlossen wird.
+    Public Sub Starte()
         If Uhr Is Nothing Then
             Uhr = New Timer With {.Interval = 100}
             Uhr.Start()

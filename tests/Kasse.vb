@@ -33,6 +33,7 @@ Public Module Kasse
 
     Public Sub Starte()
         If Daten IsNot Nothing Then Return
+        Dialoge.Starte()
         Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
         AblaufDatum = DateTime.Parse(AblaufDatumString)
         Dim namen = {"glutenhaltiges Getreide", "Krebstiere", "Ei", "Fisch", "Erdnuss", "Soja", "Milch oder Laktose", "Schalenfrüchte", "Sellerie", "Senf", "Sesam", "Schwefeldiosxid und Sulfite", "Lupinen", "Weichtiere", "keine"}

@@ -350,6 +350,12 @@ Public Class WartungTests
         End Try
     End Sub
 
+    ' Internetzeit beim Start: der Zeitserver (fest im Code) ist hier nicht erreichbar; das gilt als keine Abweichung.
+    <Fact>
+    Public Sub Internetzeit_OhneZeitserverKeineWarnung()
+        Assert.False(WeichtWindowsZeitVonTimeServerAb())
+    End Sub
+
     ' Erster Start: "Demo starten" setzt die Demo-Seriennummer; die Lizenzmodul-Abfrage (lc, Ersatz verweigert) ergibt
     ' den Demomodus.
     <Fact>

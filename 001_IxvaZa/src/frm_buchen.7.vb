@@ -742,6 +742,7 @@ Partial Public Class frm_buchen
         Dim g As Graphics = Graphics.FromImage(result)
         BitBlt(g.GetHdc(), 0, 0, rect.Width, rect.Height, _
                gx.GetHdc(), rect.Left, rect.Top, SRCCOPY)
+        g.ReleaseHdc() : gx.ReleaseHdc()
         g.Dispose()
         Return result
     End Function

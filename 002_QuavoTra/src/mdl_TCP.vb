@@ -37,6 +37,7 @@ Module mdl_TCP
         Dim bytes As Integer
         Dim istzuende As Boolean
         istzuende = False
+        Dim myListener As System.Net.Sockets.TcpListener = Nothing
         While Not istzuende
             ' Do not listen again until the previous message has been cleared.
             While TCPEmpfangsString <> ""
@@ -44,9 +45,12 @@ Module mdl_TCP
             End While
             Try
                 Dim ipAddress As System.Net.IPAddress = System.Net.IPAddress.Parse(Serveradresse)
-                ' A new listener is made for each message, so only one device is served at a time.
-                Dim myListener As New System.Net.Sockets.TcpListener(ipAddress, ServerPort)
-                myListener.Start()
+                ' One listener serves all messages; one device is served at a time, the others wait in its backlog.
+                If myListener Is Nothing Then
+                    Dim neuerListener As New System.Net.Sockets.TcpListener(ipAddress, ServerPort)
+                    neuerListener.Start()
+                    myListener = neuerListener
+                End If
 
                 Dim sBuffer(MaxNachrichtenLaenge) As Byte
                 Dim sServerData As String = Nothing
@@ -84,8 +88,6 @@ Module mdl_TCP
                     myNS = Nothing
                     myClient.Close()
                     myClient = Nothing
-                    myListener.Stop()
-                    myListener = Nothing
                     Continue While
                 End If
                 ' Option Compare Text makes this match case-insensitive. "#OK" is preset so the
@@ -114,8 +116,6 @@ Module mdl_TCP
                 myNS = Nothing
                 myClient.Close()
                 myClient = Nothing
-                myListener.Stop()
-                myListener = Nothing
                 While IstInPDAVerarbeitung
                     System.Threading.Thread.Sleep(200)
                 End While
@@ -130,6 +130,7 @@ Module mdl_TCP
             ' Clearing here lets the wait at the top of the loop pass.
             TCPEmpfangsString = ""
         End While
+        If myListener IsNot Nothing Then myListener.Stop()
     End Sub
 
     ''' <summary>
