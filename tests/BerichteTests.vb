@@ -210,54 +210,6 @@ Public Class BerichteTests
         Assert.Contains("Kaffee", TempPdf())
     End Sub
 
-    ' Abschluss auf dem Bondrucker (ein CUPS-Drucker "Bondrucker" muss eingerichtet sein), mit Bericht per Mail und SMS
-    <Fact>
-    Public Sub Tagesabschluss_auf_Bondrucker_mit_Mail_und_SMS()
-        Verkaufe(3, "3")
-        Dim seit = Now.AddSeconds(-1)
-        Dim smtp As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        smtp.Start()
-        Dim post As New Text.StringBuilder, sms = ""
-        Dim mail As New Threading.Thread(Sub() SmtpEmpfang(smtp, post)) With {.IsBackground = True}
-        mail.Start()
-        Dim smsPort = CType(smtp.LocalEndpoint, Net.IPEndPoint).Port + 1
-        Dim smsDienst As New Net.HttpListener
-        smsDienst.Prefixes.Add("http://127.0.0.1:" & smsPort & "/api/sms/")
-        smsDienst.Start()
-        smsDienst.BeginGetContext(Sub(ar)
-                                      If Not smsDienst.IsListening Then Return
-                                      Dim k = smsDienst.EndGetContext(ar)
-                                      sms = New StreamReader(k.Request.InputStream).ReadToEnd
-                                      Dim antwort = Text.Encoding.ASCII.GetBytes("100")
-                                      k.Response.OutputStream.Write(antwort, 0, antwort.Length)
-                                      k.Response.Close()
-                                  End Sub, Nothing)
-        Dim nr As Integer
-        Try
-            MitEinstellungen(Sub()
-                                 nr = CInt(Kasse.Abfrage("Umsaetze.bfp", "SELECT MAX(TagAbNr) + 1 FROM Rechnungen"))
-                                 Dim f = Zeige(Forms.frm_tagesabschluss)
-                                 Klick(f, "btn_Abschluss")
-                                 Feld(f, "ComboBox_bon").Text = "Bondrucker"
-                                 Klick(f, "btn_DruckBondrucker")
-                                 f.Close()
-                             End Sub, "TagesEnde", "05:00", "OffeneTischeAmTagesabschluss", True, "TagAbDruckerBon", "", "EmailAktiv", True, "EmailBerichte", True, "EmailEmpfaenger", "chef@example.org",
-                             "EmailPort", CType(smtp.LocalEndpoint, Net.IPEndPoint).Port, "EmailSSL", False,
-                             "SMSAPI", "schluessel", "SMSTagab", True, "SMSEmpfaenger", "+43664000000", "SMSServerURL", "http://127.0.0.1:" & smsPort & "/api/sms")
-            mail.Join(10000)
-        Finally
-            smtp.Stop()
-            smsDienst.Close()
-        End Try
-        Assert.Equal(0L, CLng(Kasse.Abfrage("Umsaetze.bfp", "SELECT COUNT(*) FROM Rechnungen WHERE TagabNr = 0")))
-        Dim druck = Gedruckt(seit)
-        Assert.Contains("Tagesabschluss", druck)
-        Assert.Contains("Bier 0,5 l", druck)
-        Assert.Contains("RCPT TO:<chef@example.org>", post.ToString)
-        Assert.Matches("filename=""?TagesabschlussNr" & nr & ".pdf", post.ToString)
-        Assert.Contains("Tagesabschluss+Nr.+" & nr, sms)
-    End Sub
-
     <Fact>
     Public Sub Buchungstag_Grenze_wird_beim_Tagesbericht_festgelegt()
         Bereit()

@@ -2,11 +2,13 @@ Imports QuavoTra
 
 ' Beantwortet in Tests die modalen Fenster des Programms: ein Timer des UI-Threads (er läuft auch in den Schleifen
 ' von ShowDialog) sucht offene Fenster und führt die für sie vorgemerkte Antwort aus. Eine Meldung (FRM_Messagebox),
-' für die nichts vorgemerkt ist, wird mit OK, Nein oder Abbrechen geschlossen, damit kein Test hängen bleibt.
+' für die nichts vorgemerkt ist, wird mit OK, Nein oder Abbrechen geschlossen, eine modale Druckerfrage
+' (frm_Zahlungsarten) nach drei Sekunden, damit kein Test hängen bleibt.
 Public Module Dialoge
     Public ReadOnly Meldungen As New List(Of String)
     Private ReadOnly Antworten As New List(Of KeyValuePair(Of String, Action(Of Form)))
     Private WithEvents Uhr As Timer
+    Private ReadOnly Gesehen As New Dictionary(Of Form, Date)
 
     ' Merkt eine Antwort für das nächste sichtbare Fenster mit diesem Namen (Form.Name oder Klassenname) vor.
     Public Sub Beantworte(fenster As String, antwort As Action(Of Form))
@@ -55,6 +57,10 @@ Public Module Dialoge
                 ' nach dem Tick ausführen: ein Timer tickt unter Mono nicht, solange sein Tick läuft (Folgedialoge)
                 f.BeginInvoke(a.Value, f)
                 Return
+            ElseIf TypeOf f Is frm_Zahlungsarten AndAlso f.Modal Then
+                ' die Frage nach dem Standarddrucker beim Rechnungsdruck ("Standard"), für die nichts vorgemerkt ist
+                If Not Gesehen.ContainsKey(f) Then Gesehen(f) = Now
+                If Now > Gesehen(f).AddSeconds(3) Then Gesehen.Remove(f) : f.BeginInvoke(New Action(AddressOf f.Close)) : Return
             ElseIf TypeOf f Is FRM_Messagebox AndAlso f.Tag IsNot "beantwortet" Then
                 Dim m = CType(f, FRM_Messagebox)
                 For Each b In {m.Button_OK, m.Button_No, m.Button_Cancel}
