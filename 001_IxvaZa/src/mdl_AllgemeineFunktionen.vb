@@ -489,6 +489,7 @@ Module mdl_AllgemeineFunktionen
         PDABediener.Sonderberechtigung1 = Boolean.Parse(XMLDoc.SelectSingleNode("/BedienerStructure/Sonderberechtigung1").InnerText)
         PDABediener.Sonderberechtigung2 = Boolean.Parse(XMLDoc.SelectSingleNode("/BedienerStructure/Sonderberechtigung2").InnerText)
         PDABediener.Sonderberechtigung3 = Boolean.Parse(XMLDoc.SelectSingleNode("/BedienerStructure/Sonderberechtigung3").InnerText)
+        PDABediener.SofortstornoVerbieten = Boolean.Parse(XMLDoc.SelectSingleNode("/BedienerStructure/SofortstornoVerbieten").InnerText)
 
         XMLDoc = Nothing
         Return
