@@ -119,36 +119,6 @@ Public Class BerichteTests
         End Try
     End Sub
 
-    ' Ein SMTP-Empfänger für eine Verbindung (Stand-in des Mailservers): nimmt die Post an und hält sie fest
-    Friend Shared Sub SmtpEmpfang(server As Net.Sockets.TcpListener, post As Text.StringBuilder)
-        Dim verbindung As Net.Sockets.TcpClient
-        Try
-            verbindung = server.AcceptTcpClient()
-        Catch ex As Net.Sockets.SocketException
-            Return ' beendet, ohne dass Post kam
-        End Try
-        Using c = verbindung, s = c.GetStream(), r As New StreamReader(s), w As New StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
-            w.WriteLine("220 test")
-            Dim daten = False
-            Do
-                Dim z = r.ReadLine()
-                If z Is Nothing Then Exit Do
-                SyncLock post
-                    post.AppendLine(z)
-                End SyncLock
-                If daten Then
-                    If z = "." Then daten = False : w.WriteLine("250 ok")
-                ElseIf z.StartsWith("DATA") Then
-                    daten = True : w.WriteLine("354 go")
-                ElseIf z.StartsWith("QUIT") Then
-                    w.WriteLine("221 bye") : Exit Do
-                Else
-                    w.WriteLine("250 ok")
-                End If
-            Loop
-        End Using
-    End Sub
-
     Friend Shared Function TempPdf() As String
         Return PdfText(Path.Combine(Kasse.Daten, "PDF", "temp.pdf"))
     End Function

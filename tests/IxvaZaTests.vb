@@ -55,20 +55,9 @@ Friend NotInheritable Class PdaServer
         Return IO.File.Exists(IO.Path.Combine(Heim, name & ".erledigt"))
     End Function
 
-    ' Eine SQL-Abfrage auf eine Datenbank der Kasse (über den OleDb-Ersatz der Kasse, wie Kasse.Abfrage)
+    ' Eine SQL-Abfrage auf eine Datenbank der Kasse im Kindprozess
     Public Shared Function Abfrage(datei As String, sql As String, ParamArray werte() As Object) As Object
-        Dim asm = GetType(QuavoTra.frm_PDAUeberwachung).Assembly
-        Dim verbindung As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Daten & datei & ";")
-        verbindung.Open()
-        Try
-            Dim befehl As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbCommand"), sql, verbindung)
-            For Each w In werte
-                befehl.Parameters.AddWithValue("?", w)
-            Next
-            Return befehl.ExecuteScalar()
-        Finally
-            verbindung.Close()
-        End Try
+        Return Kasse.AbfrageIn(Daten, datei, sql, werte)
     End Function
 
     Public Shared Function Belegt(tisch As Integer) As Boolean

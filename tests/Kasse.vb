@@ -17,8 +17,13 @@ Public Module Kasse
     ' Eine SQL-Anweisung auf eine Datenbank des Datenordners, über den OleDb-Ersatz der Kasse (stubs/OleDb.vb;
     ' spät gebunden, weil er im Testprojekt neben dem System.Data.OleDb des Frameworks steht); gibt ExecuteScalar zurück.
     Public Function Abfrage(datei As String, sql As String, ParamArray werte() As Object) As Object
+        Return AbfrageIn(Daten, datei, sql, werte)
+    End Function
+
+    ' Dasselbe in einem anderen Datenordner (z. B. dem der Kasse in einem Kindprozess).
+    Public Function AbfrageIn(ordner As String, datei As String, sql As String, ParamArray werte() As Object) As Object
         Dim asm = GetType(mdl_Hauptmodul).Assembly
-        Dim verbindung As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Daten & datei & ";")
+        Dim verbindung As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ordner & datei & ";")
         verbindung.Open()
         Try
             Dim befehl As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbCommand"), sql, verbindung)
