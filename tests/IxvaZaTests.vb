@@ -39,6 +39,11 @@ Friend NotInheritable Class PdaServer
         Daten = IO.File.ReadAllText(bereit)
     End Sub
 
+    ' Eine Datei im Arbeitsordner der Kasse (z.B. der Austauschordner der Hotelsoftware)
+    Public Shared Function Datei(ParamArray teile() As String) As String
+        Return IO.Path.Combine({Heim}.Concat(teile).ToArray)
+    End Function
+
     ' Fehler, die im Kindprozess bei der Verarbeitung an der Kasse auftraten (leer, wenn keine)
     Public Shared Function Fehler() As String
         Dim datei = IO.Path.Combine(Heim, "fehler")
@@ -93,7 +98,39 @@ Public Class PdaServerKind
         For i = 1 To QuavoTra.MaxZahlungsartenAnzahl
             If QuavoTra.Zahlungsarten(i).Drucker = "Standard" Then QuavoTra.Zahlungsarten(i).Drucker = "Bondrucker"
         Next
+        ' Zahlungsart 10 "Prozent" wie BAR Rechnung, mit variablen Prozenten (wie frm_Zahlungsarten sie speichert)
+        QuavoTra.Zahlungsarten(10) = QuavoTra.Zahlungsarten(3)
+        QuavoTra.Zahlungsarten(10).Nummer = 10
+        QuavoTra.Zahlungsarten(10).Bezeichnung = "Prozent"
+        QuavoTra.Zahlungsarten(10).VariableProzente = True
         QuavoTra.SpeichereZahlungsarten()
+        ' Hotelanbindung (frm_Hotelsoftwareanbindung): die Hotelsoftware legt die eingecheckten Zimmer in HS3CASH.OUT ab;
+        ' Belegdruck an (Küchenbon und Küchendisplay beim Senden); Teilabrechnung auf PDA-Ebene 1 (frm_PDAFlexXTasten)
+        Dim hotel = IO.Path.Combine(heim, "hotel")
+        IO.Directory.CreateDirectory(hotel)
+        IO.File.WriteAllText(IO.Path.Combine(hotel, "HS3CASH.OUT"), """4711"";""12"";""Meier""" & vbCrLf)
+        QuavoTra.My.MySettings.Default.Hotelsoftwareanbindung = True
+        QuavoTra.My.MySettings.Default.HotelsoftwareSyncPfad = hotel
+        QuavoTra.My.MySettings.Default.Belegdruck = True
+        QuavoTra.My.MySettings.Default.PDASplittEbene = 1
+        ' Artikel, wie der Artikelstamm sie speichert: Allergene, EAN, Lagerstand auf der Taste, Küchendisplay, ein Modifikator
+        QuavoTra.LadeArtikelDatenbank(0, "")
+        Dim neu = QuavoTra.MaxArtikelAnzahlLoaded + 1
+        QuavoTra.Artikelliste(neu) = QuavoTra.Artikelliste(ArtikelIndex("10"))
+        QuavoTra.Artikelliste(neu).Artikelnummer = "20" : QuavoTra.Artikelliste(neu).Artikelbezeichnung = "Zwiebeln"
+        QuavoTra.Artikelliste(neu).Preis1 = 0 : QuavoTra.Artikelliste(neu).Modifikator = True
+        QuavoTra.Artikelliste(ArtikelIndex("10")).Bondrucker1 = "Ferndisplay 1"
+        QuavoTra.Artikelliste(ArtikelIndex("10")).AllergeneInfo = "Sellerie"
+        QuavoTra.Artikelliste(ArtikelIndex("11")).AllergeneInfo = "glutenhaltiges Getreide, Ei"
+        QuavoTra.Artikelliste(ArtikelIndex("12")).AllergeneInfo = "glutenhaltiges Getreide, Ei, Milch oder Laktose"
+        QuavoTra.Artikelliste(ArtikelIndex("1")).EAN = "4000000000017"
+        QuavoTra.Artikelliste(ArtikelIndex("5")).LagerstandAufTaste = True
+        QuavoTra.Artikelliste(ArtikelIndex("5")).Lager1 = 7
+        QuavoTra.LagerStandWurdeManuellGeaendert = True
+        For Each nr In {"1", "5", "10", "11", "12", "20"}
+            QuavoTra.AktualisiereArtikelInDatenbank(ArtikelIndex(nr))
+        Next
+        QuavoTra.LagerStandWurdeManuellGeaendert = False
         ' "pda" mit Port auf der Befehlszeile setzt den TCP-Port; der Server hört auf 127.0.0.1
         QuavoTra.My.MySettings.Default.TCPPort = port
         QuavoTra.mdl_TCP.Serveradresse = "127.0.0.1"
@@ -113,6 +150,15 @@ Public Class PdaServerKind
         Taste(6, "Stornieren", "", 2, "Stornieren")
         Taste(7, "10% Rabatt", "", 2, "P002")
         Taste(8, "Preis ändern", "", 2, "Preis ändern")
+        Taste(9, "Tisch Splitten", "", 2, "Tisch Splitten")
+        Taste(10, "Auf Zimmer", "", 3, "Z008 Auf Zimmer")
+        Taste(11, "Prozent", "", 3, "Z010 Prozent")
+        Taste(12, "Ferndisplay Abruf", "", 2, "Ferndisplay Abruf")
+        Taste(13, "Kaffee", "5", 0, "")
+        Taste(14, "Barcodescanner", "", 2, "Barcodescanner")
+        Taste(15, "Allergiker", "", 2, "Allergiker Artikelsuche")
+        Taste(16, "Zimmerinfo", "", 2, "Zimmerinfo")
+        Taste(17, "Gemüsesuppe", "10", 0, "")
         tasten.SpeichereTouchscreenTastenPDA()
         ' Tischplan 1 für das Handgerät: Tisch 48 und ein Pfeil
         ReDim QuavoTra.TischplanElemente(200)
@@ -146,6 +192,10 @@ Public Class PdaServerKind
                             End Sub
         Application.Run(f)
     End Sub
+
+    Private Shared Function ArtikelIndex(nr As String) As Integer
+        Return Array.FindIndex(QuavoTra.Artikelliste, Function(a) a.Artikelnummer = nr)
+    End Function
 
     Private Shared Sub Element(nr As Integer, tisch As Integer, links As Integer, oben As Integer, breite As Integer, hoehe As Integer, bild As String)
         With QuavoTra.TischplanElemente(nr)
@@ -739,6 +789,110 @@ Public Class IxvaZaTests
         Assert.Empty(b.Meldungen)
         Assert.True(IO.File.Exists(IO.Path.Combine(PdaServer.Daten, "Temp", "B52_1.jpg")))
         Assert.Equal("B52_1", PdaServer.Artikel(52).First(Function(a) a.Bezeichnung = "Wiener Schnitzel").HandschriftlichBildName)
+    End Sub
+
+    ' Funktionstaste "Tisch Splitten" am gesendeten Tisch 53: das Bier auf Platz 1 legen, Plätze tauschen, Teilabrechnung
+    ' von Platz 1 mit "BAR Rechnung" (SENDTABLE und BILLING mit SPLITT): die Kasse rechnet nur das Bier ab, das Schnitzel
+    ' bleibt; das Handgerät öffnet den Tisch zum Weitersplitten wieder
+    <Fact>
+    Public Sub Teilabrechnung_NachTischSplitten()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim drucke = Druckausgaben()
+        Dim rest As New List(Of String)
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(53) _
+         .KlickText("frm_buchen", "Wiener Schnitzel") _
+         .KlickText("frm_buchen", "Bier 0,5 l") _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Tisch(53) _
+         .KlickText("frm_buchen", "Tisch Splitten") _
+         .Dann(Function() Bereit("frm_buchen"), Sub() CType(Bedienung.Element("frm_buchen", "ListBox_Splitt"), ListBox).SelectedIndex = 1) _
+         .Klick("frm_buchen", "btn_tauschen") _
+         .Klick("frm_buchen", "Button_Teilabrechnung") _
+         .KlickText("frm_buchen", "BAR Rechnung") _
+         .Dann(Function() Bereit("frm_buchen") AndAlso Bedienung.Element("frm_buchen", "Panel_Splitt").Visible, Sub() rest.AddRange(CType(Bedienung.Element("frm_buchen", "ListBox_Splitt"), ListBox).Items.Cast(Of String))) _
+         .Klick("frm_buchen", "Button_abbrechenSplitt") _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_abbrechen") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Equal(2, rest.Count)
+        Assert.Contains("Wiener Schnitzel", rest(0))
+        Assert.True(PdaServer.Belegt(53))
+        Assert.Equal({"Wiener Schnitzel"}, PdaServer.Artikel(53).Where(Function(a) a.Menge <> 0).Select(Function(a) a.Bezeichnung).ToList)
+        Dim rechnung = Druckausgaben().Except(drucke).Select(Function(d) IO.File.ReadAllText(d)).Single(Function(t) t.Contains("Tisch: 53/"))
+        Assert.Contains("4,20 Bier 0,5 l", rechnung)
+        Assert.DoesNotContain("Wiener Schnitzel", rechnung)
+    End Sub
+
+    ' Funktionstaste "Zimmerinfo" (GETROOMS) zeigt die Zimmer der Hotelsoftware; Zahlungstaste "Auf Zimmer": Zimmer wählen,
+    ' die Kasse rechnet den Tisch auf die Buchungsnummer ab und übergibt die Positionen der Hotelsoftware (HS3CASH.IN)
+    <Fact>
+    Public Sub Zimmerinfo_UndAbrechnungAufZimmer()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim zimmer As New List(Of String)
+        Dim knopf = ""
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(54) _
+         .KlickText("frm_buchen", "Wiener Schnitzel") _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Tisch(54) _
+         .KlickText("frm_buchen", "Zimmerinfo") _
+         .Dann(Function() Bereit("frm_ZimmerAuswahl"), Sub() zimmer.AddRange(CType(Bedienung.Element("frm_ZimmerAuswahl", "ListBox_Zimmer"), ListBox).Items.Cast(Of String))) _
+         .Klick("frm_ZimmerAuswahl", "btn_Abbruch") _
+         .KlickText("frm_buchen", "Auf Zimmer") _
+         .Dann(Function() Bereit("frm_ZimmerAuswahl"), Sub()
+                                                          CType(Bedienung.Element("frm_ZimmerAuswahl", "ListBox_Zimmer"), ListBox).SelectedIndex = 0
+                                                          knopf = Bedienung.Element("frm_ZimmerAuswahl", "btn_beenden").Text
+                                                      End Sub) _
+         .Klick("frm_ZimmerAuswahl", "btn_beenden") _
+         .Dann(Function() Bedienung.Fenster("frm_buchen") Is Nothing AndAlso Bereit("frm_Tischuebersicht")) _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Equal({"12   Meier"}, zimmer)
+        Assert.Equal("Auf Zimmer 12", knopf)
+        Assert.False(PdaServer.Belegt(54))
+        Dim zeile = Assert.Single(IO.File.ReadAllLines(PdaServer.Datei("hotel", "HS3CASH.IN")), Function(z) z.Contains("""Wiener Schnitzel"""))
+        Assert.StartsWith("""4711"";", zeile)
+        Assert.Contains(";""14,90"";", zeile)
+    End Sub
+
+    ' Zahlungstaste "Prozent" (Zahlungsart mit variablen Prozenten): ohne Eingabe wird der Tisch nur gespeichert und
+    ' freigegeben; mit 10 auf der Zifferntastatur (frm_Nummerneingabe) rechnet die Kasse mit 10 % Abzug ab
+    <Fact>
+    Public Sub ProzentAbrechnung_UeberNummerneingabe()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim drucke = Druckausgaben()
+        Dim gesperrt = True, belegt = False
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(55) _
+         .KlickText("frm_buchen", "Wiener Schnitzel") _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Tisch(55) _
+         .KlickText("frm_buchen", "Prozent") _
+         .Klick("frm_Nummerneingabe", "btn_beenden") _
+         .Meldung() _
+         .Dann(Function() Bedienung.Fenster("frm_buchen") Is Nothing AndAlso Bereit("frm_Tischuebersicht"), Sub()
+                                                                                                             gesperrt = PdaServer.Gesperrt(55)
+                                                                                                             belegt = PdaServer.Belegt(55)
+                                                                                                         End Sub) _
+         .Tisch(55) _
+         .KlickText("frm_buchen", "Prozent") _
+         .Klick("frm_Nummerneingabe", "btn_Nr1").Klick("frm_Nummerneingabe", "btn_Nr0") _
+         .Klick("frm_Nummerneingabe", "btn_beenden") _
+         .Dann(Function() Bedienung.Fenster("frm_buchen") Is Nothing AndAlso Bereit("frm_Tischuebersicht")) _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Equal({"Ohne Prozenteingabe keine Abrechnung auf diese Zahlungsart möglich. Tisch wird nur gespeichert, jedoch nicht abgerechnet!"}, b.Meldungen)
+        Assert.False(gesperrt)
+        Assert.True(belegt)
+        Assert.False(PdaServer.Belegt(55))
+        Dim rechnung = Druckausgaben().Except(drucke).Select(Function(d) IO.File.ReadAllText(d)).Single(Function(t) t.Contains("Tisch: 55/"))
+        Assert.Contains("13,41 Wiener Schnitzel", rechnung)
     End Sub
 
     ' Der neue Infobeleg (Zwischenrechnung) der Kasse für den Tisch, oder Nothing
