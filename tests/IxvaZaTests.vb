@@ -895,6 +895,142 @@ Public Class IxvaZaTests
         Assert.Contains("13,41 Wiener Schnitzel", rechnung)
     End Sub
 
+    ' Funktionstaste "Ferndisplay Abruf": die gesendete Gemüsesuppe steht im Küchendisplay der Kasse (GETFERNDISPLAY);
+    ' (ohne freigeschaltetes Küchendisplay mit "DEMO"); antippen markiert sie, "annoncieren" ruft sie in der Küche ab
+    ' (SENDFERNDISPLAY)
+    <Fact>
+    Public Sub Kuechenabruf_Ferndisplay()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim liste As New List(Of String)
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(56) _
+         .KlickText("frm_buchen", "Gemüsesuppe") _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Tisch(56) _
+         .KlickText("frm_buchen", "Ferndisplay Abruf") _
+         .Dann(Function() Bereit("frm_buchen"), Sub()
+                                                    Dim l = CType(Bedienung.Element("frm_buchen", "ListBox_Fernabruf"), ListBox)
+                                                    l.SelectedIndex = 0
+                                                    liste.AddRange(l.Items.Cast(Of String))
+                                                End Sub) _
+         .Klick("frm_buchen", "btn_annoncieren") _
+         .Dann(Function() Bereit("frm_buchen") AndAlso Not Bedienung.Element("frm_buchen", "Panel_Fernabruf").Visible) _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_abbrechen") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Equal({"# Gemüsesuppe  DEMO"}, liste)
+        Assert.True(CBool(PdaServer.Abfrage("Ferndisplay.bfp", "SELECT Abruf FROM Ferndisplay WHERE Tisch = ? AND PLU = '10'", 56)))
+    End Sub
+
+    ' Lagerstand auf der Taste: "Kaffee" fragt vor dem Buchen den Lagerstand an der Kasse ab (GETLAGERSTAND) und zeigt ihn;
+    ' bei 0 zeigt die Taste "(aus)", gebucht wird trotzdem
+    <Fact>
+    Public Sub Lagerstand_AufDerTaste()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim liste As New List(Of String)
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(57) _
+         .KlickText("frm_buchen", "Kaffee") _
+         .KlickText("frm_buchen", "Kaffee (noch 7)") _
+         .Dann(Function() Bereit("frm_buchen"), Sub() PdaServer.Abfrage("Artikel.bfp", "UPDATE Artikel SET Lager1 = 0 WHERE Artikelnummer = '5'")) _
+         .KlickText("frm_buchen", "Kaffee (noch 7)") _
+         .Dann(Function() Bedienung.MitText("frm_buchen", "Kaffee (aus)") IsNot Nothing, Sub() liste.AddRange(CType(Bedienung.Element("frm_buchen", "ListBox_Buchung"), ListBox).Items.Cast(Of String))) _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_abbrechen") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Contains("GESAMTSUMME: 9,60", liste.Last)
+    End Sub
+
+    ' Menü "Sitzplatz": Platz 2, Schnitzel buchen; "Änderung": "ohne" und den Modifikator Zwiebeln wählen, Zusatztext
+    ' eingeben; Fertig: die Kasse hält das Schnitzel auf Platz 2 mit dem Text und "ohne Zwiebeln" (Menge -1) darunter
+    <Fact>
+    Public Sub Modifikator_Zusatztext_Sitzplatz()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(58) _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_Sitzplatz") _
+         .Klick("frm_buchen", "btn_Platz2") _
+         .KlickText("frm_buchen", "Wiener Schnitzel") _
+         .Klick("frm_buchen", "btn_modifikation") _
+         .Klick("frm_buchen", "btn_ohne") _
+         .Dann(Function() Bereit("frm_buchen"), Sub()
+                                                    CType(Bedienung.Element("frm_buchen", "ListBox_Modifikationen"), ListBox).SelectedIndex = 0
+                                                    Bedienung.Element("frm_buchen", "TextBox_Zusatztext").Text = "gut durch"
+                                                End Sub) _
+         .Klick("frm_buchen", "btn_AenderungAbbrechen") _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Dim tisch = PdaServer.Artikel(58)
+        Dim schnitzel = tisch.Single(Function(a) a.Bezeichnung = "Wiener Schnitzel")
+        Assert.Equal("gut durch", schnitzel.Zusatztext)
+        Assert.Equal(2, schnitzel.Untertisch)
+        Dim ohne = tisch.Single(Function(a) a.Bezeichnung = "ohne Zwiebeln")
+        Assert.Equal(-1.0, ohne.Menge)
+        Assert.Equal(schnitzel.InterneID, ohne.InterneSubID)
+        Assert.Equal(2, ohne.Untertisch)
+    End Sub
+
+    ' Artikelsuche per Barcode (Funktionstaste "Barcodescanner": EAN scannen, Enter bucht die Cola) und nach Allergenen
+    ' ("Allergiker": ohne Ei bleibt nur die Gemüsesuppe, ohne Ei und Sellerie nichts)
+    <Fact>
+    Public Sub Artikelsuche_BarcodeUndAllergene()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim ohneEi As New List(Of String), ohneEiSellerie As New List(Of String)
+        Dim Liste = Function() CType(Bedienung.Element("frm_buchen", "ListBox_Allergiker"), ListBox).Items.Cast(Of String).ToList
+        Dim b As New Bedienung
+        b.Anmelden("111").Tisch(59) _
+         .KlickText("frm_buchen", "Barcodescanner") _
+         .Dann(Function() Bereit("frm_buchen"), Sub()
+                                                    Dim feld = Bedienung.Element("frm_buchen", "textbox_Barcode")
+                                                    feld.Text = "4000000000017"
+                                                    GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(feld, {New KeyEventArgs(Keys.Enter)})
+                                                End Sub) _
+         .Klick("frm_buchen", "Button_BarcodeSchliessen") _
+         .KlickText("frm_buchen", "Allergiker") _
+         .Dann(Function() Bereit("frm_buchen"), Sub()
+                                                    CType(Bedienung.Element("frm_buchen", "ComboBox_Allergiker1"), ComboBox).SelectedItem = "Ei"
+                                                    ohneEi.AddRange(Liste())
+                                                    CType(Bedienung.Element("frm_buchen", "ComboBox_Allergiker2"), ComboBox).SelectedItem = "Sellerie"
+                                                    ohneEiSellerie.AddRange(Liste())
+                                                End Sub) _
+         .Klick("frm_buchen", "btn_allergikerAbbrechen") _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
+         .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
+        b.Ausfuehren()
+        Assert.Empty(b.Meldungen)
+        Assert.Equal({"Gemüsesuppe"}, ohneEi)
+        Assert.Empty(ohneEiSellerie)
+        Assert.Equal({"Cola 0,5 l"}, PdaServer.Artikel(59).Select(Function(a) a.Bezeichnung).ToList)
+    End Sub
+
+    ' Uhrzeit von der Kasse (GETDATE; das Startfenster bietet es an, wenn das Gerät vor 2017 steht): das Handgerät setzt
+    ' Datum und Uhrzeit der Kasse über DateString/TimeString. Die stellen unter Mono die Uhr nicht, sondern werfen
+    ' PlatformNotSupportedException, nachdem sie den Wert umgewandelt haben; die Uhr dieses Rechners bleibt unberührt
+    <Fact>
+    Public Sub Uhrzeit_VonDerKasse()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim fehler As Exception = Nothing
+        Dim b As New Bedienung
+        b.Dann(Function() Bedienung.Fenster("frm_Hauptform") IsNot Nothing, Sub()
+                                                                                  Try
+                                                                                      mdl_AllgemeineFunktionen.StelleAtomZeit()
+                                                                                  Catch ex As Exception
+                                                                                      fehler = ex
+                                                                                  End Try
+                                                                              End Sub)
+        b.Ausfuehren()
+        Assert.IsType(Of PlatformNotSupportedException)(fehler)
+    End Sub
+
     ' Der neue Infobeleg (Zwischenrechnung) der Kasse für den Tisch, oder Nothing
     Friend Shared Function Infobeleg(vorher As List(Of String), tisch As Integer, bediener As String) As String
         For Each datei In Druckausgaben().Except(vorher)
