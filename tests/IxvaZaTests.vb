@@ -119,6 +119,10 @@ Public Class PdaServerKind
         QuavoTra.Artikelliste(neu) = QuavoTra.Artikelliste(ArtikelIndex("10"))
         QuavoTra.Artikelliste(neu).Artikelnummer = "20" : QuavoTra.Artikelliste(neu).Artikelbezeichnung = "Zwiebeln"
         QuavoTra.Artikelliste(neu).Preis1 = 0 : QuavoTra.Artikelliste(neu).Modifikator = True
+        QuavoTra.Artikelliste(neu + 1) = QuavoTra.Artikelliste(neu)
+        QuavoTra.Artikelliste(neu + 1).Artikelnummer = "21" : QuavoTra.Artikelliste(neu + 1).Artikelbezeichnung = "Zitrone"
+        ' Folgeartikel des Mineralwassers; 19 gibt es nicht (mehr)
+        QuavoTra.Artikelliste(ArtikelIndex("2")).FolgeartikelOpt = "19, 21"
         QuavoTra.Artikelliste(ArtikelIndex("10")).Bondrucker1 = "Ferndisplay 1"
         QuavoTra.Artikelliste(ArtikelIndex("10")).AllergeneInfo = "Sellerie"
         QuavoTra.Artikelliste(ArtikelIndex("11")).AllergeneInfo = "glutenhaltiges Getreide, Ei"
@@ -127,7 +131,7 @@ Public Class PdaServerKind
         QuavoTra.Artikelliste(ArtikelIndex("5")).LagerstandAufTaste = True
         QuavoTra.Artikelliste(ArtikelIndex("5")).Lager1 = 7
         QuavoTra.LagerStandWurdeManuellGeaendert = True
-        For Each nr In {"1", "5", "10", "11", "12", "20"}
+        For Each nr In {"1", "2", "5", "10", "11", "12", "20", "21"}
             QuavoTra.AktualisiereArtikelInDatenbank(ArtikelIndex(nr))
         Next
         QuavoTra.LagerStandWurdeManuellGeaendert = False
@@ -159,6 +163,7 @@ Public Class PdaServerKind
         Taste(15, "Allergiker", "", 2, "Allergiker Artikelsuche")
         Taste(16, "Zimmerinfo", "", 2, "Zimmerinfo")
         Taste(17, "Gemüsesuppe", "10", 0, "")
+        Taste(18, "Mineralwasser", "2", 0, "")
         tasten.SpeichereTouchscreenTastenPDA()
         ' Tischplan 1 für das Handgerät: Tisch 48 und ein Pfeil
         ReDim QuavoTra.TischplanElemente(200)
@@ -946,7 +951,9 @@ Public Class IxvaZaTests
     End Sub
 
     ' Menü "Sitzplatz": Platz 2, Schnitzel buchen; "Änderung": "ohne" und den Modifikator Zwiebeln wählen, Zusatztext
-    ' eingeben; Fertig: die Kasse hält das Schnitzel auf Platz 2 mit dem Text und "ohne Zwiebeln" (Menge -1) darunter
+    ' eingeben; das Mineralwasser schlägt seine Folgeartikel vor (Zitrone; die Nummer davor gibt es nicht): Zitrone wählen.
+    ' Fertig: die Kasse hält das Schnitzel auf Platz 2 mit dem Text und "ohne Zwiebeln" (Menge -1) darunter, die Zitrone
+    ' unter dem Wasser
     <Fact>
     Public Sub Modifikator_Zusatztext_Sitzplatz()
         PdaServer.Starte()
@@ -963,11 +970,15 @@ Public Class IxvaZaTests
                                                     Bedienung.Element("frm_buchen", "TextBox_Zusatztext").Text = "gut durch"
                                                 End Sub) _
          .Klick("frm_buchen", "btn_AenderungAbbrechen") _
+         .KlickText("frm_buchen", "Mineralwasser") _
+         .Dann(Function() Bereit("frm_buchen") AndAlso Bedienung.Element("frm_buchen", "Panel_Aenderungen").Visible, Sub() CType(Bedienung.Element("frm_buchen", "ListBox_Modifikationen"), ListBox).SelectedIndex = 0) _
+         .Klick("frm_buchen", "btn_AenderungAbbrechen") _
          .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
          .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
         b.Ausfuehren()
         Assert.Empty(b.Meldungen)
         Dim tisch = PdaServer.Artikel(58)
+        Assert.Equal(tisch.Single(Function(a) a.Bezeichnung = "Mineralwasser 0,5 l").InterneID, tisch.Single(Function(a) a.Bezeichnung = "Zitrone").InterneSubID)
         Dim schnitzel = tisch.Single(Function(a) a.Bezeichnung = "Wiener Schnitzel")
         Assert.Equal("gut durch", schnitzel.Zusatztext)
         Assert.Equal(2, schnitzel.Untertisch)

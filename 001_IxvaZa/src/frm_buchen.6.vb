@@ -327,8 +327,8 @@ Partial Public Class frm_buchen
             For z = 1 To mdl_Hauptmodul.MaxArtikelAnzahlLoaded
                 If FolgeArtikelBez = mdl_Hauptmodul.Artikelliste(z).Artikelnummer Then
                     ListBox_Modifikationen.Items.Add(mdl_Hauptmodul.Artikelliste(z).Artikelbezeichnung)
-                    mdl_Hauptmodul.FolgeArtikelNummernInListe(a) = mdl_Hauptmodul.Artikelliste(z).Artikelnummer
-                    mdl_Hauptmodul.FolgeArtikelBezeichnungenInListe(a) = mdl_Hauptmodul.Artikelliste(z).Artikelbezeichnung
+                    mdl_Hauptmodul.FolgeArtikelNummernInListe(ListBox_Modifikationen.Items.Count - 1) = mdl_Hauptmodul.Artikelliste(z).Artikelnummer
+                    mdl_Hauptmodul.FolgeArtikelBezeichnungenInListe(ListBox_Modifikationen.Items.Count - 1) = mdl_Hauptmodul.Artikelliste(z).Artikelbezeichnung
                 End If
             Next z
         Next a
