@@ -98,11 +98,12 @@ Public Class PdaServerKind
         For i = 1 To QuavoTra.MaxZahlungsartenAnzahl
             If QuavoTra.Zahlungsarten(i).Drucker = "Standard" Then QuavoTra.Zahlungsarten(i).Drucker = "Bondrucker"
         Next
-        ' Zahlungsart 10 "Prozent" wie BAR Rechnung, mit variablen Prozenten (wie frm_Zahlungsarten sie speichert)
-        QuavoTra.Zahlungsarten(10) = QuavoTra.Zahlungsarten(3)
-        QuavoTra.Zahlungsarten(10).Nummer = 10
-        QuavoTra.Zahlungsarten(10).Bezeichnung = "Prozent"
-        QuavoTra.Zahlungsarten(10).VariableProzente = True
+        ' Zahlungsart 150 "Prozent" wie BAR Rechnung, mit variablen Prozenten (wie frm_Zahlungsarten sie speichert; die Kasse
+        ' kennt Zahlungsarten bis MaxZahlungsartenAnzahl = 200)
+        QuavoTra.Zahlungsarten(150) = QuavoTra.Zahlungsarten(3)
+        QuavoTra.Zahlungsarten(150).Nummer = 150
+        QuavoTra.Zahlungsarten(150).Bezeichnung = "Prozent"
+        QuavoTra.Zahlungsarten(150).VariableProzente = True
         QuavoTra.SpeichereZahlungsarten()
         ' Hotelanbindung (frm_Hotelsoftwareanbindung): die Hotelsoftware legt die eingecheckten Zimmer in HS3CASH.OUT ab;
         ' Belegdruck an (Küchenbon und Küchendisplay beim Senden); Teilabrechnung auf PDA-Ebene 1 (frm_PDAFlexXTasten)
@@ -156,7 +157,7 @@ Public Class PdaServerKind
         Taste(8, "Preis ändern", "", 2, "Preis ändern")
         Taste(9, "Tisch Splitten", "", 2, "Tisch Splitten")
         Taste(10, "Auf Zimmer", "", 3, "Z008 Auf Zimmer")
-        Taste(11, "Prozent", "", 3, "Z010 Prozent")
+        Taste(11, "Prozent", "", 3, "Z150 Prozent")
         Taste(12, "Ferndisplay Abruf", "", 2, "Ferndisplay Abruf")
         Taste(13, "Kaffee", "5", 0, "")
         Taste(14, "Barcodescanner", "", 2, "Barcodescanner")

@@ -258,7 +258,7 @@ Module mdl_Hauptmodul
 
     'Preisebenen, Zahlungsarten, Zimmer, Ferndisplay
     Public Const MaxPreisebenenAnzahl As Integer = 100
-    Public Const MaxZahlungsartenAnzahl As Integer = 100
+    Public Const MaxZahlungsartenAnzahl As Integer = 200
     Public Preisebenen(MaxPreisebenenAnzahl) As PreisebenenStructure
     Public Zahlungsarten(MaxZahlungsartenAnzahl) As ZahlungsartenStructure
     Public Zimmer(1000) As ZimmerStructure
