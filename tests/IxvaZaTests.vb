@@ -866,36 +866,33 @@ Public Class IxvaZaTests
         Assert.Contains(";""14,90"";", zeile)
     End Sub
 
-    ' Zahlungstaste "Prozent" (Zahlungsart mit variablen Prozenten): ohne Eingabe wird der Tisch nur gespeichert und
-    ' freigegeben; mit 10 auf der Zifferntastatur (frm_Nummerneingabe) rechnet die Kasse mit 10 % Abzug ab
+    ' Zahlungstaste "Prozent" (Zahlungsart mit variablen Prozenten): ohne Eingabe und mit 101 % wird der Tisch nur
+    ' gespeichert und freigegeben; mit 10 auf der Zifferntastatur (frm_Nummerneingabe) rechnet die Kasse mit 10 % Abzug ab
     <Fact>
     Public Sub ProzentAbrechnung_UeberNummerneingabe()
         PdaServer.Starte()
         Einstellungen(PdaServer.Port)
         Dim drucke = Druckausgaben()
-        Dim gesperrt = True, belegt = False
+        Dim frei As New List(Of Boolean)
         Dim b As New Bedienung
         b.Anmelden("111").Tisch(55) _
          .KlickText("frm_buchen", "Wiener Schnitzel") _
-         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig") _
-         .Tisch(55) _
-         .KlickText("frm_buchen", "Prozent") _
-         .Klick("frm_Nummerneingabe", "btn_beenden") _
-         .Meldung() _
-         .Dann(Function() Bedienung.Fenster("frm_buchen") Is Nothing AndAlso Bereit("frm_Tischuebersicht"), Sub()
-                                                                                                             gesperrt = PdaServer.Gesperrt(55)
-                                                                                                             belegt = PdaServer.Belegt(55)
-                                                                                                         End Sub) _
-         .Tisch(55) _
-         .KlickText("frm_buchen", "Prozent") _
-         .Klick("frm_Nummerneingabe", "btn_Nr1").Klick("frm_Nummerneingabe", "btn_Nr0") _
-         .Klick("frm_Nummerneingabe", "btn_beenden") _
-         .Dann(Function() Bedienung.Fenster("frm_buchen") Is Nothing AndAlso Bereit("frm_Tischuebersicht")) _
+         .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_fertig")
+        For Each eingabe In {"", "101", "10"}
+            b.Tisch(55).KlickText("frm_buchen", "Prozent")
+            For Each z In eingabe
+                b.Klick("frm_Nummerneingabe", "btn_Nr" & z)
+            Next
+            b.Klick("frm_Nummerneingabe", "btn_beenden")
+            If eingabe = "10" Then Exit For
+            b.Meldung().Dann(Function() Bedienung.Fenster("frm_buchen") Is Nothing AndAlso Bereit("frm_Tischuebersicht"), Sub() frei.Add(PdaServer.Belegt(55) AndAlso Not PdaServer.Gesperrt(55)))
+        Next
+        b.Dann(Function() Bedienung.Fenster("frm_buchen") Is Nothing AndAlso Bereit("frm_Tischuebersicht")) _
          .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
         b.Ausfuehren()
-        Assert.Equal({"Ohne Prozenteingabe keine Abrechnung auf diese Zahlungsart möglich. Tisch wird nur gespeichert, jedoch nicht abgerechnet!"}, b.Meldungen)
-        Assert.False(gesperrt)
-        Assert.True(belegt)
+        Assert.Equal({"Ohne Prozenteingabe keine Abrechnung auf diese Zahlungsart möglich. Tisch wird nur gespeichert, jedoch nicht abgerechnet!",
+                      "Prozentabzüge nur über 0% und bis 100% möglich. Tisch wird nur gespeichert, jedoch nicht abgerechnet!"}, b.Meldungen)
+        Assert.Equal({True, True}, frei)
         Assert.False(PdaServer.Belegt(55))
         Dim rechnung = Druckausgaben().Except(drucke).Select(Function(d) IO.File.ReadAllText(d)).Single(Function(t) t.Contains("Tisch: 55/"))
         Assert.Contains("13,41 Wiener Schnitzel", rechnung)

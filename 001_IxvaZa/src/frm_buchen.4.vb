@@ -508,12 +508,13 @@ keinezahl:
                     frm_Nummerneingabe.ShowDialog()
                     If IsNumeric(NummernEingabe_RueckgabeString) Then
                         prozente = CDbl(NummernEingabe_RueckgabeString)
-                        ' Values from 0 to 100 inclusive are accepted. An out-of-range value
-                        ' closes the form without calling SperreTisch, while an empty or
-                        ' non-numeric entry calls it first.
+                        ' Values from 0 to 100 inclusive are accepted. Like an empty or
+                        ' non-numeric entry, an out-of-range value only saves the table.
                         If prozente < 0 Or prozente > 100 Then
                             prozente = 0
                             MsgBox("Prozentabzüge nur über 0% und bis 100% möglich. Tisch wird nur gespeichert, jedoch nicht abgerechnet!")
+                            Dim roomtext As String = SperreTisch(Tischnummer, "False")      'Tisch nur speichern, NICHT abschliessen und Drucken!
+                            If roomtext <> "" Then MsgBox(roomtext)
                             Cursor.Current = Cursors.Default
                             Me.Close()
                             Exit Sub
