@@ -324,6 +324,7 @@ Partial Public Class frm_Artikelstamm
         ' Geplante Preise stehen in Preis 4 und 5; frm_Preisplanung überträgt sie für alle Artikel.
         GeaendertenArtikelSpeichern()
         frm_Preisplanung.ShowDialog()
+        ZeigeAktuellenArtikelAmFormular()
         ArtikellisteNeuLaden()
     End Sub
 
