@@ -134,7 +134,11 @@ Public Class ArtikelstammTests
                            Assert.False(a.CheckBox_KeinRabatt.Checked)
                            Ereignis(a.CheckBox_KeinRabatt, "OnClick")
                            Assert.False(a.CheckBox_VariablerVerkaufspreis.Checked)
+                           Ereignis(a.CheckBox_Waagenartikel, "OnClick")
                        End Sub)
+        ' die Artikelart (hier Waagenartikel) wird sofort gespeichert, mit den Feldern davor
+        Assert.True(CBool(Feld("8871", "Waagenartikel")))
+        Assert.Equal("Gutschein", Feld("8871", "Artikelgruppe"))
     End Sub
 
     ' Ein Artikel ohne Bondrucker übernimmt beim Gruppenwechsel den der Gruppe, ein eigener bleibt;
@@ -187,6 +191,8 @@ Public Class ArtikelstammTests
                            Assert.Equal("Fisch", a.TextBox_Allergene.Text)
                            a.btn_AllergeneSchliessen.PerformClick()
                            Assert.False(a.Panel_Alergene.Visible)
+                           Ereignis(a.Button_AllergeneAendern, "OnClick")
+                           Assert.True(a.Panel_Alergene.Visible)
                            a.TextBox_Allergene.Text = "Fisch,, Senf ,"
                            Ereignis(a.TextBox_Allergene, "OnLostFocus")
                            Assert.Equal("Fisch, Senf", a.TextBox_Allergene.Text)
@@ -280,6 +286,31 @@ Public Class ArtikelstammTests
         Finally
             Kasse.Einstellungen.Etikettendrucker = druckerVorher
         End Try
+    End Sub
+
+    ' Die Menüknöpfe zeigen ihren Bereich (Lager und Gastroshop speichern vorher den Artikel); der Shop-Text verliert
+    ' Sonderzeichen, behält seine Zeilen und zeigt die noch freien Zeichen.
+    <Fact>
+    Public Sub Menue_Bereiche_und_Shoptext()
+        ImArtikelstamm(Sub(a)
+                           Waehle(a, "8871")
+                           a.TextBox_Preis1.Text = "13"
+                           a.Button_MenueLager.PerformClick()
+                           Assert.True(a.Panel_Lager.Visible)
+                           Assert.False(a.Panel_Preise.Visible)
+                           Assert.Equal(13.0, CDbl(Feld("8871", "Preis1")))
+                           a.Button_MenueGastroshop.PerformClick()
+                           Assert.True(a.Panel_Gastroshop.Visible)
+                           a.TextBox_Webtext.Text = "Mit ""Pommes""" & vbCrLf & "und|Salat"
+                           Ereignis(a.TextBox_Webtext, "OnLostFocus")
+                           Assert.Equal("Mit Pommes" & vbCrLf & "undSalat", a.TextBox_Webtext.Text)
+                           Assert.EndsWith("(" & (a.TextBox_Webtext.MaxLength - 20) & " Zeichen)", a.Label31.Text)
+                           a.Button_MenueSonstiges.PerformClick()
+                           Assert.True(a.Panel_Sonstiges.Visible)
+                           a.Button_MenuePreise.PerformClick()
+                           Assert.True(a.Panel_Preise.Visible)
+                           Assert.False(a.Panel_Sonstiges.Visible)
+                       End Sub)
     End Sub
 
     ' Preisplanung: der Artikel wird vor dem Öffnen gespeichert (der geplante Preis 4 zählt), danach neu geladen.
