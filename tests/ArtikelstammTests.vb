@@ -108,9 +108,10 @@ Public Class ArtikelstammTests
                            Ereignis(a.PictureBox_ArtNrMinus, "OnClick")
                            Assert.Equal("8870", a.TextBox_Artikelnummer.Text)
                            a.TextBox_Artikelnummer.Text = "8871"
-                           Assert.Equal(Color.OrangeRed, a.TextBox_Artikelnummer.BackColor)
+                           Dim markiert = a.TextBox_Artikelnummer.BackColor
                            Ereignis(a.TextBox_Artikelnummer, "OnLostFocus")
                            Assert.Equal("", a.TextBox_Artikelnummer.Text)
+                           Assert.Equal(Color.OrangeRed, markiert)
                            Assert.Contains("Die Artikelnummer 8871 ist bereits vergeben!", Dialoge.Meldungen)
                            a.TextBox_Artikelnummer.Text = "8873"
                            a.btn_speichern.PerformClick()
@@ -158,7 +159,11 @@ Public Class ArtikelstammTests
                                a.ComboBox_Artikelgruppe.SelectedItem = "Speisen"
                                Assert.Equal("Küche Test", a.ComboBox_Bondrucker1.Text)
                                a.ComboBox_Bondrucker2.Text = "Bar Test"
-                               Dialoge.Klicke("Button_Yes")
+                               ' Ja auf die Rückfrage (bliebe die Antwort übrig, schlösse sie die nächste Meldung mit OK)
+                               Dialoge.Beantworte("FRM_Messagebox", Sub(m)
+                                                                        Dim mb = CType(m, FRM_Messagebox)
+                                                                        Call If(mb.Button_Yes.Visible, mb.Button_Yes, mb.Button_OK).PerformClick()
+                                                                    End Sub)
                                a.btn_Druckerzuweisung2.PerformClick()
                                Assert.Equal("8871", a.TextBox_Artikelnummer.Text)
                            End Sub)
@@ -244,12 +249,14 @@ Public Class ArtikelstammTests
         Dim druckerVorher = Kasse.Einstellungen.Etikettendrucker
         Try
             ImArtikelstamm(Sub(a)
+                               ' ein neuer Artikel (Kopie 8873): nach dem Speichern steht er in der Liste weiter vorne
                                Waehle(a, "8872")
+                               Ereignis(a.PictureBox_ArtNrDuplizieren, "OnClick")
                                a.TextBox_Artikelbezeichnung.Text = "Testsauce scharf"
                                a.Button_Aktualisieren.PerformClick()
-                               Assert.Equal("8872", a.TextBox_Artikelnummer.Text)
-                               Assert.Equal("8872", a.listview_Artikel.SelectedItems(0).SubItems(1).Text)
-                               Assert.Equal("Testsauce scharf", Feld("8872", "Artikelbezeichnung"))
+                               Assert.Equal("8873", a.TextBox_Artikelnummer.Text)
+                               Assert.Equal("8873", a.listview_Artikel.SelectedItems(0).SubItems(1).Text)
+                               Assert.Equal("Testsauce scharf", Feld("8873", "Artikelbezeichnung"))
 
                                File.Delete(liste)
                                a.ToolStripMenuItem16.PerformClick()
@@ -281,7 +288,7 @@ Public Class ArtikelstammTests
                                                                                                                  End Sub)))
                                a.EtikettenDruckenToolStripMenuItem.PerformClick()
                            End Sub)
-            Assert.Contains("([Barcode Code128: 8872])", etikett)
+            Assert.Contains("([Barcode Code128: 8873])", etikett)
             Assert.Contains("(Testsauce scharf)", etikett)
         Finally
             Kasse.Einstellungen.Etikettendrucker = druckerVorher

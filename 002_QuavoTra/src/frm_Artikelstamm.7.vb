@@ -310,7 +310,9 @@ Partial Public Class frm_Artikelstamm
         LadeArtikelDatenbank(0, "")
         ArtikelSucheSQLGlobal = ""
         ZeigeArtikelInListview()
-        ArtikelIndexInBearbeitung = Math.Max(1, Math.Min(ArtikelIndexInBearbeitung, listview_Artikel.Items.Count))
+        ' Über die Nummer: ein neuer oder inzwischen eingefügter Artikel verschiebt die Positionen in der Liste.
+        Dim Gefunden As Integer = Array.FindIndex(Artikelliste, 1, MaxArtikelAnzahlLoaded, Function(a) a.Artikelnummer = TextBox_Artikelnummer.Text)
+        ArtikelIndexInBearbeitung = If(TextBox_Artikelnummer.Text <> "" And Gefunden > 0, Gefunden, Math.Max(1, Math.Min(ArtikelIndexInBearbeitung, listview_Artikel.Items.Count)))
         ZeigeAktuellenArtikelAmFormular()
         listview_Artikel.Items(ArtikelIndexInBearbeitung - 1).Selected = True
         listview_Artikel.EnsureVisible(ArtikelIndexInBearbeitung - 1)
