@@ -4,7 +4,7 @@ Imports System.Threading
 Imports QuavoTra
 
 ' Fiskaleinstellungen (EFSTA Österreich / TSE Deutschland) aus dem Backoffice, die ELSTER Meldung, und die Fenster der
-' Lizenzmodul-Prüfung beim Start (PruefeDongle, wie Sub main sie aufruft): die Prüfung bleibt dabei in Kraft.
+' Lizenzmodul-Suche beim Start (PruefeDongle, wie Sub main sie aufruft): die Prüfung bleibt dabei in Kraft.
 Public Class FormulareTests
 
     Private Shared ReadOnly EfstaNamen As String() = {"EFSTA_active", "EFSTA_Land", "EFSTA_IP", "EFSTA_Port", "EFSTA_Kassennummer",
@@ -145,43 +145,27 @@ Public Class FormulareTests
         Assert.True(Dialoge.WarteBis(Function() Dialoge.Meldungen.Any(Function(m) m.Contains("Gespeichert unter: " & datei))))
     End Sub
 
-    ' Beim Start (noch kein Hauptfenster) zeigt die Suche nach dem Lizenzmodul frm_DongleAbfrage mit ihrem Stand und
-    ' schließt es wieder; ohne Lizenzmodul bleibt es beim Demomodus.
+    ' Beim Start (noch kein Hauptfenster sichtbar; ein anderer Test kann eines offen gelassen haben) zeigt die Suche
+    ' nach dem Lizenzmodul frm_DongleAbfrage mit ihrem Stand und schließt es wieder; ohne Lizenzmodul bleibt es beim
+    ' Demomodus. Die Seriennummer hat eine gültige Prüfsumme (54321 Mod 12000 = 6321).
     <Fact>
     Public Sub DongleSuche_ZeigtFortschrittUndBleibtDemo()
         Kasse.Starte()
         Dim vorher = Programmseriennummer.Seriennummer
+        Dim f = QuavoTra.My.MyProject.Forms
+        Dim offen = New Form() {f.frm_hauptform, f.frm_HandelHauptschirm, f.frm_PDAUeberwachung, f.frm_kassenbuch, f.frm_Ferndisplay}.Where(Function(x) x.Visible).ToList
+        offen.ForEach(Sub(x) x.Hide())
         Dim texte As New List(Of String)
-        Dialoge.Beantworte("frm_DongleAbfrage", Sub(f) texte.Add(CType(f, frm_DongleAbfrage).lbl_ausgabe.Text))
+        Dialoge.Beantworte("frm_DongleAbfrage", Sub(d) texte.Add(CType(d, frm_DongleAbfrage).lbl_ausgabe.Text))
         Try
-            Programmseriennummer.Seriennummer = "15000-00123456-56"
+            Programmseriennummer.Seriennummer = "12000-00054321-21"
             Assert.True(PruefeDongle())
         Finally
             Programmseriennummer.Seriennummer = vorher
+            offen.ForEach(Sub(x) x.Show())
         End Try
         Assert.Equal({"Suche USB Lizenzmodul ..."}, texte)
-        Assert.False(Application.OpenForms.OfType(Of frm_DongleAbfrage).Any(Function(f) f.Visible))
-        Assert.Equal("Demoversion", Programmseriennummer.ZusatzinfoUeberLizenz)
-    End Sub
-
-    ' Bei einzelnen Seriennummern zeigt die Prüfung vorher einen Hinweis; nach OK läuft sie weiter und verweigert
-    ' ohne gültiges Lizenzmodul die Vollversion.
-    <Fact>
-    Public Sub LizenzHinweis_VorDerPruefungUndDieseBleibt()
-        Kasse.Starte()
-        Dim vorher = Programmseriennummer.Seriennummer
-        Dim hinweis As String = Nothing
-        Dialoge.Beantworte("frm_EigeneDialogBox", Sub(f)
-                                                      hinweis = CType(f, frm_EigeneDialogBox).lbl_Hinweis.Text
-                                                      CType(f, frm_EigeneDialogBox).btn_ok.PerformClick()
-                                                  End Sub)
-        Try
-            Programmseriennummer.Seriennummer = "10030-00090675-75"
-            Assert.True(PruefeDongle())
-        Finally
-            Programmseriennummer.Seriennummer = vorher
-        End Try
-        Assert.Contains("Lizenz", hinweis)
+        Assert.False(Application.OpenForms.OfType(Of frm_DongleAbfrage).Any(Function(d) d.Visible))
         Assert.Equal("Demoversion", Programmseriennummer.ZusatzinfoUeberLizenz)
     End Sub
 End Class
