@@ -129,6 +129,55 @@ Public Class BerichteTests
         Return String.Join(vbLf, Directory.GetFiles(ordner, "Druck_*.txt").Where(Function(d) File.GetLastWriteTime(d) >= seit).Select(Function(d) File.ReadAllText(d)))
     End Function
 
+    ' Führt die Aktion mit eingeschaltetem Mailversand an einen SMTP-Empfänger auf diesem Rechner aus (dazu weitere
+    ' Einstellungspaare); gibt den SMTP-Dialog zurück.
+    Friend Shared Function MitPost(aktion As Action, ParamArray paare() As Object) As String
+        Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        server.Start()
+        Dim post As New Text.StringBuilder
+        Dim empfang As New Threading.Thread(Sub()
+                                                 Try
+                                                     Using c = server.AcceptTcpClient(), s = c.GetStream(), r As New StreamReader(s), w As New StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                                         w.WriteLine("220 test")
+                                                         Dim daten = False
+                                                         Do
+                                                             Dim z = r.ReadLine()
+                                                             If z Is Nothing Then Exit Do
+                                                             SyncLock post
+                                                                 post.AppendLine(z)
+                                                             End SyncLock
+                                                             If daten Then
+                                                                 If z = "." Then daten = False : w.WriteLine("250 ok")
+                                                             ElseIf z.StartsWith("DATA") Then
+                                                                 daten = True : w.WriteLine("354 go")
+                                                             Else
+                                                                 w.WriteLine(If(z.StartsWith("QUIT"), "221 bye", "250 ok"))
+                                                             End If
+                                                         Loop
+                                                     End Using
+                                                 Catch ex As Net.Sockets.SocketException
+                                                 End Try
+                                             End Sub) With {.IsBackground = True}
+        empfang.Start()
+        Try
+            MitEinstellungen(aktion, paare.Concat({"EmailAktiv", True, "EmailPort", CType(server.LocalEndpoint, Net.IPEndPoint).Port, "EmailSSL", False}).ToArray)
+            empfang.Join(10000)
+        Finally
+            server.Stop()
+        End Try
+        SyncLock post
+            Return post.ToString
+        End SyncLock
+    End Function
+
+    ' Ein freier Port auf diesem Rechner
+    Friend Shared Function FreierPort() As Integer
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        FreierPort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+    End Function
+
 #End Region
 
 #Region "Tagesbericht, Tagesabschluss, Buchungstag"
@@ -180,6 +229,34 @@ Public Class BerichteTests
         Assert.Contains("Kaffee", TempPdf())
     End Sub
 
+    ' Der Abschluss geht als PDF per Mail und als SMS an den Chef (SMS-Dienst als Stellvertreter auf diesem Rechner)
+    <Fact>
+    Public Sub Tagesabschluss_geht_per_Mail_und_SMS_an_den_Chef()
+        Verkaufe(3, "3")
+        Dim sms = ""
+        Dim dienst As New Net.HttpListener
+        dienst.Prefixes.Add("http://127.0.0.1:" & FreierPort() & "/api/sms/")
+        dienst.Start()
+        dienst.BeginGetContext(Sub(ar)
+                                   Dim k = dienst.EndGetContext(ar)
+                                   sms = Net.WebUtility.UrlDecode(New StreamReader(k.Request.InputStream).ReadToEnd)
+                                   k.Response.OutputStream.Write({49, 48, 48}, 0, 3)
+                                   k.Response.Close()
+                               End Sub, Nothing)
+        Dim nr As Integer
+        Dim post As String
+        Try
+            post = MitPost(Sub() nr = Abschluss(), "EmailBerichte", True, "EmailEmpfaenger", "chef@example.org",
+                           "SMSAPI", "schluessel", "SMSTagab", True, "SMSEmpfaenger", "+43664000000", "SMSServerURL", dienst.Prefixes.First & "x")
+        Finally
+            dienst.Close()
+        End Try
+        Assert.Contains("RCPT TO:<chef@example.org>", post)
+        Assert.Matches("filename=""?TagesabschlussNr" & nr & ".pdf", post)
+        Assert.StartsWith("to=+43664000000&from=", sms)
+        Assert.Contains("text=Tagesabschluss Nr. " & nr, sms)
+    End Sub
+
     <Fact>
     Public Sub Buchungstag_Grenze_wird_beim_Tagesbericht_festgelegt()
         Bereit()
@@ -207,10 +284,15 @@ Public Class BerichteTests
         Verkaufe(3, "12")
         Dim f = Zeige(Forms.frm_bedienerabrechnung)
         Klick(f, "btn_PDF")
+        ' derselbe Bericht per Mail (die Adresse fragt ein Eingabefenster ab)
+        Dialoge.Klicke("Button_OK", "chef@example.org")
+        Dim post = MitPost(Sub() Klick(f, "Button_Emailversand"))
         f.Close()
         Dim offen = CDbl(Kasse.Abfrage("Umsaetze.bfp", "SELECT SUM(SummeBar + SummeUnbar) FROM Rechnungen WHERE TagabNr = 0 AND BedienerNummer = 1"))
         Assert.Contains("1 Administrator", TempPdf())
         Assert.Matches("(Gesamtumsatz|Gesamtsumme):\n" & FormatNumber(offen, 2), TempPdf())
+        Assert.Contains("RCPT TO:<chef@example.org>", post)
+        Assert.Matches("filename=""?Mitarbeiterbericht_" & Today.ToShortDateString & ".pdf", post)
     End Sub
 
     <Fact>
@@ -323,17 +405,30 @@ Public Class BerichteTests
     Public Sub Rechnung_Nachdruck_als_Duplikat()
         Dim nr = Verkaufe(3, "5", "12")
         Dim seit = Now.AddSeconds(-1)
-        Dim f = Zeige(Forms.frm_rechnungsnachdruck)
-        Dim liste = CType(Feld(f, "listview_rechnungen"), ListView)
-        ' die Vorschau mit Drucker "Standard" fragt einmal nach dem Standarddrucker: ohne Wahl schließen
-        Dialoge.Beantworte("frm_Zahlungsarten", Sub(z) z.Close())
-        liste.Items.Cast(Of ListViewItem).First(Function(z) z.Text = nr.ToString).Selected = True
-        Feld(f, "ComboBox_AlternativerDrucker").Text = "Bondrucker"
-        Klick(f, "btn_RechnungDrucken")
-        f.Close()
+        Dim waehle = Function()
+                         Dim f = Zeige(Forms.frm_rechnungsnachdruck)
+                         ' die Vorschau mit Drucker "Standard" fragt einmal nach dem Standarddrucker: ohne Wahl schließen
+                         Dialoge.Beantworte("frm_Zahlungsarten", Sub(z) z.Close())
+                         CType(Feld(f, "listview_rechnungen"), ListView).Items.Cast(Of ListViewItem).First(Function(z) z.Text = nr.ToString).Selected = True
+                         Return f
+                     End Function
+        Dim nachdruck = waehle()
+        Feld(nachdruck, "ComboBox_AlternativerDrucker").Text = "Bondrucker"
+        Klick(nachdruck, "btn_RechnungDrucken")
+        ' dieselbe Rechnung als Kopie per Mail (aus der Vorschau)
+        Dialoge.Beantworte("FRM_EmailNachrichtEingeben", Sub(m)
+                                                             Feld(m, "TextBox_Empfaenger").Text = "gast@example.org"
+                                                             Klick(m, "Button_Senden")
+                                                         End Sub)
+        Dim mail = waehle()
+        Dim post = MitPost(Sub() Klick(mail, "Button_Emailversand"))
+        mail.Close()
         Dim druck = Gedruckt(seit)
         Assert.Contains("Rechnung " & nr, druck)
         Assert.Contains("Apfelstrudel", druck)
+        Assert.Contains("RCPT TO:<gast@example.org>", post)
+        Assert.Matches("filename=""?RechnungNr" & nr & ".pdf", post)
+        Assert.Equal(1L, CLng(Kasse.Abfrage("Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "Email Rechnungskopie " & nr & " an gast@example.org")))
     End Sub
 
     <Fact>
@@ -372,6 +467,25 @@ Public Class BerichteTests
         f.Close()
         Assert.Equal("Auf Rechnung#", CStr(Kasse.Abfrage("Umsaetze.bfp", "SELECT Zahlart FROM Rechnungen WHERE Rechnungsnummer = ?", nr)))
         Assert.Contains("Als bezahlt markiert am", CStr(Kasse.Abfrage("Umsaetze.bfp", "SELECT Info_memo FROM Rechnungen WHERE Rechnungsnummer = ?", nr)))
+    End Sub
+
+    ' Eigenbeleg zu einer Kassenbuchbuchung (Kontextmenü des Kassenbuchs) auf dem Bondrucker
+    <Fact>
+    Public Sub Kassenbuch_Eigenbeleg_fuer_die_markierte_Buchung()
+        Bereit()
+        SchreibeKassenbuchEintrag(0, 7.5, "Blumen Eigenbeleg", "Markt", Bediener(1).Name)
+        Dim seit = Now.AddSeconds(-1)
+        Dim f = Zeige(Forms.frm_kassenbuch)
+        Dialoge.WarteBis(Function() f.Visible)
+        f.listview_kassenbuch.Items.Cast(Of ListViewItem).Last(Function(z) z.SubItems(2).Text = "Blumen Eigenbeleg").Selected = True
+        f.EigenbelegBondruckerToolStripMenuItem.PerformClick()
+        f.Close()
+        Dim beleg = Gedruckt(seit)
+        Assert.Contains("Eigenbeleg", beleg)
+        Assert.Matches("Ausgang: +7,50 " & Kasse.Einstellungen.Waehrungskuerzel, beleg)
+        ' ohne freigeschaltetes Kassenbuch ist der Text als Demo gekennzeichnet
+        Assert.Contains("Blumen Eigenbeleg DEMOVERSION", beleg)
+        Assert.Contains("Markt", beleg)
     End Sub
 
     <Fact>
@@ -508,6 +622,17 @@ Public Class BerichteTests
         Klick(f, "btn_pdf")
         Assert.Contains("Lagerbestand alle Artikel", TempPdf())
         Assert.Contains("Gemüsesuppe", TempPdf())
+        ' Bestellvorschlag: nur Artikel unter ihrem Mindestlagerstand
+        Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET Mindestlagerstand = 100000 WHERE Artikelnummer = '12'")
+        Try
+            Klick(f, "btn_Bestellvorschlag")
+            Klick(f, "btn_pdf")
+        Finally
+            Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET Mindestlagerstand = 0 WHERE Artikelnummer = '12'")
+        End Try
+        Assert.Contains("Bestellvorschlag", TempPdf())
+        Assert.Contains("Apfelstrudel", TempPdf())
+        Assert.DoesNotContain("Gemüsesuppe", TempPdf())
         Klick(f, "btn_schließen")
         Assert.Equal(10, MaxArtikelAnzahlLoaded)
     End Sub
@@ -575,7 +700,14 @@ Public Class BerichteTests
         Klick(f, "btn_aendern")
         Assert.Equal("2h 30m", liste.Items(0).SubItems(7).Text)
         Klick(f, "btn_RechnungDrucken")
+        ' CSV-Export in einen gewählten Ordner; danach öffnet er den Ordner im Explorer, ein Windows-Programm: das scheitert hier
+        Dim ziel = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "Zeiten_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(ziel)
+        CType(f, frm_Zeiterfassung).FolderBrowserDialog1.SelectedPath = ziel
+        Dialoge.Beantworte("DialogForm", Sub(d) CType(d.AcceptButton, Button).PerformClick())
+        Assert.Throws(Of ComponentModel.Win32Exception)(Sub() Klick(f, "btn_export"))
         f.Close()
+        Assert.Contains("vergessen anzumelden", File.ReadAllText(Directory.GetFiles(ziel, "Zeiterfassung.csv", SearchOption.AllDirectories).Single))
         Assert.Contains(Bediener(4).Name, TempPdf())
         Assert.Contains("vergessen anzumelden", CStr(Kasse.Abfrage("Zeiterfassung.bfp", "SELECT Aenderungsgrund FROM Zeiterfassung WHERE BedienerNummer = 4")))
     End Sub

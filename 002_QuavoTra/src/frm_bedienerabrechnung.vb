@@ -763,7 +763,7 @@ Public Class frm_bedienerabrechnung
 
         Dim DateienA(10) As String
         ' The short date becomes part of the file name, so its separators must be valid in a path.
-        Dim PDF_Datei As String = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "temp", "Mitarbeiterbericht_" & FormatDateTime(Now, DateFormat.ShortDate) & ".pdf")
+        Dim PDF_Datei As String = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Mitarbeiterbericht_" & FormatDateTime(Now, DateFormat.ShortDate) & ".pdf")
         VPEReport.WriteDoc(PDF_Datei)
 
         ' The attachment goes into index 1 of the array, and only if WriteDoc produced the file.

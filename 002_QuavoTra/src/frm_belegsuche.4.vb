@@ -101,7 +101,7 @@ Partial Public Class frm_belegsuche
             Dim Anhaenge(10) As String
             ' The file name carries only the date, so a second mail on the same day overwrites the
             ' first attachment.
-            Dim Dateipfad1 As String = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "temp", "Belegsuche_Bericht_vom_" & FormatDateTime(Now, DateFormat.ShortDate) & ".pdf")
+            Dim Dateipfad1 As String = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Belegsuche_Bericht_vom_" & FormatDateTime(Now, DateFormat.ShortDate) & ".pdf")
             Report.WriteDoc(Dateipfad1)
             If System.IO.File.Exists(Dateipfad1) Then Anhaenge(1) = Dateipfad1
             NeueEmailSenden(EmpfaengerEmail, "", "", "TorleVia FlexX PRO - Belegsuche-Bericht vom " & FormatDateTime(Now, DateFormat.LongDate) & " " & My.Settings.EmailBetreffZusatz,

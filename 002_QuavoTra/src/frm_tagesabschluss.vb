@@ -1289,7 +1289,7 @@ End Sub
         Dim Berichtspfad As String
         ' The file name carries the short date, so several reports on one day overwrite each
         ' other.
-        Berichtspfad = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "temp", "Bericht_vom_" & FormatDateTime(Now, DateFormat.ShortDate) & ".pdf")
+        Berichtspfad = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Bericht_vom_" & FormatDateTime(Now, DateFormat.ShortDate) & ".pdf")
         ' Report als PDF Datei speichern und anhängen
         Report.WriteDoc(Berichtspfad)
         If File.Exists(Berichtspfad) = True Then attachments(1) = Berichtspfad
