@@ -279,7 +279,10 @@ Public Class DiensteTests
                                                   archiv.btn_abrufen.PerformClick()
                                                   archiv.Close()
                                               End Sub)
-        F.frm_Ferndisplay.ShowDialog()
+        ' wie im Backoffice: Menü Küchendisplay / Ferndisplay
+        Using b As New frm_backoffice
+            b.KüchendisplayFerndisplayToolStripMenuItem.PerformClick()
+        End Using
         Assert.Equal(True, Kasse.Abfrage("Ferndisplay.bfp", "SELECT Abruf FROM Ferndisplay WHERE Buchungsnummer='B-4715'"))
     End Sub
 
@@ -343,6 +346,28 @@ Public Class DiensteTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Handelskasse_EndetZumTagesende()
+        Kasse.Starte()
+        Dim h = F.frm_HandelHauptschirm
+        h.Show()
+        Dim ende = Einstellungen.TagesEnde
+        ' das Ende steht im Ereignisprotokoll des Programms (ErrorLog)
+        Dim eintraege = Function() If(File.Exists("Local_EventLog.txt"), File.ReadAllLines("Local_EventLog.txt").Count(Function(z) z.Contains("zum definierten Tagesende autom. beendet")), 0)
+        Dim vorher = eintraege()
+        Try
+            If Now.Second > 57 Then Threading.Thread.Sleep(3000)
+            Einstellungen.TagesEnde = Now.ToString("HH:mm")
+            ' der Takt (Timer1, alle 40 s) schließt den Schirm in der Minute des Tagesendes
+            GetType(frm_HandelHauptschirm).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h, {Nothing, EventArgs.Empty})
+            Assert.Null(Application.OpenForms("frm_HandelHauptschirm"))
+        Finally
+            Einstellungen.TagesEnde = ende
+            h.Close()
+        End Try
+        Assert.Equal(vorher + 1, eintraege())
+    End Sub
+
     ' ---------------------------------------------------------------- Lieferservice und Onlineshop
 
     <Fact>
@@ -397,9 +422,44 @@ Public Class DiensteTests
         Assert.Contains(zeilen, Function(z) z.StartsWith("""11"",Product,""Wiener Schnitzel"""))
     End Sub
 
+    ' Ein Produktfoto des Artikels 11 (Produktfotos/<Artikelnummer>.jpg, wie der Artikelstamm es ablegt)
+    Private Shared Function Produktfoto() As String
+        Dim datei = Path.Combine(Kasse.Daten, "Produktfotos", "11.jpg")
+        Using b As New Drawing.Bitmap(4, 4)
+            b.Save(datei, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Return datei
+    End Function
+
     <Fact>
-    Public Sub Onlineshop_ArtikeldatenbankPerFtpHochladen()
+    Public Sub Onlineshop_LokalerExportMitFotos()
         Kasse.Starte()
+        Dim foto = Produktfoto()
+        Dim ziel = Path.Combine(Kasse.Daten, "Temp", "Shop")
+        Directory.CreateDirectory(ziel)
+        Dim shop = F.frm_Onlineshop
+        shop.Show()
+        Try
+            shop.FolderBrowserDialog1.SelectedPath = ziel
+            Dialoge.Beantworte("DialogForm", Sub(d) CType(d.AcceptButton, Button).PerformClick())
+            ' zuletzt öffnet er den Ordner im Explorer, ein Windows-Programm: das scheitert hier
+            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() shop.Button_LokalerShopExport.PerformClick())
+        Finally
+            shop.Close()
+            File.Delete(foto)
+        End Try
+        Dim export = Path.Combine(ziel, "QuavoTra_ShopExport")
+        Assert.True(File.Exists(Path.Combine(export, "Produktfotos", "11.jpg")))
+        Assert.Contains("Wiener Schnitzel", File.ReadAllText(Path.Combine(export, "Artikeldaten.csv")))
+        Assert.Contains("""11"",Product,""Wiener Schnitzel""", File.ReadAllText(Path.Combine(export, "TorleVia_FlexX_PRO_WIX_Artikelexport.csv")))
+        Assert.Equal(File.ReadAllBytes(Path.Combine(Kasse.Daten, "Artikel.bfp")), File.ReadAllBytes(Path.Combine(export, "Artikel.mdb")))
+    End Sub
+
+    <Fact>
+    Public Sub Onlineshop_ArtikeldatenbankUndFotosPerFtpHochladen()
+        Kasse.Starte()
+        Dim foto = Produktfoto()
+        Dim bild = File.ReadAllBytes(foto)
         Dim ftp As New FtpStellvertreter
         Dim shop = F.frm_Onlineshop
         shop.Show()
@@ -410,12 +470,16 @@ Public Class DiensteTests
             shop.TextBox_Kennwort.Text = "geheim"
             Dialoge.Klicke("Button_OK")
             shop.btn_hochladen.PerformClick()
+            Dialoge.Klicke("Button_OK")
+            shop.btn_BilderHochladen.PerformClick()
         Finally
             shop.Close()
             ftp.Beende()
+            File.Delete(foto)
         End Try
         Assert.Equal("wirt geheim", ftp.Anmeldung)
         Assert.Equal(File.ReadAllBytes(Path.Combine(Kasse.Daten, "Artikel.bfp")), ftp.Dateien("/shop/database/Artikel.mdb"))
+        Assert.Equal(bild, ftp.Dateien("/shop/produktfotos/11.jpg"))
     End Sub
 
     <Fact>
