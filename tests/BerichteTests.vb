@@ -449,6 +449,28 @@ Public Class BerichteTests
     End Sub
 
     <Fact>
+    Public Sub Wiedervorlage_legt_die_Rechnung_erneut_auf_einen_freien_Tisch()
+        Dim nr = Verkaufe(3, "3")
+        Dim f = Zeige(Forms.frm_Gutschrift)
+        Dim tisch = CInt(Feld(f, "ComboBox_Tischnummer").Text)
+        ' eine unbekannte Nummer: Meldung, der Tisch bleibt frei und wird wieder entsperrt
+        Feld(f, "TextBox_Rechnungsnummer").Text = "999999"
+        Klick(f, "Button_Wiedervorlage")
+        Assert.Contains(Dialoge.Meldungen, Function(m) m.Contains("Rechnung 999999 wurde im System nicht gefunden"))
+        LadeTischDatenbank(0)
+        Assert.False(Tischliste(tisch).Gesperrt)
+        Assert.False(Tischliste(tisch).belegt)
+        Feld(f, "TextBox_Rechnungsnummer").Text = nr.ToString
+        Klick(f, "Button_Wiedervorlage")
+        LadeTischDatenbank(0)
+        Assert.Equal(4.2, Tischliste(tisch).Summe, 2)
+        LadeTischInhalt(tisch)
+        Assert.Equal(1.0, TischArtikelListe(1).Menge)
+        Assert.Equal("(aus Rechnung " & nr & ")", TischArtikelListe(1).Zusatztext)
+        Forms.frm_buchen.Abrechnung(2, tisch)
+    End Sub
+
+    <Fact>
     Public Sub Offene_Posten_als_bezahlt_markieren()
         Bereit()
         ' eine Zahlart für Rechnungen auf Ziel ("*" = offen), wie in frm_Zahlungsarten angelegt, nur im Speicher
