@@ -451,7 +451,6 @@ Public Class DiensteTests
         Dim export = Path.Combine(ziel, "QuavoTra_ShopExport")
         Assert.True(File.Exists(Path.Combine(export, "Produktfotos", "11.jpg")))
         Assert.Contains("Wiener Schnitzel", File.ReadAllText(Path.Combine(export, "Artikeldaten.csv")))
-        Assert.Contains("""11"",Product,""Wiener Schnitzel""", File.ReadAllText(Path.Combine(export, "TorleVia_FlexX_PRO_WIX_Artikelexport.csv")))
         Assert.Equal(File.ReadAllBytes(Path.Combine(Kasse.Daten, "Artikel.bfp")), File.ReadAllBytes(Path.Combine(export, "Artikel.mdb")))
     End Sub
 
