@@ -1,4 +1,4 @@
-Imports System.Drawing
+﻿Imports System.Drawing
 Imports System.Reflection
 Imports QuavoTra
 
@@ -77,13 +77,16 @@ Public Class KasseBuchenTests
         Throw New Exception("Tisch " & tisch & " nicht in der Tischliste")
     End Sub
 
-    ' Legt auf Ebene 1 (Bereich 1, immer sichtbar) eine Artikeltaste an, wie der Tasteneditor es tut.
-    Private Shared Sub ArtikelTaste(artikelnummer As String, beschriftung As String)
+    ' Legt auf Ebene 1 (Bereich 1, immer sichtbar) eine Artikeltaste an, wie der Tasteneditor es tut
+    ' (mit unterart eine Sondertaste, Funktionsart 2; ihre "Artikelnummer" ist dann ihr Wert).
+    Private Shared Sub ArtikelTaste(artikelnummer As String, beschriftung As String, Optional unterart As String = Nothing)
         Kasse.Starte()
         LadeTouchscreenTasten(1)
         Dim n = Array.FindIndex(Touchtasten, Function(t) t.Beschriftung = beschriftung)
         If n < 1 Then n = Array.FindIndex(Touchtasten, 10, Function(t) t.Beschriftung = "")
-        Touchtasten(n).FunktionsArt = 0 : Touchtasten(n).Artikelnummer = artikelnummer : Touchtasten(n).Zielebene = -1
+        Touchtasten(n).FunktionsArt = If(unterart Is Nothing, 0, 2)
+        If unterart IsNot Nothing Then Touchtasten(n).FunktionsUnterArt = unterart
+        Touchtasten(n).Artikelnummer = artikelnummer : Touchtasten(n).Zielebene = -1
         Touchtasten(n).Beschriftung = beschriftung : Touchtasten(n).Visible = True : Touchtasten(n).Menge = 1
         SpeichereTouchscreenTasten(1)
     End Sub
@@ -104,9 +107,9 @@ Public Class KasseBuchenTests
     End Function
 
     ' Legt einen Stammkunden mit aktiver Kundenkarte und Punktekonto an (wie frm_gast "speichern").
-    Private Shared Sub Kunde(nummer As String)
+    Private Shared Sub Kunde(nummer As String, Optional guthaben As Double = 0)
         Kasse.Starte()
-        KundenInfo = New KundenStructure With {.Kundennummer = nummer, .Vorname = "Erika", .Nachname = "Kunde" & nummer, .Kartennummer = "K" & nummer,
+        KundenInfo = New KundenStructure With {.Kundennummer = nummer, .Vorname = "Erika", .Nachname = "Kunde" & nummer, .Kartennummer = "K" & nummer, .Kontostand = guthaben,
             .KarteAktiv = True, .PunkteSystemAktiv = True, .Punktestand = 100, .EinPunktProXEuro = 1, .EinEuroProXPunkte = 10}
         AktualisiereKundeInDatenbank(nummer)
         KundenInfo = Nothing
@@ -521,5 +524,86 @@ Public Class KasseBuchenTests
                     End Sub)
         Assert.Equal("DEMO deaktiviert", text)
         Assert.Equal("Kaffee", Kasse.Abfrage("Protokoll.bfp", "SELECT Bezeichnung FROM Protokoll WHERE Tisch = 76"))
+    End Sub
+
+    ' Schlüssel bzw. Scanner als Tastatur am Hauptschirm: der Code mit Enter meldet an, eine Kundenkarte zeigt den Kunden
+    ' und öffnet mit "Sofortverkauf" den höchsten freien Tisch für ihn, der Abziehcode "OUT" meldet ab.
+    <Fact>
+    Public Sub SchluesselUndKundenkarteAmHauptschirm()
+        Kunde("4802")
+        Anmelden("")
+        Tippe(Haupt, "100")
+        Assert.Equal(1, BedienerIndex)
+        Tippe(Haupt, "K4802")
+        Assert.True(Haupt.Panel_Kundenkarte.Visible)
+        Assert.Equal("Erika Kunde4802", Haupt.lbl_KunuName.Text)
+        Dim tisch = Global.System.Text.RegularExpressions.Regex.Match(Haupt.btn_KundenkarteSofortverkauf.Text, "Tisch (\d+)").Groups(1).Value
+        Dim titel = ""
+        Dialoge.Beantworte("frm_buchen", Sub(f)
+                                             titel = f.Text
+                                             Taste(f, "Abbrechen")
+                                         End Sub)
+        Haupt.btn_KundenkarteSofortverkauf.PerformClick()
+        Assert.Contains("Tisch: " & tisch & ".0 |", titel)
+        Assert.Contains("Stammgast: Erika Kunde4802", titel)
+        Assert.False(Haupt.Panel_Kundenkarte.Visible)
+        Tippe(Haupt, "OUT")
+        Assert.Equal(0, BedienerIndex)
+    End Sub
+
+    ' Abmelden nach jeder Buchung: "Tischwechsel" lässt den Bediener für den nächsten Tisch angemeldet, "Fertig" nicht.
+    <Fact>
+    Public Sub TischwechselBleibtAngemeldet()
+        ArtikelTaste("1", "Cola")
+        Kunde("4804")
+        Dim abmelden = Kasse.Einstellungen.BenutzerAutomatischAbmelden
+        Kasse.Einstellungen.BenutzerAutomatischAbmelden = True
+        Try
+            Anmelden()
+            ImTisch(77, Sub(f)
+                            Taste(f, "Cola")
+                            Taste(f, "Alle Funktionen")
+                            Taste(f, "Tischwechsel")
+                        End Sub)
+            Assert.Equal("Administrator" & vbNewLine & "abmelden", Haupt.Button_Abmelden.Text)
+            ImTisch(77, Sub(f) Taste(f, "FERTIG"))
+            Assert.Equal("bitte anmelden", Haupt.Button_Abmelden.Text)
+            ' abgemeldet: eine Kundenkarte öffnet keinen Sofortverkauf mehr
+            Tippe(Haupt, "K4804")
+            Assert.False(Haupt.Panel_Kundenkarte.Visible)
+        Finally
+            Kasse.Einstellungen.BenutzerAutomatischAbmelden = abmelden
+        End Try
+        Assert.Equal(1.0, Zahl("Protokoll.bfp", "SELECT SUM(Menge) FROM Protokoll WHERE Tisch = 77"))
+    End Sub
+
+    ' Kundentasten: "Kunde mit Nummer" ordnet den Kunden zu, "Kundenkarten auszahlen" bucht das ganze Guthaben negativ,
+    ' "Kundeninfo entfernen" löst den Kunden; "Stammgast eingeben" schreibt einen Namen an den Tisch.
+    <Fact>
+    Public Sub KundeMitNummerAuszahlenEntfernenUndStammgast()
+        Kunde("4803", 25)
+        ArtikelTaste("4803", "Kunde 4803", "Kunde mit Nummer")
+        Anmelden()
+        Dim mit = "", ohne = "", stammgast = ""
+        ImTisch(78, Sub(f)
+                        Taste(f, "Kunde 4803")
+                        mit = f.Text
+                        Taste(f, "Alle Funktionen")
+                        Taste(f, "Kundenkarten auszahlen")
+                        Taste(f, "Kundeninfo entfernen")
+                        ohne = f.Text
+                        Taste(f, "FERTIG")
+                    End Sub)
+        ImTisch(78, Sub(f)
+                        Taste(f, "Alle Funktionen")
+                        Dialoge.Klicke("Button_OK", "Meier")
+                        Taste(f, "Stammgast eingeben")
+                        Taste(f, "FERTIG")
+                    End Sub)
+        ImTisch(78, Sub(f) stammgast = f.Text)
+        Assert.Contains("Stammgast: Erika Kunde4803", mit)
+        Assert.DoesNotContain("Stammgast", ohne)
+        Assert.Equal(-25.0, Zahl("Protokoll.bfp", "SELECT Summe FROM Protokoll WHERE Tisch = 78 AND PLU = 'KKSUM'"))
+        Assert.Contains("Stammgast: Meier", stammgast)
     End Sub
 End Class

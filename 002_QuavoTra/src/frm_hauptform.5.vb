@@ -437,6 +437,7 @@ normal_weitermachen:
 
         If My.Settings.BenutzerAutomatischAbmelden And Not Tischwechsel Then
             BenutzerAbmeldenTischUebersicht()
+            BedienerIndex = 0
         Else
             If Not InBuchungAbgemeldet Then
                 AktualisiereTischButtons()
