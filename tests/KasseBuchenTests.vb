@@ -3,7 +3,8 @@ Imports System.Reflection
 Imports QuavoTra
 
 ' Kasse (002): Hauptschirm frm_hauptform (Anmelden, Tische, Funktionen) und Buchungsmaske frm_buchen,
-' jeweils über die Tasten, die ein Bediener drückt. Tische 1, 2 und 61 bis 76 gehören diesen Tests.
+' jeweils über die Tasten, die ein Bediener drückt. Tische 1, 2, 61 bis 80 und der
+' höchste freie (Sofortverkauf) gehören diesen Tests.
 Public Class KasseBuchenTests
     Private Shared ReadOnly Property Haupt As frm_hauptform
         Get
@@ -17,6 +18,8 @@ Public Class KasseBuchenTests
         Kasse.Starte()
         DemoTastenZaehler = 0
         If Not Haupt.Visible Then Haupt.Show()
+        ' angemeldet ist die Zifferntastatur verborgen: erst abmelden
+        If BedienerIndex <> 0 Then Haupt.Button_Abmelden.PerformClick()
         For Each z In code
             CType(Haupt.Controls.Find("btn_" & z, True)(0), Button).PerformClick()
         Next
@@ -385,28 +388,38 @@ Public Class KasseBuchenTests
         Assert.Contains("29,80", beleg)
     End Sub
 
-    ' "alle belegten Tische zeigen" (Manager: alle belegten, sonst die eigenen) blendet freie Tische aus.
+    ' Filter der Tischliste: "alle belegten Tische zeigen" (Manager: alle belegten, sonst die eigenen) blendet freie Tische
+    ' aus, "Stammgäste" zeigt nur die als Stammgast eingerichteten Tische.
     <Fact>
-    Public Sub NurBelegteTischeAnzeigen()
+    Public Sub NurBelegteTischeUndStammgaesteAnzeigen()
         ArtikelTaste("1", "Cola")
         Anmelden()
         ImTisch(69, Sub(f)
                         Taste(f, "Cola")
                         Taste(f, "FERTIG")
                     End Sub)
-        Haupt.Button_NurEigeneTischeAnzeigen.PerformClick()
-        Dim tische As New List(Of Integer)
-        For seite = 1 To 10
-            tische.AddRange(Alle(Haupt).OfType(Of Button).Where(Function(b) b.Visible AndAlso IsNumeric(b.Name)).Select(Function(b) CInt(b.Name)))
-            Dim weiter = Alle(Haupt).OfType(Of Button).First(Function(b) b.Name = ">>")
-            If Not weiter.Enabled Then Exit For
-            weiter.PerformClick()
-        Next
+        Dim sichtbar = Function(filter As Button)
+                           filter.PerformClick()
+                           Dim tische As New List(Of Integer)
+                           For seite = 1 To 10
+                               tische.AddRange(Alle(Haupt).OfType(Of Button).Where(Function(b) b.Visible AndAlso IsNumeric(b.Name)).Select(Function(b) CInt(b.Name)))
+                               Dim weiter = Alle(Haupt).OfType(Of Button).First(Function(b) b.Name = ">>")
+                               If Not weiter.Enabled Then Exit For
+                               weiter.PerformClick()
+                           Next
+                           Return tische
+                       End Function
+        Dim belegte = sichtbar(Haupt.Button_NurEigeneTischeAnzeigen)
+        Kasse.Abfrage("Tische.bfp", "UPDATE Tische SET IstStammgast = True WHERE ID = 60")
+        Dim stammgaeste = sichtbar(Haupt.Button_StammgaesteAnzeigen)
+        Kasse.Abfrage("Tische.bfp", "UPDATE Tische SET IstStammgast = False WHERE ID = 60")
         Haupt.Button_offenetische.PerformClick()
-        Assert.Contains(69, tische)
-        Assert.DoesNotContain(60, tische)
+        Assert.Contains(69, belegte)
+        Assert.DoesNotContain(60, belegte)
         LadeTischDatenbank(0)
-        Assert.All(tische, Sub(t) Assert.True(Tischliste(t).belegt))
+        Assert.All(belegte, Sub(t) Assert.True(Tischliste(t).belegt))
+        Assert.Contains(60, stammgaeste)
+        Assert.DoesNotContain(69, stammgaeste)
     End Sub
 
     <Fact>
@@ -605,5 +618,96 @@ Public Class KasseBuchenTests
         Assert.DoesNotContain("Stammgast", ohne)
         Assert.Equal(-25.0, Zahl("Protokoll.bfp", "SELECT Summe FROM Protokoll WHERE Tisch = 78 AND PLU = 'KKSUM'"))
         Assert.Contains("Stammgast: Meier", stammgast)
+    End Sub
+
+    ' Grafischer Tischplan: die Plantaste zeigt den im Editor gespeicherten Plan, ein Klick auf den Tisch darin öffnet ihn,
+    ' danach steht die Tischsumme am Plan.
+    <Fact>
+    Public Sub TischAmGrafischenPlanOeffnen()
+        ArtikelTaste("1", "Cola")
+        Anmelden()
+        ReDim TischplanElemente(200)
+        TischplanElemente(1) = New TischplanElementeStructure With {.Tischnummer = 79, .Tischname = "79", .links = 100, .oben = 150, .breite = 80, .hoehe = 80, .Aktiv = True}
+        Using editor As New frm_GrafischerTischplan
+            editor.TischplanElementeSpeichern(1)
+        End Using
+        Dim titel = "", summe As String() = Nothing
+        Try
+            Haupt.Button_Plan1.PerformClick()
+            Dialoge.Beantworte("frm_buchen", Sub(f)
+                                                 titel = f.Text
+                                                 Taste(f, "Cola")
+                                                 Taste(f, "FERTIG")
+                                             End Sub)
+            GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Haupt, {New MouseEventArgs(MouseButtons.Left, 1, 120, 170, 0)})
+            summe = Alle(Haupt).OfType(Of Label).Where(Function(l) l.Visible).Select(Function(l) l.Text).ToArray()
+        Finally
+            File.Delete(Kasse.Daten & "Touch" & Path.DirectorySeparatorChar & "Tischplan1.bfpdat")
+            Haupt.Button_offenetische.PerformClick()
+        End Try
+        Assert.Contains("Tisch: 79.0", titel)
+        Assert.Contains("3,50", summe)
+    End Sub
+
+    ' Funktionen "Backoffice" und "Betriebsübersicht" und das Kontextmenü der Tische nur mit Recht: ohne Recht ist die
+    ' Taste gesperrt bzw. kommt eine Meldung, mit Sonderrecht 3 öffnet sie das Assistentenmenü, als Manager das Backoffice;
+    ' ebenso die Tischeinrichtung und der Tischplaneditor.
+    <Fact>
+    Public Sub BackofficeAssistentUndTischeinrichtungNachRecht()
+        Kasse.Starte()
+        Dim anmeldung = Kasse.Einstellungen.Tischanmeldungerforderlich
+        Kasse.Einstellungen.Tischanmeldungerforderlich = True
+        Dim geoeffnet As New List(Of String)
+        Dim vorher = Dialoge.Meldungen.Where(Function(m) m.StartsWith("Sie haben keine Berechtigung um die Betriebs")).Count
+        Try
+            Anmelden("111")
+            Assert.False(Haupt.Button_Funktionen_Backoffice.Enabled)
+            Haupt.Button_Berichte.PerformClick()
+            Haupt.Button_Betriebsuebersicht.PerformClick()
+            Bediener(2).Sonderberechtigung3 = True
+            Anmelden("111")
+            Schliesse("FRM_AssistentenMenue", geoeffnet)
+            Funktion(Haupt.Button_Funktionen_Backoffice)
+            Anmelden("100")
+            For Each fenster In {"frm_backoffice", "frm_TischSetup", "frm_GrafischerTischplan"}
+                Schliesse(fenster, geoeffnet)
+            Next
+            Funktion(Haupt.Button_Funktionen_Backoffice)
+            Haupt.TischeBearbeitenToolStripMenuItem.PerformClick()
+            Haupt.TischplanBearbeitenToolStripMenuItem.PerformClick()
+        Finally
+            Kasse.Einstellungen.Tischanmeldungerforderlich = anmeldung
+            Bediener(2).Sonderberechtigung3 = False
+        End Try
+        Assert.Equal(vorher + 1, Dialoge.Meldungen.Where(Function(m) m.StartsWith("Sie haben keine Berechtigung um die Betriebs")).Count)
+        Assert.Equal({"FRM_AssistentenMenue", "frm_backoffice", "frm_TischSetup", "frm_GrafischerTischplan"}, geoeffnet)
+    End Sub
+
+    ' Betriebsübersicht (Berichte): Umsatz der noch nicht abgeschlossenen Rechnungen und ihre Anzahl.
+    <Fact>
+    Public Sub BetriebsuebersichtZeigtOffenenUmsatz()
+        ArtikelTaste("1", "Cola")
+        Anmelden()
+        ImTisch(80, Sub(f)
+                        Taste(f, "Cola")
+                        Taste(f, "FERTIG")
+                    End Sub)
+        Funktion(Haupt.Button_Funktionen_Rechnung)
+        Dialoge.Beantworte("frm_Zahlungsarten", Sub(z) z.Close())
+        TischKlick(80)
+        Dim umsatz = Zahl("Umsaetze.bfp", "SELECT SUM(SummeBar + SummeUnBar) FROM Rechnungen WHERE TagabNr = 0")
+        Dim anzahl = Zahl("Umsaetze.bfp", "SELECT COUNT(*) FROM Rechnungen WHERE TagabNr = 0")
+        Dim summe = "", infos = ""
+        Dialoge.Beantworte("FRM_BetriebsUebersicht", Sub(f)
+                                                         Dim b = CType(f, FRM_BetriebsUebersicht)
+                                                         summe = b.Label_Gesamtsumme.Text
+                                                         infos = b.Label_Infos.Text
+                                                         b.Button_Schliessen.PerformClick()
+                                                     End Sub)
+        Haupt.Button_Berichte.PerformClick()
+        Haupt.Button_Betriebsuebersicht.PerformClick()
+        Assert.True(umsatz >= 3.5)
+        Assert.Equal(FormatNumber(umsatz, 2) & " €", summe)
+        Assert.StartsWith(anzahl & vbNewLine, infos)
     End Sub
 End Class
