@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports QuavoTra
 
 ' Kasse (002): Hauptschirm frm_hauptform (Anmelden, Tische, Funktionen) und Buchungsmaske frm_buchen,
-' jeweils über die Tasten, die ein Bediener drückt. Tische 1, 2, 61 bis 80 und der
+' jeweils über die Tasten, die ein Bediener drückt. Tische 1, 2, 61 bis 85 und der
 ' höchste freie (Sofortverkauf) gehören diesen Tests.
 Public Class KasseBuchenTests
     Private Shared ReadOnly Property Haupt As frm_hauptform
@@ -91,6 +91,16 @@ Public Class KasseBuchenTests
         If unterart IsNot Nothing Then Touchtasten(n).FunktionsUnterArt = unterart
         Touchtasten(n).Artikelnummer = artikelnummer : Touchtasten(n).Zielebene = -1
         Touchtasten(n).Beschriftung = beschriftung : Touchtasten(n).Visible = True : Touchtasten(n).Menge = 1
+        SpeichereTouchscreenTasten(1)
+    End Sub
+
+    ' Entfernt die Tasten, die Tests auf Ebene 1 angelegt haben (ab Platz 10; der Bereich zeigt nur wenige davon).
+    Private Shared Sub TastenLeeren()
+        Kasse.Starte()
+        LadeTouchscreenTasten(1)
+        For n = 10 To Touchtasten.Length - 1
+            Touchtasten(n).Beschriftung = "" : Touchtasten(n).Visible = False
+        Next
         SpeichereTouchscreenTasten(1)
     End Sub
 
@@ -595,6 +605,7 @@ Public Class KasseBuchenTests
     <Fact>
     Public Sub KundeMitNummerAuszahlenEntfernenUndStammgast()
         Kunde("4803", 25)
+        TastenLeeren()
         ArtikelTaste("4803", "Kunde 4803", "Kunde mit Nummer")
         Anmelden()
         Dim mit = "", ohne = "", stammgast = ""
@@ -607,6 +618,7 @@ Public Class KasseBuchenTests
                         ohne = f.Text
                         Taste(f, "FERTIG")
                     End Sub)
+        TastenLeeren()
         ImTisch(78, Sub(f)
                         Taste(f, "Alle Funktionen")
                         Dialoge.Klicke("Button_OK", "Meier")
@@ -709,5 +721,134 @@ Public Class KasseBuchenTests
         Assert.True(umsatz >= 3.5)
         Assert.Equal(FormatNumber(umsatz, 2) & " €", summe)
         Assert.StartsWith(anzahl & vbNewLine, infos)
+    End Sub
+
+    ' Waagenartikel: die Taste fragt das Gewicht ab (FRM_Mengeneingabe) und bucht es als Menge; "Abbrechen" bucht nichts.
+    <Fact>
+    Public Sub WaagenartikelMitGewicht()
+        ArtikelTaste("12", "Strudel")
+        Dim gebinde = Kasse.Abfrage("Artikel.bfp", "SELECT Gebinde FROM Artikel WHERE Artikelnummer = '12'")
+        Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET Waagenartikel = True, Gebinde = 'kg' WHERE Artikelnummer = '12'")
+        Try
+            Anmelden()
+            ImTisch(81, Sub(f)
+                            Dialoge.Beantworte("FRM_Mengeneingabe", Sub(m)
+                                                                        Dim w = CType(m, FRM_Mengeneingabe)
+                                                                        For Each b In {w.btn_0, w.btn_komma, w.btn_2, w.btn_5} : b.PerformClick() : Next
+                                                                        w.btn_ProzentOk.PerformClick()
+                                                                    End Sub)
+                            Taste(f, "Strudel")
+                            Dialoge.Beantworte("FRM_Mengeneingabe", Sub(m) CType(m, FRM_Mengeneingabe).btn_abbrechen.PerformClick())
+                            Taste(f, "Strudel")
+                            Taste(f, "FERTIG")
+                        End Sub)
+        Finally
+            Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET Waagenartikel = False, Gebinde = ? WHERE Artikelnummer = '12'", gebinde)
+        End Try
+        Assert.Equal(0.25, Zahl("Protokoll.bfp", "SELECT SUM(Menge) FROM Protokoll WHERE Tisch = 81 AND PLU = '12'"))
+    End Sub
+
+    ' Modifizieren-Feld: die Gangtaste setzt den Gang der zuletzt gebuchten Position, "grafisch" hängt eine handschriftliche
+    ' Notiz (Bild im Temp-Ordner) an.
+    <Fact>
+    Public Sub SpeisenfolgeUndHandschriftlicheNotiz()
+        ArtikelTaste("11", "Schnitzel")
+        Anmelden()
+        ImTisch(82, Sub(f)
+                        Taste(f, "Schnitzel")
+                        f.btn_modifizieren.PerformClick()
+                        f.btn_Speisenfolge7.PerformClick()
+                        Dialoge.Beantworte("frm_Handschriftlich", Sub(h)
+                                                                      Try
+                                                                          CType(h, frm_Handschriftlich).btn_Speichern.PerformClick()
+                                                                      Finally
+                                                                          If h.Visible Then h.Close()
+                                                                      End Try
+                                                                  End Sub)
+                        f.btn_grafisch.PerformClick()
+                        Taste(f, "FERTIG")
+                    End Sub)
+        LadeTischInhalt(82, True)
+        Dim pos = TischArtikelListe.First(Function(z) z.Artikelnummer = "11")
+        Assert.Equal("Hauptgericht", pos.Speisenfolge)
+        Assert.True(File.Exists(Path.Combine(Kasse.Daten, "Temp", pos.HandschriftlichBildName & ".jpg")))
+    End Sub
+
+    ' Sondertasten: interne Belege aus- und einschalten, Zwischensumme auf der (virtuellen) Kundenanzeige, ein externes
+    ' Programm mit Parameter starten.
+    <Fact>
+    Public Sub SondertastenBelegeKundenanzeigeProgramm()
+        Dim datei = Path.Combine(Path.GetTempPath(), "extern_" & Guid.NewGuid.ToString("N"))
+        TastenLeeren()
+        ArtikelTaste("1", "Cola")
+        ArtikelTaste("", "Belege aus", "Interne Belege ausschalten")
+        ArtikelTaste("", "Belege ein", "Interne Belege einschalten")
+        ArtikelTaste("", "LCD", "Zwischensumme (LCD)")
+        ArtikelTaste("/usr/bin/touch[" & datei & "]", "Programm", "Externe Software starten")
+        Dim e = Kasse.Einstellungen
+        Dim belegdruck As New List(Of Boolean), anzeige = ""
+        e.KundenDisplayAktiv = True : e.KundenDisplayArt = 4
+        Try
+            Anmelden()
+            ImTisch(83, Sub(f)
+                            Taste(f, "Cola")
+                            Taste(f, "Belege aus") : belegdruck.Add(e.Belegdruck)
+                            Taste(f, "Belege ein") : belegdruck.Add(e.Belegdruck)
+                            Taste(f, "LCD")
+                            anzeige = QuavoTra.My.MyProject.Forms.FRM_VirtuelleKundenanzeige.Label_Zeile1.Text & "|" & QuavoTra.My.MyProject.Forms.FRM_VirtuelleKundenanzeige.Label_Zeile2.Text
+                            Taste(f, "Programm")
+                            Taste(f, "Belege aus")
+                            Taste(f, "FERTIG")
+                        End Sub)
+        Finally
+            e.KundenDisplayAktiv = False : e.KundenDisplayArt = 0 : e.Belegdruck = False
+            QuavoTra.My.MyProject.Forms.FRM_VirtuelleKundenanzeige.Hide()
+            TastenLeeren()
+        End Try
+        Assert.Equal({False, True}, belegdruck)
+        Assert.Equal("Zwischensumme       |EUR             3,50", anzeige)
+        Assert.True(Dialoge.WarteBis(Function() File.Exists(datei)))
+        File.Delete(datei)
+    End Sub
+
+    ' Fiskalmodul: ein Klick auf sein Symbol zeigt die Daten der TSE, "Kontrollbeleg" schaltet in Deutschland den QR-Druck
+    ' auf den Rechnungen ein.
+    <Fact>
+    Public Sub FiskalmodulUndKontrollbelegDE()
+        Anmelden()
+        Dim e = Kasse.Einstellungen
+        Dim alt = {e.EFSTA_Land, e.EFSTAD_KassennummerTL, e.EFSTAD_KassennummerTT, e.EFSTAD_DruckeQR}
+        e.EFSTA_Land = 2 : e.EFSTAD_KassennummerTL = "TL1" : e.EFSTAD_KassennummerTT = "TT2" : e.EFSTAD_DruckeQR = False
+        Try
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Haupt.PictureBox_Fiskalmodul, {EventArgs.Empty})
+            Assert.True(Haupt.Panel_Fiscal.Visible)
+            Assert.Equal("Technische Sicherheitseinrichtung (TSE)", Haupt.Label_FiscalTitel.Text)
+            Assert.Equal("Kassen-ID: TL1/TT2", Haupt.Label_Fiscalzeile1.Text)
+            Haupt.Button_Kontrollbeleg.PerformClick()
+            Assert.True(e.EFSTAD_DruckeQR)
+            Haupt.Button_FiscalSchliessen.PerformClick()
+            Assert.False(Haupt.Panel_Fiscal.Visible)
+        Finally
+            e.EFSTA_Land = CInt(alt(0)) : e.EFSTAD_KassennummerTL = CStr(alt(1)) : e.EFSTAD_KassennummerTT = CStr(alt(2)) : e.EFSTAD_DruckeQR = CBool(alt(3))
+        End Try
+    End Sub
+
+    ' Vorschau im Tasteneditor: die Buchungsmaske ohne Tisch mit den gespeicherten Tasten; eine Sondertaste schließt sie.
+    <Fact>
+    Public Sub TastenvorschauAusDemEditor()
+        ArtikelTaste("1", "Cola")
+        Dim tasten As String() = Nothing
+        Dialoge.Beantworte("frm_FlexXTasten", Sub(t)
+                                                  Dialoge.Beantworte("frm_buchen", Sub(f)
+                                                                                       tasten = Alle(f).OfType(Of Button).Where(Function(b) b.Visible).Select(Function(b) b.Text).ToArray()
+                                                                                       Taste(f, "FERTIG")
+                                                                                       If f.Visible Then tasten = Nothing : f.Close()
+                                                                                   End Sub)
+                                                  CType(t, frm_FlexXTasten).btn_vorschau.PerformClick()
+                                                  t.Close()
+                                              End Sub)
+        QuavoTra.My.MyProject.Forms.frm_FlexXTasten.ShowDialog()
+        Assert.Contains("Cola", tasten)
+        Assert.False(File.Exists(Kasse.Daten & "Tische" & Path.DirectorySeparatorChar & "0.bfpdat"))
     End Sub
 End Class

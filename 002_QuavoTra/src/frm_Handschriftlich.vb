@@ -3,12 +3,12 @@ Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Public Class frm_Handschriftlich
 
     ''' <summary>
-    ''' Saves the drawing as a JPEG in the "temp" folder of FlexX_Datenverzeichnis, named after
+    ''' Saves the drawing as a JPEG in the "Temp" folder of FlexX_Datenverzeichnis, named after
     ''' HandschriftlichBildName. Cancelling instead clears that name, so an empty name means nothing
     ''' was saved.
     ''' </summary>
     Private Sub btn_Speichern_Click(sender As Object, e As EventArgs) Handles btn_Speichern.Click
-        PictureBox1.Image.Save(Path.Combine(FlexX_Datenverzeichnis, "temp", HandschriftlichBildName & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
+        PictureBox1.Image.Save(Path.Combine(FlexX_Datenverzeichnis, "Temp", HandschriftlichBildName & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
         Me.Close()
     End Sub
 
