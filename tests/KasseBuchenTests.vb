@@ -775,7 +775,7 @@ Public Class KasseBuchenTests
     End Sub
 
     ' Sondertasten: interne Belege aus- und einschalten, Zwischensumme auf der (virtuellen) Kundenanzeige, ein externes
-    ' Programm mit Parameter starten.
+    ' Programm mit Parameter starten, die Abrufliste des Küchendisplays öffnen.
     <Fact>
     Public Sub SondertastenBelegeKundenanzeigeProgramm()
         Dim datei = Path.Combine(Path.GetTempPath(), "extern_" & Guid.NewGuid.ToString("N"))
@@ -786,7 +786,7 @@ Public Class KasseBuchenTests
         ArtikelTaste("", "LCD", "Zwischensumme (LCD)")
         ArtikelTaste("/usr/bin/touch[" & datei & "]", "Programm", "Externe Software starten")
         Dim e = Kasse.Einstellungen
-        Dim belegdruck As New List(Of Boolean), anzeige = ""
+        Dim belegdruck As New List(Of Boolean), anzeige = "", geoeffnet As New List(Of String)
         e.KundenDisplayAktiv = True : e.KundenDisplayArt = 4
         Try
             Anmelden()
@@ -798,6 +798,9 @@ Public Class KasseBuchenTests
                             anzeige = QuavoTra.My.MyProject.Forms.FRM_VirtuelleKundenanzeige.Label_Zeile1.Text & "|" & QuavoTra.My.MyProject.Forms.FRM_VirtuelleKundenanzeige.Label_Zeile2.Text
                             Taste(f, "Programm")
                             Taste(f, "Belege aus")
+                            Taste(f, "Alle Funktionen")
+                            Schliesse("frm_Ferndisplay", geoeffnet)
+                            Taste(f, "Ferndisplay Abruf")
                             Taste(f, "FERTIG")
                         End Sub)
         Finally
@@ -809,6 +812,7 @@ Public Class KasseBuchenTests
         Assert.Equal("Zwischensumme       |EUR             3,50", anzeige)
         Assert.True(Dialoge.WarteBis(Function() File.Exists(datei)))
         File.Delete(datei)
+        Assert.Equal({"frm_Ferndisplay"}, geoeffnet)
     End Sub
 
     ' Fiskalmodul: ein Klick auf sein Symbol zeigt die Daten der TSE, "Kontrollbeleg" schaltet in Deutschland den QR-Druck
@@ -850,5 +854,28 @@ Public Class KasseBuchenTests
         QuavoTra.My.MyProject.Forms.frm_FlexXTasten.ShowDialog()
         Assert.Contains("Cola", tasten)
         Assert.False(File.Exists(Kasse.Daten & "Tische" & Path.DirectorySeparatorChar & "0.bfpdat"))
+    End Sub
+
+    ' Strichcodes mit Preis-, Gewichts- oder Mengenpräfix (13 Stellen: Präfix, Artikelnummer, Wert, Prüfziffer).
+    <Fact>
+    Public Sub StrichcodeMitPreisGewichtUndMenge()
+        Kasse.Starte()
+        Dim e = Kasse.Einstellungen
+        Dim alt = {e.EANPreisPraefix, e.EANGewichtPraefix, e.EANMengePraefix}
+        e.EANPreisPraefix = "21" : e.EANGewichtPraefix = "22" : e.EANMengePraefix = "23"
+        Try
+            Anmelden()
+            ImTisch(84, Sub(f)
+                            Tippe(f, "2100011012505")
+                            Tippe(f, "2200012007505")
+                            Tippe(f, "2300001000065")
+                            Taste(f, "FERTIG")
+                        End Sub)
+        Finally
+            e.EANPreisPraefix = alt(0) : e.EANGewichtPraefix = alt(1) : e.EANMengePraefix = alt(2)
+        End Try
+        Assert.Equal(12.5, Zahl("Protokoll.bfp", "SELECT Preis FROM Protokoll WHERE Tisch = 84 AND PLU = '11'"))
+        Assert.Equal(0.75, Zahl("Protokoll.bfp", "SELECT Menge FROM Protokoll WHERE Tisch = 84 AND PLU = '12'"))
+        Assert.Equal(6.0, Zahl("Protokoll.bfp", "SELECT Menge FROM Protokoll WHERE Tisch = 84 AND PLU = '1'"))
     End Sub
 End Class
