@@ -356,8 +356,9 @@ Public Class KasseZahlungTests
     End Sub
 
     ' Stand-in für den EFSTA-Fiskaldienst (EFR) auf diesem Rechner (EFSTA_IP 127.0.0.1, Port 5618 wie im Code):
-    ' hält die Anfragen fest und antwortet mit einer Signatur (AT: TraC mit Tag; DE: TraSC auf TraS, sonst TraC mit TID).
-    Private Shared Function EfrDienst(anfragen As List(Of String)) As HttpListener
+    ' hält die Anfragen fest (Pfad mit Abfrage, Leerzeichen, Inhalt) und antwortet mit dem, was antwort für die Anfrage
+    ' liefert, sonst mit einer Signatur (AT: TraC mit Tag; DE: TraSC auf TraS, sonst TraC mit TID); Exporte als ZIP.
+    Private Shared Function EfrDienst(anfragen As List(Of String), Optional antwort As Func(Of String, String) = Nothing) As HttpListener
         Dim l As New HttpListener
         l.Prefixes.Add("http://127.0.0.1:5618/")
         l.Start()
@@ -365,13 +366,20 @@ Public Class KasseZahlungTests
                                 Try
                                     Do
                                         Dim k = l.GetContext()
+                                        Dim a As String
                                         Using r As New StreamReader(k.Request.InputStream)
-                                            SyncLock anfragen
-                                                anfragen.Add(k.Request.Url.AbsolutePath & " " & r.ReadToEnd())
-                                            End SyncLock
+                                            a = k.Request.Url.PathAndQuery & " " & r.ReadToEnd()
                                         End Using
-                                        Dim b = Encoding.UTF8.GetBytes(If(anfragen.Last().Contains("<TraS>"), "<TraSC><Fis TID=""DE-TID-7"" StartD=""2026-12-14T12:00:00""/></TraSC>",
+                                        SyncLock anfragen
+                                            anfragen.Add(a)
+                                        End SyncLock
+                                        Dim text = If(antwort?.Invoke(a), If(a.Contains("<TraS>"), "<TraSC><Fis TID=""DE-TID-7"" StartD=""2026-12-14T12:00:00""/></TraSC>",
                                             "<?xml version=""1.0""?><TraC SQ=""1""><Result RC=""OK""/><ESR TN=""1""/><Fis TID=""DE-TID-7""><Tag>AT-SIG-0001</Tag><Code>_R1-AT0_K1_1</Code><D>2026-12-14T12:00:01</D></Fis></TraC>"))
+                                        If a.Contains("/control/export") Then
+                                            k.Response.ContentType = "application/zip"
+                                            k.Response.AddHeader("Content-Disposition", "attachment;filename=dsfinvk.zip")
+                                        End If
+                                        Dim b = Encoding.UTF8.GetBytes(text)
                                         k.Response.OutputStream.Write(b, 0, b.Length)
                                         k.Response.Close()
                                     Loop
@@ -508,5 +516,63 @@ Public Class KasseZahlungTests
         Assert.Contains("(Wechselgeld)", File.ReadAllText(Kasse.Daten & "PDF/Liste.pdf", Encoding.GetEncoding(28591)))
         Assert.Contains("Wechselgeld", File.ReadAllText(Directory.GetFiles(ziel, "Kassenbuch.csv", SearchOption.AllDirectories).Single()))
         Assert.Contains(Dialoge.Meldungen, Function(m) m.StartsWith("In der Demoversion werden nicht alle Datensätze exportiert"))
+    End Sub
+
+    ' Start mit aktivem EFSTA wie in Sub main: Zustand des Registers (/state), dann die Testsignatur (AT: Nullbeleg,
+    ' Ergebnis im Protokoll; DE: TRAINING-Beleg, eine TSE-Warnung "#TSE_NF" wird gemeldet).
+    <Fact>
+    Public Sub EfstaStartpruefungUndTestsignatur()
+        Bereit()
+        Dim anfragen As New List(Of String)
+        Dim efr = EfrDienst(anfragen, Function(a) If(a.StartsWith("/state"), "<State><version>2.1</version><RN>def K1</RN><EFR>EFR-9</EFR></State>",
+                                                      If(a.Contains("TRAINING"), "<TraC><Result RC=""OK""/><Fis TID=""DE-TID-8""/><Warning>#TSE_NF</Warning></TraC>", Nothing)))
+        Dim zustand As String = Nothing
+        Try
+            MitEinstellungen(Sub()
+                                 zustand = GetEFSTA_STATE_V2()
+                                 TestSignaturBeiStartDurchfuehren()
+                                 Kasse.Einstellungen.EFSTA_Land = 2
+                                 Programmstartsignatur_Deutschland()
+                             End Sub, "EFSTA_active", True, "EFSTA_Land", 0, "EFSTAD_KassennummerTL", "K1", "EFSTAD_KassennummerTT", "T1")
+        Finally
+            efr.Close()
+            EFSTA_TRAC_Link = "" : EFSTA_TRAC_Label = "" : EFSTA_TRAC_Code = ""
+        End Try
+        Assert.StartsWith("EFSTA Register IP: 127.0.0.1", zustand)
+        Assert.False(EFSTA_NichtGefunden)
+        Assert.Equal("K1", EFSTA_STATE_RN)
+        Assert.Equal(1L, CLng(Kasse.Abfrage("Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag LIKE ?", "EFSTA Programmstartsignatur% 0,00 OK")))
+        Assert.Matches("^/register <Tra><ESR D='[^']+' TT='[^']*' TN='Programmstartsignatur\d{12}' T='0.00'>", anfragen(1))
+        Assert.Contains("NFS=""TRAINING"" TID=""DE-TID-7""", anfragen(3))
+        Assert.Contains(Dialoge.Meldungen, Function(m) m.StartsWith("Warning: #TSE_NF") AndAlso m.Contains("USB TSE ist nicht angesteckt"))
+    End Sub
+
+    ' Backoffice "Nullbeleg / Startbeleg / Monatsbeleg / Jahresbeleg drucken" (AT): nach der Rückfrage und der
+    ' Druckerwahl wird ein Nullbeleg signiert und mit Registerangaben und QR-Code der Signatur gedruckt.
+    <Fact>
+    Public Sub NullbelegAusDemBackoffice()
+        Bereit()
+        Dim anfragen As New List(Of String)
+        Dim efr = EfrDienst(anfragen, Function(a) If(a.StartsWith("/state"), "<State><version>2.1</version><Recorder>R1</Recorder><EFR>EFR-9</EFR></State>", Nothing))
+        Dialoge.Klicke("Button_Yes")
+        Dialoge.Beantworte("DialogForm", Sub(d) CType(d.AcceptButton, Button).PerformClick())
+        Dim t0 = Now
+        Try
+            MitEinstellungen(Sub()
+                                 BedienerIndex = Array.FindIndex(Bediener, Function(b) b.ManagerRecht)
+                                 Dim bo = Forms.frm_backoffice
+                                 bo.Show()
+                                 bo.NullbelegStartbelegMonatsbelegJahresbelegDruckenToolStripMenuItem.PerformClick()
+                                 bo.Close()
+                             End Sub, "EFSTA_active", True, "EFSTA_Land", 0, "EFSTA_Kassennummer", "K1")
+        Finally
+            efr.Close()
+        End Try
+        Assert.Matches("^/register <Tra><ESR D='[^']+' TT='K1' TN='Nullbeleg\d{12}'></ESR></Tra>", anfragen(1))
+        Dim beleg = Gedruckt(t0)
+        Assert.Contains("Start- Monats- Jahresbeleg", beleg)
+        Assert.Contains("EFR-9", beleg)
+        Assert.Contains("[QR-Code: _R1-AT0_K1_1", beleg)
+        Assert.Equal("", EFSTA_TRAC_Code)
     End Sub
 End Class
