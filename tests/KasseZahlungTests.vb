@@ -108,6 +108,26 @@ Public Class KasseZahlungTests
         Return String.Join(vbLf, Directory.GetFiles(o, "Druck_*.txt").Where(Function(d) File.GetLastWriteTime(d) >= seit).Select(Function(d) File.ReadAllText(d)))
     End Function
 
+    ' Beantwortet den Finanzexport: nur dieses Kästchen angekreuzt, in den Zielordner exportieren, schließen.
+    Private Shared Sub ExportiereNur(ziel As String, kaestchen As String)
+        Dialoge.Beantworte("frm_Finanzexport", Sub(e)
+                                                   e.Controls.Find("TextBox_Zielordner", True)(0).Text = ziel
+                                                   For Each c In {"Rechnungen", "Artikelumsaetze", "Tagab", "Protokoll", "Artikelstamm", "Kundendatenbank", "Zeiterfassung", "Kassenbuch", "Lagerzugaenge", "Efsta", "XML", "Periodisch"}
+                                                       CType(e.Controls.Find("CheckBox_" & c, True)(0), CheckBox).Checked = (c = kaestchen)
+                                                   Next
+                                                   Klicke(e, "btn_export", "btn_schließen")
+                                               End Sub)
+    End Sub
+
+    ' Das Backoffice (angemeldet mit Managerrecht) zeigen, einen Menüpunkt wählen, schließen.
+    Private Shared Sub ImBackoffice(klick As Action(Of frm_backoffice))
+        BedienerIndex = Array.FindIndex(Bediener, Function(b) b.ManagerRecht)
+        Dim bo = Forms.frm_backoffice
+        bo.Show()
+        klick(bo)
+        bo.Close()
+    End Sub
+
     Private Shared Function Rechnung(spalte As String, Optional nummer As Long = 0) As Object
         Return Kasse.Abfrage("Umsaetze.bfp", "SELECT " & spalte & " FROM Rechnungen WHERE Rechnungsnummer = ?", If(nummer = 0, DruckDaten.Rechnungsnummer, nummer))
     End Function
@@ -390,8 +410,10 @@ Public Class KasseZahlungTests
         Return l
     End Function
 
-    ' Abrechnung mit aktivem EFSTA (Land 0 = AT, 2 = DE); die Ergebnisse der Signatur bleiben danach nicht stehen.
+    ' Abrechnung mit aktivem EFSTA (Land 0 = AT, 2 = DE); die Ergebnisse der Signatur bleiben danach nicht stehen
+    ' (auch nicht die TSE-Transaktion früherer DE-Tests, die eine Kasse in AT nie hätte).
     Private Shared Sub BezahleMitEfsta(land As Integer, tn As Integer)
+        EFSTA_D_TRA(1).TID = ""
         Try
             MitEinstellungen(Sub() Bezahle(3, tn), "EFSTA_active", True, "EFSTA_Land", land, "EFSTA_STATE_AnzahlAusgefallen", 0)
         Finally
@@ -502,15 +524,7 @@ Public Class KasseZahlungTests
         f.Show()
         Dialoge.WarteBis(Function() f.Visible)
         f.KassenbguchA4QuerformatDruckenToolStripMenuItem.PerformClick()
-        Dialoge.Beantworte("frm_Finanzexport", Sub(x)
-                                                   Dim e = CType(x, frm_Finanzexport)
-                                                   e.TextBox_Zielordner.Text = ziel
-                                                   For Each c In {e.CheckBox_Rechnungen, e.CheckBox_Artikelumsaetze, e.CheckBox_Tagab, e.CheckBox_Protokoll, e.CheckBox_Artikelstamm, e.CheckBox_Kundendatenbank, e.CheckBox_Zeiterfassung, e.CheckBox_Lagerzugaenge, e.CheckBox_Efsta, e.CheckBox_XML, e.CheckBox_Periodisch}
-                                                       c.Checked = False
-                                                   Next
-                                                   e.CheckBox_Kassenbuch.Checked = True
-                                                   Klicke(e, "btn_export", "btn_schließen")
-                                               End Sub)
+        ExportiereNur(ziel, "Kassenbuch")
         f.KassenbuchAlsCSVDateiExportierenToolStripMenuItem.PerformClick()
         f.Close()
         Assert.Contains("(Wechselgeld)", File.ReadAllText(Kasse.Daten & "PDF/Liste.pdf", Encoding.GetEncoding(28591)))
@@ -558,13 +572,8 @@ Public Class KasseZahlungTests
         Dialoge.Beantworte("DialogForm", Sub(d) CType(d.AcceptButton, Button).PerformClick())
         Dim t0 = Now
         Try
-            MitEinstellungen(Sub()
-                                 BedienerIndex = Array.FindIndex(Bediener, Function(b) b.ManagerRecht)
-                                 Dim bo = Forms.frm_backoffice
-                                 bo.Show()
-                                 bo.NullbelegStartbelegMonatsbelegJahresbelegDruckenToolStripMenuItem.PerformClick()
-                                 bo.Close()
-                             End Sub, "EFSTA_active", True, "EFSTA_Land", 0, "EFSTA_Kassennummer", "K1")
+            MitEinstellungen(Sub() ImBackoffice(Sub(bo) bo.NullbelegStartbelegMonatsbelegJahresbelegDruckenToolStripMenuItem.PerformClick()),
+                             "EFSTA_active", True, "EFSTA_Land", 0, "EFSTA_Kassennummer", "K1")
         Finally
             efr.Close()
         End Try
@@ -574,5 +583,100 @@ Public Class KasseZahlungTests
         Assert.Contains("EFR-9", beleg)
         Assert.Contains("[QR-Code: _R1-AT0_K1_1", beleg)
         Assert.Equal("", EFSTA_TRAC_Code)
+    End Sub
+
+    ' Meldet das Register "Sicherheitseinrichtung ausgefallen", erscheint das Ausfallfenster (Link zur EFR-Konfiguration,
+    ' Ausfälle gezählt); "weiter ohne Signaturkarte" bucht die Rechnung mit diesem Vermerk als Prüfsumme.
+    <Fact>
+    Public Sub SicherheitseinrichtungAusgefallen()
+        Bereit()
+        TischBelegen(23, 1, 2)
+        Dim efr = EfrDienst(New List(Of String), Function(a) "<TraC><Result RC=""OK""/><Fis><Tag>Sicherheitseinrichtung ausgefallen</Tag></Fis></TraC>")
+        Dim taste = "", link = "", ausfaelle = 0
+        Dialoge.Beantworte("frm_Sicherheitseinrichtungausgefallen", Sub(f)
+                                                                        Dim s = CType(f, frm_Sicherheitseinrichtungausgefallen)
+                                                                        taste = s.btn_EFSTAProtokoll.Text : link = s.LinkLabel_EFSTADienst.Text
+                                                                        ausfaelle = Kasse.Einstellungen.EFSTA_STATE_AnzahlAusgefallen
+                                                                        Klicke(s, "btn_EFSTAProtokoll")
+                                                                    End Sub)
+        Try
+            BezahleMitEfsta(0, 23)
+        Finally
+            efr.Close()
+        End Try
+        Assert.Equal("weiter ohne Signaturkarte", taste)
+        Assert.Equal("http://127.0.0.1:5618/config", link)
+        Assert.Equal(1, ausfaelle)
+        Assert.Equal("Sicherheitseinrichtung ausgefallen", Rechnung("Pruefsumme"))
+        Assert.False(Tischliste(23).belegt)
+    End Sub
+
+    ' Finanzexport mit "EFSTA": AT holt den DEP-Export seit 2016 vom Register, DE den DSFinV-K-Export der Kasse TL_TT.
+    <Fact>
+    Public Sub EfstaExportUeberFinanzexport()
+        Bereit()
+        Dim ziel = Kasse.Daten & "EfstaExport"
+        Directory.CreateDirectory(ziel)
+        Dim anfragen As New List(Of String)
+        Dim efr = EfrDienst(anfragen, Function(a) If(a.Contains("/control/export"), New String("x"c, 300), Nothing))
+        Try
+            For Each land In {0, 2}
+                ExportiereNur(ziel, "Efsta")
+                MitEinstellungen(Sub() ImBackoffice(Sub(bo) bo.DatenträgerbereitstellungNachGDPduUnd131BAOToolStripMenuItem.PerformClick()),
+                                 "EFSTA_active", True, "EFSTA_Land", land, "EFSTA_Kassennummer", "K/1", "EFSTAD_KassennummerTL", "K1", "EFSTAD_KassennummerTT", "T1")
+            Next
+        Finally
+            efr.Close()
+        End Try
+        Dim heute = Now.ToString("yyyy-MM-dd")
+        Assert.Equal({"/control/export?from=2016-01-01&till=" & heute & "&RN=K/1 ", "/control/exportDSFinVK?RN=K1_T1&Open=on "}, anfragen)
+        Assert.Equal(300, File.ReadAllText(Directory.GetFiles(ziel, "DEP_K-1_2016-01-01_bis_" & heute & ".zip", SearchOption.AllDirectories).Single()).Length)
+        Assert.Single(Directory.GetFiles(ziel, "T1_dsfinvk.zip", SearchOption.AllDirectories))
+    End Sub
+
+    ' DE: "FERTIG" signiert die Bestellung des Tisches (ORDER mit den Positionen); ein leerer Tisch sendet ABORT und
+    ' beginnt danach eine neue Transaktion.
+    <Fact>
+    Public Sub EfstaBestellungUndAbbruchDE()
+        Bereit()
+        Dim anfragen As New List(Of String)
+        Dim efr = EfrDienst(anfragen)
+        Try
+            MitEinstellungen(Sub()
+                                 TischBelegen(21, 1, 2)
+                                 DrueckeTaste("FERTIG")
+                                 TischBelegen(22)
+                                 DrueckeTaste("FERTIG")
+                             End Sub, "EFSTA_active", True, "EFSTA_Land", 2, "EFSTA_STATE_AnzahlAusgefallen", 0)
+        Finally
+            efr.Close()
+        End Try
+        Assert.Equal(4, anfragen.Count)
+        Assert.Contains("NFS='ORDER' TP='21'>", anfragen(1))
+        Assert.Contains("<Pos PN='1' Dsc='Cola 0,5 l'", anfragen(1))
+        Assert.Matches("<ESR TID='DE-TID-7' [^>]*NFS='ABORT' TP='22'/>", anfragen(3))
+        Assert.Equal("", Tischliste(22).Buchungs_ID)
+    End Sub
+
+    ' DE-Tagesabschluss: läuft das TSE-Zertifikat in weniger als drei Monaten ab, warnt die Kasse, schreibt es ins
+    ' Protokoll und auf den Abschluss; der Abschluss wird als Z-Beleg signiert.
+    <Fact>
+    Public Sub TseAblaufWarnungImTagesabschluss()
+        Bereit()
+        TischBelegen(24, 1)
+        Bezahle(3, 24)
+        Dim ablauf = Now.Date.AddMonths(1)
+        Dim anfragen As New List(Of String), nr = 0
+        Dim efr = EfrDienst(anfragen, Function(a) If(a.StartsWith("/control/tse"), "<tseA><tse><Serial>S1</Serial><Expiry>" & ablauf.ToString("yyyy-MM-dd") & "</Expiry></tse></tseA>", Nothing))
+        Try
+            MitEinstellungen(Sub() nr = BerichteTests.Abschluss(), "D_6", True, "EFSTA_active", True, "EFSTA_Land", 2, "EFSTAD_KassennummerTL", "K1", "EFSTAD_KassennummerTT", "T1")
+        Finally
+            efr.Close()
+        End Try
+        Dim hinweis = "TSE läuft am " & ablauf.ToString("dd. MMMM yyyy") & " ab"
+        Assert.Contains(Dialoge.Meldungen, Function(m) m.Contains("Ihre " & hinweis))
+        Assert.Equal(1L, CLng(Kasse.Abfrage("Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "Hinweis " & hinweis)))
+        Assert.Contains("## TSE läuft ab: " & ablauf.ToString("dd. MMMM yyyy") & " ##", BerichteTests.PdfText(Kasse.Daten & "PDF/Tagesabschluss_" & nr & ".pdf"))
+        Assert.Contains(anfragen, Function(a) a.Contains("NFS='Z'"))
     End Sub
 End Class
