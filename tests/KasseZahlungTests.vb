@@ -679,4 +679,38 @@ Public Class KasseZahlungTests
         Assert.Contains("## TSE läuft ab: " & ablauf.ToString("dd. MMMM yyyy") & " ##", BerichteTests.PdfText(Kasse.Daten & "PDF/Tagesabschluss_" & nr & ".pdf"))
         Assert.Contains(anfragen, Function(a) a.Contains("NFS='Z'"))
     End Sub
+
+    ' Kassenbuchansicht nach Tag, Monat und Jahr des gewählten Datums; Kassenbelege eines Tages werden mit
+    ' "zusammenfassen" zu einer Zeile mit ihrer Summe.
+    <Fact>
+    Public Sub KassenbuchAnsichtTagMonatJahr()
+        Bereit()
+        BedienerIndex = 1
+        Dim heute = Today.AddHours(12), tag = If(Today.Day = 1, 2, 1), monat = If(Today.Month = 1, 2, 1)
+        Dim daten = {heute, New Date(heute.Year, heute.Month, tag, 12, 0, 0), New Date(heute.Year, monat, 15, 12, 0, 0), heute}
+        For i = 0 To 3
+            SchreibeKassenbuchEintrag(i + 1, 0, "Ansicht " & i, "", Bediener(1).Name)
+            Kasse.Abfrage("Kassenbuch.bfp", "UPDATE kassenbuch SET Belegdatum = ? WHERE Buchungstext = ?", daten(i).ToString, "Ansicht " & i)
+        Next
+        Dim f = Forms.frm_kassenbuch
+        Dim sichtbar = Function(knopf As String)
+                           CType(f.Controls.Find(knopf, True)(0), RadioButton).PerformClick()
+                           Return String.Join("|", f.listview_kassenbuch.Items.Cast(Of ListViewItem).Select(Function(z) z.SubItems(2).Text & If(z.SubItems(2).Text.StartsWith("Kassenbelege"), " " & z.SubItems(3).Text & " " & z.SubItems(5).Text, "")).Where(Function(t) t.Contains("Ansicht") OrElse t.StartsWith("Kassenbelege vom " & heute.ToString("dd.MM.yyyy"))))
+                       End Function
+        Dim tagesansicht = "", monatsansicht = "", jahresansicht = "", zusammen = ""
+        MitEinstellungen(Sub()
+                             f.Show()
+                             Dialoge.WarteBis(Function() f.Visible)
+                             tagesansicht = sichtbar("RadioButton_Tag")
+                             monatsansicht = sichtbar("RadioButton_Monat")
+                             jahresansicht = sichtbar("RadioButton_Jahr")
+                             Kasse.Einstellungen.KassenbuchZusammenfassen = True
+                             zusammen = sichtbar("RadioButton_Tag")
+                             f.Close()
+                         End Sub, "KassenbuchZusammenfassen", False)
+        Assert.Equal("Ansicht 0|Ansicht 3", tagesansicht)
+        Assert.Equal("Ansicht 0|Ansicht 1|Ansicht 3", String.Join("|", monatsansicht.Split("|"c).OrderBy(Function(t) t)))
+        Assert.Equal(4, jahresansicht.Split("|"c).Length)
+        Assert.Matches("^Kassenbelege vom " & heute.ToString("dd.MM.yyyy") & " \d+ Belege [\d.,]+$", zusammen)
+    End Sub
 End Class
