@@ -152,6 +152,33 @@ Public Class KasseZahlungTests
         Assert.False(Tischliste(5).belegt)
     End Sub
 
+    ' Ein geteilter Tisch: die Zahlungstaste fragt "ganzer Tisch oder nur Platz?"; "nur Platz" rechnet nur den aktuellen
+    ' Platz ab, der andere bleibt am Tisch, bis "Gesamter Tisch" den Rest abrechnet.
+    <Fact>
+    Public Sub NurPlatzDannGanzerTisch()
+        Bereit()
+        TischBelegen(25, 1, 2)
+        TischArtikelListe(2).Untertisch = 1
+        Tischliste(25).MultiTisch = True
+        SpeichereTischInhalt(25) : SchreibeTischDatenbank(25)
+        Dim frage = "", platz = 0L, offen = False
+        Dialoge.Beantworte("frm_AuswahlAoderB", Sub(f)
+                                                    frage = CType(f, frm_AuswahlAoderB).lbl_Titel.Text
+                                                    Klicke(f, "btn_1")
+                                                End Sub)
+        MitZahlart(Sub()
+                       DrueckeTaste("BAR Rechnung", False)
+                       platz = DruckDaten.Rechnungsnummer : offen = Tischliste(25).belegt
+                       Dialoge.Beantworte("frm_AuswahlAoderB", Sub(f) Klicke(f, "btn_0"))
+                       DrueckeTaste("BAR Rechnung")
+                   End Sub, Nothing, 3)
+        Assert.Equal("Ganzer Tisch oder nur Platz?", frage)
+        Assert.Equal(3.5, CDbl(Rechnung("SummeBar", platz)), 2)
+        Assert.True(offen)
+        Assert.Equal(2.9, CDbl(Rechnung("SummeBar")), 2)
+        Assert.False(Tischliste(25).belegt)
+    End Sub
+
     ' Zahlart "Personal / Einladung mit 0": 100 % Abzug, die Rechnung lautet auf 0.
     <Fact>
     Public Sub EinladungMitHundertProzent()
