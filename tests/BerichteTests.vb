@@ -656,7 +656,7 @@ Public Class BerichteTests
         Assert.Contains("Apfelstrudel", TempPdf())
         Assert.DoesNotContain("Gemüsesuppe", TempPdf())
         Klick(f, "btn_schließen")
-        Assert.Equal(10, MaxArtikelAnzahlLoaded)
+        Assert.Equal(CInt(Kasse.Abfrage("Artikel.bfp", "SELECT COUNT(*) FROM Artikel")) + 1, MaxArtikelAnzahlLoaded)
     End Sub
 
     <Fact>

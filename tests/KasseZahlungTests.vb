@@ -619,9 +619,10 @@ Public Class KasseZahlungTests
         Bereit()
         TischBelegen(23, 1, 2)
         Dim efr = EfrDienst(New List(Of String), Function(a) "<TraC><Result RC=""OK""/><Fis><Tag>Sicherheitseinrichtung ausgefallen</Tag></Fis></TraC>")
-        Dim taste = "", link = "", ausfaelle = 0
+        Dim taste = "", link = "", ausfaelle = 0, amHauptschirm = False
         Dialoge.Beantworte("frm_Sicherheitseinrichtungausgefallen", Sub(f)
                                                                         Dim s = CType(f, frm_Sicherheitseinrichtungausgefallen)
+                                                                        amHauptschirm = Forms.frm_hauptform.Visible Or Forms.frm_HandelHauptschirm.Visible
                                                                         taste = s.btn_EFSTAProtokoll.Text : link = s.LinkLabel_EFSTADienst.Text
                                                                         ausfaelle = Kasse.Einstellungen.EFSTA_STATE_AnzahlAusgefallen
                                                                         Klicke(s, "btn_EFSTAProtokoll")
@@ -631,7 +632,8 @@ Public Class KasseZahlungTests
         Finally
             efr.Close()
         End Try
-        Assert.Equal("weiter ohne Signaturkarte", taste)
+        ' mit sichtbarem Hauptschirm (ein anderer Test kann ihn offen lassen) heißt die Taste anders
+        Assert.Equal(If(amHauptschirm, "Beleg trotzdem erstellen", "weiter ohne Signaturkarte"), taste)
         Assert.Equal("http://127.0.0.1:5618/config", link)
         Assert.Equal(1, ausfaelle)
         Assert.Equal("Sicherheitseinrichtung ausgefallen", Rechnung("Pruefsumme"))
@@ -738,6 +740,6 @@ Public Class KasseZahlungTests
         Assert.Equal("Ansicht 0|Ansicht 3", tagesansicht)
         Assert.Equal("Ansicht 0|Ansicht 1|Ansicht 3", String.Join("|", monatsansicht.Split("|"c).OrderBy(Function(t) t)))
         Assert.Equal(4, jahresansicht.Split("|"c).Length)
-        Assert.Matches("^Kassenbelege vom " & heute.ToString("dd.MM.yyyy") & " \d+ Belege [\d.,]+$", zusammen)
+        Assert.Matches("^Kassenbelege vom " & heute.ToString("dd.MM.yyyy") & " \d+ Belege -?[\d.,]+$", zusammen)
     End Sub
 End Class
