@@ -547,6 +547,44 @@ Public Class BackofficeTests
         End Try
     End Sub
 
+    ' Die Lizenzprüfung bleibt in Kraft: eine Nummer mit falscher Prüfsumme (123456 mod 15000 endet auf 56) wird
+    ' abgelehnt; eine gültige Nummer wird gespeichert, schaltet mit falschem Modulcode kein Modul frei, und ohne
+    ' Lizenzmodul bleibt die Kasse Demo.
+    <Fact>
+    Public Sub Lizenzverwaltung_Pruefsumme_Modulcode_und_Lizenzmodul()
+        Kasse.Starte()
+        Dim e = Kasse.Einstellungen, nummerVorher = Programmseriennummer, meldung = False
+        Dim vorher = {e.Programmseriennummer, e.Modulerweiterungen}, moduleVorher = {e.KassenbuchAktiv, e.ZVT_Modulaktivierung, e.FerndisplayAktivierung}
+        Try
+            For Each nummer In {"57", "56"}
+                ImBackoffice(Sub(bo) bo.SeriennummerÄndernToolStripMenuItem.PerformClick(), "frm_SeriennummerEingabe",
+                             Sub(f)
+                                 Dim s = CType(f, frm_SeriennummerEingabe)
+                                 s.TextBox_1.Text = "15000" : s.TextBox_2.Text = "00123456" : s.TextBox_3.Text = nummer
+                                 s.TextBox_WeitereModule.Text = "FALSCH"
+                                 Dialoge.Beantworte("MessageBoxForm", Sub(m)
+                                                                          meldung = True
+                                                                          m.Close()
+                                                                      End Sub)
+                                 s.btn_Lizenzaktivieren.PerformClick()
+                             End Sub)
+                If nummer = "57" Then
+                    Assert.True(meldung)
+                    Assert.Equal("11111-11111111-11", e.Programmseriennummer)
+                End If
+            Next
+            Assert.Equal("15000-00123456-56", e.Programmseriennummer)
+            Assert.False(e.KassenbuchAktiv OrElse e.ZVT_Modulaktivierung OrElse e.FerndisplayAktivierung)
+            Assert.True(DemoModus)
+        Finally
+            e.Programmseriennummer = vorher(0) : e.Modulerweiterungen = vorher(1)
+            e.KassenbuchAktiv = moduleVorher(0) : e.ZVT_Modulaktivierung = moduleVorher(1) : e.FerndisplayAktivierung = moduleVorher(2)
+            e.Save()
+            Programmseriennummer = nummerVorher
+            DemoModus = PruefeDongle()
+        End Try
+    End Sub
+
     ' Das Backoffice zeigt beim Öffnen die Artikel des Tages als Diagramm (ZeigeArtikelChart); mit Umsatz von heute.
     <Fact>
     Public Sub Backoffice_zeigt_Tagesumsatz_im_Diagramm()

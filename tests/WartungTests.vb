@@ -25,7 +25,8 @@ Public Class WartungTests
 
     ' Startet die Testmethode in einem Kindprozess mit eigenem HOME und Arbeitsordner; liefert dessen Datenordner.
     ' Ohne AppDomain läuft das Kind nur für Application.Restart (das braucht die Einstiegsassembly).
-    Private Shared Function ImKindprozess(methode As String, Optional ohneAppDomain As Boolean = False) As String
+    ' fall kommt als WARTUNG_FALL in die Umgebung des Kindes.
+    Private Shared Function ImKindprozess(methode As String, Optional ohneAppDomain As Boolean = False, Optional fall As String = "") As String
         Dim heim = Path.Combine(Path.GetTempPath(), "wartung_" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Path.Combine(heim, "Desktop"))
         Dim meldung = Path.Combine(heim, "daten.txt")
@@ -35,6 +36,7 @@ Public Class WartungTests
             .UseShellExecute = False, .WorkingDirectory = heim, .RedirectStandardOutput = True}
         start.EnvironmentVariables("WARTUNG_KIND") = meldung
         start.EnvironmentVariables("HOME") = heim
+        start.EnvironmentVariables("WARTUNG_FALL") = fall
         Using kind = Process.Start(start)
             Dim ausgabe = kind.StandardOutput.ReadToEndAsync()
             If Not kind.WaitForExit(120000) Then kind.Kill() : Assert.True(False, methode & ": Kindprozess hängt")
@@ -460,5 +462,81 @@ Public Class WartungTests
         End Using
         Assert.True(File.Exists(Path.Combine(Kasse.Daten, "Download", "AnyDesk Fernwartung.exe")))
         Assert.True(File.Exists(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "AnyDesk Fernwartung.exe")))
+    End Sub
+
+    ' Startprüfungen von Sub main: ein Zahlenformat ohne Dezimalkomma (die Windows-Region, hier die Kultur en-US) und
+    ' ein Programmordner außer C:\QuavoTra\ (der Release-Ordner der Tests enthält kein \DEBUG) beenden das Programm.
+    <Fact>
+    Public Sub Start_FalschesZahlenformatOderProgrammordnerBeendet()
+        If IstKind() Then
+            If Environment.GetEnvironmentVariable("WARTUNG_FALL") = "en-US" Then Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+            For Each fenster In {"MessageBoxForm", "FRM_Messagebox"}
+                Dialoge.Beantworte(fenster, Sub(m)
+                                                File.AppendAllText(Kindmeldung & ".meldung", If(TypeOf m Is FRM_Messagebox, CType(m, FRM_Messagebox).Label_Nachricht.Text, m.Text) & vbLf)
+                                                m.Close()
+                                            End Sub)
+            Next
+            mdl_Hauptmodul.main({})
+            Assert.True(False, "Sub main endet hier mit End")
+        End If
+        ImKindprozess(NameOf(Start_FalschesZahlenformatOderProgrammordnerBeendet), fall:="en-US")
+        Assert.Equal("Zahlenformat einstellen" & vbLf, File.ReadAllText(Kindmeldung & ".meldung"))
+        ImKindprozess(NameOf(Start_FalschesZahlenformatOderProgrammordnerBeendet))
+        Assert.Contains("ausschließlich aus dem Ordner C:\QuavoTra\ gestartet werden", File.ReadAllText(Kindmeldung & ".meldung"))
+    End Sub
+
+    ' Lizenzlaufzeit (Sub main zeigt sie unter 11 Tagen): bis 50 Tage nach Ablauf geht es mit "Start" weiter,
+    ' danach beendet "Start" das Programm.
+    <Fact>
+    Public Sub Lizenzlaufzeit_SperrtNach50TagenAblauf()
+        If IstKind() Then
+            Dim titel = ""
+            For Each tage In {-10, -51}
+                Programmseriennummer.AnzahlVerbleibenderTage = tage
+                Dialoge.Beantworte("FRM_Lizenzlaufzeit", Sub(f)
+                                                             titel = CType(f, FRM_Lizenzlaufzeit).Label_Titel.Text
+                                                             CType(f, FRM_Lizenzlaufzeit).Button_Start.PerformClick()
+                                                         End Sub)
+                QuavoTra.My.MyProject.Forms.FRM_Lizenzlaufzeit.ShowDialog()
+                File.WriteAllText(Kindmeldung & ".weiter", titel)
+            Next
+            Assert.True(False, "Start endet nach 50 Tagen mit End")
+        End If
+        ImKindprozess(NameOf(Lizenzlaufzeit_SperrtNach50TagenAblauf))
+        Assert.Equal("Ihre Lizenz ist vor 10 Tagen abgelaufen!", File.ReadAllText(Kindmeldung & ".weiter"))
+    End Sub
+
+    ' Mit einer Backoffice-Lizenz (Afterlife, vom Lizenzmodul gesetzt) öffnet der Tisch nicht zum Buchen, und der
+    ' PDA-Sync beendet sich mit einer Meldung (im Kindprozess).
+    <Fact>
+    Public Sub BackofficeLizenz_VerweigertBuchungenUndPDASync()
+        If IstKind() Then
+            Afterlife = True
+            Dialoge.Beantworte("FRM_Messagebox", Sub(m)
+                                                     File.WriteAllText(Kindmeldung & ".meldung", CType(m, FRM_Messagebox).Label_Nachricht.Text)
+                                                     m.Close()
+                                                 End Sub)
+            QuavoTra.My.MyProject.Forms.frm_PDAUeberwachung.Show()
+            Assert.True(False, "Der PDA-Sync endet mit End")
+        End If
+        ImKindprozess(NameOf(BackofficeLizenz_VerweigertBuchungenUndPDASync))
+        Assert.Equal("Mit einer Backoffice / Afterlife Lizenz ist kein PDA-Sync möglich!", File.ReadAllText(Kindmeldung & ".meldung"))
+        Kasse.Starte()
+        Dim haupt = QuavoTra.My.MyProject.Forms.frm_hauptform
+        Afterlife = True
+        Try
+            ' am Hauptschirm mit Code 100 anmelden, Tisch 17 eingeben und öffnen
+            If Not haupt.Visible Then haupt.Show()
+            For Each taste In {"btn_1", "btn_0", "btn_0", "btn_Ok"}
+                CType(haupt.Controls.Find(taste, True)(0), Button).PerformClick()
+            Next
+            haupt.Label_Tischnummer.Text = "17"
+            haupt.btn_TischOeffnen.PerformClick()
+        Finally
+            Afterlife = False
+        End Try
+        Assert.Contains("Mit einer Backoffice-Lizenz können Sie keine Buchungen erstellen!", Dialoge.Meldungen)
+        Assert.False(CBool(Kasse.Abfrage("Tische.bfp", "SELECT Gesperrt FROM Tische WHERE ID=17")))
+        Assert.False(Application.OpenForms.OfType(Of frm_buchen).Any(Function(f) f.Visible))
     End Sub
 End Class
