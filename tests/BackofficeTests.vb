@@ -429,6 +429,34 @@ Public Class BackofficeTests
         Assert.DoesNotContain(Artikelgruppen, Function(g) g.Name = "Cocktails")
     End Sub
 
+    ' Steuersätze: eine Artikelgruppe auf einen Satz umstellen (alle fünf Preisstufen); die Prüfung nennt danach den
+    ' Artikel, dessen Satz keiner der vier Steuersätze der Kasse ist.
+    <Fact>
+    Public Sub Systemsetup_Gruppe_auf_Steuersatz_umstellen_und_pruefen()
+        Kasse.Starte()
+        LadeArtikelDatenbank(0, "")
+        Dim frei = MaxArtikelAnzahlLoaded, pruefung = ""
+        Artikelliste(frei) = New ArtikelStructure With {.Artikelnummer = "9931", .Artikelbezeichnung = "Steuertest", .Artikelgruppe = "Steuertestgruppe", .Preis1 = 2, .Steuer1 = 10}
+        AktualisiereArtikelInDatenbank(frei)
+        Try
+            ImBackoffice(Sub(bo) bo.btn_System.PerformClick(), "frm_SystemSetup",
+                         Sub(f)
+                             Dim s = CType(f, frm_SystemSetup)
+                             s.Button_Menue_Steuersatz.PerformClick()
+                             s.ComboBox_Artikelgruppen.Text = "Steuertestgruppe"
+                             s.TextBox_ZielSteuersatz.Text = "19"
+                             s.Button_BatchSteuerAendern.PerformClick()
+                             s.Button_SteuerPruefen.PerformClick()
+                             pruefung = s.Label_Steuerpruefung.Text
+                         End Sub)
+            Assert.Equal(1, CInt(Kasse.Abfrage("Artikel.bfp", "SELECT COUNT(*) FROM Artikel WHERE Artikelnummer=? AND Steuer1=19 AND Steuer2=19 AND Steuer3=19 AND Steuer4=19 AND Steuer5=19", "9931")))
+            Assert.Equal("9931 Steuertest: 19,00%", pruefung.Trim)
+        Finally
+            LoescheArtikelAusDerDatenbank("9931")
+            LadeArtikelDatenbank(0, "")
+        End Try
+    End Sub
+
     ' Die Kundenanzeige am COM-Port lässt sich hier nicht betreiben (keine serielle Schnittstelle; ein Pseudoterminal
     ' lehnt das Setzen von DTR/RTS ab, das Monos SerialPort.Open verlangt). Geprüft wird die virtuelle Anzeige derselben Einstellung.
     <Fact>
