@@ -539,4 +539,32 @@ Public Class WartungTests
         Assert.False(CBool(Kasse.Abfrage("Tische.bfp", "SELECT Gesperrt FROM Tische WHERE ID=17")))
         Assert.False(Application.OpenForms.OfType(Of frm_buchen).Any(Function(f) f.Visible))
     End Sub
+
+    ' Touchtasten automatisch befüllen (Taste im Tasteneditor): nach Sicherheitsabfrage und Code bekommt jede sichtbare
+    ' Artikelgruppe ab Ebene 4 eine Ebene mit ihren Artikeln, das Hauptmenü (Ebene 2) je eine Sprungtaste dorthin
+    ' (im Kindprozess, weil alle Ebenen überschrieben werden).
+    <Fact>
+    Public Sub TouchtastenAutomatisch_BefuelltEbenenAusArtikelgruppen()
+        If Not IstKind() Then ImKindprozess(NameOf(TouchtastenAutomatisch_BefuelltEbenenAusArtikelgruppen)) : Return
+        Dim gruppen = Artikelgruppen.Skip(1).Where(Function(g) g.Name <> "" AndAlso Not g.intouchausblenden).Select(Function(g) g.Name).ToList()
+        Dim gruppe = gruppen.First(Function(g) Artikelliste.Any(Function(a) a.Artikelgruppe = g))
+        Dim artikel = Artikelliste.First(Function(a) a.Artikelgruppe = gruppe).Artikelnummer
+        Using ft As New frm_FlexXTasten
+            ft.Show()
+            Dialoge.Beantworte("FRM_FlexXTastenAutomatisch", Sub(a) a.BeginInvoke(New MethodInvoker(Sub()
+                                                                                                      BestaetigeMitCode()
+                                                                                                      CType(a, FRM_FlexXTastenAutomatisch).btn_automatischbefuellen.PerformClick()
+                                                                                                      If a.Visible Then a.Close()
+                                                                                                  End Sub)))
+            ft.btn_automatischbefuellen.PerformClick()
+        End Using
+        LadeTouchscreenEbenen()
+        Assert.Equal(gruppen(0), Touchebenen(4).Name)
+        Dim ebene = Array.FindIndex(Touchebenen, Function(t) t.Name = gruppe)
+        LadeTouchscreenTasten(ebene)
+        Assert.Equal(artikel, Touchtasten(1).Artikelnummer)
+        LadeTouchscreenTasten(2)
+        Assert.Equal(ebene, Touchtasten.First(Function(t) t.Beschriftung = gruppe).Zielebene + 1)
+        Assert.Equal(1, CInt(Kasse.Abfrage("Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "Touchtasten Kasse automatisch befüllt")))
+    End Sub
 End Class
