@@ -430,11 +430,12 @@ Public Class BackofficeTests
     End Sub
 
     ' Steuersätze: eine Artikelgruppe auf einen Satz umstellen (alle fünf Preisstufen); die Prüfung nennt danach den
-    ' Artikel, dessen Satz keiner der vier Steuersätze der Kasse ist.
+    ' Artikel, dessen Satz keiner der vier Steuersätze der Kasse ist. Die Vorgabe "Deutschland" gilt nach dem Schließen.
     <Fact>
-    Public Sub Systemsetup_Gruppe_auf_Steuersatz_umstellen_und_pruefen()
+    Public Sub Systemsetup_Steuersaetze_Gruppe_umstellen_pruefen_und_Vorgabe()
         Kasse.Starte()
         LadeArtikelDatenbank(0, "")
+        Dim e = Kasse.Einstellungen, saetze = {e.Steuersatz1, e.Steuersatz2, e.Steuersatz3, e.Steuersatz4}
         Dim frei = MaxArtikelAnzahlLoaded, pruefung = ""
         Artikelliste(frei) = New ArtikelStructure With {.Artikelnummer = "9931", .Artikelbezeichnung = "Steuertest", .Artikelgruppe = "Steuertestgruppe", .Preis1 = 2, .Steuer1 = 10}
         AktualisiereArtikelInDatenbank(frei)
@@ -442,16 +443,24 @@ Public Class BackofficeTests
             ImBackoffice(Sub(bo) bo.btn_System.PerformClick(), "frm_SystemSetup",
                          Sub(f)
                              Dim s = CType(f, frm_SystemSetup)
+                             pruefung = s.TextBox_Steuer2.Text & ";"
                              s.Button_Menue_Steuersatz.PerformClick()
                              s.ComboBox_Artikelgruppen.Text = "Steuertestgruppe"
                              s.TextBox_ZielSteuersatz.Text = "19"
                              s.Button_BatchSteuerAendern.PerformClick()
                              s.Button_SteuerPruefen.PerformClick()
-                             pruefung = s.Label_Steuerpruefung.Text
+                             pruefung &= s.Label_Steuerpruefung.Text
+                             s.ComboBox1.SelectedIndex = 1
                          End Sub)
             Assert.Equal(1, CInt(Kasse.Abfrage("Artikel.bfp", "SELECT COUNT(*) FROM Artikel WHERE Artikelnummer=? AND Steuer1=19 AND Steuer2=19 AND Steuer3=19 AND Steuer4=19 AND Steuer5=19", "9931")))
-            Assert.Equal("9931 Steuertest: 19,00%", pruefung.Trim)
+            ' geöffnet mit dem Satz der Kasse (20), die Prüfung nennt den Artikel
+            Assert.Equal("20;9931 Steuertest: 19,00%", pruefung.Trim)
+            Assert.Equal({7.0, 19.0, 0.0, 0.0}, {e.Steuersatz1, e.Steuersatz2, e.Steuersatz3, e.Steuersatz4})
+            Assert.Equal(19.0, Steuersatz(2))
         Finally
+            e.Steuersatz1 = saetze(0) : e.Steuersatz2 = saetze(1) : e.Steuersatz3 = saetze(2) : e.Steuersatz4 = saetze(3)
+            e.Save()
+            For i = 1 To 4 : Steuersatz(i) = saetze(i - 1) : Next
             LoescheArtikelAusDerDatenbank("9931")
             LadeArtikelDatenbank(0, "")
         End Try
@@ -590,10 +599,14 @@ Public Class BackofficeTests
                                  Dim s = CType(f, frm_SeriennummerEingabe)
                                  s.TextBox_1.Text = "15000" : s.TextBox_2.Text = "00123456" : s.TextBox_3.Text = nummer
                                  s.TextBox_WeitereModule.Text = "FALSCH"
-                                 Dialoge.Beantworte("MessageBoxForm", Sub(m)
-                                                                          meldung = True
-                                                                          m.Close()
-                                                                      End Sub)
+                                 ' Monos MsgBox gibt sein Fenster nie frei: ohne Besitzer stört dessen späteres
+                                 ' Finalisieren das geschlossene Fenster nicht
+                                 Dim antwort = Sub(m As Form)
+                                                   meldung = True
+                                                   m.Owner = Nothing
+                                                   m.Close()
+                                               End Sub
+                                 If nummer = "57" Then Dialoge.Beantworte("MessageBoxForm", antwort)
                                  s.btn_Lizenzaktivieren.PerformClick()
                              End Sub)
                 If nummer = "57" Then

@@ -5,7 +5,7 @@ Imports System.IO
 Partial Public Class frm_SystemSetup
     Inherits System.Windows.Forms.Form
 
-    Private Sub frm_SystemSetup_Load(sender As Object, e As EventArgs)
+    Private Sub frm_SystemSetup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ComboBox_Touchlayout.Text = My.Settings.TouchLayoutName
 

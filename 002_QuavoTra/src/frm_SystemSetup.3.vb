@@ -184,7 +184,7 @@ Partial Public Class frm_SystemSetup
         My.Settings.ZaehlfunktionInfobeleg = CheckBox_Zaehlfunktion.Checked
     End Sub
 
-    Private Sub frm_SystemSetup_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub frm_SystemSetup_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' All fields of this form are copied into My.Settings here and saved in one Save call.
         FRM_VirtuelleKundenanzeige.Hide()
         My.Settings.SMSAPI = TextBox_SMSAPI.Text
