@@ -466,6 +466,37 @@ Public Class BackofficeTests
         End Try
     End Sub
 
+    ' Datenordner ändern (Systemeinstellungen): der Dialog übernimmt den neuen Ordner, die Kasse erinnert an die
+    ' Stationskennung, die Anzeige zeigt danach den neuen Ordner statt des bisherigen.
+    <Fact>
+    Public Sub Systemsetup_Datenordner_aendern()
+        Kasse.Starte()
+        Dim neu = Path.Combine(Path.GetTempPath(), "datenordner_" & Guid.NewGuid.ToString("N")), anzeige = ""
+        Try
+            ImBackoffice(Sub(bo) bo.btn_System.PerformClick(), "frm_SystemSetup",
+                         Sub(f)
+                             Dim s = CType(f, frm_SystemSetup)
+                             ' ohne Fenstermanager (Xvfb) aktiviert niemand das Fenster; das tut der Test wie Windows
+                             Ereignis(s, "OnActivated", EventArgs.Empty)
+                             anzeige = s.lbl_Datenordner.Text
+                             Dialoge.Beantworte("frm_Datenverzeichnis", Sub(d)
+                                                                            CType(d, frm_Datenverzeichnis).TextBox_Datenordner.Text = neu
+                                                                            CType(d, frm_Datenverzeichnis).btn_uebernehmen.PerformClick()
+                                                                        End Sub)
+                             s.btn_Datenordneraendern.PerformClick()
+                             anzeige &= ";" & s.lbl_Datenordner.Text
+                             ' zurück, bevor das Schließen ins Protokoll des (leeren) neuen Ordners schreibt
+                             FlexX_Datenverzeichnis = Kasse.Daten
+                         End Sub)
+            Assert.Equal(Kasse.Daten & ";" & neu & Path.DirectorySeparatorChar, anzeige)
+            Assert.Contains(Dialoge.Meldungen, Function(m) m.StartsWith("Bitte vergessen Sie nicht die Stationskennung zu ändern"))
+        Finally
+            FlexX_Datenverzeichnis = Kasse.Daten
+            Kasse.Einstellungen.FlexX_Datenverzeichnis = Kasse.Daten
+            Kasse.Einstellungen.Save()
+        End Try
+    End Sub
+
     ' Die Kundenanzeige am COM-Port lässt sich hier nicht betreiben (keine serielle Schnittstelle; ein Pseudoterminal
     ' lehnt das Setzen von DTR/RTS ab, das Monos SerialPort.Open verlangt). Geprüft wird die virtuelle Anzeige derselben Einstellung.
     <Fact>

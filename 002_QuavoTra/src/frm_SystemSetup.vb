@@ -11,7 +11,7 @@ Imports System.Net.Http
 Partial Public Class frm_SystemSetup
     Inherits System.Windows.Forms.Form
 
-    Private Sub frm_SystemSetup_Activated(sender As Object, e As EventArgs)
+    Private Sub frm_SystemSetup_Activated(sender As Object, e As EventArgs) Handles Me.Activated
 
         ' The flag is set only after the label is written, so the first activation always fills
         ' it.
