@@ -567,4 +567,34 @@ Public Class WartungTests
         Assert.Equal(ebene, Touchtasten.First(Function(t) t.Beschriftung = gruppe).Zielebene + 1)
         Assert.Equal(1, CInt(Kasse.Abfrage("Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "Touchtasten Kasse automatisch befüllt")))
     End Sub
+
+    ' SMS-Test in den Systemeinstellungen (E-Mail/SMS): ein zu kurzer API-Schlüssel wird abgelehnt; mit gültigen
+    ' Angaben geht "SMS Test" an den SMS-Dienst, die Antwort wird gemeldet.
+    <Fact>
+    Public Sub SMSTest_PrueftSchluesselUndSendet()
+        Kasse.Starte()
+        Dim e = Kasse.Einstellungen, vorher = {e.SMSServerURL, e.SMSAPI, e.SMSAbsender, e.SMSEmpfaenger}
+        Dim anfragen As New List(Of String)
+        Using s = Server("100", anfragen), f As New frm_SystemSetup
+            e.SMSServerURL = s.Prefixes.First() & "api/sms"
+            Try
+                f.Show()
+                f.Button_Menue_EmailSetup.PerformClick()
+                f.TextBox_SMSAbsender.Text = "Kasse"
+                f.TextBox_SMSEmpfaenger.Text = "+43660123456"
+                f.TextBox_SMSAPI.Text = "kurz"
+                f.Button_SMSTest.PerformClick()
+                Assert.Contains("API Schlüssel muss 64 Zeichen lang sein", Dialoge.Meldungen)
+                Assert.Empty(anfragen)
+                f.TextBox_SMSAPI.Text = New String("k"c, 64)
+                f.Button_SMSTest.PerformClick()
+                Assert.Equal("to=+43660123456&from=Kasse&text=SMS Test", Net.WebUtility.UrlDecode(anfragen.Single()))
+                Assert.Contains("SMS an +43660123456 wurde versendet.", Dialoge.Meldungen)
+            Finally
+                f.Close()
+                e.SMSServerURL = vorher(0) : e.SMSAPI = vorher(1) : e.SMSAbsender = vorher(2) : e.SMSEmpfaenger = vorher(3)
+                e.Save()
+            End Try
+        End Using
+    End Sub
 End Class
