@@ -190,6 +190,34 @@ Public Class BackofficeTests
         Assert.Equal("Bar Rechnung mit Druckerwahl", Zahlungsarten(9).Bezeichnung)
     End Sub
 
+    ' ZVT-Konfiguration aus den Zahlungsarten: bei einem ZVT-Terminal erscheint der Knopf; die Anschlussdaten werden
+    ' je Station im Datenordner gespeichert und wieder geladen.
+    <Fact>
+    Public Sub Zahlungsart_ZVT_Konfiguration_speichern()
+        Kasse.Starte()
+        Dim vorher = ZVTKonfigDaten, datei = Path.Combine(Kasse.Daten, "ZVT_Logs", "ZVT_Konfig_" & Kasse.Einstellungen.Stationskennung & ".bfpdat")
+        Try
+            ImBackoffice(Sub(bo) bo.btn_Zahlarten.PerformClick(), "frm_Zahlungsarten",
+                         Sub(f)
+                             Dim z = CType(f, frm_Zahlungsarten)
+                             z.ListView_Zahlungsarten.Items(2).Selected = True
+                             z.ComboBox_Zahlungsterminal.Text = "ZVT-Protokoll"
+                             Dialoge.Beantworte("frm_ZVT", Sub(d)
+                                                               Feld(d, "Feld_IP").Text = "192.168.1.50"
+                                                               Feld(d, "Feld_Port").Text = "20007"
+                                                               CType(d, frm_ZVT).btn_speichern.PerformClick()
+                                                           End Sub)
+                             z.btn_zvtkonfig.PerformClick()
+                         End Sub)
+            ZVTKonfigDaten = Nothing
+            LadeZVTEinstellungen()
+            Assert.Equal("192.168.1.50:20007", ZVTKonfigDaten(1).IP & ":" & ZVTKonfigDaten(1).Port)
+        Finally
+            File.Delete(datei)
+            ZVTKonfigDaten = vorher
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Preisebene_mit_HappyHour_gilt_jetzt()
         Dim preisebeneVorher = GlobalPreisEbene, aktivJetzt = -1
