@@ -498,6 +498,46 @@ Public Class DiensteTests
         Assert.Contains("<b>Apfelstrudel</b>", seite)
         Assert.DoesNotContain("Wiener Schnitzel", seite)
     End Sub
+
+    ' Etikett per EAN aus der Handelskasse (btn_Etikettendrucken): die EAN-Suche des Etikettenformulars setzt den
+    ' Suchfilter der Artikelliste; danach muss die Kasse wieder jeden Artikel buchen können.
+    <Fact>
+    Public Sub Handelskasse_EtikettPerEanDanachAndererArtikelBuchbar()
+        Kasse.Starte()
+        Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET EAN=? WHERE Artikelnummer=?", "9001234567897", "11")
+        LadeArtikelDatenbank(0, "")
+        Dim h = F.frm_HandelHauptschirm
+        h.Show()
+        Dim artikelfeld = "", alle = MaxArtikelAnzahlLoaded, nachUnbekannter = 0
+        Try
+            Dialoge.Beantworte("frm_Artikeletiketten", Sub(f)
+                                                          Dim et = CType(f, frm_Artikeletiketten)
+                                                          et.ComboBox_drucker.Text = "Etikettendrucker"
+                                                          et.ComboBox_formulartyp.Text = "Etikettenformular 1"
+                                                          ' erst eine unbekannte Nummer (weder Artikelnummer noch EAN), dann die EAN
+                                                          et.TextBox_Artikelnummer.Text = "4711471147"
+                                                          et.btn_vorschau.PerformClick()
+                                                          nachUnbekannter = MaxArtikelAnzahlLoaded
+                                                          et.TextBox_Artikelnummer.Text = "9001234567897"
+                                                          et.btn_vorschau.PerformClick()
+                                                          artikelfeld = et.TextBox_Artikelnummer.Text
+                                                          et.Close()
+                                                      End Sub)
+            GetType(frm_HandelHauptschirm).GetMethod("btn_Etikettendrucken_MouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h, {Nothing, Nothing})
+            Assert.Equal("11", artikelfeld)
+            Assert.Equal(alle, nachUnbekannter)
+            ' danach ein anderer Artikel auf einen Kunden der Handelskasse (wie der Scan in frm_buchen)
+            Tischnummer = 1 + Einstellungen.TischnNummernOffsetHandelsModus
+            LadeTischInhalt(Tischnummer)
+            Dim pos = F.frm_buchen.BucheArtikel("3", 1, -1)
+            Assert.Equal("Bier 0,5 l", TischArtikelListe(pos).Bezeichnung)
+        Finally
+            h.Close()
+            ArtikelSucheSQLGlobal = ""
+            Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET EAN='' WHERE Artikelnummer=?", "11")
+            LadeArtikelDatenbank(0, "")
+        End Try
+    End Sub
 End Class
 
 ' Stellvertreter eines FTP-Servers auf diesem Rechner: Anmeldung, passiver Modus, STOR; hält die Dateien im Speicher.

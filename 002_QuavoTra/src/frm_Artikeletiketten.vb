@@ -51,16 +51,19 @@ Public Class frm_Artikeletiketten
             ' Single quotes are doubled so the entered value stays inside the string literal.
             ArtikelSucheSQLGlobal = " WHERE EAN='" & Replace(TextBox_Artikelnummer.Text, "'", "''") & "'"
             LadeArtikelDatenbank(0, "")
+            ArtikelSucheSQLGlobal = ""
             If Artikelliste(1).EAN <> TextBox_Artikelnummer.Text Then
                 ' Clearing the text makes later rebuilds exit at the empty-input check until a new
                 ' article is entered.
                 TextBox_Artikelnummer.Text = ""
+                LadeArtikelDatenbank(0, "")
                 Exit Sub
             Else
                 ' The field is switched to the article number, so the next rebuild finds the
                 ' article on the first lookup.
                 TextBox_Artikelnummer.Text = Artikelliste(1).Artikelnummer
-                LadeArtikelDatenbank(MaxArtikelAnzahlEver, Artikelliste(1).Artikelnummer)
+                LadeArtikelDatenbank(0, "")
+                LadeArtikelDatenbank(MaxArtikelAnzahlEver, TextBox_Artikelnummer.Text)
             End If
         End If
 
