@@ -718,4 +718,25 @@ Public Class BackofficeTests
         Assert.Contains("Die Datenbankoptimierung wurde abgeschlossen", Dialoge.Meldungen)
         Assert.True(CInt(Kasse.Abfrage("Artikel.bfp", "SELECT COUNT(*) FROM Artikel")) > 0)
     End Sub
+    ' Touchtasten-Editor: Kontextmenü der Ebenenliste "Ansicht als CSV speichern" schreibt die Ebenen mit Name, Bereich
+    ' und Tastenzahl in die im Speichern-Dialog gewählte Datei (danach öffnet er sie mit dem zugeordneten Programm,
+    ' das es hier nicht gibt).
+    <Fact>
+    Public Sub Touchtasten_EbenenlisteAlsCSV()
+        Kasse.Starte()
+        Dim csv = Path.Combine(Kasse.Daten, "Temp", "Touchebenen.csv")
+        ImBackoffice(Sub(bo) bo.btn_Touchscreentasten.PerformClick(), "frm_FlexXTasten",
+                     Sub(f)
+                         Dialoge.Beantworte("DialogForm", Sub(d)
+                                                              d.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = csv
+                                                              CType(d.AcceptButton, Button).PerformClick()
+                                                          End Sub)
+                         Assert.Throws(Of ComponentModel.Win32Exception)(Sub() CType(f, frm_FlexXTasten).ListeAlsCSVSpeichernToolStripMenuItem.PerformClick())
+                     End Sub)
+        Dim zeilen = File.ReadAllLines(csv)
+        ' Kopfzeile, dann die 200 Ebenen; Ebene 3 der Demodaten ist der rechte Startbereich (Bereich 0)
+        Assert.Equal("ID;Name;Bereich;Tasten", zeilen(0))
+        Assert.Equal(201, zeilen.Length)
+        Assert.Equal("3;Rechter Startbereich;0;0", zeilen(3))
+    End Sub
 End Class
