@@ -4,21 +4,24 @@ Imports QuavoTra
 ' Kasse (Funktionen → Backoffice), drückt dessen Knopf/Menüpunkt und bedient das geöffnete Fenster.
 Public Class BackofficeTests
 
-    ' Zeigt das Backoffice, führt klick aus (das öffnet modal "fenster"), bedient das Fenster mit aktion und schließt es.
-    Private Shared Sub ImBackoffice(klick As Action(Of frm_backoffice), fenster As String, aktion As Action(Of Form))
+    ' Zeigt das Backoffice, führt klick aus (das öffnet modal "fenster", wenn angegeben), bedient das Fenster mit aktion
+    ' und schließt es, wenn es noch offen ist.
+    Friend Shared Sub ImBackoffice(klick As Action(Of frm_backoffice), Optional fenster As String = Nothing, Optional aktion As Action(Of Form) = Nothing)
         Kasse.Starte()
         Dim fehler As Exception = Nothing, gesehen = False
         ' Unter Mono läuft der Zeitgeber von Dialoge nicht wieder, solange sein Tick läuft: die Bedienung wird daher
         ' hinter den Tick gestellt, damit Meldungen, die sie öffnet, beantwortet werden.
-        Dialoge.Beantworte(fenster, Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
-                                                                               gesehen = True
-                                                                               Try
-                                                                                   aktion(f)
-                                                                               Catch ex As Exception
-                                                                                   fehler = ex
-                                                                               End Try
-                                                                               f.Close()
-                                                                           End Sub)))
+        If fenster IsNot Nothing Then
+            Dialoge.Beantworte(fenster, Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
+                                                                                   gesehen = True
+                                                                                   Try
+                                                                                       aktion(f)
+                                                                                   Catch ex As Exception
+                                                                                       fehler = ex
+                                                                                   End Try
+                                                                                   If f.Visible Then f.Close()
+                                                                               End Sub)))
+        End If
         ' angemeldet wie an der Hauptmaske: das Backoffice öffnet nur ein Bediener mit Managerrecht
         Dim bedienerVorher = BedienerIndex
         BedienerIndex = Array.FindIndex(Bediener, Function(b) b.ManagerRecht)
@@ -31,7 +34,7 @@ Public Class BackofficeTests
             BedienerIndex = bedienerVorher
         End Try
         If fehler IsNot Nothing Then Throw New Exception(fehler.ToString)
-        Assert.True(gesehen, fenster & " wurde nicht geöffnet")
+        Assert.True(fenster Is Nothing OrElse gesehen, fenster & " wurde nicht geöffnet")
     End Sub
 
     Private Shared Function Feld(f As Form, name As String) As Control

@@ -10,64 +10,28 @@ Public Class FormulareTests
     Private Shared ReadOnly EfstaNamen As String() = {"EFSTA_active", "EFSTA_Land", "EFSTA_IP", "EFSTA_Port", "EFSTA_Kassennummer",
         "EFSTA_QRCode", "EFSTAD_KassennummerTL", "EFSTAD_KassennummerTT", "EFSTAD_CompactBon", "EFSTA_StatusFensterAnzeigen"}
 
-    ' Zeigt das Backoffice (angemeldet mit Managerrecht), führt klick aus und bedient das modal geöffnete Fenster mit
-    ' aktion (hinter dem Tick der Dialoghilfe, damit Meldungen, die sie öffnet, beantwortet werden). Vorher gelten die
-    ' Einstellungen (Paare Name, Wert); danach die EFSTA-Einstellungen wieder wie vorher, auch in der gespeicherten Datei.
+    ' Bedient das Backoffice wie BackofficeTests.ImBackoffice; vorher gelten die Einstellungen (Paare Name, Wert), danach
+    ' die EFSTA-Einstellungen wieder wie vorher, auch in der gespeicherten Datei.
     Private Shared Sub ImBackoffice(klick As Action(Of frm_backoffice), fenster As String, aktion As Action(Of Form), ParamArray paare() As Object)
         Kasse.Starte()
         Dim alt = EfstaNamen.Select(Function(n) Kasse.Einstellungen(n)).ToArray()
         For i = 0 To paare.Length - 1 Step 2
             Kasse.Einstellungen(CStr(paare(i))) = paare(i + 1)
         Next
-        Dim fehler As Exception = Nothing, gesehen = False
-        If fenster IsNot Nothing Then
-            Dialoge.Beantworte(fenster, Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
-                                                                                   gesehen = True
-                                                                                   Try
-                                                                                       aktion(f)
-                                                                                   Catch ex As Exception
-                                                                                       fehler = ex
-                                                                                   End Try
-                                                                                   If f.Visible Then f.Close()
-                                                                               End Sub)))
-        End If
-        Dim bedienerVorher = BedienerIndex
-        BedienerIndex = Array.FindIndex(Bediener, Function(b) b.ManagerRecht)
-        Dim bo = QuavoTra.My.MyProject.Forms.frm_backoffice
-        bo.Show()
         Try
-            klick(bo)
+            BackofficeTests.ImBackoffice(klick, fenster, aktion)
         Finally
-            bo.Close()
-            BedienerIndex = bedienerVorher
             For i = 0 To EfstaNamen.Length - 1
                 Kasse.Einstellungen(EfstaNamen(i)) = alt(i)
             Next
             Kasse.Einstellungen.Save()
         End Try
-        If fehler IsNot Nothing Then Throw New Exception(fehler.ToString)
-        Assert.True(fenster Is Nothing OrElse gesehen, fenster & " wurde nicht geöffnet")
     End Sub
 
-    ' Stand-in für den EFSTA-Webservice auf 127.0.0.3:5618 (eine eigene Adresse, neben dem EFR-Ersatz anderer Tests
-    ' auf 127.0.0.1): antwortet auf /control/tse mit den TSE-Angaben.
+    ' Der EFSTA-Ersatz auf 127.0.0.3:5618 (eine eigene Adresse, neben dem der Zahlungstests auf 127.0.0.1): antwortet
+    ' auf /control/tse mit den TSE-Angaben.
     Private Shared Function TseDienst() As HttpListener
-        Dim l As New HttpListener
-        l.Prefixes.Add("http://127.0.0.3:5618/")
-        l.Start()
-        Dim t As New Thread(Sub()
-                                Try
-                                    Do
-                                        Dim k = l.GetContext()
-                                        Dim b = Encoding.UTF8.GetBytes("<tseA><tse><Serial>TSE-4711</Serial><Expiry>2030-06-30</Expiry></tse></tseA>")
-                                        k.Response.OutputStream.Write(b, 0, b.Length)
-                                        k.Response.Close()
-                                    Loop
-                                Catch
-                                End Try
-                            End Sub) With {.IsBackground = True}
-        t.Start()
-        Return l
+        Return KasseZahlungTests.EfrDienst(New List(Of String), Function(a) "<tseA><tse><Serial>TSE-4711</Serial><Expiry>2030-06-30</Expiry></tse></tseA>", "127.0.0.3")
     End Function
 
     ' Österreich: Adresse und Kassen-ID eintragen; "Prüfen" fragt das Register unter der eingetragenen Adresse (hier

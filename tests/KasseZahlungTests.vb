@@ -41,22 +41,6 @@ Public Class KasseZahlungTests
         MitZahlart(Sub() Forms.frm_buchen.Abrechnung(za, tn), anpassen, za)
     End Sub
 
-    ' Führt die Aktion mit geänderten Einstellungen aus (Paare Name, Wert); danach gelten wieder die alten Werte.
-    Private Shared Sub MitEinstellungen(aktion As Action, ParamArray paare() As Object)
-        Dim alt As New List(Of Object)
-        For i = 0 To paare.Length - 1 Step 2
-            alt.Add(Kasse.Einstellungen(CStr(paare(i))))
-            Kasse.Einstellungen(CStr(paare(i))) = paare(i + 1)
-        Next
-        Try
-            aktion()
-        Finally
-            For i = 0 To paare.Length - 1 Step 2
-                Kasse.Einstellungen(CStr(paare(i))) = alt(i \ 2)
-            Next
-        End Try
-    End Sub
-
     ' Legt Artikel der Demodaten (Indizes in Artikelliste, je Menge 1) auf den Tisch, wie die Buchungsmaske ihn speichert.
     Private Shared Sub TischBelegen(tn As Integer, ParamArray artikel() As Integer)
         ReDim TischArtikelListe(MaxArtikelAufTischEver)
@@ -117,15 +101,6 @@ Public Class KasseZahlungTests
                                                    Next
                                                    Klicke(e, "btn_export", "btn_schließen")
                                                End Sub)
-    End Sub
-
-    ' Das Backoffice (angemeldet mit Managerrecht) zeigen, einen Menüpunkt wählen, schließen.
-    Private Shared Sub ImBackoffice(klick As Action(Of frm_backoffice))
-        BedienerIndex = Array.FindIndex(Bediener, Function(b) b.ManagerRecht)
-        Dim bo = Forms.frm_backoffice
-        bo.Show()
-        klick(bo)
-        bo.Close()
     End Sub
 
     Private Shared Function Rechnung(spalte As String, Optional nummer As Long = 0) As Object
@@ -303,7 +278,7 @@ Public Class KasseZahlungTests
                                                 CType(f.Controls.Find("listview_Zimmer", True)(0), ListView).Items(0).Selected = True
                                                 Klicke(f, "btn_buchen")
                                             End Sub)
-        MitEinstellungen(Sub() Bezahle(8, 10), "HotelsoftwareSyncPfad", ordner, "Hotelsoftwareanbindung", True)
+        BerichteTests.MitEinstellungen(Sub() Bezahle(8, 10), "HotelsoftwareSyncPfad", ordner, "Hotelsoftwareanbindung", True)
         Dim zeilen = File.ReadAllLines(Path.Combine(ordner, "HS3CASH.IN"), Encoding.Default)
         Assert.Equal(2, zeilen.Length)
         Assert.StartsWith("""4711"";""" & DruckDaten.Rechnungsnummer & """;", zeilen(0))
@@ -315,50 +290,14 @@ Public Class KasseZahlungTests
     Public Sub RechnungPerEmail()
         Bereit()
         TischBelegen(11, 1, 2)
-        Dim server As New TcpListener(IPAddress.Loopback, 0)
-        server.Start()
-        Dim post As New StringBuilder
-        Dim fang As New Thread(Sub() SmtpFaenger(server, post)) With {.IsBackground = True}
-        fang.Start()
         Dialoge.Beantworte("FRM_EmailNachrichtEingeben", Sub(f)
                                                              f.Controls.Find("TextBox_Empfaenger", True)(0).Text = "gast@example.org"
                                                              Klicke(f, "Button_Senden")
                                                          End Sub)
-        Try
-            MitEinstellungen(Sub() Bezahle(3, 11, Sub(z) Zahlungsarten(z).Drucker = "Email-Versand"),
-                             "EmailPort", CType(server.LocalEndpoint, IPEndPoint).Port, "EmailSSL", False, "EmailAktiv", True)
-            fang.Join(10000)
-        Finally
-            server.Stop()
-        End Try
-        Dim mail = post.ToString
+        Dim mail = BerichteTests.MitPost(Sub() Bezahle(3, 11, Sub(z) Zahlungsarten(z).Drucker = "Email-Versand"))
         Assert.Contains("RCPT TO:<gast@example.org>", mail)
         Assert.Contains("Ihre Rechnung " & DruckDaten.Rechnungsnummer, mail)
         Assert.Matches("filename=""?RechnungNr" & DruckDaten.Rechnungsnummer & ".pdf", mail)
-    End Sub
-
-    ' Ein SMTP-Empfänger für eine Verbindung: nimmt die Post an und hält den Dialog fest.
-    Private Shared Sub SmtpFaenger(server As TcpListener, post As StringBuilder)
-        Using c = server.AcceptTcpClient(), s = c.GetStream(), r As New StreamReader(s), w As New StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
-            w.WriteLine("220 test")
-            Dim inDaten = False
-            Do
-                Dim z = r.ReadLine()
-                If z Is Nothing Then Exit Do
-                SyncLock post
-                    post.AppendLine(z)
-                End SyncLock
-                If inDaten Then
-                    If z = "." Then inDaten = False : w.WriteLine("250 ok")
-                ElseIf z.StartsWith("DATA") Then
-                    inDaten = True : w.WriteLine("354 go")
-                ElseIf z.StartsWith("QUIT") Then
-                    w.WriteLine("221 bye") : Exit Do
-                Else
-                    w.WriteLine("250 ok")
-                End If
-            Loop
-        End Using
     End Sub
 
     <Fact>
@@ -384,7 +323,7 @@ Public Class KasseZahlungTests
     Public Sub KassenbuchEintragJeBarrechnung()
         Bereit()
         TischBelegen(13, 1, 2)
-        MitEinstellungen(Sub() Bezahle(3, 13), "KassenbuchInternVerbunden", True)
+        BerichteTests.MitEinstellungen(Sub() Bezahle(3, 13), "KassenbuchInternVerbunden", True)
         Assert.Equal(6.4, CDbl(Kasse.Abfrage("Kassenbuch.bfp", "SELECT Zugang FROM kassenbuch WHERE Buchungstext = ?", "K:" & DruckDaten.Rechnungsnummer)), 2)
     End Sub
 
@@ -402,12 +341,12 @@ Public Class KasseZahlungTests
         Assert.Equal("14", CStr(Rechnung("Tisch", LetzteRechnung())))
     End Sub
 
-    ' Stand-in für den EFSTA-Fiskaldienst (EFR) auf diesem Rechner (EFSTA_IP 127.0.0.1, Port 5618 wie im Code):
-    ' hält die Anfragen fest (Pfad mit Abfrage, Leerzeichen, Inhalt) und antwortet mit dem, was antwort für die Anfrage
-    ' liefert, sonst mit einer Signatur (AT: TraC mit Tag; DE: TraSC auf TraS, sonst TraC mit TID); Exporte als ZIP.
-    Private Shared Function EfrDienst(anfragen As List(Of String), Optional antwort As Func(Of String, String) = Nothing) As HttpListener
+    ' Stand-in für den EFSTA-Fiskaldienst (EFR) auf diesem Rechner (EFSTA_IP 127.0.0.1 oder adresse, Port 5618 wie im
+    ' Code): hält die Anfragen fest (Pfad mit Abfrage, Leerzeichen, Inhalt) und antwortet mit dem, was antwort für die
+    ' Anfrage liefert, sonst mit einer Signatur (AT: TraC mit Tag; DE: TraSC auf TraS, sonst TraC mit TID); Exporte als ZIP.
+    Friend Shared Function EfrDienst(anfragen As List(Of String), Optional antwort As Func(Of String, String) = Nothing, Optional adresse As String = "127.0.0.1") As HttpListener
         Dim l As New HttpListener
-        l.Prefixes.Add("http://127.0.0.1:5618/")
+        l.Prefixes.Add("http://" & adresse & ":5618/")
         l.Start()
         Dim t As New Thread(Sub()
                                 Try
@@ -442,7 +381,7 @@ Public Class KasseZahlungTests
     Private Shared Sub BezahleMitEfsta(land As Integer, tn As Integer)
         EFSTA_D_TRA(1).TID = ""
         Try
-            MitEinstellungen(Sub() Bezahle(3, tn), "EFSTA_active", True, "EFSTA_Land", land, "EFSTA_STATE_AnzahlAusgefallen", 0)
+            BerichteTests.MitEinstellungen(Sub() Bezahle(3, tn), "EFSTA_active", True, "EFSTA_Land", land, "EFSTA_STATE_AnzahlAusgefallen", 0)
         Finally
             EFSTA_TRAC_Link = "" : EFSTA_TRAC_Label = "" : EFSTA_TRAC_Code = ""
         End Try
@@ -492,7 +431,7 @@ Public Class KasseZahlungTests
         Dim anfragen As New List(Of String)
         Dim efr = EfrDienst(anfragen)
         Try
-            MitEinstellungen(Sub()
+            BerichteTests.MitEinstellungen(Sub()
                                  Dim f = Forms.frm_kassenbuch
                                  f.Show()
                                  Dialoge.WarteBis(Function() f.Visible)
@@ -569,7 +508,7 @@ Public Class KasseZahlungTests
                                                       If(a.Contains("TRAINING"), "<TraC><Result RC=""OK""/><Fis TID=""DE-TID-8""/><Warning>#TSE_NF</Warning></TraC>", Nothing)))
         Dim zustand As String = Nothing
         Try
-            MitEinstellungen(Sub()
+            BerichteTests.MitEinstellungen(Sub()
                                  zustand = GetEFSTA_STATE_V2()
                                  TestSignaturBeiStartDurchfuehren()
                                  Kasse.Einstellungen.EFSTA_Land = 2
@@ -599,7 +538,7 @@ Public Class KasseZahlungTests
         Dialoge.Beantworte("DialogForm", Sub(d) CType(d.AcceptButton, Button).PerformClick())
         Dim t0 = Now
         Try
-            MitEinstellungen(Sub() ImBackoffice(Sub(bo) bo.NullbelegStartbelegMonatsbelegJahresbelegDruckenToolStripMenuItem.PerformClick()),
+            BerichteTests.MitEinstellungen(Sub() BackofficeTests.ImBackoffice(Sub(bo) bo.NullbelegStartbelegMonatsbelegJahresbelegDruckenToolStripMenuItem.PerformClick()),
                              "EFSTA_active", True, "EFSTA_Land", 0, "EFSTA_Kassennummer", "K1")
         Finally
             efr.Close()
@@ -651,7 +590,7 @@ Public Class KasseZahlungTests
         Try
             For Each land In {0, 2}
                 ExportiereNur(ziel, "Efsta")
-                MitEinstellungen(Sub() ImBackoffice(Sub(bo) bo.DatenträgerbereitstellungNachGDPduUnd131BAOToolStripMenuItem.PerformClick()),
+                BerichteTests.MitEinstellungen(Sub() BackofficeTests.ImBackoffice(Sub(bo) bo.DatenträgerbereitstellungNachGDPduUnd131BAOToolStripMenuItem.PerformClick()),
                                  "EFSTA_active", True, "EFSTA_Land", land, "EFSTA_Kassennummer", "K/1", "EFSTAD_KassennummerTL", "K1", "EFSTAD_KassennummerTT", "T1")
             Next
         Finally
@@ -671,7 +610,7 @@ Public Class KasseZahlungTests
         Dim anfragen As New List(Of String)
         Dim efr = EfrDienst(anfragen)
         Try
-            MitEinstellungen(Sub()
+            BerichteTests.MitEinstellungen(Sub()
                                  TischBelegen(21, 1, 2)
                                  DrueckeTaste("FERTIG")
                                  TischBelegen(22)
@@ -698,7 +637,7 @@ Public Class KasseZahlungTests
         Dim anfragen As New List(Of String), nr = 0
         Dim efr = EfrDienst(anfragen, Function(a) If(a.StartsWith("/control/tse"), "<tseA><tse><Serial>S1</Serial><Expiry>" & ablauf.ToString("yyyy-MM-dd") & "</Expiry></tse></tseA>", Nothing))
         Try
-            MitEinstellungen(Sub() nr = BerichteTests.Abschluss(), "D_6", True, "EFSTA_active", True, "EFSTA_Land", 2, "EFSTAD_KassennummerTL", "K1", "EFSTAD_KassennummerTT", "T1")
+            BerichteTests.MitEinstellungen(Sub() nr = BerichteTests.Abschluss(), "D_6", True, "EFSTA_active", True, "EFSTA_Land", 2, "EFSTAD_KassennummerTL", "K1", "EFSTAD_KassennummerTT", "T1")
         Finally
             efr.Close()
         End Try
@@ -727,7 +666,7 @@ Public Class KasseZahlungTests
                            Return String.Join("|", f.listview_kassenbuch.Items.Cast(Of ListViewItem).Select(Function(z) z.SubItems(2).Text & If(z.SubItems(2).Text.StartsWith("Kassenbelege"), " " & z.SubItems(3).Text & " " & z.SubItems(5).Text, "")).Where(Function(t) t.Contains("Ansicht") OrElse t.StartsWith("Kassenbelege vom " & heute.ToString("dd.MM.yyyy"))))
                        End Function
         Dim tagesansicht = "", monatsansicht = "", jahresansicht = "", zusammen = ""
-        MitEinstellungen(Sub()
+        BerichteTests.MitEinstellungen(Sub()
                              f.Show()
                              Dialoge.WarteBis(Function() f.Visible)
                              tagesansicht = sichtbar("RadioButton_Tag")
