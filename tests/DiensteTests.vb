@@ -368,6 +368,28 @@ Public Class DiensteTests
         Assert.Equal(vorher + 1, eintraege())
     End Sub
 
+    ' Artikelinfo der Handelskasse: anmelden, "Artikelinfo" drücken, "11" suchen; die Tafel zeigt den ganzen Artikel.
+    <Fact>
+    Public Sub Handelskasse_ArtikelinfoZeigtGanzenArtikel()
+        Kasse.Starte()
+        Dim h = F.frm_HandelHauptschirm
+        h.Show()
+        Try
+            TastaturPuffer.Clear()
+            TastaturPuffer.Append("111")
+            h.Tastaturpufferauswerten()
+            GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h.btn_Artikelinfo, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+            h.textbox_Artikelsuche.Text = "11"
+            BerichteTests.Taste(h.textbox_Artikelsuche, Keys.Enter)
+            Dim info = h.RichTextBox_Artikelinfos.Text
+            Assert.True(h.Panel_Artikelinfo.Visible)
+            Assert.Contains("Wiener Schnitzel", info)
+            Assert.Matches("Lagerstandinfo: \t\t(True|False)\r?\nPreis \(Steuer\): .*\r?\nAllergene: ", info)
+        Finally
+            h.Close()
+        End Try
+    End Sub
+
     ' ---------------------------------------------------------------- Lieferservice und Onlineshop
 
     <Fact>

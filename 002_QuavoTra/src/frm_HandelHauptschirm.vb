@@ -720,7 +720,7 @@ Public Class frm_HandelHauptschirm
             RichTextBox_Artikelinfos.Text = RichTextBox_Artikelinfos.Text & "Webtext: " & vbTab & vbTab & myRD("Webtext").ToString & vbCrLf
             RichTextBox_Artikelinfos.Text = RichTextBox_Artikelinfos.Text & "EAN: " & vbTab & vbTab & vbTab & myRD("EAN").ToString & vbCrLf
             RichTextBox_Artikelinfos.Text = RichTextBox_Artikelinfos.Text & "Lager 1/2/3: " & vbTab & vbTab & myRD("Lager1").ToString & " / " & myRD("Lager2").ToString & " / " & myRD("Lager3").ToString & vbCrLf
-            RichTextBox_Artikelinfos.Text = RichTextBox_Artikelinfos.Text & "Lagerstandinfo: " & vbTab & vbTab & myRD("Lagerstandinfo").ToString & vbCrLf
+            RichTextBox_Artikelinfos.Text = RichTextBox_Artikelinfos.Text & "Lagerstandinfo: " & vbTab & vbTab & myRD("LagerstandAufTaste").ToString & vbCrLf
             RichTextBox_Artikelinfos.Text = RichTextBox_Artikelinfos.Text & "Preis (Steuer): " & vbTab & vbTab & My.Settings.Waehrungskuerzel & " " & FormatNumber(myRD("Preis1"), 2) & " (" & FormatNumber(myRD("Steuer1"), 2) & ")" & vbCrLf
             RichTextBox_Artikelinfos.Text = RichTextBox_Artikelinfos.Text & "Allergene: " & vbTab & vbTab & vbTab & myRD("Allergeneinfo").ToString & vbCrLf
             If myRD("Artikelnummer").ToString <> "" Then
