@@ -140,9 +140,17 @@ Public Class PdaServerKind
         QuavoTra.My.MySettings.Default.TCPPort = port
         QuavoTra.mdl_TCP.Serveradresse = "127.0.0.1"
         QuavoTra.mdl_TCP.ServerPort = port
-        QuavoTra.LadeMobileLizenzen()
-        QuavoTra.MobileDeviceLizenzen(0).HardwareID = CLng(teile(2))
-        QuavoTra.SpeichereMobileLizenzen()
+        ' Der Kassenbediener tippt die Hardware-ID, die das Handgerät auf seiner Anmeldemaske zeigt, für DEVICE01 in frm_PDA
+        ' (über die markierte 0), Taste für Taste, wie die Tastatur sie schickt (WM_KEYDOWN, WM_CHAR, WM_KEYUP; MaxLength gilt)
+        Dim pda = QuavoTra.My.MyProject.Forms.frm_PDA
+        pda.Show()
+        pda.TextBox_HardwareID.SelectAll()
+        For Each z In teile(2)
+            For Each nachricht In {&H100, &H102, &H101}
+                GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(pda.TextBox_HardwareID, {Message.Create(pda.TextBox_HardwareID.Handle, nachricht, New IntPtr(AscW(z)), IntPtr.Zero)})
+            Next
+        Next
+        pda.btn_verlassen.PerformClick()
 
         Dim tasten = QuavoTra.My.MyProject.Forms.frm_PDAFlexXTasten
         tasten.LadeTouchscreenTastenPDA()
@@ -449,6 +457,23 @@ Public Class IxvaZaTests
         Assert.Contains("HardwareID: " & mdl_Hauptmodul.DeviceHardwareID, geraet)
         Assert.Contains("Server IP: 127.0.0.1:", geraet)
         Assert.Contains("Akkustand: 100%", geraet)
+    End Sub
+
+    ' Die Hardware-ID, die die Anmeldemaske zeigt, ist die, die der Kassenbediener in frm_PDA eingetippt hat (PdaServerKind);
+    ' mit ihr lässt die Kasse das Gerät zu: Anmelden öffnet die Tischübersicht, ohne "Nicht zugelassen"
+    <Fact>
+    Public Sub Anmelden_MitDerAnDerKasseEingetipptenHardwareID()
+        PdaServer.Starte()
+        Einstellungen(PdaServer.Port)
+        Dim gezeigt = ""
+        Dim b As New Bedienung
+        b.Dann(Function() Bereit("frm_Hauptform"), Sub() gezeigt = Bedienung.Element("frm_Hauptform", "lbl_GeraeteID").Text) _
+         .Anmelden("111") _
+         .Dann(Function() Bedienung.Fenster("frm_Tischuebersicht") IsNot Nothing)
+        b.Ausfuehren()
+        Using strom = IO.File.OpenRead(IO.Path.Combine(PdaServer.Daten, "mobile.bfpdat"))
+            Assert.Contains("HardwareID: " & QuavoTra.Deserialize(Of QuavoTra.MobDevStructure())(strom)(0).HardwareID & vbCrLf, gezeigt)
+        End Using
     End Sub
 
     ' Setup: Server, Port, Geräte-ID und Optionen eingeben; Test speichert sie in der Datei neben dem Programm und

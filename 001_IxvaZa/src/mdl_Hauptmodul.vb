@@ -326,14 +326,15 @@ Module mdl_Hauptmodul
         End With
     End Sub
 
-    'Die Hardware-ID (eine Zahl, die an der Kasse für das Gerät eingetragen wird) ist die Adresse der ersten Netzwerkkarte
+    'Die Hardware-ID (eine Zahl, die an der Kasse für das Gerät eingetragen wird) sind die letzten 4 Bytes der Adresse der
+    'ersten Netzwerkkarte: höchstens 4294967295, so passt sie in die 10 Stellen des Feldes an der Kasse (frm_PDA)
     Private Function ErmittleHardwareID() As String
         For Each Karte As NetworkInformation.NetworkInterface In NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
             Dim Adresse() As Byte = Karte.GetPhysicalAddress().GetAddressBytes()
             If Adresse.Length = 6 Then
                 Dim ID As Long = 0
-                For Each b As Byte In Adresse
-                    ID = ID * 256 + b
+                For i As Integer = 2 To 5
+                    ID = ID * 256 + Adresse(i)
                 Next
                 If ID <> 0 Then Return ID.ToString
             End If
