@@ -449,6 +449,18 @@ Public Class KasseBuchenTests
         Assert.Equal(3.5, Tischliste(73).Summe, 2)
         LadeTischInhalt(73, True)
         Assert.Equal("Cola 0,5 l", TischArtikelListe(1).Bezeichnung)
+        ' auf den nun belegten Tisch 73: die Artikel kommen dazu, die gespeicherten Summen folgen
+        ImTisch(72, Sub(f)
+                        Taste(f, "Cola")
+                        Taste(f, "FERTIG")
+                    End Sub)
+        Dialoge.Beantworte("frm_ZielSitzPlatz", Sub(z) CType(z, frm_ZielSitzPlatz).btn_TischTeil0.PerformClick())
+        Funktion(Haupt.Button_Funktion_TischUmsetzen)
+        TischKlick(72)
+        TischKlick(73)
+        LadeTischDatenbank(0)
+        Assert.Equal(7.0, Tischliste(73).Summe, 2)
+        Assert.Equal(0.0, Tischliste(72).Summe, 2)
     End Sub
 
     <Fact>

@@ -206,6 +206,10 @@ Partial Public Module mdl_Hauptmodul
             tmpZielUmsatz = tmpZielUmsatz + (ZielTischArtikel(i).Preis * ZielTischArtikel(i).Menge)
         Next i
 
+        ' After a whole-table move the source array still holds its items, so its sum is 0.
+        Tischliste(QuellTisch).Summe = If(QuellSitzplatz = -1, 0, tmpQuellUmsatz)
+        Tischliste(ZielTisch).Summe = tmpZielUmsatz
+
         ' The source is always unlocked and loses its multi-seat flag, for seat moves too.
         Tischliste(QuellTisch).MultiTisch = False
         Tischliste(QuellTisch).Gesperrt = False
