@@ -335,6 +335,40 @@ Public Class ArtikelstammTests
             End Sub)
     End Sub
 
+    ' "Bild ändern" über dem Platzhalterbild (Gastroshop): die im Öffnen-Dialog gewählte JPEG-Datei wird als
+    ' Produktfotos/<Artikelnummer>.jpg gespeichert und gezeigt, ohne Fehler beim Neuzeichnen hinter dem Dialog
+    ' (ohne Handler zeigte Mono dafür sein Fehlerfenster, und der Test hinge).
+    <Fact>
+    Public Sub Bild_aendern_speichert_Produktfoto()
+        Dim bild = Path.Combine(Kasse.Daten, "Temp", "Testfoto.jpg")
+        Dim foto = Path.Combine(Kasse.Daten, "Produktfotos", "8871.jpg")
+        Using b As New Bitmap(40, 30)
+            b.Save(bild, Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim fehler As Exception = Nothing
+        Dim merke As Threading.ThreadExceptionEventHandler = Sub(s, e) fehler = If(fehler, e.Exception)
+        AddHandler Application.ThreadException, merke
+        Try
+            ImArtikelstamm(
+                Sub(a)
+                    Waehle(a, "8871")
+                    a.Button_MenueGastroshop.PerformClick()
+                    Assert.NotNull(a.PictureBox_Produktfoto.Image)
+                    Dialoge.Beantworte("DialogForm", Sub(d)
+                                                         d.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = bild
+                                                         CType(d.AcceptButton, Button).PerformClick()
+                                                     End Sub)
+                    a.btn_bildaendern.PerformClick()
+                    Assert.Equal(40, a.PictureBox_Produktfoto.Image.Width)
+                End Sub)
+        Finally
+            RemoveHandler Application.ThreadException, merke
+        End Try
+        Assert.True(fehler Is Nothing, fehler?.ToString)
+        Assert.True(File.Exists(foto))
+        File.Delete(foto)
+    End Sub
+
     ' Preisplanung: der Artikel wird vor dem Öffnen gespeichert (der geplante Preis 4 zählt), danach neu geladen,
     ' ohne die alten Felder über den übernommenen Preis zu schreiben.
     <Fact>

@@ -472,6 +472,8 @@ Partial Public Class frm_Artikelstamm
             PictureBox_Produktfoto.Image.Dispose()
         End If
 
+        PictureBox_Produktfoto.Image = Nothing
+
         With OpenFileDialog1
             .InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
             .Filter = "JPEG (*.jpg)|*.jpg|Alle Dateien (*.*)|*.*"
