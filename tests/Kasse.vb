@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.Globalization
 Imports System.IO.Compression
 Imports QuavoTra
@@ -5,6 +6,7 @@ Imports QuavoTra
 ' Der Start der Kasse hinter den Lizenz-, Dongle- und Versionsprüfungen: was Sub main (mdl_Hauptmodul.vb) danach tut,
 ' mit den Routinen des Programms in derselben Reihenfolge, in einem frischen temporären Datenordner.
 ' Der Demodaten-Import geht wie frm_importexport.DemoArtikelEinspielen("Restaurant") vor (das danach das Programm beendet).
+' ErsterStart führt den ersten Start selbst in einem Kindprozess aus.
 Public Module Kasse
     Public Daten As String
 
@@ -111,4 +113,83 @@ Public Module Kasse
         Handelskassenmodus = Einstellungen.Handelskassenmodus
         LadeZVTEinstellungen()
     End Sub
+
+    ' Was Sub main nach dem Datenordner bis zum Demodaten-Import tut, beim ersten wie bei jedem weiteren Start.
+    Friend Sub BisZumImport()
+        Einstellungen.nichtbeendet = True
+        For Each ordner In {"Touch", "Tische", "Touch_Alternativ_1", "Touch_Alternativ_2", "Temp", "PDF", "Download", "Produktfotos", "ZVT_Logs", "GastroShop"}
+            Directory.CreateDirectory(FlexX_Datenverzeichnis & ordner)
+        Next
+        If Not File.Exists(FlexX_Datenverzeichnis & "xXlogo.jpg") Then File.WriteAllBytes(FlexX_Datenverzeichnis & "xXlogo.jpg", QuavoTra.My.Resources.Resources.xXlogo)
+        If Not File.Exists(FlexX_Datenverzeichnis & "rechnungslogo.gif") Then File.WriteAllBytes(FlexX_Datenverzeichnis & "rechnungslogo.gif", QuavoTra.My.Resources.Resources.rechnungslogo)
+        WelcherTischPlanIstAktiv = Einstellungen.WelcherPlanIstAktiv
+
+        SchluesselAbziehcode(1) = "OUT" : SchluesselAbziehcode(2) = "000000" : SchluesselAbziehcode(3) = "000"
+        SchluesselAbziehcode(4) = Einstellungen.SchluesselAbziehCodeIndividuell
+        Steuersatz(1) = Einstellungen.Steuersatz1 : Steuersatz(2) = Einstellungen.Steuersatz2
+        Steuersatz(3) = Einstellungen.Steuersatz3 : Steuersatz(4) = Einstellungen.Steuersatz4
+        Steuersatz(0) = 99
+        If Steuersatz(1) = 0 Then Steuersatz(1) = 10 : Steuersatz(2) = 20 : Steuersatz(3) = 0 : Steuersatz(4) = 12
+        SteuerFlag(0) = "X" : SteuerFlag(1) = "B" : SteuerFlag(2) = "A" : SteuerFlag(3) = "D"
+        SteuerFlag(4) = "C" : SteuerFlag(5) = "D" : SteuerFlag(6) = "E" : SteuerFlag(7) = "F"
+        Dim folgen = {"", "kalte Vorspeise", "Suppe", "warme Vorspeise", "Zwischengericht", "Sorbet", "Hauptgericht", "Eis", "Dessert", "Käse"}
+        For i = 1 To 10 : Speisenfolgen(i) = folgen(i - 1) : Next
+
+        LadeRTFTexteFuerRechnungen()
+        LadeDruckFormulare()
+        LadeBonLayout()
+        LadeBedienerDatenbank("")
+        MaxTischAnzahlEver = Einstellungen.MaxTischAnzahlEver
+        TischDatenbankPruefen()
+        LadeTischDatenbank(0)
+        TischplanLaden()
+    End Sub
+
+    ' Der erste Start in einem Kindprozess (die Testassembly in der xunit-Konsole, nur ErsterStartKind.ErsterStart), mit
+    ' dem HOME heim (ohne: diesem, also denselben Einstellungen) und dem leeren Datenordner ordner; er endet mit End.
+    Public Sub ErsterStart(ordner As String, Optional heim As String = Nothing)
+        Dim start As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -parallel none {2} -method Tests.ErsterStartKind.ErsterStart",
+            Environment.GetCommandLineArgs()(0), New Uri(GetType(Kasse).Assembly.CodeBase).LocalPath, If(AppDomain.CurrentDomain.IsDefaultAppDomain(), "-noappdomain", ""))) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True}
+        start.EnvironmentVariables("KASSE_ERSTSTART") = ordner
+        If heim IsNot Nothing Then start.EnvironmentVariables("HOME") = heim
+        Using kind = Process.Start(start)
+            Dim ausgabe = kind.StandardOutput.ReadToEndAsync()
+            If Not kind.WaitForExit(120000) Then kind.Kill()
+            If Not kind.HasExited OrElse kind.ExitCode <> 0 Then Throw New Exception("Erster Start: " & ausgabe.Result)
+        End Using
+    End Sub
 End Module
+
+' Im Kindprozess von Kasse.ErsterStart: der erste Start bis zum Demodaten-Import, mit den Fenstern, die Sub main zeigt
+' (außerhalb des Kindprozesses tut diese Methode nichts).
+Public Class ErsterStartKind
+    <Fact>
+    Public Sub ErsterStart()
+        Dim ordner = Environment.GetEnvironmentVariable("KASSE_ERSTSTART")
+        If ordner Is Nothing Then Return
+        Dialoge.Starte()
+        Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
+        ' die Seriennummer: "Demo starten" (kein Lizenzmodul), die Rückfrage mit Ja
+        Using f As New frm_SeriennummerEingabe
+            f.Show()
+            Dialoge.Klicke("Button_Yes")
+            f.btn_demo.PerformClick()
+        End Using
+        DemoModus = PruefeDongle()
+        ' der Datenordner: "übernehmen"
+        Using f As New frm_Datenverzeichnis
+            f.Show()
+            f.TextBox_Datenordner.Text = ordner
+            f.btn_uebernehmen.PerformClick()
+        End Using
+        Kasse.BisZumImport()
+        ' kein Artikel.bfp: die Demodaten, Land Österreich, "Restaurant"
+        Using f As New frm_importexport
+            f.Show()
+            f.Button_LandAT.PerformClick()
+            f.Button_Restaurant.PerformClick()
+        End Using
+        Assert.True(False, "DemoArtikelEinspielen endet mit End")
+    End Sub
+End Class

@@ -1,6 +1,7 @@
 Imports System.Diagnostics
 Imports System.IO.Compression
 Imports System.Reflection
+Imports System.Xml.Linq
 Imports QuavoTra
 
 ' Einrichtung und Wartung (Datensicherung, Wiederherstellung, Rücksetzen, Import, Update), Hintergrunddienste und
@@ -133,6 +134,22 @@ Public Class WartungTests
         Dim artikel = ImOrdner(daten, "Artikel.bfp")
         Assert.True(CInt(Kasse.Abfrage(artikel, "SELECT COUNT(*) FROM Artikel WHERE Steuer1 = 19")) > 0)
         Assert.Equal(0, CInt(Kasse.Abfrage(artikel, "SELECT COUNT(*) FROM Artikel WHERE Steuer1 IN (10, 20)")))
+    End Sub
+
+    ' Der erste Start (Kasse.ErsterStart: leerer Datenordner, kein Artikel.bfp, frm_importexport "Restaurant"): die
+    ' Funktionsebene 28 bekommt die Preisebenen des Datenordners, die Einstellungen werden gespeichert.
+    <Fact>
+    Public Sub ErsterStart_DemodatenImport_SchreibtFunktionsebeneUndEinstellungen()
+        Dim heim = Path.Combine(Path.GetTempPath(), "erststart_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Path.Combine(heim, "Desktop"))
+        Dim daten = Path.Combine(heim, "daten") & Path.DirectorySeparatorChar
+        Kasse.ErsterStart(daten, heim)
+        Using strom = File.OpenRead(Path.Combine(daten, "Touch", "TouchEbene" & Kasse.Einstellungen.Ebene28 & ".bfpdat"))
+            Assert.Contains("P001 Zweiter Artikelpreis", Deserialize(Of TouchtastenStruct())(strom).Select(Function(t) t.FunktionsUnterArt))
+        End Using
+        Dim einstellungen = XDocument.Load(Directory.GetFiles(heim, "user.config", SearchOption.AllDirectories).Single()).Descendants("setting").ToDictionary(Function(s) s.@name, Function(s) s.Value)
+        Assert.Equal("False", einstellungen("nichtbeendet"))
+        Assert.Equal({"10", "20", "0", "13"}, {einstellungen("Steuersatz1"), einstellungen("Steuersatz2"), einstellungen("Steuersatz3"), einstellungen("Steuersatz4")})
     End Sub
 
     ' Die Rücksetzfunktionen des Backoffice-Menüs, die weiterlaufen (im Kindprozess, weil sie die Daten löschen).

@@ -178,6 +178,7 @@ Public Class frm_importexport
             Exit Sub
         End Try
 
+        LadePreisEbenen()
         SchreibeFunktionenAufEbene28()
 
         Cursor = Cursors.Default
