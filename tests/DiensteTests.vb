@@ -333,6 +333,7 @@ Public Class DiensteTests
     Public Sub Handelskasse_KommtHochUndMeldetBedienerAn()
         Kasse.Starte()
         Dim h = F.frm_HandelHauptschirm
+        Kasse.Einstellungen.ImmerAngemeldet = 0
         h.Show()
         Try
             Assert.False(h.Panel_Mitte.Enabled)
@@ -342,7 +343,7 @@ Public Class DiensteTests
             Assert.True(h.Panel_Mitte.Enabled)
             Assert.Equal("Fr. Maria Muster abmelden", h.btn_abmelden.Text)
         Finally
-            h.Close()
+            h.Close() : Kasse.Einstellungen.ImmerAngemeldet = 1
         End Try
     End Sub
 

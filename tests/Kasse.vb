@@ -1,12 +1,11 @@
 Imports System.Diagnostics
 Imports System.Globalization
-Imports System.IO.Compression
 Imports QuavoTra
 
-' Der Start der Kasse hinter den Lizenz-, Dongle- und Versionsprüfungen: was Sub main (mdl_Hauptmodul.vb) danach tut,
-' mit den Routinen des Programms in derselben Reihenfolge, in einem frischen temporären Datenordner.
-' Der Demodaten-Import geht wie frm_importexport.DemoArtikelEinspielen("Restaurant") vor (das danach das Programm beendet).
-' ErsterStart führt den ersten Start selbst in einem Kindprozess aus.
+' Der Start der Kasse hinter den Lizenz-, Dongle- und Versionsprüfungen, in einem frischen temporären Datenordner: der erste
+' Start mit dem Demodaten-Import "Restaurant" (Land Österreich) läuft in einem Kindprozess, weil der Import mit End endet;
+' danach lädt Starte die gespeicherten Einstellungen neu und tut, was Sub main (mdl_Hauptmodul.vb) beim nächsten Start
+' nach den Prüfungen tut, mit den Routinen des Programms in derselben Reihenfolge.
 Public Module Kasse
     Public Daten As String
 
@@ -41,6 +40,11 @@ Public Module Kasse
     Public Sub Starte()
         If Daten IsNot Nothing Then Return
         Dialoge.Starte()
+        Dim ordner = Path.Combine(Path.GetTempPath(), "kasse_" & Guid.NewGuid.ToString("N")) & Path.DirectorySeparatorChar
+        ErsterStart(ordner)
+        Einstellungen.Reload()
+
+        ' Der nächste Start: Sub main ab den Prüfungen
         Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
         AblaufDatum = DateTime.Parse(AblaufDatumString)
         Dim namen = {"glutenhaltiges Getreide", "Krebstiere", "Ei", "Fisch", "Erdnuss", "Soja", "Milch oder Laktose", "Schalenfrüchte", "Sellerie", "Senf", "Sesam", "Schwefeldiosxid und Sulfite", "Lupinen", "Weichtiere", "keine"}
@@ -50,42 +54,9 @@ Public Module Kasse
         ReDim MDL_EFSTADE.EFSTA_D_TRA(1).Tag_Value(11)
         Programmseriennummer.Seriennummer = Einstellungen.Programmseriennummer
         DemoModus = PruefeDongle()
-
-        Daten = Path.Combine(Path.GetTempPath(), "kasse_" & Guid.NewGuid.ToString("N")) & Path.DirectorySeparatorChar
-        Directory.CreateDirectory(Daten)
-        FlexX_Datenverzeichnis = Daten
-        Einstellungen.FlexX_Datenverzeichnis = Daten
-        For Each ordner In {"Touch", "Tische", "Touch_Alternativ_1", "Touch_Alternativ_2", "Temp", "PDF", "Download", "Produktfotos", "ZVT_Logs", "GastroShop"}
-            Directory.CreateDirectory(Daten & ordner)
-        Next
-
-        ' Demodaten "Restaurant" einspielen, wie frm_importexport es tut (Land Österreich, die Voreinstellung)
-        File.WriteAllBytes(Path.Combine(Daten, "Download", "Restaurant.zip"), QuavoTra.My.Resources.Resources.DemoDaten1)
-        Dim temp = Path.Combine(Daten, "Temp", "DemoDaten")
-        ZipFile.ExtractToDirectory(Path.Combine(Daten, "Download", "Restaurant.zip"), temp)
-        mdl_AllgemeineFunktionen.DirectoryCopy(temp, Daten, True)
-        Einstellungen.MaxTischAnzahlEver = 200
-        Einstellungen.Handelskassenmodus = 0
-        Einstellungen.Steuersatz1 = 10 : Einstellungen.Steuersatz2 = 20 : Einstellungen.Steuersatz3 = 0 : Einstellungen.Steuersatz4 = 13
-
-        SchluesselAbziehcode(1) = "OUT" : SchluesselAbziehcode(2) = "000000" : SchluesselAbziehcode(3) = "000"
-        SchluesselAbziehcode(4) = Einstellungen.SchluesselAbziehCodeIndividuell
-        Steuersatz(1) = Einstellungen.Steuersatz1 : Steuersatz(2) = Einstellungen.Steuersatz2
-        Steuersatz(3) = Einstellungen.Steuersatz3 : Steuersatz(4) = Einstellungen.Steuersatz4
-        Steuersatz(0) = 99
-        SteuerFlag(0) = "X" : SteuerFlag(1) = "B" : SteuerFlag(2) = "A" : SteuerFlag(3) = "D"
-        SteuerFlag(4) = "C" : SteuerFlag(5) = "D" : SteuerFlag(6) = "E" : SteuerFlag(7) = "F"
-        Dim folgen = {"", "kalte Vorspeise", "Suppe", "warme Vorspeise", "Zwischengericht", "Sorbet", "Hauptgericht", "Eis", "Dessert", "Käse"}
-        For i = 1 To 10 : Speisenfolgen(i) = folgen(i - 1) : Next
-
-        LadeRTFTexteFuerRechnungen()
-        LadeDruckFormulare()
-        LadeBonLayout()
-        LadeBedienerDatenbank("")
-        MaxTischAnzahlEver = Einstellungen.MaxTischAnzahlEver
-        TischDatenbankPruefen()
-        LadeTischDatenbank(0)
-        TischplanLaden()
+        FlexX_Datenverzeichnis = Einstellungen.FlexX_Datenverzeichnis
+        Daten = FlexX_Datenverzeichnis
+        BisZumImport()
 
         LadeArtikelDatenbank(0, "")
         PruefeSteuersaetze()

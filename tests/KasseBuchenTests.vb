@@ -24,6 +24,7 @@ Public Class KasseBuchenTests
             CType(Haupt.Controls.Find("btn_" & z, True)(0), Button).PerformClick()
         Next
         Haupt.btn_Ok.PerformClick()
+        Haupt.Button_offenetische.PerformClick()
     End Sub
 
     ' Öffnet den Tisch über die Nummerneingabe des Hauptschirms. Jede Aktion läuft in einer Öffnung der
@@ -166,7 +167,7 @@ Public Class KasseBuchenTests
         Kasse.Einstellungen.Beendenberechtigung = False
         Haupt.Close()
         Kasse.Einstellungen.Beendenberechtigung = beenden
-        Kasse.Einstellungen.SchnelleBenutzerumschaltung = True
+        Kasse.Einstellungen.SchnelleBenutzerumschaltung = True : Kasse.Einstellungen.Tischanmeldungerforderlich = False
         Dim titel = ""
         Try
             Haupt.Show()
@@ -176,7 +177,7 @@ Public Class KasseBuchenTests
                                              End Sub)
             Taste(Haupt, "Fr. Maria Muster")
         Finally
-            Kasse.Einstellungen.SchnelleBenutzerumschaltung = False
+            Kasse.Einstellungen.SchnelleBenutzerumschaltung = False : Kasse.Einstellungen.Tischanmeldungerforderlich = True
         End Try
         Assert.Contains("Tisch: 2.0 | Benutzer: Fr. Maria Muster", titel)
         Assert.False(Alle(Haupt).OfType(Of Button).Any(Function(b) b.Visible AndAlso b.Text = "Administrator"))

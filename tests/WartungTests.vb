@@ -432,7 +432,7 @@ Public Class WartungTests
             GetType(frm_hauptform).GetField("BatterieStandAusleseZeit", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, 30)
             GetType(frm_hauptform).GetMethod("Timer1_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
             Dim sms = Net.WebUtility.UrlDecode(anfragen.Single())
-            Assert.StartsWith("to=+43660123456&from=Kasse&text=Kasse: 0", sms)
+            Assert.StartsWith("to=+43660123456&from=Kasse&text=Kasse: 11111", sms)
             Assert.Contains("Gesamtumsatz", sms)
             Assert.Equal(vorher + 1, Protokollzeilen("zum definierten Tagesende autom. beendet"))
         End Using
@@ -507,6 +507,8 @@ Public Class WartungTests
     <Fact>
     Public Sub Lizenzlaufzeit_SperrtNach50TagenAblauf()
         If IstKind() Then
+            ' die Texte einer Lizenz: ohne die Demo-Seriennummer, die "Demo starten" gespeichert hat
+            Programmseriennummer = New SeriennumStruct
             Dim titel = ""
             For Each tage In {-10, -51}
                 Programmseriennummer.AnzahlVerbleibenderTage = tage
@@ -542,9 +544,9 @@ Public Class WartungTests
         Dim haupt = QuavoTra.My.MyProject.Forms.frm_hauptform
         Afterlife = True
         Try
-            ' am Hauptschirm mit Code 100 anmelden, Tisch 17 eingeben und öffnen
+            ' am Hauptschirm mit Code 100 anmelden, die offenen Tische zeigen, Tisch 17 eingeben und öffnen
             If Not haupt.Visible Then haupt.Show()
-            For Each taste In {"btn_1", "btn_0", "btn_0", "btn_Ok"}
+            For Each taste In {"btn_1", "btn_0", "btn_0", "btn_Ok", "Button_offenetische"}
                 CType(haupt.Controls.Find(taste, True)(0), Button).PerformClick()
             Next
             haupt.Label_Tischnummer.Text = "17"
