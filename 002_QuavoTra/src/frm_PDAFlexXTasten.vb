@@ -313,10 +313,10 @@ Farbpanel1.Click, Farbpanel6.Click, Farbpanel5.Click, Farbpanel3.Click, Farbpane
         Farbpanel4.BackColor = HEXtoColor(myfarbschema(3).Substring(2))
         Farbpanel5.BackColor = HEXtoColor(myfarbschema(4).Substring(2))
         Farbpanel6.BackColor = HEXtoColor(myfarbschema(5).Substring(2))
-        CheckBox_PDAFertig.Checked = My.Settings.ZeigePDAFertig
         ' Keys and pages must be loaded before the page list is built and page 1 is selected.
         LadeTouchscreenTastenPDA()
         LadeTouchscreenEbenenPDA()
+        CheckBox_PDAFertig.Checked = My.Settings.ZeigePDAFertig
         AktualisierePDAEbenenDefinition()
         ComboBox_Ebenenauswahl.Text = "001 " & PDAEbenen(1).EbeneName
         AktuellePDAEbene = 1
