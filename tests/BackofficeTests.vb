@@ -364,6 +364,7 @@ Public Class BackofficeTests
                                      rz.btn_speichern.PerformClick()
                                      r.Close()
                                  End Sub)))
+                             a.Button_MenueLager.PerformClick()   ' die Rezeptur-Taste liegt im Bereich Lager
                              a.btn_rezeptur.PerformClick()
                          End Sub)
             Assert.Equal(20.0, CDbl(Kasse.Abfrage("Artikel.bfp", "SELECT RezepturMenge FROM Rezepturen WHERE Artikelnummer=? AND RezepturArtikelnummer=?", "9911", "9912")))
