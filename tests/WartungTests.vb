@@ -57,11 +57,6 @@ Public Class WartungTests
         Dialoge.Klicke("Button_OK", "124578")
     End Sub
 
-    ' Eine Datei im Datenordner eines Kindprozesses, für Kasse.Abfrage (die Datenordner liegen nebeneinander).
-    Private Shared Function ImOrdner(daten As String, datei As String) As String
-        Return Path.Combine("..", Path.GetFileName(daten.TrimEnd(Path.DirectorySeparatorChar)), datei)
-    End Function
-
     ' Zeilen im Ereignisprotokoll (ErrorLog) des Programmordners, die den Text enthalten.
     Private Shared Function Protokollzeilen(text As String) As Integer
         Return If(File.Exists("Local_EventLog.txt"), File.ReadAllLines("Local_EventLog.txt").Count(Function(z) z.Contains(text)), 0)
@@ -131,9 +126,8 @@ Public Class WartungTests
             Assert.True(False, "DemoArtikelEinspielen endet mit End")
         End If
         Dim daten = ImKindprozess(NameOf(DemodatenImport_Deutschland_SetztDeutscheSteuersaetze))
-        Dim artikel = ImOrdner(daten, "Artikel.bfp")
-        Assert.True(CInt(Kasse.Abfrage(artikel, "SELECT COUNT(*) FROM Artikel WHERE Steuer1 = 19")) > 0)
-        Assert.Equal(0, CInt(Kasse.Abfrage(artikel, "SELECT COUNT(*) FROM Artikel WHERE Steuer1 IN (10, 20)")))
+        Assert.True(CInt(Kasse.AbfrageIn(daten, "Artikel.bfp", "SELECT COUNT(*) FROM Artikel WHERE Steuer1 = 19")) > 0)
+        Assert.Equal(0, CInt(Kasse.AbfrageIn(daten, "Artikel.bfp", "SELECT COUNT(*) FROM Artikel WHERE Steuer1 IN (10, 20)")))
     End Sub
 
     ' Der erste Start (Kasse.ErsterStart: leerer Datenordner, kein Artikel.bfp, frm_importexport "Restaurant"): die
@@ -212,7 +206,7 @@ Public Class WartungTests
         End If
         Dim daten = ImKindprozess(NameOf(PDATastenLoeschen_EntferntDiePDATasten))
         Assert.False(File.Exists(Path.Combine(daten, "Touch", "PDATouchTasten.bfpdat")))
-        Assert.Equal(1, CInt(Kasse.Abfrage(ImOrdner(daten, "Protokoll.bfp"), "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "FlexX PDA Tasten gelöscht")))
+        Assert.Equal(1, CInt(Kasse.AbfrageIn(daten, "Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "FlexX PDA Tasten gelöscht")))
     End Sub
 
     <Fact>
@@ -237,7 +231,7 @@ Public Class WartungTests
             Assert.True(False, "Die Wiederherstellung endet mit Neustart und End")
         End If
         Dim daten = ImKindprozess(NameOf(ArtikeldatenWiederherstellen_SpieltArtikelAusDerSicherungEin), True)
-        Assert.True(CInt(Kasse.Abfrage(ImOrdner(daten, "Artikel.bfp"), "SELECT COUNT(*) FROM Artikel")) > 0)
+        Assert.True(CInt(Kasse.AbfrageIn(daten, "Artikel.bfp", "SELECT COUNT(*) FROM Artikel")) > 0)
         Assert.True(Dialoge.WarteBis(Function() File.Exists(Kindmeldung & ".neustart")), "kein Neustart")
     End Sub
 
@@ -260,7 +254,7 @@ Public Class WartungTests
         End If
         Dim daten = ImKindprozess(NameOf(VersionAbgelaufen_UpdateScheitertUndBeendet))
         Assert.Equal("Updatefehler", File.ReadAllText(Kindmeldung & ".meldung"))
-        Assert.Equal(1, CInt(Kasse.Abfrage(ImOrdner(daten, "Protokoll.bfp"), "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "Update automatisch gestartet")))
+        Assert.Equal(1, CInt(Kasse.AbfrageIn(daten, "Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "Update automatisch gestartet")))
     End Sub
 
     ' Netzwerkupdate über den gemeinsamen Datenordner: die neuere Station legt ihre Programmdatei als updatefile.bfp ab,
