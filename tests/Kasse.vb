@@ -116,20 +116,31 @@ Public Module Kasse
         TischplanLaden()
     End Sub
 
-    ' Der erste Start in einem Kindprozess (die Testassembly in der xunit-Konsole, nur ErsterStartKind.ErsterStart), mit
-    ' dem HOME heim (ohne: diesem, also denselben Einstellungen) und dem leeren Datenordner ordner; er endet mit End.
+    ' Der erste Start in einem Kindprozess (nur ErsterStartKind.ErsterStart), mit dem HOME heim (ohne: diesem, also denselben
+    ' Einstellungen) und dem leeren Datenordner ordner; er endet mit End.
     Public Sub ErsterStart(ordner As String, Optional heim As String = Nothing)
-        Dim start As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -parallel none {2} -method Tests.ErsterStartKind.ErsterStart",
-            Environment.GetCommandLineArgs()(0), New Uri(GetType(Kasse).Assembly.CodeBase).LocalPath, If(AppDomain.CurrentDomain.IsDefaultAppDomain(), "-noappdomain", ""))) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True}
-        start.EnvironmentVariables("KASSE_ERSTSTART") = ordner
-        If heim IsNot Nothing Then start.EnvironmentVariables("HOME") = heim
+        Dim umgebung As New Dictionary(Of String, String) From {{"KASSE_ERSTSTART", ordner}}
+        If heim IsNot Nothing Then umgebung("HOME") = heim
+        ImKind("Tests.ErsterStartKind.ErsterStart", AppDomain.CurrentDomain.IsDefaultAppDomain(), umgebung)
+    End Sub
+
+    ' Startet eine Testmethode (Klasse.Methode) der Testassembly in einem Kindprozess (xunit-Konsole, ohneAppDomain: mit
+    ' -noappdomain) mit diesen Umgebungsvariablen und wartet auf sein Ende; scheitert, wenn es hängt oder nicht mit 0 endet.
+    ' Liefert die Ausgabe des Kindes.
+    Public Function ImKind(methode As String, ohneAppDomain As Boolean, umgebung As Dictionary(Of String, String), Optional arbeitsordner As String = "") As String
+        Dim start As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -parallel none {2} -method {3}",
+            Environment.GetCommandLineArgs()(0), New Uri(GetType(Kasse).Assembly.CodeBase).LocalPath, If(ohneAppDomain, "-noappdomain", ""), methode)) With {
+            .UseShellExecute = False, .WorkingDirectory = arbeitsordner, .RedirectStandardOutput = True}
+        For Each v In umgebung
+            start.EnvironmentVariables(v.Key) = v.Value
+        Next
         Using kind = Process.Start(start)
             Dim ausgabe = kind.StandardOutput.ReadToEndAsync()
-            If Not kind.WaitForExit(120000) Then kind.Kill()
-            If Not kind.HasExited OrElse kind.ExitCode <> 0 Then Throw New Exception("Erster Start: " & ausgabe.Result)
+            If Not kind.WaitForExit(120000) Then kind.Kill() : Throw New TimeoutException(methode & ": Kindprozess hängt")
+            If kind.ExitCode <> 0 Then Throw New Exception(methode & ": " & ausgabe.Result)
+            Return ausgabe.Result
         End Using
-    End Sub
+    End Function
 End Module
 
 ' Im Kindprozess von Kasse.ErsterStart: der erste Start bis zum Demodaten-Import, mit den Fenstern, die Sub main zeigt

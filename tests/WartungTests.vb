@@ -1,4 +1,3 @@
-Imports System.Diagnostics
 Imports System.IO.Compression
 Imports System.Reflection
 Imports System.Xml.Linq
@@ -32,17 +31,9 @@ Public Class WartungTests
         Directory.CreateDirectory(Path.Combine(heim, "Desktop"))
         Dim meldung = Path.Combine(heim, "daten.txt")
         Kindmeldung = meldung
-        Dim start As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -parallel none {2} -method Tests.WartungTests.{3}",
-            Environment.GetCommandLineArgs()(0), New Uri(GetType(WartungTests).Assembly.CodeBase).LocalPath, If(ohneAppDomain, "-noappdomain", ""), methode)) With {
-            .UseShellExecute = False, .WorkingDirectory = heim, .RedirectStandardOutput = True}
-        start.EnvironmentVariables("WARTUNG_KIND") = meldung
-        start.EnvironmentVariables("HOME") = heim
-        start.EnvironmentVariables("WARTUNG_FALL") = fall
-        Using kind = Process.Start(start)
-            Dim ausgabe = kind.StandardOutput.ReadToEndAsync()
-            If Not kind.WaitForExit(120000) Then kind.Kill() : Assert.True(False, methode & ": Kindprozess hängt")
-            Assert.True(kind.ExitCode = 0 AndAlso File.Exists(meldung), ausgabe.Result)
-        End Using
+        Dim ausgabe = Kasse.ImKind("Tests.WartungTests." & methode, ohneAppDomain,
+            New Dictionary(Of String, String) From {{"WARTUNG_KIND", meldung}, {"HOME", heim}, {"WARTUNG_FALL", fall}}, heim)
+        Assert.True(File.Exists(meldung), ausgabe)
         Return File.ReadAllText(meldung)
     End Function
 
