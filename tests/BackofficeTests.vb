@@ -42,7 +42,7 @@ Public Class BackofficeTests
     End Function
 
     ' Löst ein geschütztes Ereignis (OnMouseDown, OnKeyUp ...) eines Steuerelements aus, wie es die Maus/Tastatur täte.
-    Private Shared Sub Ereignis(c As Control, methode As String, e As EventArgs)
+    Friend Shared Sub Ereignis(c As Control, methode As String, e As EventArgs)
         c.GetType().GetMethod(methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
     End Sub
 

@@ -379,7 +379,7 @@ Public Class DiensteTests
             TastaturPuffer.Clear()
             TastaturPuffer.Append("111")
             h.Tastaturpufferauswerten()
-            GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h.btn_Artikelinfo, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+            BackofficeTests.Ereignis(h.btn_Artikelinfo, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
             h.textbox_Artikelsuche.Text = "11"
             BerichteTests.Taste(h.textbox_Artikelsuche, Keys.Enter)
             Dim info = h.RichTextBox_Artikelinfos.Text
