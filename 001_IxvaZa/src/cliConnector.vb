@@ -42,6 +42,7 @@ Public Class cliConnector
                 Return tcpclient
             Else
                 ' Rethrows the exception that the callback caught from EndConnect.
+                tcpclient.Close()
                 Throw socketexception
             End If
         Else
