@@ -790,7 +790,7 @@ Public Class IxvaZaTests
          .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
         b.Ausfuehren()
         Assert.Empty(b.Meldungen)
-        Assert.Matches("^Fr. Maria Muster\r\n\d\d\.\d\d\.\d{4} \d\d:\d\d:\d\d$", titel)
+        Assert.Matches("^DEMO Fr. Maria Muster\r\n\d\d\.\d\d\.\d{4} \d\d:\d\d:\d\d$", titel)
     End Sub
 
     ' Änderung eines gebuchten Artikels, "handschriftlich": eine Notiz zeichnen und speichern (PICTURE); die Kasse legt sie als

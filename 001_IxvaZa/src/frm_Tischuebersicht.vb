@@ -637,10 +637,12 @@ Public Class frm_Tischuebersicht
         PictureBox1.Visible = True
 
         'Die Bitmap erzeugen
+        Dim AltesBild As Image = PictureBox1.Image
         FormBitmap = New Bitmap(Global_Width, Global_Height)
 
         'Die PictureBox 1 mit der Bitmap als Bild belegen
         PictureBox1.Image = FormBitmap
+        If AltesBild IsNot Nothing Then AltesBild.Dispose()
 
         'Dem g Graphics Objekt die Image Eigenschaft der PictureBox1 zuweisen
         g = System.Drawing.Graphics.FromImage(PictureBox1.Image)
@@ -697,6 +699,7 @@ Public Class frm_Tischuebersicht
                     If .BackgroundImageBeschreibung = "" Then
                         g.FillRectangle(Rechteckfarbe, .links, .oben, .breite, .hoehe)
                     End If
+                    Rechteckfarbe.Dispose()
                     If .Tischnummer <> 0 Then
                         g.DrawRectangle(TischplanRandfarbe, .links, .oben, .breite, .hoehe)
 
@@ -708,7 +711,9 @@ Public Class frm_Tischuebersicht
                             TischnummerAnzeige = TischnummerAnzeige & vbCrLf & FormatNumber(Tischliste(.Tischnummer).Summe, 2)
                         End If
 
-                        g.DrawString(TischnummerAnzeige, New Font("Tahoma", 8, FontStyle.Regular), Rechteckfarbe_besetzt, .links + 3, .oben)
+                        Using TischFont As New Font("Tahoma", 8, FontStyle.Regular)
+                            g.DrawString(TischnummerAnzeige, TischFont, Rechteckfarbe_besetzt, .links + 3, .oben)
+                        End Using
                     End If
 
                     If .BackgroundImageBeschreibung <> "" Then
@@ -738,17 +743,20 @@ Public Class frm_Tischuebersicht
                                 Dim sizeFObj As New SizeF()
                                 sizeFObj = gO.MeasureString(.BackgroundImageBeschreibung, strFont)
                                 Dim bmo As Bitmap = New Bitmap(CType(sizeFObj.Width, Integer), CType(sizeFObj.Height, Integer))
+                                gO.Dispose()
                                 gO = Graphics.FromImage(bmo)
                                 gO.Clear(Color.White)
-                                gO.DrawString(.BackgroundImageBeschreibung, strFont, New SolidBrush(System.Drawing.Color.Black), 1, 1)
+                                gO.DrawString(.BackgroundImageBeschreibung, strFont, Rechteckfarbe_besetzt, 1, 1)
                                 g.DrawImage(GetRessourceInThisSize(bmo, .breite, .hoehe), .links, .oben)
-                                bmpO.Dispose() : gO.Dispose() : bmo.Dispose()
+                                bmpO.Dispose() : gO.Dispose() : bmo.Dispose() : strFont.Dispose()
 
                         End Select
                     End If
                 End If
             End With
         Next i
+
+        g.Dispose() : Rechteckfarbe_nichtbelegt.Dispose() : Rechteckfarbe_besetzt.Dispose() : TischplanRandfarbe.Dispose()
 
         Me.Enabled = True
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
@@ -868,7 +876,11 @@ Public Class frm_Tischuebersicht
                 End If
 
             Else
-                lbl_Titel.Text = PDABediener.Name & vbCrLf & Now.ToString
+                If Demomodus Then
+                    lbl_Titel.Text = "DEMO " & PDABediener.Name & vbCrLf & Now.ToString
+                Else
+                    lbl_Titel.Text = PDABediener.Name & vbCrLf & Now.ToString
+                End If
 
                 Panel_titel.BackColor = Color.White
                 lbl_Titel.BackColor = Color.White
