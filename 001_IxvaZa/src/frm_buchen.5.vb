@@ -240,7 +240,7 @@ Partial Public Class frm_buchen
 
                             ArtikelBez = Strings.Left(subtisch & Staffelung & TischArtikelListe(h).Bezeichnung & Space(19), 19) & " "
 
-                            ArtikelBez1 = Strings.Right(FormatNumber(TischArtikelListe(h).Preis, 2), 6)
+                            ArtikelBez1 = Strings.Right(Space(6) & FormatNumber(TischArtikelListe(h).Preis, 2), 6)
 
                             ListBox_Buchung.Items.Add("   " + BuchungsMenge + ArtikelBez + ArtikelBez1)
                             BuchungsID(zeilenCounter) = TischArtikelListe(h).InterneID
