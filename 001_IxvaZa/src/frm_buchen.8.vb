@@ -19,7 +19,8 @@ Partial Public Class frm_buchen
         ' out of the captured picture.
         Panel_handschriftlich.Height = btn_HandschriftlichAbbrechen.Top - 2
         Refresh()
-        Dim bmpScreenshot As Bitmap = GetControlBitmap(CreateGraphics, Panel_handschriftlich.Bounds)
+        Dim formGraphics As Drawing.Graphics = CreateGraphics
+        Dim bmpScreenshot As Bitmap = GetControlBitmap(formGraphics, Panel_handschriftlich.Bounds)
 
         Dim ms As New MemoryStream
 
@@ -27,6 +28,9 @@ Partial Public Class frm_buchen
 
         Dim byteImage() As Byte
         byteImage = ms.ToArray
+        ms.Dispose()
+        bmpScreenshot.Dispose()
+        formGraphics.Dispose()
 
         data = Convert.ToBase64String(byteImage)
         ' Fields are split by "|" and the message is framed by "#". Base64 uses only letters,
@@ -41,7 +45,7 @@ Partial Public Class frm_buchen
             EmpfangeneDatenAufteilen(server_retour)
             If Empfangsdaten.IstOk = False Then
                 MsgBox(Empfangsdaten.Fehlermeldung)
-            End If
+            Else
             Dim namestring As String
             ' The picture name is built from the table and booking, e.g. table 12, booking 7 gives
             ' "B12_7".
@@ -49,6 +53,7 @@ Partial Public Class frm_buchen
             TischArtikelListe(AktiveBuchungsID).HandschriftlichBildName = namestring
 
             AktualisiereBuchungsListBox()
+            End If
 
         End If
 
@@ -63,6 +68,7 @@ Partial Public Class frm_buchen
 
         ' The strokes are drawn straight onto the screen, so the panel does not keep them. Any
         ' repaint erases them, which is what the clear button relies on.
+        If Graphics IsNot Nothing Then Graphics.Dispose()
         Graphics = Panel_handschriftlich.CreateGraphics
         ' alles auf Formulargrösse verziehen
         Panel_handschriftlich.Left = 0
@@ -118,6 +124,7 @@ Partial Public Class frm_buchen
         For bytei = 0 To FileSize - 1
             FileBytes(bytei) = FileStreamData.ReadByte
         Next
+        FileStreamData.Close()
 
         ConvertedImage = Convert.ToBase64String(FileBytes, 0, FileBytes.GetUpperBound(0))
 
