@@ -48,6 +48,7 @@ Module mdl_AllgemeineFunktionen
                 While (NetworkStream.CanRead)
                     byteSend = New Byte(Client.ReceiveBufferSize) {}
                     Dataread = NetworkStream.Read(byteSend, 0, Client.ReceiveBufferSize)
+                    If Dataread = 0 Then Exit While
                     response += System.Text.Encoding.GetEncoding(1252).GetString(byteSend, 0, Dataread)
                     If InStr(response, "|#") > 0 Then
                         ' sämtliche Daten wurden empfangen
@@ -139,7 +140,9 @@ Module mdl_AllgemeineFunktionen
                 'Verbindung herstellen, timeoutMS: Timeout in Millisekunden
                 Try
                     Dim cli As cliConnector = New cliConnector
-                    Client = cli.Connect(ziel, timeoutMS)
+                    Dim Verbunden As TcpClient = cli.Connect(ziel, timeoutMS)
+                    If Verbunden IsNot Client Then Client.Close()
+                    Client = Verbunden
                 Catch ex As Exception
                 End Try
 
@@ -154,6 +157,7 @@ Module mdl_AllgemeineFunktionen
                 While (NetworkStream.CanRead)
                     byteReceive = New Byte((Client.ReceiveBufferSize - 1) + 1) {}
                     Dataread = NetworkStream.Read(byteReceive, 0, Client.ReceiveBufferSize)
+                    If Dataread = 0 Then Exit While
                     response += System.Text.Encoding.GetEncoding(1252).GetString(byteReceive, 0, Dataread)
                     If InStr(response, "|#") > 0 Then
                         ' sämtliche Daten wurden empfangen
@@ -183,6 +187,10 @@ Module mdl_AllgemeineFunktionen
                     GlobalCommError = "unbehandelter Kommunikationsfehler Nr.: " & Err.Number.ToString & " " & Err.Description.ToString
                     AnzahlVersuche = 3
                 End If
+                If NetworkStream IsNot Nothing Then NetworkStream.Close()
+                NetworkStream = Nothing
+                If Client IsNot Nothing Then Client.Close()
+                Client = Nothing
             End Try
             If ErgebnisString = "COMFEHLER" And ProgrammSettings.ZweimalVersuchen And AnzahlVersuche < 3 Then
                 warte(1)
@@ -963,6 +971,7 @@ Module mdl_AllgemeineFunktionen
                         Then
                             'diese beiden Artikel sind zusammenrechenbar!
                             TischArtikelListe(MaxVon).Menge = TischArtikelListe(MaxVon).Menge + TischArtikelListe(MaxVon2).Menge
+                            TischArtikelListe(MaxVon).MengeSchonGebucht = TischArtikelListe(MaxVon).MengeSchonGebucht + TischArtikelListe(MaxVon2).MengeSchonGebucht
                             LoescheZeile(MaxVon2)
                         End If
                     Next
