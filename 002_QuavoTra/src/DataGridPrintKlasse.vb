@@ -66,6 +66,7 @@ Public Class DataGridPrintKlasse
         AddHandler m_PrintDoc.EndPrint, AddressOf EndPrint
 
         Dim i As Integer
+        m_intTotalWidth = 0
         For i = 0 To m_DataGridView.ColumnCount - 1
             m_arColsWidth(i) = GetColumnsSize(i)
             m_arHeaderText(i) = GetHeaderText(i)
@@ -125,11 +126,11 @@ Public Class DataGridPrintKlasse
 
         m_Pages += 1
 
-        ' Runs up to index RowCount - 1. Every cell's Value must be non-Nothing because
-        ' ToString is called on it.
+        ' Runs up to index RowCount - 1. A cell whose Value is Nothing prints as empty
+        ' text.
         For intRow As Integer = m_intRowsToPrint To NumberoRows + 1
             For IntCol As Integer = 0 To NumberoCols
-                Dim myzelle As String = m_DataGridView.Rows(intRow).Cells(IntCol).Value.ToString
+                Dim myzelle As String = Convert.ToString(m_DataGridView.Rows(intRow).Cells(IntCol).Value)
                 If Len(myzelle) > 28 And DataGridAusdruckNichtAnpassen = False Then
                     ' Text over 28 characters uses the 6pt font and is padded and cut to 35
                     ' characters, e.g. a 40-character value shows its first 35.
