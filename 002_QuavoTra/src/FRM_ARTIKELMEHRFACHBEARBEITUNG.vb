@@ -53,11 +53,19 @@ Public Class FRM_ArtikelMehrfachbearbeitung
 
         ' Lädt die geänderten Werte aus der Datagridview Tabelle
         For i = 1 To mdl_Hauptmodul.MaxArtikelAnzahlLoaded - 1
-            ' Grid row i-1 holds article i, because Load filled the rows from the same 1-based
-            ' range. The reload above must return the same articles in the same order.
-            Art = DataGridView1.Rows(i - 1).Cells(0).Value
-            EK = DataGridView1.Rows(i - 1).Cells(2).Value
-            Preis = DataGridView1.Rows(i - 1).Cells(3).Value
+            ' The grid row for article i is found by its article number, because the reload
+            ' above may return other articles or another order than Load did.
+            Dim Zeile As DataGridViewRow = Nothing
+            For Each r As DataGridViewRow In DataGridView1.Rows
+                If CStr(r.Cells(0).Value) = CStr(Artikelliste(i).Artikelnummer) Then
+                    Zeile = r
+                    Exit For
+                End If
+            Next
+            If Zeile Is Nothing Then Continue For
+            Art = Zeile.Cells(0).Value
+            EK = Zeile.Cells(2).Value
+            Preis = Zeile.Cells(3).Value
             'sucht nach änderungen in der DB
             If Artikelliste(i).EK <> EK Or Artikelliste(i).Preis1 <> Preis Then
                 anzaenderungen = anzaenderungen + 1
