@@ -17,6 +17,7 @@ Public Class FRM_Archive
         Cursor = Cursors.WaitCursor
         Application.DoEvents()
 
+        Try
         '-----------------------------------Gesamtarchiv löschen erlauben?
         If IO.File.Exists(IO.Path.Combine(FlexX_Datenverzeichnis, "Umsaetze_Gesamtarchiv.bfp")) = True Then
             Button_ArchivLoeschen.Enabled = True
@@ -58,7 +59,9 @@ Public Class FRM_Archive
                 lvitemListe.SubItems.Add(db)
 
 
-                Dim connection As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & dats(i).ToString & "; Jet OLEDB:Database Password=" & DatenbankPasswort & ";")
+                DatumMin = Date.MinValue
+                DatumMax = Date.MinValue
+                Using connection As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & dats(i).ToString & "; Jet OLEDB:Database Password=" & DatenbankPasswort & ";")
                 Dim command As New OleDb.OleDbCommand
                 Dim dr As OleDb.OleDbDataReader
                 command.Connection = connection
@@ -80,14 +83,17 @@ Public Class FRM_Archive
                 End While
                 dr.Close()
                 connection.Close()
+                End Using
 
-                lvitemListe.SubItems.Add(DatumMin.ToString("dd.MM.yyyy HH:mm:ss"))
-                lvitemListe.SubItems.Add(DatumMax.ToString("dd.MM.yyyy HH:mm:ss"))
+                lvitemListe.SubItems.Add(If(DatumMin = Date.MinValue, "", DatumMin.ToString("dd.MM.yyyy HH:mm:ss")))
+                lvitemListe.SubItems.Add(If(DatumMax = Date.MinValue, "", DatumMax.ToString("dd.MM.yyyy HH:mm:ss")))
                 lvitemListe = Nothing
             End If
         Next i
 
+        Finally
         Cursor = Cursors.Default
+        End Try
 
     End Sub
 
@@ -128,9 +134,10 @@ Public Class FRM_Archive
         Dim Hauptdatenbank As String = ""
         Dim ZweiteDatenbank As String = ""
 
-        ' Progress step per merge half. Every selected archive except the first needs two steps
-        ' (sales lines, then invoices). Example: 3 selected gives 100 / ((3 - 1) * 2) = 25.
-        Dim i As Integer = CInt(100 / ((ListView_Archive.SelectedItems.Count - 1) * 2))
+        ' Progress step per merge half. Every selected archive except the first (or every one, if the
+        ' combined archive already exists) needs two steps (sales lines, then invoices). Example: 3
+        ' selected with no combined archive gives 100 \ ((3 - 1) * 2) = 25.
+        Dim i As Integer = CInt(100 \ ((ListView_Archive.SelectedItems.Count - If(IO.File.Exists(IO.Path.Combine(FlexX_Datenverzeichnis, "Umsaetze_Gesamtarchiv.bfp")), 0, 1)) * 2))
         Dim läufer As Integer = 0
         BODrawProgress(Panel_Progressbar, läufer, Nothing, Nothing, 0, 0, "")
         Application.DoEvents()
@@ -207,6 +214,7 @@ Public Class FRM_Archive
         Dim Command2 As New OleDb.OleDbCommand
         Connection2.Open()
 
+        Try
         While reader.Read
             SQLCommand = "INSERT INTO Rechnungen (Datum, Rechnungsnummer, Buchungsnummer, Tisch, " &
                       "BedienerNummer, BedienerName, Zahlart, SummeBar, SummeUnbar, Einkaufspreis, Normalpreis, " &
@@ -244,11 +252,13 @@ Public Class FRM_Archive
             Command2.ExecuteNonQuery()
         End While
 
+        Finally
         reader.Close()
         Connection.Close()
         Connection2.Close()
 
         Connection2.Dispose()
+        End Try
     End Sub
 
     Sub KombiniereDatenbankUmsaetze(ByVal Hauptdatenbank As String, ByVal ZweiteDatenbank As String,
@@ -269,6 +279,7 @@ Public Class FRM_Archive
         Dim Command2 As New OleDb.OleDbCommand
         Connection2.Open()
 
+        Try
         While reader.Read
             SQLCommand = "INSERT INTO Umsaetze (Datum, Rechnungsnummer, Buchungsnummer, Tisch, " &
                               "BedienerNummer, PLU, Menge, Bezeichnung, Einkaufspreis, Normalpreis, " &
@@ -297,11 +308,13 @@ Public Class FRM_Archive
             Command2.ExecuteNonQuery()
         End While
 
+        Finally
         reader.Close()
         Connection.Close()
         Connection2.Close()
 
         Connection2.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
