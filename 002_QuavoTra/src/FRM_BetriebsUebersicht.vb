@@ -65,7 +65,7 @@ Public Class FRM_BetriebsUebersicht
             ' Bisher bekannt?
             For ff = 1 To 200
 
-                If aktZahlart = ZahlartenNamen(ff) Then
+                If ZahlartenNamen(ff) IsNot Nothing AndAlso aktZahlart = ZahlartenNamen(ff) Then
                     bekannt = True
                     ZahlartenSummen(ff) += aktSumme
                     Exit For
@@ -75,7 +75,7 @@ Public Class FRM_BetriebsUebersicht
             If Not bekannt Then
                 ' Wenn er bisher nicht vorkommt, dann suche einen freien Eintrag
                 For ff = 1 To 200
-                    If ZahlartenNamen(ff) = "" Then
+                    If ZahlartenNamen(ff) Is Nothing Then
                         ZahlartenNamen(ff) = aktZahlart
                         ZahlartenSummen(ff) = aktSumme
                         Exit For
@@ -175,9 +175,9 @@ Public Class FRM_BetriebsUebersicht
 
     Private Sub CheckBox_SMSTaeglich_Click(sender As Object, e As EventArgs) Handles CheckBox_SMSTaeglich.Click
         If CheckBox_SMSTaeglich.Checked = False Then
-            ' Unchecking sets the "off" time, but the setting is written only when the picker
-            ' loses focus.
+            ' Unchecking sets the "off" time and writes the setting right away.
             DateTimePicker_SMS.Value = DateTime.Parse("00:00:00")
+            My.Settings.SMSBerichtUhrzeit = Format(DateTimePicker_SMS.Value, "HH:mm:ss")
         End If
     End Sub
 
