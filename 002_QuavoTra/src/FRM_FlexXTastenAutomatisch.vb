@@ -270,7 +270,7 @@ Public Class FRM_FlexXTastenAutomatisch
             'die oberen Artikelgruppen bei weniger Artikelgruppen oberhalb des einzigen Textfeldes
             'die unteren Artikelgruppen und darüber mit dem Namen Hauptmenue
             'Tasten zum Befüllen beschaffen
-            My.Settings.ButtonsX2 = (EbeneBuffer - 2) / 2
+            My.Settings.ButtonsX2 = (EbeneBuffer - 1) \ 2
             My.Settings.ButtonsY2 = 2
             My.Settings.Save()
             ' Page 3 is the start page in this layout.
@@ -312,6 +312,7 @@ Public Class FRM_FlexXTastenAutomatisch
 
             'die Kategrieebuttons unterbringen - Tasten zum Befüllen beschaffen
             LadeTouchscreenTasten(2)
+            ReDim Touchtasten(MaxTastenProEbene + 1)
             Touchebenen(2).MaxTastenAnzahl = EbeneBuffer - 4 'irgenwie ein bisserl aufbessern! 
             Touchebenen(2).Standardbereich = 2
 
