@@ -36,8 +36,8 @@ Public Class FRM_SmartSync
         Me.Height = Panel_ToolsUnten.Top + 88
 
         ' Docks the form in the bottom-right corner of the primary screen's working area.
-        Me.Left = Screen.PrimaryScreen.WorkingArea.Width - Me.Width
-        Me.Top = Screen.PrimaryScreen.WorkingArea.Height - Me.Height
+        Me.Left = Screen.PrimaryScreen.WorkingArea.Right - Me.Width
+        Me.Top = Screen.PrimaryScreen.WorkingArea.Bottom - Me.Height
 
 
         Select Case FireWallIsEnabled()
@@ -173,8 +173,10 @@ Public Class FRM_SmartSync
         If Directory.Exists(FlexX_Datenverzeichnis) = False Then
             MessageboxSelf("Der TorleViaFlexX Datenordner '" & FlexX_Datenverzeichnis & "' ist nicht mehr vorhanden oder nicht erreichbar. Kontrollieren Sie Ihre Netzwerkverbindung und den Datenordner!", "Datenordner nicht erreichbar", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' End stops the process at once. FormClosing does not run on this path, so the web
-            ' server is not stopped there.
+            ' server is stopped here before it.
             My.Settings.nichtbeendet = False
+            My.Settings.Save()
+            StoppeWebserver()
             End
         End If
 
@@ -384,8 +386,6 @@ Public Class FRM_SmartSync
             Dim ibBCode As String = InputboxSelf("Bitte geben Sie Ihre Berechtigung ein!", "Berechtigung eingeben", "", True)
             If ibBCode = "" Then Exit Sub
 
-            Button_Konfig.Text = "Konfiguration speichern"
-
             For i = 1 To MaxBedienerAnzahlEver
                 If Bediener(i).AnmeldeCode1 = ibBCode Or Bediener(i).AnmeldeCode2 = ibBCode Or Bediener(i).AnmeldeCode3 = ibBCode Then
                     If Bediener(i).ManagerRecht = True Then
@@ -412,6 +412,7 @@ Public Class FRM_SmartSync
                         Label_Modell2.Visible = True
                         Label_Modell3.Visible = True
 
+                        Button_Konfig.Text = "Konfiguration speichern"
 
                         Exit For
                     End If
