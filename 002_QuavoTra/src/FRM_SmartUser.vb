@@ -14,6 +14,7 @@ Public Class FRM_SmartUser
         SmartBenutzer(BenutzerInBearbeitung).Rechte = ComboBox_SmartRechte.SelectedIndex
         SmartBenutzer(BenutzerInBearbeitung).Anzeige = ComboBox_SmartAnzeige.SelectedIndex
         SchreibeSmartBenutzer()
+        ComboBox_SmartBenutzer.Items(BenutzerInBearbeitung) = BenutzerInBearbeitung.ToString("00") + " - " + SmartBenutzer(BenutzerInBearbeitung).Name
     End Sub
 
     Private Sub FRM_SmartUser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
