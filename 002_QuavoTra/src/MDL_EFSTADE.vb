@@ -165,6 +165,7 @@ Module MDL_EFSTADE
                 Dim receiveStream As System.IO.Stream = HttpResponse.GetResponseStream()
                 Dim sr As New System.IO.StreamReader(receiveStream)
                 datan = sr.ReadToEnd()
+                sr.Close()
                 mdl_AllgemeineFunktionen.EFSTALog(vbNewLine & "RECEIVE: " & vbNewLine & datan & vbNewLine)
                 EFSTAD_GlobalEmpfangsString = datan
 
@@ -231,6 +232,7 @@ Module MDL_EFSTADE
 
                 ret = "ERROR"
             End If
+            HttpResponse.Close()
         Catch vException As Exception
             With My.Settings
                 .EFSTA_STATE_AnzahlAusgefallen += 1
@@ -345,10 +347,10 @@ Module MDL_EFSTADE
             "<ESR TL='" & My.Settings.EFSTAD_KassennummerTL & "' TT='" & My.Settings.EFSTAD_KassennummerTT &
                     "' NFS='Z' TID='" & EFSTAD_GetNewTID() & "' " &
                     " TN='" & Znummer.ToString &
-                    "' DN='" & BezeichnungDN &
+                    "' DN='" & AttributText(BezeichnungDN) &
                     "' T='" & mdl_AllgemeineFunktionen.ZahlMitPunkt(ZSumme) &
-                    "' Opr='" & Bediener(BedienerIndex).Name &
-                    "' OprN='" & BedienerIndex.ToString &
+                    "' Opr='" & BedienerIndex.ToString &
+                    "' OprN='" & AttributText(Bediener(BedienerIndex).Name) &
                     "'/></Tra>"
 
         SendEFSTA_V2_DE(xmlTra)
@@ -386,7 +388,7 @@ Module MDL_EFSTADE
             ' The export may take up to 3 * 60 * 1000 = 180000 ms, three minutes.
             hrequest.Timeout = 3 * 60 * 1000
 
-            Dim tseResponse As HttpWebResponse = CType(hrequest.GetResponse(), HttpWebResponse)
+            Using tseResponse As HttpWebResponse = CType(hrequest.GetResponse(), HttpWebResponse)
 
             Dim filenamePre As String = tseResponse.ContentType
 
@@ -437,14 +439,14 @@ Module MDL_EFSTADE
             tseResponse.Close()
 
             data = ms.ToArray
+            End Using
 
         Catch ex As Exception
             MessageboxSelf("Fehler beim Exportieren der Daten: " & ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Dim ms As New MemoryStream
-            ' After a failed download an empty byte array is still written. If the failure came
-            ' before a name was set, filename is empty, the target is the folder itself, and the
-            ' write fails into the message below.
+            ' After a failed download nothing is written, so an earlier export stays in place.
             data = ms.ToArray
+            Exit Sub
         End Try
 
         'write File
@@ -546,6 +548,7 @@ Module MDL_EFSTADE
             Dim receiveStream As System.IO.Stream = HttpResponse.GetResponseStream()
             Dim sr As New System.IO.StreamReader(receiveStream)
             datan = sr.ReadToEnd()
+            sr.Close()
             mdl_AllgemeineFunktionen.EFSTALog(vbNewLine & "RECEIVE: " & vbNewLine & datan & vbNewLine)
 
             EFSTAD_GlobalEmpfangsString = datan
@@ -555,6 +558,8 @@ Module MDL_EFSTADE
             MessageboxSelf("Register konnte nicht korrekt angesprochen werden", "EFSTA-Register Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End If
+
+        HttpResponse.Close()
 
         ' The result is always ""; the register's answer is only available in
         ' EFSTAD_GlobalEmpfangsString.
@@ -617,6 +622,12 @@ Module MDL_EFSTADE
         WertString = Replace(WertString, Chr(34), " ", 1, -1, CompareMethod.Text)
         Return " " & Tag & "=" & Chr(39) & WertString & Chr(39)
     End Function
+
+    Private Function AttributText(Wert As String) As String
+        ' Apostrophes and "<" become spaces so the value stays inside a single-quoted attribute.
+        Wert = Replace(Wert, Chr(39), " ", 1, -1, CompareMethod.Text)
+        Return Replace(Wert, "<", " ", 1, -1, CompareMethod.Text)
+    End Function
     Public Sub SendeRechnung_EFSTAD()
 
         ' Evaluating EFSTAD_GetNewTID() inside this expression sends a separate TraS request
@@ -627,9 +638,9 @@ Module MDL_EFSTADE
                     "' TT='" & My.Settings.EFSTAD_KassennummerTT &
                     "' T='" & ZahlMitPunkt(EFSTA_D_ESR(1).T) &
                     "' DT='" & EFSTA_D_ESR(1).DT &
-                    "' DN='" & EFSTA_D_ESR(1).DN &
+                    "' DN='" & AttributText(EFSTA_D_ESR(1).DN) &
                     "' Opr='" & EFSTA_D_ESR(1).Opr.ToString &
-                    "' OprN='" & EFSTA_D_ESR(1).OprN &
+                    "' OprN='" & AttributText(EFSTA_D_ESR(1).OprN) &
                     "' "
 
         ' An unset Date equals Nothing, so D and D0 are only sent when they were assigned. The
@@ -745,9 +756,9 @@ Module MDL_EFSTADE
                     "' TT='" & My.Settings.EFSTAD_KassennummerTT &
                     "' T='" & ZahlMitPunkt(EFSTA_D_ESR(1).T) &
                     "' DT='" & EFSTA_D_ESR(1).DT &
-                    "' DN='" & EFSTA_D_ESR(1).DN &
+                    "' DN='" & AttributText(EFSTA_D_ESR(1).DN) &
                     "' Opr='" & EFSTA_D_ESR(1).Opr.ToString &
-                    "' OprN='" & EFSTA_D_ESR(1).OprN &
+                    "' OprN='" & AttributText(EFSTA_D_ESR(1).OprN) &
                     "' TP='" & EFSTA_D_ESR(1).TP &
                     "'>" &
                     vbNewLine
@@ -823,7 +834,7 @@ Module MDL_EFSTADE
             "<ESR TID='" & EFSTAD_GetNewTID() & "' TL='" & My.Settings.EFSTAD_KassennummerTL &
                     "' TT='" & My.Settings.EFSTAD_KassennummerTT &
                     "' Opr='" & EFSTA_D_ESR(1).Opr.ToString &
-                    "' OprN='" & EFSTA_D_ESR(1).OprN &
+                    "' OprN='" & AttributText(EFSTA_D_ESR(1).OprN) &
                     "' "
 
         If EFSTA_D_ESR(1).D <> Nothing Then
@@ -845,7 +856,7 @@ Module MDL_EFSTADE
                         "' TID='" & EFSTAD_GetNewTID &
                         "' T='" & mdl_AllgemeineFunktionen.ZahlMitPunkt(T) &
                         "' NFS='" & NFS & "'>
-                        <PosA><Pos PN='1' Dsc='" & DSC & "' Amt='" & mdl_AllgemeineFunktionen.ZahlMitPunkt(T) &
+                        <PosA><Pos PN='1' Dsc='" & AttributText(DSC) & "' Amt='" & mdl_AllgemeineFunktionen.ZahlMitPunkt(T) &
                         "'/></PosA>
                         <PayA><Pay Dsc='Bar' PayG='0' Amt='" & mdl_AllgemeineFunktionen.ZahlMitPunkt(T) & "'/></PayA>
                         </ESR></Tra>"
