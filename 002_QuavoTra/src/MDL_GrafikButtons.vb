@@ -46,6 +46,7 @@ Module MDL_GrafikButtons
         gp.CloseFigure()
         ' The region is built from the size at call time, so it must be rebuilt after a resize.
         btn.Region = New Region(gp)
+        gp.Dispose()
     End Sub
     Public Sub RoundPanel(ByVal btn As Panel)
         Dim gp As New System.Drawing.Drawing2D.GraphicsPath()
@@ -59,6 +60,7 @@ Module MDL_GrafikButtons
         gp.AddArc(New Rectangle(0, btn.Height - 20, 20, 20), 90, 90)
         gp.CloseFigure()
         btn.Region = New Region(gp)
+        gp.Dispose()
     End Sub
     Public Sub FarbVerlauf(ByVal But As Button, e As PaintEventArgs)
         ' The gradient runs left to right from BackColor to 40 lighter per channel, capped at 255,
@@ -80,6 +82,7 @@ Module MDL_GrafikButtons
                 ' Text is always white Arial 10 bold, whatever the button's Font. The panel
                 ' version uses the panel's own Font.
                 .DrawString(But.Text, _Font, Brushes.White, But.ClientRectangle, _SF)
+                _Font.Dispose()
             End Using
         End With
     End Sub
