@@ -34,6 +34,7 @@ Module MDL_GrafischeAuswertungen
         ' Jet date literals are written as #yyyy-MM-dd HH:mm:ss#, which does not depend on the
         ' current culture.
         E_Command.CommandText = "SELECT * FROM Umsaetze WHERE Datum BETWEEN #" & dVon.ToString("yyyy-MM-dd HH:mm:ss") & "# AND #" & dBis.ToString("yyyy-MM-dd HH:mm:ss") & "#"
+        Try
         E_Connection.Open()
         ER = E_Command.ExecuteReader
         ' Slot 0 is never filled and slots fill in order from 1. Reading stops once anz - 1
@@ -82,10 +83,12 @@ Module MDL_GrafischeAuswertungen
             End If
 
         End While
-        ER.Close()
-        E_Connection.Close()
+        Finally
+            If ER IsNot Nothing Then ER.Close()
+            E_Connection.Close()
+        End Try
 
-        Dim sortList = ArtikelAuswertungen.OrderByDescending(Function(s) s.Erloes)
+        Dim sortList = ArtikelAuswertungen.OrderBy(Function(s) s.Bezeichnung = "").ThenByDescending(Function(s) s.Erloes)
 
         ' An empty top entry means zero totals and a hidden chart.
         If sortList(0).Bezeichnung = "" Then
