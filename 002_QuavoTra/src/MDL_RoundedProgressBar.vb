@@ -85,12 +85,14 @@ Module MDL_RoundedProgressBar
                     ' past the filled part, which also paints over a fill left by a higher
                     ' earlier value.
                     e.DrawArc(progress, progressSpace, Degree - 90, progressDegree)
-                    Dim gp As New GraphicsPath
-                    gp.AddArc(BarWidth, BarWidth, (DestPanel.Width - BarWidth - BarWidth), (DestPanel.Height - BarWidth - BarWidth), -90, Degree)
-                    ' The gradient spans the whole panel from left to right, so colour follows
-                    ' the x position, not the progress.
-                    Dim GLB As New LinearGradientBrush(pnlSpace, BarColor1, BarColor2, 0)
-                    e.DrawPath(New Pen(GLB, BarWidth), gp)
+                    Using gp As New GraphicsPath
+                        gp.AddArc(BarWidth, BarWidth, (DestPanel.Width - BarWidth - BarWidth), (DestPanel.Height - BarWidth - BarWidth), -90, Degree)
+                        ' The gradient spans the whole panel from left to right, so colour follows
+                        ' the x position, not the progress.
+                        Using GLB As New LinearGradientBrush(pnlSpace, BarColor1, BarColor2, 0), GPen As New Pen(GLB, BarWidth)
+                            e.DrawPath(GPen, gp)
+                        End Using
+                    End Using
                     Thread.Sleep(Smoothlevel * 10)
                 Next
             End Using
@@ -105,10 +107,12 @@ Module MDL_RoundedProgressBar
                 e.PixelOffsetMode = PixelOffsetMode.HighQuality
                 e.InterpolationMode = InterpolationMode.HighQualityBilinear
                 e.DrawArc(progress, progressSpace, Degree - 90, progressDegree)
-                Dim gp As New GraphicsPath
-                gp.AddArc(BarWidth, BarWidth, (DestPanel.Width - BarWidth - BarWidth), (DestPanel.Height - BarWidth - BarWidth), -90, Degree)
-                Dim GLB As New LinearGradientBrush(pnlSpace, BarColor1, BarColor2, 0)
-                e.DrawPath(New Pen(GLB, BarWidth), gp)
+                Using gp As New GraphicsPath
+                    gp.AddArc(BarWidth, BarWidth, (DestPanel.Width - BarWidth - BarWidth), (DestPanel.Height - BarWidth - BarWidth), -90, Degree)
+                    Using GLB As New LinearGradientBrush(pnlSpace, BarColor1, BarColor2, 0), GPen As New Pen(GLB, BarWidth)
+                        e.DrawPath(GPen, gp)
+                    End Using
+                End Using
             End Using
         End If
 
@@ -121,21 +125,28 @@ Module MDL_RoundedProgressBar
             ' Moved up by a seventh of the text height to leave room for the caption below.
             Dim strpoint As New Point(progressSpace.Left + (progressSpace.Width / 2) - (strsize.Width / 2), CInt(progressSpace.Top + (progressSpace.Height / 2) - (strsize.Height / 2)) - CInt(strHeight / 7))
             ' The background-coloured box erases the previous number before drawing.
-            e.FillRectangle(New SolidBrush(DestPanel.BackColor), New RectangleF(strpoint.X, strpoint.Y, strsize.Width, strsize.Height))
-            e.DrawString(t, DestPanel.Font, New SolidBrush(Color.Black), strpoint)
-            Dim sTitleFont As New Font(DestPanel.Font.Name, DestPanel.Font.Size / 3, FontStyle.Regular)
-            Dim stpX As Single = (DestPanel.Width - e.MeasureString(SubTitle, sTitleFont).Width) / 2
-            ' The caption box starts 5 pixels above the bottom of the number and is exactly as
-            ' wide as the caption text.
-            e.FillRectangle(New SolidBrush(DestPanel.BackColor), New RectangleF(stpX, strpoint.Y + strsize.Height - 5, DestPanel.Width - (stpX * 2), e.MeasureString(SubTitle, sTitleFont).Height))
-            e.DrawString(SubTitle, sTitleFont, New SolidBrush(Color.Black), New RectangleF(stpX, strpoint.Y + strsize.Height - 5, DestPanel.Width - (stpX * 2), e.MeasureString(SubTitle, sTitleFont).Height))
+            Using bgBrush As New SolidBrush(DestPanel.BackColor), txtBrush As New SolidBrush(Color.Black)
+                e.FillRectangle(bgBrush, New RectangleF(strpoint.X, strpoint.Y, strsize.Width, strsize.Height))
+                e.DrawString(t, DestPanel.Font, txtBrush, strpoint)
+                Using sTitleFont As New Font(DestPanel.Font.Name, DestPanel.Font.Size / 3, FontStyle.Regular)
+                    Dim stpX As Single = (DestPanel.Width - e.MeasureString(SubTitle, sTitleFont).Width) / 2
+                    ' The caption box starts 5 pixels above the bottom of the number and is exactly as
+                    ' wide as the caption text.
+                    e.FillRectangle(bgBrush, New RectangleF(stpX, strpoint.Y + strsize.Height - 5, DestPanel.Width - (stpX * 2), e.MeasureString(SubTitle, sTitleFont).Height))
+                    e.DrawString(SubTitle, sTitleFont, txtBrush, New RectangleF(stpX, strpoint.Y + strsize.Height - 5, DestPanel.Width - (stpX * 2), e.MeasureString(SubTitle, sTitleFont).Height))
+                End Using
+            End Using
         Else
             Dim t As String = Percentage.ToString + "%"
             Dim strsize As SizeF = e.MeasureString(t, DestPanel.Font)
             Dim strpoint As New Point(progressSpace.Left + (progressSpace.Width / 2) - (strsize.Width / 2), progressSpace.Top + (progressSpace.Height / 2) - (strsize.Height / 2))
-            e.FillRectangle(New SolidBrush(DestPanel.BackColor), New RectangleF(strpoint.X, strpoint.Y, strsize.Width, strsize.Height))
-            e.DrawString(t, DestPanel.Font, New SolidBrush(Color.Black), strpoint)
+            Using bgBrush As New SolidBrush(DestPanel.BackColor), txtBrush As New SolidBrush(Color.Black)
+                e.FillRectangle(bgBrush, New RectangleF(strpoint.X, strpoint.Y, strsize.Width, strsize.Height))
+                e.DrawString(t, DestPanel.Font, txtBrush, strpoint)
+            End Using
         End If
+
+        e.Dispose()
 
         Back_BarColor1 = BarColor1
         Back_Barcolor2 = BarColor2
