@@ -40,6 +40,7 @@ Module MDL_SmartCard
     Public Sub PruefeSmartCard()
         ' Kontextvariable initialisieren
         Dim hContext As IntPtr = IntPtr.Zero
+        SmartCardType = ""
 
         ' Kontext auf den Standardkarten-Leser überprüfen
         Dim returnValue As Integer = SCardEstablishContext(0, IntPtr.Zero, IntPtr.Zero, hContext)
@@ -92,7 +93,12 @@ Module MDL_SmartCard
         Dim recvBuffer = New Byte(255) {}
         Dim recvLength As Integer = recvBuffer.Length
 
-        returnValue = SCardTransmit(hCard, IntPtr.Zero, apdu, apdu.Length, IntPtr.Zero, recvBuffer, recvLength)
+        ' SCARD_IO_REQUEST: dwProtocol, cbPciLength
+        Dim sendPci As IntPtr = Marshal.AllocHGlobal(8)
+        Marshal.WriteInt32(sendPci, 0, activeProtocol)
+        Marshal.WriteInt32(sendPci, 4, 8)
+        returnValue = SCardTransmit(hCard, sendPci, apdu, apdu.Length, IntPtr.Zero, recvBuffer, recvLength)
+        Marshal.FreeHGlobal(sendPci)
         If (returnValue = 0) Then
             ' Antwort der Karte in Hex konvertieren
             Dim responseHex() As String = BitConverter.ToString(recvBuffer, 0, recvLength).Split("-")
