@@ -35,6 +35,7 @@ Module MDL_SmartHauptmodul
     Public GlobalSmartSyncStatusMeldung As String
     Public GlobaleSmartSyncIP As String
     Public istinSyncResponse As Boolean
+    Private ReadOnly SmartSyncLock As New Object
     Public Class HttpRequestWorker
         Public context As HttpListenerContext
         Public caller As FRM_SmartSync
@@ -105,7 +106,7 @@ Module MDL_SmartHauptmodul
                 response.AddHeader("Expires", "0")
                 response.AddHeader("User-Agent", "QuavoTra")
                 response.AddHeader("Access-Control-Allow-Origin", "*")
-                If GlobaleSmartSyncIP <> My.Settings.SMARTIP1 And GlobaleSmartSyncIP <> My.Settings.SMARTIP2 And GlobaleSmartSyncIP <> My.Settings.SMARTIP3 Then
+                If requestIP <> My.Settings.SMARTIP1 And requestIP <> My.Settings.SMARTIP2 And requestIP <> My.Settings.SMARTIP3 Then
                     sourceExtension = "NOPERMISSION"
                 End If
                 Select Case sourceExtension
@@ -135,14 +136,16 @@ Module MDL_SmartHauptmodul
 
                     Case ".CMD"
                         ' Render the segment
-                        Do Until istinSyncResponse = False
+                        Do
+                            SyncLock SmartSyncLock
+                                If istinSyncResponse = False Then istinSyncResponse = True : Exit Do
+                            End SyncLock
                             Threading.Thread.Sleep(50)
                             GlobalSmartSyncStatusMeldung = "warte auf vorige Instanz ..." + Chr(13) + Chr(10) + "(kann mit 'reconnect' abgebrochen werden)"
                         Loop
                         response.ContentEncoding = encoding
                         response.ContentType = "application/json"
                         response.StatusCode = 200
-                        istinSyncResponse = True
                         sourceString = SmartSyncKommandosauswerten(url.ToString(), sourceName, resourceParts(1), requestPort)
                         istinSyncResponse = False
 
@@ -201,7 +204,7 @@ Module MDL_SmartHauptmodul
         If Not UCase(V_URL).Contains("API_V1/") Then
         Else
             QuellString = V_URL.Substring(InStr(UCase(V_URL), "API_V1/", CompareMethod.Text) + 6)
-            Benutzernummer = ErmittleGetParameter(QuellString, "var_user")
+            Integer.TryParse(ErmittleGetParameter(QuellString, "var_user"), Benutzernummer)
             If QuellString.ToUpper.Contains("GETUSERS.CMD") Then
                 Benutzernummer = 1
             End If
@@ -441,7 +444,7 @@ Module MDL_SmartHauptmodul
                     End If
 
                     If QuellString.ToUpper.Contains("GETTABLECONTENT.CMD") Then
-                        TischNummer = ErmittleGetParameter(QuellString, "var_table")
+                        Integer.TryParse(ErmittleGetParameter(QuellString, "var_table"), TischNummer)
                         If TischNummer < 1 Or TischNummer > My.Settings.MaxTischAnzahlEver Then
                             Reply = "{'status' : 'var_table below 1 or higher than " + My.Settings.MaxTischAnzahlEver.ToString + "'}"
                             GoTo Antwortausgabe
@@ -477,7 +480,7 @@ Module MDL_SmartHauptmodul
                                                         + " 'var_itemsubtable' : '" + TischArtikelListe(x).Untertisch.ToString + "'," _
                                                         + " 'var_itemquantybooked' : '" + TischArtikelListe(x).MengeSchonGebucht.ToString + "'," _
                                                         + " 'var_itemprinter1' : '" + TischArtikelListe(x).Drucker1 + "'," _
-                                                        + " 'var_itemprinter2' : '" + TischArtikelListe(x).Drucker1 + "'," _
+                                                        + " 'var_itemprinter2' : '" + TischArtikelListe(x).Drucker2 + "'," _
                                                         + " 'var_itemisinfoitem' : '" + TischArtikelListe(x).IstNormalInfoartikel.ToString + "'," _
                                                         + " 'var_itemismodifyer' : '" + TischArtikelListe(x).Modifyer.ToString + "'," _
                                                         + " 'var_itemnormaltax' : '" + TischArtikelListe(x).Normalsteuer.ToString + "'," _
@@ -502,7 +505,7 @@ Module MDL_SmartHauptmodul
                     End If
 
                     If QuellString.ToUpper.Contains("SENDTABLECONTENT.CMD") Then
-                        TischNummer = ErmittleGetParameter(QuellString, "var_table")
+                        Integer.TryParse(ErmittleGetParameter(QuellString, "var_table"), TischNummer)
                         If TischNummer < 1 Or TischNummer > My.Settings.MaxTischAnzahlEver Then
                             Reply = "{'status' : 'var_table below 1 or higher than " + My.Settings.MaxTischAnzahlEver.ToString + "'}"
                             GoTo Antwortausgabe
@@ -535,7 +538,7 @@ Module MDL_SmartHauptmodul
                     End If
 
                     If QuellString.ToUpper.Contains("CANCEL.CMD") Then
-                        TischNummer = ErmittleGetParameter(QuellString, "var_table")
+                        Integer.TryParse(ErmittleGetParameter(QuellString, "var_table"), TischNummer)
                         If TischNummer < 1 Or TischNummer > My.Settings.MaxTischAnzahlEver Then
                             Reply = "{'status' : 'var_table below 1 or higher than " + My.Settings.MaxTischAnzahlEver.ToString + "'}"
                             GoTo Antwortausgabe
@@ -556,7 +559,7 @@ Module MDL_SmartHauptmodul
                     End If
 
                     If QuellString.ToUpper.Contains("INFOPRINT.CMD") Then
-                        TischNummer = ErmittleGetParameter(QuellString, "var_table")
+                        Integer.TryParse(ErmittleGetParameter(QuellString, "var_table"), TischNummer)
                         If TischNummer < 1 Or TischNummer > My.Settings.MaxTischAnzahlEver Then
                             Reply = "{'status' : 'var_table below 1 or higher than " + My.Settings.MaxTischAnzahlEver.ToString + "'}"
                         Else
@@ -594,7 +597,7 @@ Module MDL_SmartHauptmodul
                         End If
                     Else
                         If QuellString.ToUpper.Contains("BILLING.CMD") Then
-                            TischNummer = ErmittleGetParameter(QuellString, "var_table")
+                            Integer.TryParse(ErmittleGetParameter(QuellString, "var_table"), TischNummer)
                             If TischNummer < 1 Or TischNummer > My.Settings.MaxTischAnzahlEver Then
                                 Reply = "{'status' : 'var_table below 1 or higher than " + My.Settings.MaxTischAnzahlEver.ToString + "'}"
                             Else
