@@ -66,7 +66,7 @@ Public Class frm_ArtikelSuche
     End Sub
 
     Private Sub btn_suchen_Click(sender As Object, e As EventArgs) Handles btn_suchen.Click
-        If textbox_suche.Text.Length < 3 Then Exit Sub
+        If textbox_suche.Text.Length < If(MaxArtikelAnzahlLoaded > 1000, 3, 2) Then Exit Sub
 
         ArtikelSortierungSQLGlobal = ""
 
