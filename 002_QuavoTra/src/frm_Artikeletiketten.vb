@@ -359,11 +359,11 @@ Public Class frm_Artikeletiketten
         TextBox_Linkerrand.Text = My.Settings.EtikettLinkerRand.ToString
         TextBox_Obererrand.Text = My.Settings.EtikettObererRand.ToString
 
-        ' Prefixing "0" lets an empty stored setting compare as 0 instead of failing the numeric
-        ' conversion, so "" becomes "0" and "6" becomes "06", which is 6.
-        If "0" & TextBox_breite.Text > 10 Then TextBox_breite.Text = "5,7"
-        If "0" & TextBox_Linkerrand.Text > 1 Then TextBox_Linkerrand.Text = "0,2"
-        If "0" & TextBox_Obererrand.Text > 1 Then TextBox_Obererrand.Text = "0,2"
+        ' Only numeric values are compared, so an empty stored setting is left as it is instead
+        ' of failing the numeric conversion, and negative values convert as well.
+        If IsNumeric(TextBox_breite.Text) AndAlso CDbl(TextBox_breite.Text) > 10 Then TextBox_breite.Text = "5,7"
+        If IsNumeric(TextBox_Linkerrand.Text) AndAlso CDbl(TextBox_Linkerrand.Text) > 1 Then TextBox_Linkerrand.Text = "0,2"
+        If IsNumeric(TextBox_Obererrand.Text) AndAlso CDbl(TextBox_Obererrand.Text) > 1 Then TextBox_Obererrand.Text = "0,2"
         ' The article number is set after printer and layout, so the rebuilds triggered by those
         ' TextChanged handlers stop at the empty-article check.
         TextBox_Artikelnummer.Text = GlobalSuchArtikel
