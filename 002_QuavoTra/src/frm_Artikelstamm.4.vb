@@ -100,13 +100,15 @@ Partial Public Class frm_Artikelstamm
         If Button_MenueGastroshop.ForeColor = Color.White Then
             Dim Artikelbildpfad As String = Path.Combine(FlexX_Datenverzeichnis, "Produktfotos", Artikelliste(ArtikelIndexInBearbeitung).Artikelnummer & ".jpg")
             Try
+                Dim altesBild As Image = PictureBox_Produktfoto.Image
                 PictureBox_Produktfoto.Image = Nothing
+                If altesBild IsNot Nothing Then altesBild.Dispose()
                 If File.Exists(Artikelbildpfad) Then
                     PictureBox_Produktfoto.SizeMode = PictureBoxSizeMode.Zoom
                     ' Image.FromFile keeps the jpg locked until the image is disposed. Drawing it
                     ' into a new bitmap and disposing tmp frees the file so it can be replaced
                     ' while the copy is shown.
-                    Dim tmp As Image = Image.FromFile(Artikelbildpfad)
+                    Using tmp As Image = Image.FromFile(Artikelbildpfad)
                     Dim bmp As Bitmap = New Bitmap(tmp.Width, tmp.Height)
                     Using Gr As Graphics = Graphics.FromImage(bmp)
                         Gr.InterpolationMode = InterpolationMode.HighQualityBicubic
@@ -116,7 +118,7 @@ Partial Public Class frm_Artikelstamm
                         PictureBox_Produktfoto.Image.Dispose()
                     End If
                     PictureBox_Produktfoto.Image = bmp
-                    tmp.Dispose()
+                    End Using
                 Else
                     PictureBox_Produktfoto.SizeMode = PictureBoxSizeMode.CenterImage
                     PictureBox_Produktfoto.Image = My.Resources.foto
@@ -125,7 +127,7 @@ Partial Public Class frm_Artikelstamm
                 MsgBox(ex.Message)
             End Try
             ' Either side over 1000 pixels shows the warning with the size as width*height.
-            If PictureBox_Produktfoto.Image.Width > 1000 Or PictureBox_Produktfoto.Image.Height > 1000 Then
+            If PictureBox_Produktfoto.Image IsNot Nothing AndAlso (PictureBox_Produktfoto.Image.Width > 1000 Or PictureBox_Produktfoto.Image.Height > 1000) Then
                 Label_BildZuGross.Visible = True
                 Label_BildZuGross.Text = "Bild ist zu gro" & ChrW(223) & "!" & vbCrLf & PictureBox_Produktfoto.Image.Width.ToString & "*" & PictureBox_Produktfoto.Image.Height.ToString
             Else
@@ -150,7 +152,7 @@ Partial Public Class frm_Artikelstamm
         Dim mycommand As OleDbCommand
         ' The file name is appended directly, so FlexX_Datenverzeichnis must end with a path
         ' separator.
-        Dim mydbConnection As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & FlexX_Datenverzeichnis & "artikel.bfp; Jet OLEDB:Database Password=;")
+        Using mydbConnection As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & FlexX_Datenverzeichnis & "artikel.bfp; Jet OLEDB:Database Password=;")
         mydbConnection.Open()
         ' Groups are indexed from 1 to MaxArtikelGruppenEver, and groups with an empty name are
         ' skipped.
@@ -166,7 +168,7 @@ Partial Public Class frm_Artikelstamm
                 mycommand.ExecuteNonQuery()
             End If
         Next
-        mydbConnection.Close()
+        End Using
         LadeArtikelDatenbank(0, "")
         ZeigeArtikelInListview()
         ' Only the printer box is refreshed, and the edited article keeps its index.
@@ -183,14 +185,14 @@ Partial Public Class frm_Artikelstamm
         GeaendertenArtikelSpeichern()
         Dim sqlstatement As String
         Dim mycommand As OleDbCommand
-        Dim mydbConnection As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & FlexX_Datenverzeichnis & "artikel.bfp; Jet OLEDB:Database Password=;")
+        Using mydbConnection As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & FlexX_Datenverzeichnis & "artikel.bfp; Jet OLEDB:Database Password=;")
         mydbConnection.Open()
         ' There is no WHERE clause, so every row in Artikel is updated.
         sqlstatement = "Update Artikel Set Bondrucker1=?;"
         mycommand = New OleDbCommand(sqlstatement, mydbConnection)
         mycommand.Parameters.AddWithValue("@Bondrucker1", ComboBox_Bondrucker1.Text)
         mycommand.ExecuteNonQuery()
-        mydbConnection.Close()
+        End Using
         LadeArtikelDatenbank(0, "")
         ZeigeArtikelInListview()
         ' Index 1 of Artikelliste corresponds to list view item 0 below.
