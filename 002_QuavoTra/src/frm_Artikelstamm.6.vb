@@ -24,7 +24,7 @@ Partial Public Class frm_Artikelstamm
                 FolgeartikelSplit = Artikelliste(i).FolgeartikelOpt.Split(","c)
 
                 For ii = 0 To FolgeartikelSplit.Count - 1
-                    If Trim(FolgeartikelSplit(ii)) = TextBox_Artikelnummer.Text Then
+                    If Trim(FolgeartikelSplit(ii)) = Artikelliste(ArtikelIndexInBearbeitung).Artikelnummer Then
                         MessageboxSelf("Dieser Artikel kann nicht gelöscht werden, da er in einem Folgeartikel (optional) im Artikel " & Artikelliste(i).Artikelbezeichnung & " vorkommt: ", "Kann nicht gelöscht werden!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
@@ -35,7 +35,7 @@ Partial Public Class frm_Artikelstamm
                 FolgeartikelSplit2 = Artikelliste(i).Folgeartikel.Split(","c)
 
                 For ii = 0 To FolgeartikelSplit2.Count - 1
-                    If Trim(FolgeartikelSplit2(ii)) = TextBox_Artikelnummer.Text Then
+                    If Trim(FolgeartikelSplit2(ii)) = Artikelliste(ArtikelIndexInBearbeitung).Artikelnummer Then
                         MessageboxSelf("Dieser Artikel kann nicht gelöscht werden, da er in einem Folgeartikel (fix) im Artikel " & Artikelliste(i).Artikelbezeichnung & " vorkommt: ", "Kann nicht gelöscht werden!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
@@ -73,14 +73,16 @@ Partial Public Class frm_Artikelstamm
 
         ZeigeArtikelInListview()
 
-        ' After a delete, the form shows the first article (index 1). Items(0) requires at least
-        ' one article to remain in the list.
+        ' After a delete, the form shows the first article (index 1). Items(0) is selected only
+        ' when at least one article remains in the list.
         ArtikelIndexInBearbeitung = 1
 
         ZeigeAktuellenArtikelAmFormular()
 
-        listview_Artikel.Items(0).Selected = True
-        listview_Artikel.Items(0).Focused = True
+        If listview_Artikel.Items.Count > 0 Then
+            listview_Artikel.Items(0).Selected = True
+            listview_Artikel.Items(0).Focused = True
+        End If
 
         TextBox_Artikelnummer.Focus()
 
@@ -500,6 +502,9 @@ Partial Public Class frm_Artikelstamm
                     IO.File.Copy(.FileName, ProduktBildPfad)
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                    PictureBox_Produktfoto.SizeMode = PictureBoxSizeMode.CenterImage
+                    PictureBox_Produktfoto.Image = My.Resources.foto
+                    Exit Sub
                 End Try
 
                 ' Produktbild anzeigen
