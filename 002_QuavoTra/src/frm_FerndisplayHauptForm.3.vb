@@ -39,9 +39,14 @@ Partial Public Class frm_FerndisplayHauptForm
             ' #...# literal in a fixed format so it does not depend on the regional date format.
             Dim Sqlstring = "UPDATE Ferndisplay SET NichtMehrSichtbar=True WHERE Datum < #" & Now.AddHours(-4).ToString("yyyy-MM-dd HH:mm:ss") & "#;"
             Dim mySqlCommand As New OleDbCommand(Sqlstring, myOleDbConnection)
+            Try
             mySqlCommand.Connection.Open()
             Dim AnzahlGelesen As Integer = mySqlCommand.ExecuteScalar
-            mySqlCommand.Connection.Close()
+            Catch
+                IstInschleife = False : PictureBox_Communication.Visible = False : Exit Sub
+            Finally
+                mySqlCommand.Connection.Close()
+            End Try
             mySqlCommand.Dispose()
         End If
 
@@ -72,8 +77,10 @@ Partial Public Class frm_FerndisplayHauptForm
         ' Jet binds ? parameters by position, not by name. A null setting becomes "", so only rows
         ' with an empty display id are read.
         myOleDbCommand2.Parameters.AddWithValue("@Ferndisplaykennung", If(My.Settings.FerndisplayKennung, ""))
+        Dim myOleDbDataReader2 As OleDbDataReader = Nothing
+        Try
         myOleDbConnection2.Open()
-        Dim myOleDbDataReader2 = myOleDbCommand2.ExecuteReader()
+        myOleDbDataReader2 = myOleDbCommand2.ExecuteReader()
 
         GesPreis = 0
         Gespreis1 = 0
@@ -118,8 +125,14 @@ Partial Public Class frm_FerndisplayHauptForm
             End If
             i += 1
         Loop
-        myOleDbDataReader2.Close()
-        myOleDbConnection2.Close()
+        Catch
+            IstInschleife = False
+            PictureBox_Communication.Visible = False
+            Exit Sub
+        Finally
+            If myOleDbDataReader2 IsNot Nothing Then myOleDbDataReader2.Close()
+            myOleDbConnection2.Close()
+        End Try
         ' i is now the number of rows read; with none, the drawing loop below does not run.
         i -= 1
         '---------------------------- LESEN DER DATENBANK
@@ -256,14 +269,12 @@ Partial Public Class frm_FerndisplayHauptForm
                                     Next
                                 End If
                             End If
-                            ' Whether a sub row gets an age colour depends on the header's Abruf
-                            ' flag, not its own.
-                            If Now > CDate(Zeitstempel).AddMinutes(My.Settings.FerndisplayZeitspanne1) And Ferndisplay(x).Ausgestrichen = False And Ferndisplay(z).Abruf = False Then
+                            If Now > CDate(Zeitstempel).AddMinutes(My.Settings.FerndisplayZeitspanne1) And Ferndisplay(x).Ausgestrichen = False And Ferndisplay(x).Abruf = False Then
                                 For zz = 0 To .SubItems.Count - 1
                                     .SubItems(zz).BackColor = My.Settings.FerndisplayFarbe1
                                 Next
                             End If
-                            If Now > CDate(Zeitstempel).AddMinutes(My.Settings.FerndisplayZeitspanne2) And Ferndisplay(x).Ausgestrichen = False And Ferndisplay(z).Abruf = False Then
+                            If Now > CDate(Zeitstempel).AddMinutes(My.Settings.FerndisplayZeitspanne2) And Ferndisplay(x).Ausgestrichen = False And Ferndisplay(x).Abruf = False Then
                                 For zz = 0 To .SubItems.Count - 1
                                     .SubItems(zz).BackColor = My.Settings.FerndisplayFarbe2
                                 Next
@@ -316,10 +327,13 @@ Partial Public Class frm_FerndisplayHauptForm
             ' Applies to every struck row in the table, whatever its Ferndisplaykennung.
             Dim Sqlstring = "UPDATE Ferndisplay SET NichtMehrSichtbar=True WHERE Ausgestrichen=True;"
             Dim mySqlCommand As New OleDbCommand(Sqlstring, myOleDbConnection)
+            Try
             mySqlCommand.Connection.Open()
             Dim AnzahlGelesen As Integer = mySqlCommand.ExecuteScalar
+            Finally
             mySqlCommand.Connection.Close()
             mySqlCommand.Dispose()
+            End Try
             ' Forces the next refresh past the unchanged check, unless GesPreis is exactly -1.
             OldGesPreis = -1
             AktuelleSeite = 1
@@ -346,6 +360,10 @@ Partial Public Class frm_FerndisplayHauptForm
         End If
         ' With nothing selected, ID keeps the previous value and that row is struck again.
         If ID = 0 Then Exit Sub
+        If Directory.Exists(FlexX_Datenverzeichnis) = False Then
+            lbl_seite.Text = "Kasse offline"
+            Exit Sub
+        End If
         btn_Rueckgaengig.Enabled = True
 
         Dim myOleDbConnection As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Path.Combine(FlexX_Datenverzeichnis, "Ferndisplay.bfp") & "; Jet OLEDB:Database Password=;")
