@@ -48,7 +48,9 @@ Partial Public Class frm_FerndisplayHauptForm
         ' The panel width is recomputed so the chosen columns share the full width. For example,
         ' Height 1000 and MindestBonBreite 200 stop the loop at i = 4 with 250. Width 1920 / 250
         ' rounds to 8, which is capped to 6, giving 320.
-        Bonbreite = Panel_Bonansicht.Width / Spalten
+        If Spalten > 0 Then
+            Bonbreite = Panel_Bonansicht.Width / Spalten
+        End If
         ' In the example this gives 6 * 2 = 12 tickets per page.
         AnzahlBonsProSeite = Spalten * Reihen
         ' Layout is suspended until the matching ResumeLayout at the end, so the many size and
