@@ -13,6 +13,7 @@ Partial Public Class frm_FerndisplayHauptForm
         ' IstInschleife, otherwise the display never refreshes again.
         If IstInschleife Then Exit Sub
         IstInschleife = True
+        Try
 
         ' Refresh paints the indicator at once instead of waiting for the next paint message.
         PictureBox_Communication.Visible = True
@@ -37,7 +38,7 @@ Partial Public Class frm_FerndisplayHauptForm
 
         'erst mal uralte Bons löschen, die nicht verschwunden sind
         If My.Settings.FerndisplayZweiStunden Then
-            Dim MyOleDBConNurZubereitet As OleDbConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Path.Combine(FlexX_Datenverzeichnis, "Ferndisplay.bfp") & "; Jet OLEDB:Database Password=;")
+            Using MyOleDBConNurZubereitet As OleDbConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Path.Combine(FlexX_Datenverzeichnis, "Ferndisplay.bfp") & "; Jet OLEDB:Database Password=;")
 
             ' Rows whose Datum lies more than four hours back are hidden for good. Example: at
             ' 14:30 everything before 10:30 is marked NichtMehrSichtbar.
@@ -45,11 +46,13 @@ Partial Public Class frm_FerndisplayHauptForm
             ' Jet takes date literals between # signs. The fixed yyyy-MM-dd pattern keeps the
             ' literal independent of the regional settings.
             Dim SQLStringTimenothingChange As String = "UPDATE Ferndisplay SET NichtMehrSichtbar=True WHERE Datum < #" & KillDate.ToString("yyyy-MM-dd HH:mm:ss") & "#;"
-            Dim myCommandNurZubereitet As OleDbCommand = New OleDbCommand(SQLStringTimenothingChange, MyOleDBConNurZubereitet)
+            Using myCommandNurZubereitet As OleDbCommand = New OleDbCommand(SQLStringTimenothingChange, MyOleDBConNurZubereitet)
             myCommandNurZubereitet.Connection.Open()
             Dim RowsAffected As Integer = CInt(myCommandNurZubereitet.ExecuteScalar)
             myCommandNurZubereitet.Connection.Close()
             myCommandNurZubereitet.Dispose()
+            End Using
+            End Using
         End If
 
         TastaturShortcutIndex = 1
@@ -57,7 +60,7 @@ Partial Public Class frm_FerndisplayHauptForm
         MaxFerndisplayBuchungen = 1
 
         'Hauptlesen der offenen Bestellungen
-        Dim MyOleDBConFerndisplay As OleDbConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Path.Combine(FlexX_Datenverzeichnis, "Ferndisplay.bfp") & "; Jet OLEDB:Database Password=;")
+        Using MyOleDBConFerndisplay As OleDbConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Path.Combine(FlexX_Datenverzeichnis, "Ferndisplay.bfp") & "; Jet OLEDB:Database Password=;")
 
         Dim MyCommandFerndisplay As OleDbCommand = New OleDbCommand
         MyCommandFerndisplay.Connection() = MyOleDBConFerndisplay
@@ -84,7 +87,7 @@ Partial Public Class frm_FerndisplayHauptForm
         MyCommandFerndisplay.Parameters.AddWithValue("?", My.Settings.FerndisplayKennung)
         MyOleDBConFerndisplay.Open()
 
-        Dim FerndisplayReader As OleDbDataReader = MyCommandFerndisplay.ExecuteReader
+        Using FerndisplayReader As OleDbDataReader = MyCommandFerndisplay.ExecuteReader
         GesPreis = 0
         Gespreis1 = 0
         Gespreis2 = 0
@@ -140,7 +143,9 @@ Partial Public Class frm_FerndisplayHauptForm
             MaxFerndisplayBuchungen += 1
         Loop
         FerndisplayReader.Close()
+        End Using
         MyOleDBConFerndisplay.Close()
+        End Using
 
         ' MaxFerndisplayBuchungen now equals the number of rows read. It is 0 when none were read,
         ' and the loops below then do nothing.
@@ -366,7 +371,12 @@ Partial Public Class frm_FerndisplayHauptForm
         End If
 
         PictureBox_Communication.Visible = False
-        IstInschleife = False
+        Catch
+            ' A failed refresh is dropped so the timer turns on again and the next tick retries.
+            PictureBox_Communication.Visible = False
+        Finally
+            IstInschleife = False
+        End Try
     End Sub
 
 
