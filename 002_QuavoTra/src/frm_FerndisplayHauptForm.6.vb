@@ -11,6 +11,7 @@ Partial Public Class frm_FerndisplayHauptForm
         ' The form stays disabled until the reprint finishes, so every exit path after this line
         ' must restore the cursor and Enabled.
         Cursor = Cursors.WaitCursor : Enabled = False
+        Try
         ' The reprint runs as the last operator slot, which is renamed so the printed bill names
         ' the kitchen display. Each details button's Tag must hold a table number that CInt
         ' accepts.
@@ -28,7 +29,9 @@ Partial Public Class frm_FerndisplayHauptForm
             ' to reprint.
             MessageboxSelf("Bon nicht mehr vorhanden - der Tisch wurde bereits abkassiert!", "", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         End If
-        Cursor = Cursors.Default : Enabled = True
+        Finally
+            Cursor = Cursors.Default : Enabled = True
+        End Try
     End Sub
 
     Private Sub btn_loeschen1_Click(sender As Object, e As EventArgs) Handles btn_loeschen12.Click, btn_loeschen11.Click, btn_loeschen10.Click, btn_loeschen9.Click, btn_loeschen8.Click, btn_loeschen7.Click, btn_loeschen6.Click, btn_loeschen5.Click, btn_loeschen4.Click, btn_loeschen3.Click, btn_loeschen2.Click, btn_loeschen1.Click
@@ -48,7 +51,11 @@ Partial Public Class frm_FerndisplayHauptForm
         ' OleDb binds ? placeholders by position, so these two AddWithValue calls must stay in the
         ' same order as in the SQL.
         cmdDisplaydb.Parameters.AddWithValue("@Ferndisplaykennung", CStr(My.Settings.FerndisplayKennung)) : cmdDisplaydb.Parameters.AddWithValue("@Buchungsnummer", Ferndisplaybuchungsnummer)
-        cmdDisplaydb.Connection.Open() : Dim rowsAffected As Integer = CInt(cmdDisplaydb.ExecuteScalar()) : cmdDisplaydb.Connection.Close() : cmdDisplaydb.Dispose()
+        Try
+            cmdDisplaydb.Connection.Open() : Dim rowsAffected As Integer = CInt(cmdDisplaydb.ExecuteScalar()) : cmdDisplaydb.Connection.Close() : cmdDisplaydb.Dispose()
+        Finally
+            cmdDisplaydb.Dispose() : conDisplayDB.Dispose()
+        End Try
         OldGesPreis = -1 : ZeigeBons() : btn_Rueckgaengig.Enabled = True
     End Sub
 
@@ -102,6 +109,7 @@ Partial Public Class frm_FerndisplayHauptForm
 
                 e.Graphics.DrawString(e.Item.SubItems(2).Text, if1, perbrush, rect)
                 e.Graphics.DrawImage(fullimage, e.Bounds.X, e.Bounds.Y + e.Bounds.Height, newhoehe, e.Bounds.Height * 5)
+                fullimage.Dispose()
             Else
                 If e.Item.SubItems(2).Tag.ToString = "*" Then
                     ' Do not draw any thing
@@ -110,6 +118,7 @@ Partial Public Class frm_FerndisplayHauptForm
                 End If
 
             End If
+            perbrush.Dispose() : perbrushBG.Dispose()
 
         Else
 
