@@ -234,7 +234,7 @@ Partial Public Class frm_FerndisplayHauptForm
                                     ' the text, as in "2x Pommes".
                                     .SubItems.Add("")
                                     .SubItems.Add(FerndisplayBuchungen(j).Menge.ToString & "x " & FerndisplayBuchungen(j).Bezeichnung)
-                                    Anzahl += FerndisplayBuchungen(i).Menge
+                                    Anzahl += FerndisplayBuchungen(j).Menge
 
                                     If FerndisplayBuchungen(j).Ausgestrichen = True Then
                                         For ZeilenIndex = 0 To .SubItems.Count - 1
@@ -256,12 +256,12 @@ Partial Public Class frm_FerndisplayHauptForm
                                         End If
                                     End If
 
-                                    If Now() > Datum.AddMinutes(My.Settings.FerndisplayZeitspanne1) And FerndisplayBuchungen(j).Ausgestrichen = False And FerndisplayBuchungen(i).Abruf = False Then
+                                    If Now() > Datum.AddMinutes(My.Settings.FerndisplayZeitspanne1) And FerndisplayBuchungen(j).Ausgestrichen = False And FerndisplayBuchungen(j).Abruf = False Then
                                         For ZeilenIndex = 0 To .SubItems.Count - 1
                                             .SubItems(ZeilenIndex).BackColor = My.Settings.FerndisplayFarbe1
                                         Next
                                     End If
-                                    If Now() > Datum.AddMinutes(My.Settings.FerndisplayZeitspanne2) And FerndisplayBuchungen(j).Ausgestrichen = False And FerndisplayBuchungen(i).Abruf = False Then
+                                    If Now() > Datum.AddMinutes(My.Settings.FerndisplayZeitspanne2) And FerndisplayBuchungen(j).Ausgestrichen = False And FerndisplayBuchungen(j).Abruf = False Then
                                         For ZeilenIndex = 0 To .SubItems.Count - 1
                                             .SubItems(ZeilenIndex).BackColor = My.Settings.FerndisplayFarbe2
                                         Next
@@ -458,7 +458,7 @@ Partial Public Class frm_FerndisplayHauptForm
                         ' Only rows with a non-empty quantity column count as open items.
                         ' Follow-up rows and course headers leave column 1 empty, so their strike
                         ' state never keeps a ticket open.
-                        If LV.Items(i).SubItems(1).Font.Strikeout = False And LV.Items(i).SubItems(1).Text <> "" Then
+                        If LV.Items(i).SubItems(1).Font.Strikeout = False And Trim(LV.Items(i).SubItems(1).Text) <> "" Then
                             'Es wurde gefunden, dass noch eine Bestellung vorhanden ist, deswegen kann nicht auf Transferiert gesetzt werden
                             BestellungFertigAnnonciert = True
                             Exit For
