@@ -36,9 +36,11 @@ Public Class frm_FerndisplayLokalKonfiguration
         ' Sort order, sound and design presets are stored as list positions, so reordering the
         ' designer items changes what stored values mean.
         My.Settings.FerndisplaySortierung = ComboBox_Sortierung.SelectedIndex
-        ' There is no numeric fallback here, so empty or non-numeric text throws. Decimal text is
+        ' Empty or non-numeric text falls back to the stored size. Decimal text is
         ' rounded to even: 14.5 becomes 14.
+        If Not IsNumeric(ComboBox_Schriftgroesse.Text) Then ComboBox_Schriftgroesse.Text = My.Settings.FerndisplayFontGroesse.ToString
         My.Settings.FerndisplayFontGroesse = CInt(CDbl(ComboBox_Schriftgroesse.Text))
+        My.Settings.FerndisplayAktualisierungSekunden = TrackBar1.Value
         My.Settings.FerndisplayFontName = ComboBox_Schriftart.Text
         My.Settings.FerndisplayZweiStunden = CheckBox_aelter.Checked
         My.Settings.FerndisplayEineBonreihe = CheckBox_Bonreihe.Checked
@@ -278,8 +280,8 @@ Public Class frm_FerndisplayLokalKonfiguration
                 ComboBox_Schriftgroesse.Text = "14"
                 ComboBox_sound.SelectedIndex = 0
                 RadioButton_Bonansicht.Checked = True
-                ' Setting Value from code does not raise Scroll, so the interval is neither saved
-                ' nor shown in the label.
+                ' Setting Value from code does not raise Scroll; the interval is saved by the save
+                ' button and the label is updated after the preset is applied.
                 TrackBar1.Value = 3
                 TextBox_Zeitspanne1.Text = "5"
                 TextBox_Zeitspanne2.Text = "10"
@@ -328,6 +330,7 @@ Public Class frm_FerndisplayLokalKonfiguration
                 Panel_Abruffarbe.BackColor = Color.LightBlue
                 Panel_Hintergrundfarbe.BackColor = Color.Maroon
         End Select
+        Label_Aktualisierung.Text = "Aktualisierung" & vbNewLine & "alle " & TrackBar1.Value.ToString & " Sekunden"
     End Sub
 
     Private Sub CheckBox_Bonreihe_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Bonreihe.CheckedChanged
