@@ -163,7 +163,7 @@ Public Class frm_Fingerprint
         Dim readers As ReaderCollection = ReaderCollection.GetReaders()
         For Each Reader As DPUruNet.Reader In readers
             If Reader.Description.SerialNumber.ToString <> "" Then
-                _currentReader = readers(0)
+                _currentReader = Reader
                 FingerPrintReaderSeriennummer = Reader.Description.SerialNumber.ToString
                 'Bitte um Aktivierungscode, falls dieser Reader nicht
                 'noch nie mit dieser Software verwendet wurde!!!!
@@ -174,7 +174,7 @@ Public Class frm_Fingerprint
 
         pbFingerprint.Image = Nothing
         Try
-            If Not OpenReader() Then Close()
+            If Not OpenReader() Then Close() : Return
             If Not StartCaptureAsync(AddressOf Me.OnCaptured) Then Close()
         Catch
             MessageboxSelf("Es scheint kein Fingerprint-Reader angeschlossen zu sein!" & vbCrLf &
