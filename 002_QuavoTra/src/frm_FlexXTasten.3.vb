@@ -127,7 +127,7 @@ Partial Public Class frm_FlexXTasten
                 For i = 1 To (MaxPreisebenenAnzahl - 1)
                     If Preisebenen(i).Bezeichnung <> "" Then ComboBox_Funktionsauswahl.Items.Add("P" & Format(Preisebenen(i).Nummer, "000 ") & Preisebenen(i).Bezeichnung)
                 Next
-                ComboBox_ArtikelAuswahl.Focus()
+                ComboBox_Funktionsauswahl.Focus()
 
             Case "Zahlart"
                 ComboBox_Funktionsauswahl.Left = TextBox_Artikelnummer.Left
@@ -452,7 +452,7 @@ Partial Public Class frm_FlexXTasten
         ' A click ends any drag in progress before the clicked key is selected.
         TastenVerschiebenMitFinger = 0
         TastenVerschiebenMitFingerJetzt = False
-        TastenVerschiebenAuchGeschoben = True
+        TastenVerschiebenAuchGeschoben = False
         Dim passendeButtonid As Integer = CInt(CType(sender, Control).Name)
 
         ' Runs while Tastennummer still names the previously selected key.
