@@ -48,7 +48,7 @@ Partial Public Class frm_FlexXTasten
         If My.Settings.StandardSchriftartName = "" Then My.Settings.StandardSchriftartName = "Verdana"
         If My.Settings.StandardSchriftartGroesse < 1 Then My.Settings.StandardSchriftartGroesse = 10
         Try
-            Touchtasten(Tastennummer).Font = New Font(My.Settings.StandardSchriftartName, 10, FontStyle.Regular)
+            Touchtasten(Tastennummer).Font = New Font(My.Settings.StandardSchriftartName, My.Settings.StandardSchriftartGroesse, FontStyle.Regular)
         Catch
             My.Settings.StandardSchriftartName = "Verdana"
             My.Settings.StandardSchriftartGroesse = 10
