@@ -231,7 +231,12 @@ Partial Public Class frm_FlexXTasten
     End Sub
 
     Private Sub ComboBox_Zielbereich_KeyUp(sender As Object, e As KeyEventArgs) Handles ComboBox_Zielbereich.KeyUp
-        ' Fires on every key release, including navigation keys.
+        ' Fires on key releases, except navigation, confirm and modifier keys.
+        Select Case e.KeyCode
+            Case Keys.Enter, Keys.Tab, Keys.Escape, Keys.Up, Keys.Down, Keys.Left, Keys.Right,
+                 Keys.Home, Keys.End, Keys.PageUp, Keys.PageDown, Keys.ShiftKey, Keys.ControlKey, Keys.Menu
+                Exit Sub
+        End Select
         MsgBox("Bitte nur auswählen, nicht manuell eingeben!")
     End Sub
 
@@ -388,6 +393,7 @@ Partial Public Class frm_FlexXTasten
             ' keeping the aspect ratio, so an 800*600 photo on a 120*80 key becomes 120*80.
             PictureBox_Preview.Image = NeuesBild.GetThumbnailImage(BtnBreiteGlobal, BtnHoeheGlobal, Nothing, callb)
             PictureBox_Touchtaste.Image = NeuesBild.GetThumbnailImage(BtnBreiteGlobal, BtnHoeheGlobal, Nothing, callb)
+            NeuesBild.Dispose()
 
             Label_BildAbmessungen.Text = "Bildabmessungen:" & vbCrLf & "Original: " & PictureBox_Original.Image.Width.ToString & "*" & PictureBox_Original.Image.Height.ToString & vbCrLf & "Taste: " & PictureBox_Touchtaste.Image.Width.ToString & "*" & PictureBox_Touchtaste.Image.Height.ToString
         End If
