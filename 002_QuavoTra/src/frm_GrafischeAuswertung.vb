@@ -50,10 +50,11 @@ Public Class frm_GrafischeAuswertung
 
         Dim ConLiefern As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & FlexX_Datenverzeichnis & ComboBox_Datenbank.Text & "; Jet OLEDB:Database Password=" & DatenbankPasswort & ";")
         Dim CMDLiefern As New OleDbCommand
-        Dim RSLiefern As OleDbDataReader
+        Dim RSLiefern As OleDbDataReader = Nothing
         Dim strSQL_Lieferung As String = ""
         Dim CountDays As Integer = 0
 
+        Try
         ConLiefern.Open()
 
         For aktuellerMonat = 1 To 12
@@ -126,7 +127,12 @@ Public Class frm_GrafischeAuswertung
             dblGesamtUmsatz_lastYear += Umsatz_letzteJahr(aktuellerMonat)
 
         Next
-        ConLiefern.Close()
+        Finally
+            If RSLiefern IsNot Nothing Then RSLiefern.Close()
+            ConLiefern.Close()
+            Me.Cursor = Cursors.Default
+            Me.Enabled = True
+        End Try
 
         'anzeigen im Chart
         With Chart_Umsatz
@@ -291,13 +297,14 @@ Public Class frm_GrafischeAuswertung
 
         Dim ConLiefern As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & FlexX_Datenverzeichnis & ComboBox_Datenbank.Text & "; Jet OLEDB:Database Password=" & DatenbankPasswort & ";")
         Dim CMDLiefern As New OleDbCommand
-        Dim RSLiefern As OleDbDataReader
+        Dim RSLiefern As OleDbDataReader = Nothing
         Dim strSQL_Lieferung As String = ""
         Dim CountDays As Integer = 0
 
         'Zählen der Tage im Ausgewählten Monat
         CountDays = System.DateTime.DaysInMonth(intJahr_aktuell, monat)
 
+        Try
         ConLiefern.Open()
         For aktuellerTag = 1 To CountDays
 
@@ -359,7 +366,12 @@ Public Class frm_GrafischeAuswertung
             RSLiefern.Close()
             dblGesamtUmsatz_lastYear += Umsatz_letzteJahr(aktuellerTag)
         Next
-        ConLiefern.Close()
+        Finally
+            If RSLiefern IsNot Nothing Then RSLiefern.Close()
+            ConLiefern.Close()
+            Me.Cursor = Cursors.Default
+            Me.Enabled = True
+        End Try
 
         'anzeigen im Chart
         With Chart_Umsatz
