@@ -14,7 +14,7 @@ Public Class frm_Gutschrift
         If Not IsNumeric(TextBox_Rechnungsnummer.Text) Then : MessageboxSelf("Die Rechnungsnummer ist nicht numerisch!", "Nicht vorhanden", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Exit Sub : End If
         ' Table 0 is refused. Valid numbers run from 1 to MaxTischAnzahlEver - 1, the same range
         ' Load offers.
-        If Not IsNumeric(ComboBox_Tischnummer.Text) Or ComboBox_Tischnummer.Text = "0" Then : MessageboxSelf("Die Buchungs- oder Tischnummer ist nicht numerisch oder < 1!", "Nicht vorhanden", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Exit Sub : End If
+        If Not IsNumeric(ComboBox_Tischnummer.Text) OrElse CDbl(ComboBox_Tischnummer.Text) < 1 Then : MessageboxSelf("Die Buchungs- oder Tischnummer ist nicht numerisch oder < 1!", "Nicht vorhanden", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Exit Sub : End If
         If CInt(ComboBox_Tischnummer.Text) >= MaxTischAnzahlEver Then : MessageboxSelf("Die Buchungs- bzw. Tischnummer übersteigt die maximale System-Tischnummernanzahl (" & MaxTischAnzahlEver - 1 & ") und wird daher nicht geändert!", "Nicht möglich", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub : End If
 
         '// Tisch freimachen:
@@ -34,6 +34,7 @@ Public Class frm_Gutschrift
         Dim Con As New OleDb.OleDbConnection(strang), Com As New OleDb.OleDbCommand, Lez As OleDb.OleDbDataReader
         ' The typed number is passed as a Double, while the stored number is read back as a Long.
         Com.Connection = Con : Com.CommandText = "SELECT * FROM Umsaetze WHERE Rechnungsnummer=?" : Com.Parameters.AddWithValue("?", CDbl(TextBox_Rechnungsnummer.Text))
+        Try
         Con.Open() : Lez = Com.ExecuteReader
         ' Items are stored from index 1 upward, and InterneID is the same position number. Every
         ' row read overwrites the slot at that index.
@@ -59,6 +60,10 @@ Public Class frm_Gutschrift
             TischArtikelListe(Positionscount).NormalBezeichnung = CStr(Lez.Item("Bezeichnung"))
             Positionscount += 1
         Loop : Lez.Close() : Con.Close()
+        Catch ex As Exception
+            Con.Close() : SperreTischNummer(Tischnummer, False, "")
+            MessageboxSelf("Die Rechnung konnte nicht gelesen werden: " & ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub
+        End Try
         ' Rechnungsnummer stays 0 only when the reader returned no rows, so 0 means "not found".
         ' The table was locked above, so it must be unlocked here before leaving.
         If Rechnungsnummer = 0 Then
@@ -162,7 +167,7 @@ Public Class frm_Gutschrift
     Private Sub Button_Wiedervorlage_Click(sender As Object, e As EventArgs) Handles Button_Wiedervorlage.Click
         '// Wiedervorlage für Tisch/Kunde durchführen.
         If Not IsNumeric(TextBox_Rechnungsnummer.Text) Then : MessageboxSelf("Die Rechnungsnummer ist nicht numerisch!", "Nicht vorhanden", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Exit Sub : End If
-        If Not IsNumeric(ComboBox_Tischnummer.Text) Or ComboBox_Tischnummer.Text = "0" Then : MessageboxSelf("Die Buchungs- oder Tischnummer ist nicht numerisch oder < 1!", "Nicht vorhanden", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Exit Sub : End If
+        If Not IsNumeric(ComboBox_Tischnummer.Text) OrElse CDbl(ComboBox_Tischnummer.Text) < 1 Then : MessageboxSelf("Die Buchungs- oder Tischnummer ist nicht numerisch oder < 1!", "Nicht vorhanden", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Exit Sub : End If
         If CInt(ComboBox_Tischnummer.Text) >= MaxTischAnzahlEver Then : MessageboxSelf("Die Buchungs- bzw. Tischnummer übersteigt die maximale System-Tischnummernanzahl (" & MaxTischAnzahlEver - 1 & ") und wird daher nicht geändert!", "Nicht möglich", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub : End If
 
         '// Tisch freimachen:
@@ -176,6 +181,7 @@ Public Class frm_Gutschrift
         Dim strang As String = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Path.Combine(FlexX_Datenverzeichnis, "Umsaetze.bfp") & "; Jet OLEDB:Database Password=" & DatenbankPasswort & ";"
         Dim Con As New OleDb.OleDbConnection(strang), Com As New OleDb.OleDbCommand, Lez As OleDb.OleDbDataReader
         Com.Connection = Con : Com.CommandText = "SELECT * FROM Umsaetze WHERE Rechnungsnummer=?" : Com.Parameters.AddWithValue("?", CDbl(TextBox_Rechnungsnummer.Text))
+        Try
         Con.Open() : Lez = Com.ExecuteReader
         Do While Lez.Read
             Rechnungsnummer = CLng(Lez.Item("Rechnungsnummer"))
@@ -199,6 +205,10 @@ Public Class frm_Gutschrift
             TischArtikelListe(Positionscount).NormalBezeichnung = CStr(Lez.Item("Bezeichnung"))
             Positionscount += 1
         Loop : Lez.Close() : Con.Close()
+        Catch ex As Exception
+            Con.Close() : SperreTischNummer(Tischnummer, False, "")
+            MessageboxSelf("Die Rechnung konnte nicht gelesen werden: " & ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub
+        End Try
         If Rechnungsnummer = 0 Then
             MessageboxSelf("Rechnung " & TextBox_Rechnungsnummer.Text & " wurde im System nicht gefunden!", "Ungülige Rechnungsnummer", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             SperreTischNummer(Tischnummer, False, "") : Exit Sub
