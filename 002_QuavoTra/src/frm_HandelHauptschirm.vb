@@ -21,7 +21,7 @@ Public Class frm_HandelHauptschirm
     Private Sub btn_Kunde1_Mouseup(sender As Object, e As EventArgs) Handles btn_Kunde1.MouseUp
         Dim myButton As Button = CType(sender, Button)
         ' The red border is drawn outside Paint, so the next repaint of the tile removes it.
-        ControlPaint.DrawBorder(myButton.CreateGraphics, myButton.ClientRectangle, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid)
+        ZeichneRotenRahmen(myButton)
         OeffneBuchung(1)
     End Sub
     Public Sub OeffneBuchung(ByVal Tnum As Integer)
@@ -98,49 +98,49 @@ Public Class frm_HandelHauptschirm
 
     Private Sub btn_Kunde2_MouseUp(sender As Object, e As EventArgs) Handles btn_Kunde2.MouseUp
         Dim myButton As Button = CType(sender, Button)
-        ControlPaint.DrawBorder(myButton.CreateGraphics, myButton.ClientRectangle, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid)
+        ZeichneRotenRahmen(myButton)
         OeffneBuchung(2)
     End Sub
 
     Private Sub btn_Kunde3_MouseUp(sender As Object, e As EventArgs) Handles btn_Kunde3.MouseUp
         Dim myButton As Button = CType(sender, Button)
-        ControlPaint.DrawBorder(myButton.CreateGraphics, myButton.ClientRectangle, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid)
+        ZeichneRotenRahmen(myButton)
         OeffneBuchung(3)
     End Sub
 
     Private Sub btn_Kunde4_MouseUp(sender As Object, e As EventArgs) Handles btn_Kunde4.MouseUp
         Dim myButton As Button = CType(sender, Button)
-        ControlPaint.DrawBorder(myButton.CreateGraphics, myButton.ClientRectangle, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid)
+        ZeichneRotenRahmen(myButton)
         OeffneBuchung(4)
     End Sub
 
     Private Sub btn_Kunde5_MouseUp(sender As Object, e As EventArgs) Handles btn_Kunde5.MouseUp
         Dim myButton As Button = CType(sender, Button)
-        ControlPaint.DrawBorder(myButton.CreateGraphics, myButton.ClientRectangle, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid)
+        ZeichneRotenRahmen(myButton)
         OeffneBuchung(5)
     End Sub
 
     Private Sub btn_Kunde6_MouseUp(sender As Object, e As EventArgs) Handles btn_Kunde6.MouseUp
         Dim myButton As Button = CType(sender, Button)
-        ControlPaint.DrawBorder(myButton.CreateGraphics, myButton.ClientRectangle, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid)
+        ZeichneRotenRahmen(myButton)
         OeffneBuchung(6)
     End Sub
 
     Private Sub btn_Kunde7_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btn_Kunde7.MouseUp
         Dim myButton As Button = CType(sender, Button)
-        ControlPaint.DrawBorder(myButton.CreateGraphics, myButton.ClientRectangle, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid)
+        ZeichneRotenRahmen(myButton)
         OeffneBuchung(7)
     End Sub
 
     Private Sub btn_Kunde8_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btn_Kunde8.MouseUp
         Dim myButton As Button = CType(sender, Button)
-        ControlPaint.DrawBorder(myButton.CreateGraphics, myButton.ClientRectangle, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid)
+        ZeichneRotenRahmen(myButton)
         OeffneBuchung(8)
     End Sub
 
     Private Sub btn_Kunde9_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btn_Kunde9.MouseUp
         Dim myButton As Button = CType(sender, Button)
-        ControlPaint.DrawBorder(myButton.CreateGraphics, myButton.ClientRectangle, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid)
+        ZeichneRotenRahmen(myButton)
         OeffneBuchung(9)
     End Sub
 
@@ -724,7 +724,7 @@ Public Class frm_HandelHauptschirm
             RichTextBox_Artikelinfos.Text = RichTextBox_Artikelinfos.Text & "Preis (Steuer): " & vbTab & vbTab & My.Settings.Waehrungskuerzel & " " & FormatNumber(myRD("Preis1"), 2) & " (" & FormatNumber(myRD("Steuer1"), 2) & ")" & vbCrLf
             RichTextBox_Artikelinfos.Text = RichTextBox_Artikelinfos.Text & "Allergene: " & vbTab & vbTab & vbTab & myRD("Allergeneinfo").ToString & vbCrLf
             If myRD("Artikelnummer").ToString <> "" Then
-                If BedienerIndex = 0 Then Exit Sub
+                If BedienerIndex = 0 Then Exit Do
                 Panel_Artikelinfo.Left = CInt((Me.ClientSize.Width - Panel_Artikelinfo.Width) / 2)
                 Panel_Artikelinfo.Top = CInt((Me.ClientSize.Height - Panel_Artikelinfo.Height) / 2) - 15
                 Panel_Artikelinfo.Visible = True
@@ -782,73 +782,73 @@ Public Class frm_HandelHauptschirm
             If Tischliste(TischVonForm).belegt Then
                 Select Case TischVonForm
                     Case 1 + My.Settings.TischnNummernOffsetHandelsModus
-                        ' The case match uses the offset number, but names are read from
-                        ' Tischliste(1..10).
-                        If Tischliste(1).NameBildschirm <> "" Then
-                            btn_Kunde1.Text = Tischliste(1).NameBildschirm
+                        ' The case match uses the offset number, and names are read from
+                        ' the same offset entry.
+                        If Tischliste(TischVonForm).NameBildschirm <> "" Then
+                            btn_Kunde1.Text = Tischliste(TischVonForm).NameBildschirm
                         Else
                             btn_Kunde1.Text = "Buchung 1"
                         End If
                         btn_Kunde1.BackColor = Color.YellowGreen
                     Case 2 + My.Settings.TischnNummernOffsetHandelsModus
-                        If Tischliste(2).NameBildschirm <> "" Then
-                            btn_Kunde2.Text = Tischliste(2).NameBildschirm
+                        If Tischliste(TischVonForm).NameBildschirm <> "" Then
+                            btn_Kunde2.Text = Tischliste(TischVonForm).NameBildschirm
                         Else
                             btn_Kunde2.Text = "Buchung 2"
                         End If
                         btn_Kunde2.BackColor = Color.YellowGreen
                     Case 3 + My.Settings.TischnNummernOffsetHandelsModus
-                        If Tischliste(3).NameBildschirm <> "" Then
-                            btn_Kunde3.Text = Tischliste(3).NameBildschirm
+                        If Tischliste(TischVonForm).NameBildschirm <> "" Then
+                            btn_Kunde3.Text = Tischliste(TischVonForm).NameBildschirm
                         Else
                             btn_Kunde3.Text = "Buchung 3"
                         End If
                         btn_Kunde3.BackColor = Color.YellowGreen
                     Case 4 + My.Settings.TischnNummernOffsetHandelsModus
-                        If Tischliste(4).NameBildschirm <> "" Then
-                            btn_Kunde4.Text = Tischliste(4).NameBildschirm
+                        If Tischliste(TischVonForm).NameBildschirm <> "" Then
+                            btn_Kunde4.Text = Tischliste(TischVonForm).NameBildschirm
                         Else
                             btn_Kunde4.Text = "Buchung 4"
                         End If
                         btn_Kunde4.BackColor = Color.YellowGreen
                     Case 5 + My.Settings.TischnNummernOffsetHandelsModus
-                        If Tischliste(5).NameBildschirm <> "" Then
-                            btn_Kunde5.Text = Tischliste(5).NameBildschirm
+                        If Tischliste(TischVonForm).NameBildschirm <> "" Then
+                            btn_Kunde5.Text = Tischliste(TischVonForm).NameBildschirm
                         Else
                             btn_Kunde5.Text = "Buchung 5"
                         End If
                         btn_Kunde5.BackColor = Color.YellowGreen
                     Case 6 + My.Settings.TischnNummernOffsetHandelsModus
-                        If Tischliste(6).NameBildschirm <> "" Then
-                            btn_Kunde6.Text = Tischliste(6).NameBildschirm
+                        If Tischliste(TischVonForm).NameBildschirm <> "" Then
+                            btn_Kunde6.Text = Tischliste(TischVonForm).NameBildschirm
                         Else
                             btn_Kunde6.Text = "Buchung 6"
                         End If
                         btn_Kunde6.BackColor = Color.YellowGreen
                     Case 7 + My.Settings.TischnNummernOffsetHandelsModus
-                        If Tischliste(7).NameBildschirm <> "" Then
-                            btn_Kunde7.Text = Tischliste(7).NameBildschirm
+                        If Tischliste(TischVonForm).NameBildschirm <> "" Then
+                            btn_Kunde7.Text = Tischliste(TischVonForm).NameBildschirm
                         Else
                             btn_Kunde7.Text = "Buchung 7"
                         End If
                         btn_Kunde7.BackColor = Color.YellowGreen
                     Case 8 + My.Settings.TischnNummernOffsetHandelsModus
-                        If Tischliste(8).NameBildschirm <> "" Then
-                            btn_Kunde8.Text = Tischliste(8).NameBildschirm
+                        If Tischliste(TischVonForm).NameBildschirm <> "" Then
+                            btn_Kunde8.Text = Tischliste(TischVonForm).NameBildschirm
                         Else
                             btn_Kunde8.Text = "Buchung 8"
                         End If
                         btn_Kunde8.BackColor = Color.YellowGreen
                     Case 9 + My.Settings.TischnNummernOffsetHandelsModus
-                        If Tischliste(9).NameBildschirm <> "" Then
-                            btn_Kunde9.Text = Tischliste(9).NameBildschirm
+                        If Tischliste(TischVonForm).NameBildschirm <> "" Then
+                            btn_Kunde9.Text = Tischliste(TischVonForm).NameBildschirm
                         Else
                             btn_Kunde9.Text = "Buchung 9"
                         End If
                         btn_Kunde9.BackColor = Color.YellowGreen
                     Case 10 + My.Settings.TischnNummernOffsetHandelsModus
-                        If Tischliste(10).NameBildschirm <> "" Then
-                            btn_Kunde10.Text = Tischliste(10).NameBildschirm
+                        If Tischliste(TischVonForm).NameBildschirm <> "" Then
+                            btn_Kunde10.Text = Tischliste(TischVonForm).NameBildschirm
                         Else
                             btn_Kunde10.Text = "Buchung 10"
                         End If
@@ -860,34 +860,34 @@ Public Class frm_HandelHauptschirm
                     Case 1 + My.Settings.TischnNummernOffsetHandelsModus
                         ' Trim drops the trailing line break when the slot has no screen name, so
                         ' a free tile then shows only its number.
-                        btn_Kunde1.Text = Trim("1" & vbCrLf & Tischliste(1).NameBildschirm)
+                        btn_Kunde1.Text = Trim("1" & vbCrLf & Tischliste(TischVonForm).NameBildschirm)
                         btn_Kunde1.BackColor = zzfarbe
                     Case 2 + My.Settings.TischnNummernOffsetHandelsModus
-                        btn_Kunde2.Text = Trim("2" & vbCrLf & Tischliste(2).NameBildschirm)
+                        btn_Kunde2.Text = Trim("2" & vbCrLf & Tischliste(TischVonForm).NameBildschirm)
                         btn_Kunde2.BackColor = zzfarbe
                     Case 3 + My.Settings.TischnNummernOffsetHandelsModus
-                        btn_Kunde3.Text = Trim("3" & vbCrLf & Tischliste(3).NameBildschirm)
+                        btn_Kunde3.Text = Trim("3" & vbCrLf & Tischliste(TischVonForm).NameBildschirm)
                         btn_Kunde3.BackColor = zzfarbe
                     Case 4 + My.Settings.TischnNummernOffsetHandelsModus
-                        btn_Kunde4.Text = Trim("4" & vbCrLf & Tischliste(4).NameBildschirm)
+                        btn_Kunde4.Text = Trim("4" & vbCrLf & Tischliste(TischVonForm).NameBildschirm)
                         btn_Kunde4.BackColor = zzfarbe
                     Case 5 + My.Settings.TischnNummernOffsetHandelsModus
-                        btn_Kunde5.Text = Trim("5" & vbCrLf & Tischliste(5).NameBildschirm)
+                        btn_Kunde5.Text = Trim("5" & vbCrLf & Tischliste(TischVonForm).NameBildschirm)
                         btn_Kunde5.BackColor = zzfarbe
                     Case 6 + My.Settings.TischnNummernOffsetHandelsModus
-                        btn_Kunde6.Text = Trim("6" & vbCrLf & Tischliste(6).NameBildschirm)
+                        btn_Kunde6.Text = Trim("6" & vbCrLf & Tischliste(TischVonForm).NameBildschirm)
                         btn_Kunde6.BackColor = zzfarbe
                     Case 7 + My.Settings.TischnNummernOffsetHandelsModus
-                        btn_Kunde7.Text = Trim("7" & vbCrLf & Tischliste(7).NameBildschirm)
+                        btn_Kunde7.Text = Trim("7" & vbCrLf & Tischliste(TischVonForm).NameBildschirm)
                         btn_Kunde7.BackColor = zzfarbe
                     Case 8 + My.Settings.TischnNummernOffsetHandelsModus
-                        btn_Kunde8.Text = Trim("8" & vbCrLf & Tischliste(8).NameBildschirm)
+                        btn_Kunde8.Text = Trim("8" & vbCrLf & Tischliste(TischVonForm).NameBildschirm)
                         btn_Kunde8.BackColor = zzfarbe
                     Case 9 + My.Settings.TischnNummernOffsetHandelsModus
-                        btn_Kunde9.Text = Trim("9" & vbCrLf & Tischliste(9).NameBildschirm)
+                        btn_Kunde9.Text = Trim("9" & vbCrLf & Tischliste(TischVonForm).NameBildschirm)
                         btn_Kunde9.BackColor = zzfarbe
                     Case 10 + My.Settings.TischnNummernOffsetHandelsModus
-                        btn_Kunde10.Text = Trim("10" & vbCrLf & Tischliste(10).NameBildschirm)
+                        btn_Kunde10.Text = Trim("10" & vbCrLf & Tischliste(TischVonForm).NameBildschirm)
                         btn_Kunde10.BackColor = zzfarbe
                 End Select
             End If
@@ -1216,7 +1216,7 @@ Public Class frm_HandelHauptschirm
 
     Private Sub btn_Kunde10_MouseUp(sender As Object, e As MouseEventArgs) Handles btn_Kunde10.MouseUp
         Dim myButton As Button = CType(sender, Button)
-        ControlPaint.DrawBorder(myButton.CreateGraphics, myButton.ClientRectangle, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid)
+        ZeichneRotenRahmen(myButton)
         OeffneBuchung(10)
 
     End Sub
@@ -1236,28 +1236,33 @@ Public Class frm_HandelHauptschirm
     ''' 30 high.
     ''' </summary>
     Public Sub ZeichneButtonPaint(ByVal e As PaintEventArgs, ByVal DieserTisch As Integer, ByVal KundenButton As Button)
-        Dim VonKundenname As String = Tischliste(DieserTisch).Kundenname
-        Dim VonSumme As String = FormatNumber(Tischliste(DieserTisch).Summe, 2)
-        Dim VonPersonal As String = Tischliste(DieserTisch).BedienerName
+        Dim VonKundenname As String = Tischliste(DieserTisch + My.Settings.TischnNummernOffsetHandelsModus).Kundenname
+        Dim VonSumme As String = FormatNumber(Tischliste(DieserTisch + My.Settings.TischnNummernOffsetHandelsModus).Summe, 2)
+        Dim VonPersonal As String = Tischliste(DieserTisch + My.Settings.TischnNummernOffsetHandelsModus).BedienerName
         FarbVerlauf(KundenButton, e)
 
         Dim textRect As New Rectangle(1, 6, KundenButton.Width - 2, 20)
         Dim sFormat As New StringFormat()
         sFormat.Alignment = StringAlignment.Center
         sFormat.LineAlignment = StringAlignment.Center
-        e.Graphics.DrawString(VonKundenname, New Font(KundenButton.Font.Name, 10, FontStyle.Regular), Brushes.Black, textRect, sFormat)
+        Dim textFont As New Font(KundenButton.Font.Name, 10, FontStyle.Regular)
+        e.Graphics.DrawString(VonKundenname, textFont, Brushes.Black, textRect, sFormat)
+        sFormat.Dispose()
 
         textRect = New Rectangle(10, KundenButton.Height - 30, KundenButton.Width - 2, 30)
         sFormat = New StringFormat()
         sFormat.Alignment = StringAlignment.Near
         sFormat.LineAlignment = StringAlignment.Center
-        e.Graphics.DrawString(VonSumme, New Font(KundenButton.Font.Name, 10, FontStyle.Regular), Brushes.Black, textRect, sFormat)
+        e.Graphics.DrawString(VonSumme, textFont, Brushes.Black, textRect, sFormat)
+        sFormat.Dispose()
 
         textRect = New Rectangle(1, KundenButton.Height - 30, KundenButton.Width - 12, 30)
         sFormat = New StringFormat()
         sFormat.Alignment = StringAlignment.Far
         sFormat.LineAlignment = StringAlignment.Center
-        e.Graphics.DrawString(VonPersonal, New Font(KundenButton.Font.Name, 10, FontStyle.Regular), Brushes.Black, textRect, sFormat)
+        e.Graphics.DrawString(VonPersonal, textFont, Brushes.Black, textRect, sFormat)
+        sFormat.Dispose()
+        textFont.Dispose()
     End Sub
     Private Sub btn_Kunde1_Paint(sender As Object, e As PaintEventArgs) Handles btn_Kunde1.Paint
         ZeichneButtonPaint(e, 1, btn_Kunde1)
@@ -1333,7 +1338,13 @@ Public Class frm_HandelHauptschirm
     ''' </summary>
     Private Sub btn_Kunde_MouseHover(sender As Object, e As EventArgs) Handles btn_Kunde10.MouseHover, btn_Kunde9.MouseHover, btn_Kunde8.MouseHover, btn_Kunde7.MouseHover, btn_Kunde6.MouseHover, btn_Kunde5.MouseHover, btn_Kunde4.MouseHover, btn_Kunde3.MouseHover, btn_Kunde2.MouseHover, btn_Kunde1.MouseHover
         Dim myButton As Button = CType(sender, Button)
-        ControlPaint.DrawBorder(myButton.CreateGraphics, myButton.ClientRectangle, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid)
+        ZeichneRotenRahmen(myButton)
+    End Sub
+
+    Private Sub ZeichneRotenRahmen(ByVal myButton As Button)
+        Using g As Graphics = myButton.CreateGraphics
+            ControlPaint.DrawBorder(g, myButton.ClientRectangle, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid, Color.Red, 3, ButtonBorderStyle.Solid)
+        End Using
     End Sub
 
     Private Sub ComboBox_weiterekunden_MouseUp(sender As Object, e As MouseEventArgs) Handles ComboBox_weiterekunden.MouseUp
