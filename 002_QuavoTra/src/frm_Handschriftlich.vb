@@ -35,8 +35,10 @@ Public Class frm_Handschriftlich
             Using G = Graphics.FromImage(PictureBox1.Image)
                 ' The dot at the segment start rounds the joins between wide segments. Example: w
                 ' = 5 gives an offset of 5 \ 2 = 2.
-                G.FillEllipse(New SolidBrush(cl), lastPoint.X - w \ 2, lastPoint.Y - w \ 2, w, w)
-                G.DrawLine(New Pen(cl, w), lastPoint, e.Location)
+                Using br As New SolidBrush(cl), pn As New Pen(cl, w)
+                    G.FillEllipse(br, lastPoint.X - w \ 2, lastPoint.Y - w \ 2, w, w)
+                    G.DrawLine(pn, lastPoint, e.Location)
+                End Using
                 lastPoint = e.Location
             End Using
             PictureBox1.Refresh()
