@@ -63,6 +63,7 @@ Public Class frm_Hotelsoftwareanbindung
     End Sub
 
     Private Sub TextBox_Datenordner_TextChanged(sender As Object, e As EventArgs) Handles TextBox_Datenordner.TextChanged
+        My.Settings.HotelsoftwareSyncPfad = TextBox_Datenordner.Text
 
     End Sub
 
