@@ -109,6 +109,7 @@ Public Class frm_Kundenimport
         Try
             Datei = TextBox_CSVDatei.Text
             FileOpen(1, Datei, OpenMode.Input)
+            dTotalColumns = 0
 
             ' This first pass counts lines and fields to size the arrays. Each separator and the
             ' end of the line add one field, so "a;b;c" gives 3 and "a;b;" also gives 3.
@@ -117,12 +118,12 @@ Public Class frm_Kundenimport
                 'Einlesen
                 Zeile = LineInput(1)
 
-                Zeile = Replace(Zeile, Chr(34), "")
+                AnzahlGaenseZeichen = 0
 
                 ' The header line is counted too. A header plus 3 data lines gives dTotalRows = 4,
                 ' and the label shows 3 records.
                 Ergebnis_Zeile += 1
-                dTotalColumns = Ergebnis_Spalte
+                dTotalColumns = Math.Max(dTotalColumns, Ergebnis_Spalte)
                 Ergebnis_Spalte = 0
 
                 ZeilenLaenge = Len(Zeile)
@@ -162,10 +163,9 @@ Public Class frm_Kundenimport
 
             'Rückgaben
             dTotalRows = Ergebnis_Zeile
-            ' The column count is that of the last line read, and it sizes dArray and Zuordnung
-            ' for all rows. A line with more fields than that makes the array write fail and lands
-            ' in the Catch below.
-            dTotalColumns = Ergebnis_Spalte
+            ' The column count is the highest of all lines read, and it sizes dArray and Zuordnung
+            ' for all rows.
+            dTotalColumns = Math.Max(dTotalColumns, Ergebnis_Spalte)
             lbl_zeilen.Text = "Anzahl Datensätze: " & (dTotalRows - 1).ToString
             lbl_spalten.Text = "Anzahl Spalten: " & dTotalColumns.ToString
             ReDim dArray(dTotalRows, dTotalColumns)
@@ -193,7 +193,7 @@ Public Class frm_Kundenimport
 
                 Zeile = LineInput(1)
 
-                Zeile = Replace(Zeile, Chr(34), "")
+                AnzahlGaenseZeichen = 0
 
                 ZeilenLaenge = Len(Zeile)
 
@@ -263,10 +263,10 @@ Public Class frm_Kundenimport
                     End If
 
                     If AnzahlGaenseZeichen = -1 And Zeichen = TrennZeichen Then AnzahlGaenseZeichen = 0
-                    ' Every stored cell is trimmed and loses its apostrophes. This runs on each
+                    ' Every stored cell is trimmed and loses its apostrophes and double quotes. This runs on each
                     ' character, so it always applies to the field being built.
                     dArray(Ergebnis_Zeile, Ergebnis_Spalte) = Trim(dArray(Ergebnis_Zeile, Ergebnis_Spalte))
-                    dArray(Ergebnis_Zeile, Ergebnis_Spalte) = Replace(dArray(Ergebnis_Zeile, Ergebnis_Spalte), "'", "")
+                    dArray(Ergebnis_Zeile, Ergebnis_Spalte) = Replace(Replace(dArray(Ergebnis_Zeile, Ergebnis_Spalte), "'", ""), Chr(34), "")
 
                 Next
                 ListBox1.Items.Add(Exportzeile)
@@ -286,9 +286,9 @@ Public Class frm_Kundenimport
 
     Private Sub btn_CSVDateiAuswaehlen_Click(sender As Object, e As EventArgs) Handles btn_CSVDateiAuswaehlen.Click
 
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         TextBox_CSVDatei.Text = OpenFileDialog1.FileName
-        ' Whatever FileName holds after the dialog is saved and processed. The existence check in
+        ' The chosen file name is saved and processed. The existence check in
         ' btn_Testimport_Click rejects names that are not files.
         My.Settings.ImportDatei = TextBox_CSVDatei.Text
         My.Settings.Save()
