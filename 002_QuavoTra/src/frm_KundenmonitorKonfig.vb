@@ -80,9 +80,9 @@ Public Class frm_KundenmonitorKonfig
         My.Settings.DualDisplayFarbe2 = Panel_Farbe2.BackColor
         My.Settings.DualDisplaySchriftart = btn_font.Font.Name
         My.Settings.DualDisplaySchriftgroesse = btn_font.Font.Size
-        ' For example, "15" becomes 15000 ms. Text that is not a number makes CInt throw, and this
+        ' For example, "15" becomes 15000 ms. Text that is not a number keeps the previous value, and this
         ' runs on every save path.
-        My.Settings.DualDisplayIntervall = CInt(ComboBox_Intervall.Text) * 1000
+        If IsNumeric(ComboBox_Intervall.Text) Then My.Settings.DualDisplayIntervall = CInt(ComboBox_Intervall.Text) * 1000
         My.Settings.DualDisplayOrdner = TextBox_BilderPfad.Text
         My.Settings.DualDisplayBildschirmNummer = ComboBox_Bildschirm.SelectedIndex
         ' SelectedIndex is -1 when nothing is selected, for example with a single screen. It is
@@ -158,7 +158,7 @@ Public Class frm_KundenmonitorKonfig
 
         FolderBrowserDialog1.ShowNewFolderButton = True
         FolderBrowserDialog1.RootFolder = Environment.SpecialFolder.Desktop
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         TextBox_BilderPfad.Text = FolderBrowserDialog1.SelectedPath
 
 
