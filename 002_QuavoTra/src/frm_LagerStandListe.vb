@@ -141,6 +141,7 @@ Public Class frm_LagerStandListe
         ' than that value; with three articles loaded it is 4 and the label shows 3.
         Label_Artikelanzahl.Text = CStr(MaxArtikelAnzahlLoaded - 1) & " Artikel gefunden"
 
+        ArtikelSucheSQLGlobal = ""
         ArtikelSortierungSQLGlobal = ""
 
         ErstelleLagerStandReport()
