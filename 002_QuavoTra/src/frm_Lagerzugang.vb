@@ -323,8 +323,8 @@ Public Class frm_Lagerzugang
         Lagerzugang(1).Lieferscheinnummer = Me.Textbox_Lieferscheinnummer.Text
         If Me.ListView_ArtikelSuche.Items.Count = 0 Then Exit Sub
         If Me.Panel_Umbuchung.Visible Then
-            ' The flag dates from the last list redraw. Changing the source store afterwards is
-            ' not checked until the list is drawn again.
+            ' The list is redrawn here so the flag matches the source store selected now.
+            AddiereLagerZugangInListe(0, 0, 0)
             If LagerStandZuWenig = True Then
                 MessageboxSelf("Im Quellager befinden sich zu wenig Stück um ins Ziellager zu buchen!", "Stückzahl passt nicht", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -411,6 +411,7 @@ Public Class frm_Lagerzugang
             Command.ExecuteNonQuery()
 
         Next
+        Lagerzugang(1).LagerZugangsNummer = Lagerzugangsnummer
         SchreibeAenderungsProtokollEintrag(0, 0, BedienerIndex, 0, "Lagerumbuchung Nr." & Lagerzugangsnummer.ToString, "", 0)
         Command.Dispose()
         objConnection.Close()
@@ -451,6 +452,7 @@ Public Class frm_Lagerzugang
             Command = New OleDbCommand(CommandText, objConnection)
             Command.ExecuteNonQuery()
         Next
+        Lagerzugang(1).LagerZugangsNummer = Lagerzugangsnummer
         SchreibeAenderungsProtokollEintrag(0, 0, BedienerIndex, 0, "Lagerzugang Nr." & Lagerzugangsnummer.ToString, "", 0)
         Command.Dispose()
         objConnection.Close()
