@@ -85,8 +85,9 @@ Public Class frm_OffenePosten
         ' Only the 10000 highest invoice numbers are listed. Jet through OleDb takes "%" as the
         ' LIKE wildcard, so this matches any Zahlart that contains the marker.
         FlexXBuchungenBefehl.CommandText = "SELECT TOP 10000 * FROM Rechnungen WHERE Zahlart like'%" & OffeneMarkierung & "%' ORDER by Rechnungsnummer DESC"
+        Dim FlexXBuchungenFundstellen As OleDbDataReader = Nothing
+        Try
         FlexXBuchungenDB.Open()
-        Dim FlexXBuchungenFundstellen As OleDbDataReader
         FlexXBuchungenFundstellen = FlexXBuchungenBefehl.ExecuteReader()
 
         Do While FlexXBuchungenFundstellen.Read()
@@ -106,8 +107,10 @@ Public Class frm_OffenePosten
             Liste.SubItems.Add(FormatNumber(FlexXBuchungenFundstellen.Item("Summeunbar"), 2))
 
         Loop
-        FlexXBuchungenFundstellen.Close()
-        FlexXBuchungenDB.Close()
+        Finally
+            If FlexXBuchungenFundstellen IsNot Nothing Then FlexXBuchungenFundstellen.Close()
+            FlexXBuchungenDB.Close()
+        End Try
 
     End Sub
 
@@ -211,6 +214,7 @@ Public Class frm_OffenePosten
 
 
         LibraryBefehl.Connection = Library
+        Try
         Library.Open()
 
         LibraryBefehl = New OleDbCommand(SQLString, Library)
@@ -220,9 +224,11 @@ Public Class frm_OffenePosten
         LibraryBefehl.Parameters.Add("?", OleDbType.VarWChar).Value = ZahlartString
         LibraryBefehl.ExecuteNonQuery()
 
-        Library.Close()
-        LibraryBefehl.Dispose()
-        Library.Dispose()
+        Finally
+            Library.Close()
+            LibraryBefehl.Dispose()
+            Library.Dispose()
+        End Try
 
         RichTextBox_memo.Text = NewInfo
         ' After the reload the selection fields are cleared, so a second save needs a new
@@ -297,9 +303,9 @@ Public Class frm_OffenePosten
         FolderBrowserDialog1.ShowNewFolderButton = True
         If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             If CheckBox_bereitsbezahlteanzeigen.Checked = False Then
-                ExportiereListViewNachCSV(System.IO.Path.Combine(FolderBrowserDialog1.SelectedPath, "OP-Liste_" & Now.ToShortDateString & ".csv"), Me.listview_OffeneRechnungen)
+                ExportiereListViewNachCSV(System.IO.Path.Combine(FolderBrowserDialog1.SelectedPath, "OP-Liste_" & Now.ToShortDateString.Replace("/", "-") & ".csv"), Me.listview_OffeneRechnungen)
             Else
-                ExportiereListViewNachCSV(System.IO.Path.Combine(FolderBrowserDialog1.SelectedPath, "OP-Liste_(bereits bezahlt)_" & Now.ToShortDateString & ".csv"), Me.listview_OffeneRechnungen)
+                ExportiereListViewNachCSV(System.IO.Path.Combine(FolderBrowserDialog1.SelectedPath, "OP-Liste_(bereits bezahlt)_" & Now.ToShortDateString.Replace("/", "-") & ".csv"), Me.listview_OffeneRechnungen)
 
             End If
         End If
