@@ -161,6 +161,8 @@ Public Class frm_Onlineshop
         Dim iDat As Integer = FreeFile()
         If ExportDatei = "" Then ExportDatei = Path.Combine(My.Computer.FileSystem.SpecialDirectories.Desktop, "TorleVia_FlexX_PRO_WIX_Artikelexport.csv")
         FileOpen(iDat, ExportDatei, OpenMode.Output, OpenAccess.Write, OpenShare.LockWrite)
+        Dim i As Integer = 0
+        Try
 
         PrintLine(iDat, "handleId,fieldType,name,description,productImageUrl,collection,sku,ribbon,price,surcharge,visible,discountMode,discountValue,inventory,weight,additionalInfoTitle1,additionalInfoDescription1")
 
@@ -170,7 +172,6 @@ Public Class frm_Onlineshop
         Dim bestand As String = ""
         Dim kategorie As String = ""
 
-        Dim i As Integer = 0
         For r = 1 To MaxArtikelAnzahlLoaded
             ' Only articles with a Shopreihung of 0 or more are exported. Negative values keep an
             ' article out of the CSV.
@@ -230,12 +231,12 @@ Public Class frm_Onlineshop
                 ' 20.
                 iLn = "" & """" & Artikelliste(r).Artikelnummer & """" & ",Product,""" _
                     & Strings.Left(Replace(Artikelliste(r).Artikelbezeichnung, """", "'"), 78) & """,""" _
-                    & Replace(Artikelliste(r).Webtext, vbCrLf, "<br>") & """," _
+                    & Replace(Replace(Artikelliste(r).Webtext, """", """"""), vbCrLf, "<br>") & """," _
                     & Fotoliste & "," _
-                    & kategorie & "," _
+                    & """" & Replace(kategorie, """", """""") & """," _
                     & Strings.Left(Artikelliste(r).Artikelnummer, 20) & "," & """" & """," _
                     & Preis & "," & _
-                        ",true,PERCENT,0.0," & bestand & ", 0," & "Übersicht,""" & Replace(Artikelliste(r).Webtext, vbCrLf, "") & """"
+                        ",true,PERCENT,0.0," & bestand & ", 0," & "Übersicht,""" & Replace(Replace(Artikelliste(r).Webtext, """", """"""), vbCrLf, "") & """"
 
                 ' Order matters here: "&" is escaped before the entities below are inserted, so
                 ' "&reg;", "&euro;" and "&sect;" are not escaped a second time. The umlaut
@@ -256,7 +257,9 @@ Public Class frm_Onlineshop
             End If
         Next
 
-        FileClose(iDat)
+        Finally
+            FileClose(iDat)
+        End Try
 
         Label_WIXexportFortschritt.Text = i.ToString & " Artikel exportiert"
     End Sub
@@ -276,8 +279,7 @@ Public Class frm_Onlineshop
         My.Settings.WIX_ExakteStueckzahlen = CheckBox_WIX_ExakteStueckzahlen.Checked
         My.Settings.WIX_URL = TextBox_WIX_URL.Text
 
-        FolderBrowserDialog1.ShowDialog()
-        If FolderBrowserDialog1.SelectedPath <> "" Then
+        If FolderBrowserDialog1.ShowDialog() = DialogResult.OK AndAlso FolderBrowserDialog1.SelectedPath <> "" Then
             WIX_CSV_Export(Path.Combine(FolderBrowserDialog1.SelectedPath, "TorleVia_FlexX_PRO_WIX_Artikelexport.csv"))
             BODrawProgress(Panel_Progressbar, 80, Nothing, Nothing, 0, 0, "")
             Process.Start(Path.Combine(FolderBrowserDialog1.SelectedPath, "TorleVia_FlexX_PRO_WIX_Artikelexport.csv"))
@@ -286,8 +288,7 @@ Public Class frm_Onlineshop
     End Sub
 
     Private Sub Button_LokalerShopExport_Click(sender As Object, e As EventArgs) Handles Button_LokalerShopExport.Click
-        FolderBrowserDialog1.ShowDialog()
-        If FolderBrowserDialog1.SelectedPath <> "" Then
+        If FolderBrowserDialog1.ShowDialog() = DialogResult.OK AndAlso FolderBrowserDialog1.SelectedPath <> "" Then
             Label_WIXexportFortschritt.Visible = False
             Panel_Progressbar.Visible = True
             BODrawProgress(Panel_Progressbar, 0, Nothing, Nothing, 0, 1, "")
