@@ -90,6 +90,8 @@ Public Class frm_PDA
     Private Sub btn_druckerloeschen_Click(sender As Object, e As EventArgs) Handles btn_druckerloeschen.Click
         MobileDeviceLizenzen(ComboBox_DeviceID.SelectedIndex).Quelldrucker = ""
         MobileDeviceLizenzen(ComboBox_DeviceID.SelectedIndex).Zieldrucker = ""
+        MobileDeviceLizenzen(ComboBox_DeviceID.SelectedIndex).VonTisch = 0
+        MobileDeviceLizenzen(ComboBox_DeviceID.SelectedIndex).BisTisch = 0
         TextBox_vontisch.Text = ""
         TextBox_bistisch.Text = ""
 
