@@ -56,7 +56,7 @@ Partial Public Class frm_PDAFlexXTasten
         Next
 
         ' This counts every named group, hidden ones included, while the jump-key limit below is
-        ' checked against the group index.
+        ' checked against the free jump-key slots.
         If AnzahlgefuellterArtikelgruppen > anzahlsprungebenenAErt Then
 
             Dim resValA As DialogResult
@@ -100,10 +100,9 @@ Partial Public Class frm_PDAFlexXTasten
         Dim GruppenIndex As Integer
 
         ' Sprungebenen - Kategorien definieren
-        For GruppenIndex = 1 To AnzahlgefuellterArtikelgruppen
+        For GruppenIndex = 1 To MaxArtikelGruppenEver
 
-            ' Only indexes 1 to the count of named groups are visited, which assumes the named
-            ' groups sit at the start of the array without gaps.
+            ' Every group index is visited, so gaps between named groups are skipped here.
             If Flexxtastenautomatisch_Artikelgruppen(GruppenIndex).Name <> "" And Flexxtastenautomatisch_Artikelgruppen(GruppenIndex).intouchausblenden = False Then
 
                 AktuelleKategorieebene = AktuelleKategorieebene + 1
@@ -111,7 +110,7 @@ Partial Public Class frm_PDAFlexXTasten
                 If AktuelleKategorieebene > 6 Then AktuelleKategorieebene = 1
 
                 ' Sprungtasten füllen
-                If GruppenIndex <= anzahlsprungebenenAErt Then
+                If AktuelleSprungtaste < SprungEbeneTasteStart + anzahlsprungebenenAErt Then
                     PDAFlexXTasten(AktuelleSprungtaste).Tastenbeschriftung = Flexxtastenautomatisch_Artikelgruppen(GruppenIndex).Name
                     PDAFlexXTasten(AktuelleSprungtaste).Funktionsart = 1
                     PDAFlexXTasten(AktuelleSprungtaste).Zielebene = AktuelleSprungebene
@@ -185,7 +184,7 @@ Partial Public Class frm_PDAFlexXTasten
         Dim AktuellerZahlungsartenIndex As Integer
         AktuellerZahlungsartenIndex = 1
         For i = 1 To MaxZahlungsartenAnzahl
-            If Zahlungsarten(i).Bezeichnung <> "" Then
+            If Zahlungsarten(i).Bezeichnung <> "" AndAlso IstPDATastenPos <= 198 * 18 Then
                 AktuelleKategorieebene = AktuelleKategorieebene + 1
                 If AktuelleKategorieebene > 6 Then AktuelleKategorieebene = 1
 
@@ -197,7 +196,7 @@ Partial Public Class frm_PDAFlexXTasten
                 PDAFlexXTasten(IstPDATastenPos).Funktionsunterart = Format(i, "Z000 ") & Zahlungsarten(i).Bezeichnung
 
                 PDAFlexXTasten(IstPDATastenPos).Farbe = AutomistsvorgegebeneFarbewerte(AktuelleKategorieebene)
-                ' Positions keep counting linearly and are not limited to the 18 slots of level
+                ' Positions keep counting linearly and stop at the last of the 18 slots of level
                 ' 198.
                 IstPDATastenPos = IstPDATastenPos + 1
             End If
