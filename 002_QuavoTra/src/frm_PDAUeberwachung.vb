@@ -32,6 +32,7 @@ Public Class frm_PDAUeberwachung
     Dim BlinkTimer As Integer
     Dim Looptimer As Long
     Dim IstInSync As Boolean
+    Dim IstDoppelstart As Boolean
 
     Dim WindowsTitelBezeichnung As String = "TorleVia FlexX PRO Sync für Mobile Geräte (Port " & My.Settings.TCPPort.ToString & ")"
 
@@ -47,6 +48,7 @@ Public Class frm_PDAUeberwachung
                     If Not RetString.Contains("MSCTFIME UI") Then
                         If RetString = WindowsTitelBezeichnung Then
                             MessageboxSelf("Eine Instanz von " & WindowsTitelBezeichnung & " läuft bereits!", "Doppelstart nicht erlaubt.", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                            IstDoppelstart = True
                             Me.Close()
                             Return False
                         End If
@@ -159,6 +161,8 @@ Public Class frm_PDAUeberwachung
 
         EnumWindows(AddressOf enumWindowsProc, 0)
 
+        If IstDoppelstart Then Exit Sub
+
         Me.Text = WindowsTitelBezeichnung
 
         If DemoModus Then
@@ -167,8 +171,8 @@ Public Class frm_PDAUeberwachung
             lbl_Verbindungsdaten.Text = "Server IP: " & Serveradresse & " | Port:" & ServerPort
         End If
 
-        Me.Left = Screen.PrimaryScreen.WorkingArea.Width - Me.Width
-        Me.Top = Screen.PrimaryScreen.WorkingArea.Height - Me.Height
+        Me.Left = Screen.PrimaryScreen.WorkingArea.Right - Me.Width
+        Me.Top = Screen.PrimaryScreen.WorkingArea.Bottom - Me.Height
 
         If My.Settings.TCPPort = 5556 Then Me.Top = Me.Top - Me.Height
         If My.Settings.TCPPort = 5557 Then Me.Top = Me.Top - Me.Height * 2
@@ -862,6 +866,9 @@ Public Class frm_PDAUeberwachung
 
                 End If
 
+                Bild.Dispose()
+                ms.Dispose()
+
                 TCPSendeString = SendeStringTCP
 
 
@@ -967,6 +974,8 @@ Public Class frm_PDAUeberwachung
 
                 oCmd.CommandText = "SELECT TOP 1000 * FROM Ferndisplay WHERE Tisch=" & PDATischnummer.ToString & " AND Ausgestrichen=False ORDER by ID DESC"
 
+                Try
+
                 SqlConnection1.Open()
 
                 SqlDataReader1 = oCmd.ExecuteReader()
@@ -978,7 +987,10 @@ Public Class frm_PDAUeberwachung
                 End While
 
                 SqlDataReader1.Close()
+
+                Finally
                 SqlConnection1.Close()
+                End Try
 
                 SendeStringTCP = "#OK|DATA=" & PDADatenstring & "|#"
 
@@ -999,6 +1011,8 @@ Public Class frm_PDAUeberwachung
 
                     myCmd.Connection = SqlConnection1
 
+                    Try
+
                     SqlConnection1.Open()
 
                     SQLstring = "UPDATE Ferndisplay SET Abruf = ? WHERE id = ?"
@@ -1015,7 +1029,9 @@ Public Class frm_PDAUeberwachung
 
                     myCmd.ExecuteNonQuery()
 
+                    Finally
                     SqlConnection1.Close()
+                    End Try
 
                 Next
 
