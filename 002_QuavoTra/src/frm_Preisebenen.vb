@@ -154,9 +154,11 @@ Public Class frm_Preisebenen
     Private Sub btn_speichernPreisebene_Click(sender As Object, e As EventArgs) Handles btn_speichernPreisebene.Click
         If PreisebenenIndexInBearbeitung = 0 Then Exit Sub
         Preisebenen(PreisebenenIndexInBearbeitung).Bezeichnung = TextBox_Bezeichnung.Text
-        ' The leading "0" makes an empty box parse as 0 instead of failing. For example, ""
-        ' becomes "0" (0) and "12,5" becomes "012,5" (12.5 under a German culture).
-        Preisebenen(PreisebenenIndexInBearbeitung).Prozentabzug = CDbl("0" & TextBox_prozent.Text)
+        ' An empty box, or text that is not a number, is stored as 0 instead of failing. For
+        ' example, "" gives 0 and "12,5" gives 12.5 under a German culture.
+        Dim prozent As Double = 0
+        Double.TryParse(TextBox_prozent.Text, prozent)
+        Preisebenen(PreisebenenIndexInBearbeitung).Prozentabzug = prozent
         Preisebenen(PreisebenenIndexInBearbeitung).Prefix = TextBox_Prefix.Text
         Preisebenen(PreisebenenIndexInBearbeitung).Suffix = TextBox_Suffix.Text
         Preisebenen(PreisebenenIndexInBearbeitung).Berechnung = ComboBox_Berechnung.SelectedIndex
