@@ -414,6 +414,7 @@ Public Class frm_Preiseingabe
                 VariablerPreisPrefix = ""
             Else
                 VariablerPreisPreis = (VariablerPreisNormalPreis / 100) * (100 - textbox_preis.Text)
+                VariablerPreisSteuer = Artikelliste(VariablerPreisArtikelIndex).Steuer1
                 VariablerPreisPrefix = ""
             End If
 
