@@ -108,8 +108,6 @@ Public Class frm_Preisplanung
             Artikelliste(i).Steuer5 = Artikelliste(i).Steuer1
             AktualisiereArtikelInDatenbank(i)
         Next
-        My.Settings.GeplantePreiseDatum1 = Now.ToString()
-        Label_ZuletztPreisKopiert1.Text = My.Settings.GeplantePreiseDatum1
         Me.Cursor = Cursors.Default
 
         MessageboxSelf("Abgeschlossen", "Alle Preise auf Null gestellt.", MessageBoxButtons.OK, MessageBoxIcon.Information)
