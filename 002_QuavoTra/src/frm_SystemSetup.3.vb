@@ -320,7 +320,9 @@ Partial Public Class frm_SystemSetup
 
                 If File.Exists(My.Settings.Hintergrundbild) = True Then
                     Try
+                        Dim altesBild As Image = PictureBox_Eigen.Image
                         PictureBox_Eigen.Image = Image.FromFile(My.Settings.Hintergrundbild)
+                        If altesBild IsNot Nothing Then altesBild.Dispose()
                         PictureBox_Eigen.SizeMode = PictureBoxSizeMode.StretchImage
                     Catch
                         ' Only a file that exists but cannot be loaded resets the choice to
@@ -337,7 +339,11 @@ Partial Public Class frm_SystemSetup
             ' An empty setting uses the built-in image. A missing file leaves the current picture.
             ' A load error also clears the stored path and the text box.
             Try
-                If File.Exists(My.Settings.KasseGesperrtBild) = True Then PictureBox_Gesperrtbild.Image = Image.FromFile(My.Settings.KasseGesperrtBild)
+                If File.Exists(My.Settings.KasseGesperrtBild) = True Then
+                    Dim altesGesperrtBild As Image = PictureBox_Gesperrtbild.Image
+                    PictureBox_Gesperrtbild.Image = Image.FromFile(My.Settings.KasseGesperrtBild)
+                    If altesGesperrtBild IsNot Nothing Then altesGesperrtBild.Dispose()
+                End If
             Catch
                 PictureBox_Gesperrtbild.Image = My.Resources.BFP_Background1
                 My.Settings.KasseGesperrtBild = ""
