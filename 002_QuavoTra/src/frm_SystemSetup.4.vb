@@ -290,7 +290,7 @@ Partial Public Class frm_SystemSetup
         ' Indices run from 0 to 100000. Element 0 keeps its default, so GroßeZahl(i) = i ×
         ' 16700.76543. For example, i = 2 gives 33401.53086.
         ReDim SpeedTestDaten(100000)
-        Dim FileStream As System.IO.FileStream
+        Dim FileStream As System.IO.FileStream = Nothing
 
         For i = 1 To 100000
             SpeedTestDaten(i).GroßeZahl = SpeedTestDaten(i - 1).GroßeZahl + 16700.76543
@@ -303,8 +303,9 @@ Partial Public Class frm_SystemSetup
             Dim DateiPfad As String = System.IO.Path.Combine(FlexX_Datenverzeichnis, Dateiname)
             FileStream = New System.IO.FileStream(DateiPfad, System.IO.FileMode.Create, System.IO.FileAccess.Write)
             Serialize(FileStream, SpeedTestDaten)
-            FileStream.Dispose()
         Catch
+        Finally
+            If FileStream IsNot Nothing Then FileStream.Dispose()
         End Try
     End Sub
 
