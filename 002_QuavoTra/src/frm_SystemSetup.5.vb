@@ -419,8 +419,8 @@ Partial Public Class frm_SystemSetup
         If My.Settings.Touchbeep Then
             TrackBar_Touchbeep.Visible = True
             Label_Touchbeep.Visible = True
+            StopTouchBeep = False
             If BGW_Touchbeep.IsBusy = False Then
-                StopTouchBeep = False
                 BGW_Touchbeep.RunWorkerAsync()
             End If
         Else
