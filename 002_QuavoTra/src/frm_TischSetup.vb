@@ -30,9 +30,9 @@ Public Class frm_TischSetup
         If listview_tische.SelectedItems.Count > 1 Then
 
             TextBox_ErsterTisch.Text = listview_tische.SelectedItems(0).Text
-            ' The range end is the first selected number plus the selection count. Selecting 4, 5
+            ' The range end is the last selected number. Selecting 4, 5
             ' and 6 gives 4 to 6.
-            TextBox_LetzterTisch.Text = (CInt(listview_tische.SelectedItems(0).Text) + listview_tische.SelectedItems.Count - 1).ToString
+            TextBox_LetzterTisch.Text = listview_tische.SelectedItems(listview_tische.SelectedItems.Count - 1).Text
         End If
     End Sub
     Public Sub ZeigeAktuelleTischDatenAmFormular()
@@ -297,7 +297,7 @@ Public Class frm_TischSetup
         Dim tisch_von_int As Integer = CInt(TextBox_ErsterTisch.Text)
         Dim tisch_bis_int As Integer = CInt(TextBox_LetzterTisch.Text)
 
-        If tisch_bis_int = 0 Then
+        If tisch_bis_int < 1 Then
             TextBox_LetzterTisch.Text = "1"
             tisch_bis_int = 1
         End If
