@@ -110,7 +110,7 @@ NomalEineSchleife:
         ListView_Zahlungsarten.Items.Clear()
 
         'Einträge mit Nummer einfügen
-        For i As Integer = 1 To MaxZahlungsartenAnzahl - 1
+        For i As Integer = 1 To MaxZahlungsartenAnzahl
             With ListView_Zahlungsarten.Items.Add(Zahlungsarten(i).Nummer.ToString)
                 ' This must be False, or the per-cell BackColor of the name column would be
                 ' ignored.
