@@ -142,7 +142,7 @@ Public Class frm_Zahlungsterminal
         btn_teilbetrag.Text = "  " & lbl_temp.Text & vbNewLine & "  " & My.Settings.Waehrungskuerzel & " " & FormatNumber(MeineKartenSumme, 2)
 
         'Roten Titel
-        If SummeTransfer > GlobalSummeKundenkarte And Microsoft.VisualBasic.Right(lbl_Titel.Text, 1) = ":" Then
+        If (SummeTransfer > GlobalSummeKundenkarte Or MeineTeilbetragssumme < 0) And Microsoft.VisualBasic.Right(lbl_Titel.Text, 1) = ":" Then
             If MeineTeilbetragssumme < 0 Then
                 lbl_Titel.Text = "Betrag in Barvorwahl wird in bar ausbezahlt!"
                 lbl_Titel.BackColor = Color.Red
