@@ -12,11 +12,12 @@ Public Class frm_about
 
         ' The gradient ends at twice the width, so the right edge only gets about halfway from
         ' BackColor to white. For example, a BreiteX of 564 puts the end point at 1128.
-        e.Graphics.FillRectangle(New Drawing2D.LinearGradientBrush(New Point(X1, Y1),
+        Using brush As New Drawing2D.LinearGradientBrush(New Point(X1, Y1),
                                                  New Point(X1 + BreiteX * 2, Y1),
                                                  CType(sender, Control).BackColor,
-                                                 Color.White),
-                                 X1, Y1, BreiteX, BreiteY)
+                                                 Color.White)
+            e.Graphics.FillRectangle(brush, X1, Y1, BreiteX, BreiteY)
+        End Using
     End Sub
 
     Private Sub txt_Statusausgabe_TextChanged(sender As Object, e As EventArgs)
