@@ -97,12 +97,15 @@ Partial Public Class frm_backoffice
 
         Dim sql As String = "SELECT COUNT(*) FROM Rechnungen WHERE TagAbNr=0"
         Dim con As New OleDb.OleDbCommand(sql, conn)
-        con.Connection.Open()
-        ' ExecuteScalar returns an Object, and the COUNT result is implicitly converted to Integer
-        ' here.
-        buchung = con.ExecuteScalar()
-        con.Connection.Close()
-        con.Dispose()
+        Try
+            con.Connection.Open()
+            ' ExecuteScalar returns an Object, and the COUNT result is implicitly converted to Integer
+            ' here.
+            buchung = con.ExecuteScalar()
+        Finally
+            con.Connection.Close()
+            con.Dispose()
+        End Try
         If buchung > 0 Then Return 3
 
         Return 0
@@ -141,6 +144,9 @@ Partial Public Class frm_backoffice
             IO.Compression.ZipFile.ExtractToDirectory(OpenFileDialog1.FileName, ZielOrdner)
         Catch ex As Exception
             MessageboxSelf("Fehler beim automatischen Extrahieren der ZIP-Datei. Möglicherweise ist diese beschädigt, enthält Dateien mit ungültigen Zeichen oder ist keine TorleVia FlexX PRO Sicherungsdatei." & vbNewLine & vbNewLine & ex.Message & vbNewLine & vbNewLine & "Sie können alle Dateien (ausgenommen .exe) auch manuell in den QuavoTra Ordner kopieren.", "Wiederherstellung nur manuell möglich", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Me.Cursor = Cursors.Default
+            Me.Enabled = True
+            Exit Sub
         End Try
         'Testen ob es eine gültige Datensicherung ist
         For Each Datei In My.Computer.FileSystem.GetFiles(ZielOrdner)
@@ -158,10 +164,16 @@ Partial Public Class frm_backoffice
             Exit Sub
         End If
         'Alle Dateien zurückspielen
+        If Not IO.File.Exists(IO.Path.Combine(ZielOrdner, "Artikel.bfp")) Then
+            MessageboxSelf("Diese Sicherungsdatei enthält keine Artikeldaten.", "Nicht möglich", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Me.Cursor = Cursors.Default
+            Me.Enabled = True
+            Exit Sub
+        End If
         IO.File.Delete(IO.Path.Combine(FlexX_Datenverzeichnis, "Artikel.bfp"))
         ' The old file is deleted first because File.Copy without overwrite throws if the target
-        ' exists. Artikel.bfp is not part of the validity check, so a backup without it fails
-        ' here.
+        ' exists. Artikel.bfp is not part of the validity check, so a backup without it is
+        ' rejected above.
         IO.File.Copy(IO.Path.Combine(ZielOrdner, "Artikel.bfp"), IO.Path.Combine(FlexX_Datenverzeichnis, "Artikel.bfp"))
         ' These deletions work on the extracted copy, not the data folder. Matching touch key
         ' files, images and table plans are therefore not carried over by the DirectoryCopy below.
@@ -184,19 +196,13 @@ Partial Public Class frm_backoffice
         Next
 
         DirectoryCopy(IO.Path.Combine(ZielOrdner, "Touch"), IO.Path.Combine(FlexX_Datenverzeichnis, "Touch"), True)
-        ' GetFiles throws when a folder is missing. Any missing folder skips every later step in
-        ' this block, including copying a folder that does exist.
+        ' GetFiles throws when a folder is missing. A missing folder skips the remaining steps
+        ' for that folder only.
         Try
             For Each Datei In My.Computer.FileSystem.GetFiles(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_1"), FileIO.SearchOption.SearchAllSubDirectories, "Touch*.bfpdat")
                 IO.File.Delete(Datei)
             Next
-            For Each Datei In My.Computer.FileSystem.GetFiles(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_2"), FileIO.SearchOption.SearchAllSubDirectories, "Touch*.bfpdat")
-                IO.File.Delete(Datei)
-            Next
             For Each Datei In My.Computer.FileSystem.GetFiles(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_1"), FileIO.SearchOption.SearchAllSubDirectories, "*Touch*.bfpdat")
-                IO.File.Delete(Datei)
-            Next
-            For Each Datei In My.Computer.FileSystem.GetFiles(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_2"), FileIO.SearchOption.SearchAllSubDirectories, "*Touch*.bfpdat")
                 IO.File.Delete(Datei)
             Next
             For Each Datei In My.Computer.FileSystem.GetFiles(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_1"), FileIO.SearchOption.SearchAllSubDirectories, "*.png")
@@ -208,6 +214,17 @@ Partial Public Class frm_backoffice
             For Each Datei In My.Computer.FileSystem.GetFiles(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_1"), FileIO.SearchOption.SearchAllSubDirectories, "PDATisch*.*")
                 IO.File.Delete(Datei)
             Next
+            DirectoryCopy(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_1"), IO.Path.Combine(FlexX_Datenverzeichnis, "Touch_Alternativ_1"), True)
+        Catch
+            'Die Ordner gibt es nicht-Damit ist es nur eine Demoinstallation.
+        End Try
+        Try
+            For Each Datei In My.Computer.FileSystem.GetFiles(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_2"), FileIO.SearchOption.SearchAllSubDirectories, "Touch*.bfpdat")
+                IO.File.Delete(Datei)
+            Next
+            For Each Datei In My.Computer.FileSystem.GetFiles(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_2"), FileIO.SearchOption.SearchAllSubDirectories, "*Touch*.bfpdat")
+                IO.File.Delete(Datei)
+            Next
             For Each Datei In My.Computer.FileSystem.GetFiles(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_2"), FileIO.SearchOption.SearchAllSubDirectories, "*.png")
                 IO.File.Delete(Datei)
             Next
@@ -217,7 +234,6 @@ Partial Public Class frm_backoffice
             For Each Datei In My.Computer.FileSystem.GetFiles(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_2"), FileIO.SearchOption.SearchAllSubDirectories, "PDATisch*.*")
                 IO.File.Delete(Datei)
             Next
-            DirectoryCopy(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_1"), IO.Path.Combine(FlexX_Datenverzeichnis, "Touch_Alternativ_1"), True)
             DirectoryCopy(IO.Path.Combine(ZielOrdner, "Touch_Alternativ_2"), IO.Path.Combine(FlexX_Datenverzeichnis, "Touch_Alternativ_2"), True)
 
         Catch
@@ -345,7 +361,7 @@ Partial Public Class frm_backoffice
         My.Settings.nichtbeendet = False
         My.Settings.Save()
         Me.Cursor = Cursors.Default
-        End
+        If Code = "124578" Then End
     End Sub
 
     Private Sub ToolStripMenuItem14_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem14.Click
@@ -360,8 +376,12 @@ Partial Public Class frm_backoffice
             ' With no WHERE clause, all three stock fields of every article are set to zero.
             Dim sql As String = "Update Artikel Set Lager1=0, Lager2=0, Lager3=0;"
             Dim command As New OleDb.OleDbCommand(sql, conn)
-            command.ExecuteNonQuery()
-            conn.Close()
+            Try
+                command.ExecuteNonQuery()
+            Finally
+                command.Dispose()
+                conn.Close()
+            End Try
             ' The article list is reloaded so cached stock values match the zeroed database.
             LadeArtikelDatenbank(0, "")
             ErrorLog("Manuelles löschen aller Lagerstände", False)
