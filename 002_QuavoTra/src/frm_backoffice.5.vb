@@ -72,6 +72,7 @@ Partial Public Class frm_backoffice
             End If
 
 
+            Try
             'Alle Dateien finden:
             Dim FileList() As String = System.IO.Directory.GetFiles(My.Settings.FlexX_Datenverzeichnis, "*.*", IO.SearchOption.AllDirectories)
 
@@ -128,7 +129,7 @@ Partial Public Class frm_backoffice
             End If
 
             'Vor dem Speichervorgang:
-            Dim Dateiname_Ziel As String = "FlexX_Sicherung_" & System.Environment.MachineName & "_" & Now.ToShortDateString & ".zip"
+            Dim Dateiname_Ziel As String = "FlexX_Sicherung_" & System.Environment.MachineName & "_" & Now.ToShortDateString.Replace("/", "-") & ".zip"
 
             lbl_Sicherungstext.Text &= vbNewLine & "Sicherung von " & FormatNumber(SpeicherMenge / 1024 / 1024, 2) & " MB wird durchgeführt ..."
             ProgressBar_Sicherung.Value = 10
@@ -147,6 +148,9 @@ Partial Public Class frm_backoffice
                 SchreibeAenderungsProtokollEintrag(0, 0, 0, 0, "Datensicherung " & Dateiname_Ziel, "", 0)
 
                 Warte(2)
+            Catch ex As Exception
+                MessageboxSelf("Es ist ein Problem bei der Datensicherung aufgetreten:" & vbNewLine & vbNewLine & ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End Try
             Catch ex As Exception
                 MessageboxSelf("Es ist ein Problem bei der Datensicherung aufgetreten:" & vbNewLine & vbNewLine & ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
@@ -182,7 +186,10 @@ Partial Public Class frm_backoffice
         ' read.
         Dim EFSTA_State_Ausgabe As String = GetEFSTA_STATE_V2()
 
-        PrintDialog1.ShowDialog()
+        If PrintDialog1.ShowDialog() <> DialogResult.OK Then
+            VPE_Auswahl.Dispose()
+            Exit Sub
+        End If
         If VPE_Auswahl.IsOpen = True Then VPE_Auswahl.CloseDoc()
         VPE_Auswahl.OpenDoc()
         VPE_Auswahl.SaveFileName = "Nullbeleg_TorleViaFlexX.pdf"
@@ -264,6 +271,8 @@ Partial Public Class frm_backoffice
         Y_Pos += VPE_Auswahl.nHeight + 6
         ' False prints without VPE's own setup dialog, using the printer picked at 169.
         VPE_Auswahl.PrintDoc(False)
+        VPE_Auswahl.CloseDoc()
+        VPE_Auswahl.Dispose()
     End Sub
 
     Private Sub OffenePostenVerwaltungToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OffenePostenVerwaltungToolStripMenuItem.Click
