@@ -21,6 +21,7 @@ Partial Public Class frm_backoffice
             ' The form stays disabled for the whole import, so the menu cannot start a second run
             ' while files are being written.
             Me.Enabled = False
+            Try
 
             ' Files are handled in the order GetFiles returns them, and no order is guaranteed. No
             ' .exp step reads a .bfp or .dat file copied in this loop. The Artikel.bfp changes
@@ -414,19 +415,24 @@ Partial Public Class frm_backoffice
             SpalteInDatenbankEinfuegen(Path.Combine(FlexX_Datenverzeichnis, "Artikel.bfp"), DatenbankPasswort, "artikel", "Shopreihung", "INTEGER")
 
             'Schankanlagennummer löschen
-            Dim myConnBizTMG2 As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Path.Combine(FlexX_Datenverzeichnis, "Artikel.bfp") & "; Jet OLEDB:Database Password=" & DatenbankPasswort & ";")
+            Using myConnBizTMG2 As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Path.Combine(FlexX_Datenverzeichnis, "Artikel.bfp") & "; Jet OLEDB:Database Password=" & DatenbankPasswort & ";")
             myConnBizTMG2.Open()
             Dim myStrSQLXX As String = "ALTER TABLE artikel DROP COLUMN Schankanlagennummer;"
             Dim myComBizTMGXX As New OleDbCommand(myStrSQLXX, myConnBizTMG2)
+            Try
             ' The column must exist in the imported database. If it does not, ExecuteNonQuery
             ' throws an OleDbException and the import stops here.
             myComBizTMGXX.ExecuteNonQuery()
             myStrSQLXX = "ALTER TABLE artikel DROP COLUMN FarbeGroesseInfo;"
+            myComBizTMGXX.Dispose()
             myComBizTMGXX = New OleDbCommand(myStrSQLXX, myConnBizTMG2)
             myComBizTMGXX.ExecuteNonQuery()
             myConnBizTMG2.Close()
+            Finally
             myComBizTMGXX.Dispose()
+            End Try
             myConnBizTMG2.Dispose()
+            End Using
 
             ' This runs after the loop, so it uses the imported group names. If the folder had no
             ' Artikelgruppen file, the groups loaded earlier are used.
@@ -450,7 +456,9 @@ Partial Public Class frm_backoffice
             Next
             SpeichereZahlungsarten()
 
+            Finally
             Me.Enabled = True
+            End Try
             MessageboxSelf("Der Import der Grunddaten wurde abgeschlossen. Bitte beachten Sie nun die Hinweise im Handbuch für die weitere Vorgangsweise zur Wiederherstellung/Neugenerierung der Daten.", "Import abgeschlossen", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
 
