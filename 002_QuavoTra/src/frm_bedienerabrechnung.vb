@@ -142,6 +142,8 @@ Public Class frm_bedienerabrechnung
             If VPEReport.IsOpen Then
                 ErrorLog(" VPE Dokument noch offen Tagab (Doppelklick)", False)
                 MsgBox("Debug-Info: zu schnell hintereinander, vpe dokument noch offen")
+                Me.Enabled = True
+                Me.Cursor = Cursors.Default
                 Exit Sub
             End If
             VPEReport.OpenDoc()
@@ -762,8 +764,8 @@ Public Class frm_bedienerabrechnung
         End If
 
         Dim DateienA(10) As String
-        ' The short date becomes part of the file name, so its separators must be valid in a path.
-        Dim PDF_Datei As String = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Mitarbeiterbericht_" & FormatDateTime(Now, DateFormat.ShortDate) & ".pdf")
+        ' The short date becomes part of the file name, with slashes replaced by dashes.
+        Dim PDF_Datei As String = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Mitarbeiterbericht_" & FormatDateTime(Now, DateFormat.ShortDate).Replace("/", "-") & ".pdf")
         VPEReport.WriteDoc(PDF_Datei)
 
         ' The attachment goes into index 1 of the array, and only if WriteDoc produced the file.
