@@ -79,11 +79,10 @@ Partial Public Class frm_belegsuche
         StartZeit = " 00:00:00"
         EndZeit = " 23:59:59"
 
-        ' Left(…, 11) keeps the date and its trailing space only where the culture writes dates as
-        ' 10 characters; shorter formats pull part of the time into the string. Starttag and
+        ' ToShortDateString keeps only the date part in the culture's own format. Starttag and
         ' Endtag span the whole selected day.
-        Starttag = Date.Parse(Microsoft.VisualBasic.Left(MonthCalendar1.SelectionStart.ToString, 11) & StartZeit)
-        Endtag = Date.Parse(Microsoft.VisualBasic.Left(MonthCalendar1.SelectionStart.ToString, 11) & EndZeit)
+        Starttag = Date.Parse(MonthCalendar1.SelectionStart.ToShortDateString & StartZeit)
+        Endtag = Date.Parse(MonthCalendar1.SelectionStart.ToShortDateString & EndZeit)
 
         ComboBox_Jahr.Text = Now.Year.ToString
 
