@@ -227,8 +227,8 @@ Partial Public Class frm_belegsuche
         EndZeit = " 23:59:59"
         ' Both bounds use SelectionStart, so the reset covers exactly today from 00:00:00 to
         ' 23:59:59.
-        Starttag = Date.Parse(Microsoft.VisualBasic.Left(MonthCalendar1.SelectionStart.ToString, 11) & StartZeit)
-        Endtag = Date.Parse(Microsoft.VisualBasic.Left(MonthCalendar1.SelectionStart.ToString, 11) & EndZeit)
+        Starttag = Date.Parse(MonthCalendar1.SelectionStart.ToShortDateString & StartZeit)
+        Endtag = Date.Parse(MonthCalendar1.SelectionStart.ToShortDateString & EndZeit)
         DateTimePicker_DateVon.Value = Starttag
         DateTimePicker_DateBis.Value = Endtag
 
@@ -541,14 +541,14 @@ Partial Public Class frm_belegsuche
         ' "12 | …", InStr gives 4, so 2 characters ("12") are taken.
         Dim I As Integer = InStr(ComboBox_Tagab.Text, "|") - 2
 
-        If Not IsNumeric(Microsoft.VisualBasic.Left(ComboBox_Tagab.Text, I)) Then
+        If I < 0 OrElse Not IsNumeric(Microsoft.VisualBasic.Left(ComboBox_Tagab.Text, I)) Then
             Exit Sub
         End If
         TaganVon = CLng(Microsoft.VisualBasic.Left(ComboBox_Tagab.Text, I))
 
         Dim J As Integer = InStr(ComboBox_TagabBis.Text, "|") - 2
 
-        If Not IsNumeric(Microsoft.VisualBasic.Left(ComboBox_TagabBis.Text, J)) Then
+        If J < 0 OrElse Not IsNumeric(Microsoft.VisualBasic.Left(ComboBox_TagabBis.Text, J)) Then
             ' If the end entry has no number, the range collapses to the single start closing.
             TaganBis = TaganVon
         Else
