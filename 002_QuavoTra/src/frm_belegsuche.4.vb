@@ -51,10 +51,9 @@ Partial Public Class frm_belegsuche
         KombiniereSQLundCasteDieAbfrageUmsaetze()
 
         BelegsucheTitel = TextBox_BelegsucheTitel.Text
-        ' With an empty title the default is stored in BelegsucheTitel, but no report is produced.
+        ' With an empty title the default is stored in BelegsucheTitel and used for the report.
         If BelegsucheTitel = "" Then
             BelegsucheTitel = "Erweiterte Belegsuche"
-            Me.Cursor = Cursors.Default : Exit Sub
         End If
 
         ' Bed stays 0 when no operator is chosen or the name matches no entry. Otherwise it holds
@@ -90,18 +89,18 @@ Partial Public Class frm_belegsuche
                 ZeigePDF(Path.Combine(FlexX_Datenverzeichnis, "PDF", "Belegsuche.pdf"), Report)
             End If
         Else
-            If My.Settings.EmailAktiv = False Then MessageboxSelf("Email Versand wurde nicht konfiguriert?", "Konfiguration erforderlich", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub
+            If My.Settings.EmailAktiv = False Then MessageboxSelf("Email Versand wurde nicht konfiguriert?", "Konfiguration erforderlich", MessageBoxButtons.OK, MessageBoxIcon.Error) : Me.Cursor = Cursors.Default : Exit Sub
             Dim EmpfaengerEmail As String
             EmpfaengerEmail = My.Settings.LetzterEmailEmpfaenger
             EmpfaengerEmail = InputboxSelf("Bitte Empfänger Email-Adresse eingeben:", "PDF per Email versenden", EmpfaengerEmail, False)
-            If EmpfaengerEmail = "" Then Exit Sub
-            If EmpfaengerEmail = "" Or InStr(EmpfaengerEmail, "@") = 0 Or InStr(EmpfaengerEmail, ".") = 0 Then MessageboxSelf("Email-Adresse ungültig!", "Email-Adresse ungültig!", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub
+            If EmpfaengerEmail = "" Then Me.Cursor = Cursors.Default : Exit Sub
+            If EmpfaengerEmail = "" Or InStr(EmpfaengerEmail, "@") = 0 Or InStr(EmpfaengerEmail, ".") = 0 Then MessageboxSelf("Email-Adresse ungültig!", "Email-Adresse ungültig!", MessageBoxButtons.OK, MessageBoxIcon.Error) : Me.Cursor = Cursors.Default : Exit Sub
             ' The array has slots 0 to 10. Only slot 1 is filled, and only if the PDF was actually
             ' written.
             Dim Anhaenge(10) As String
             ' The file name carries only the date, so a second mail on the same day overwrites the
             ' first attachment.
-            Dim Dateipfad1 As String = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Belegsuche_Bericht_vom_" & FormatDateTime(Now, DateFormat.ShortDate) & ".pdf")
+            Dim Dateipfad1 As String = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Belegsuche_Bericht_vom_" & FormatDateTime(Now, DateFormat.ShortDate).Replace("/", "-") & ".pdf")
             Report.WriteDoc(Dateipfad1)
             If System.IO.File.Exists(Dateipfad1) Then Anhaenge(1) = Dateipfad1
             NeueEmailSenden(EmpfaengerEmail, "", "", "TorleVia FlexX PRO - Belegsuche-Bericht vom " & FormatDateTime(Now, DateFormat.LongDate) & " " & My.Settings.EmailBetreffZusatz,
@@ -309,7 +308,7 @@ Partial Public Class frm_belegsuche
         ' An empty input or the unchanged default text is treated as a cancel and leaves no custom
         ' query set.
         If EigeneSQLAbfrage = "" Or EigeneSQLAbfrage = "SELECT * FROM " & Tabelle & " WHERE Tisch = 0" Then EigeneSQLAbfrage = "" : Exit Sub
-        If InStr(EigeneSQLAbfrage.ToUpper, "INSERT") <> 0 Or InStr(EigeneSQLAbfrage.ToUpper, "DELETE") <> 0 Or InStr(EigeneSQLAbfrage.ToUpper, "UPDATE") <> 0 Or InStr(EigeneSQLAbfrage.ToUpper, "SET ") <> 0 Then
+        If InStr(EigeneSQLAbfrage.ToUpper, "INSERT") <> 0 Or InStr(EigeneSQLAbfrage.ToUpper, "DELETE") <> 0 Or InStr(EigeneSQLAbfrage.ToUpper, "UPDATE") <> 0 Or InStr(EigeneSQLAbfrage.ToUpper, "SET ") <> 0 Or InStr(EigeneSQLAbfrage.ToUpper, "DROP ") <> 0 Or InStr(EigeneSQLAbfrage.ToUpper, "ALTER ") <> 0 Then
             MessageboxSelf("Manipulative Abfragen sind in dieser Datenbank nicht erlaubt. Verwenden Sie nur lesende Abfragen!", "Nicht erlaubt", MessageBoxButtons.OK, MessageBoxIcon.Error)
             EigeneSQLAbfrage = "" : Exit Sub
         End If
@@ -405,7 +404,7 @@ Partial Public Class frm_belegsuche
             ' The closing entries are read as "number | ...": for "125 | 03.05." InStr finds the
             ' bar at 5, Stelle is 3, and Left returns "125". A non-numeric prefix keeps the
             ' date-range title.
-            Dim Stelle As Integer = InStr(ComboBox_Tagab.Text, "|") - 2
+            Dim Stelle As Integer = Math.Max(InStr(ComboBox_Tagab.Text, "|") - 2, 0)
             If IsNumeric(Microsoft.VisualBasic.Left(ComboBox_Tagab.Text, Stelle)) = False Then
             Else
                 BelegsucheTitel = "Tagab-Nr.: " & Microsoft.VisualBasic.Left(ComboBox_Tagab.Text, Stelle)
@@ -415,7 +414,7 @@ Partial Public Class frm_belegsuche
         If ComboBox_TagabBis.Text <> "" Then
             ' Only the number of the end closing is appended, giving a title such as "Tagab-Nr.:
             ' 125 - 130".
-            Dim Stelle As Integer = InStr(ComboBox_TagabBis.Text, "|") - 2
+            Dim Stelle As Integer = Math.Max(InStr(ComboBox_TagabBis.Text, "|") - 2, 0)
             If IsNumeric(Microsoft.VisualBasic.Left(ComboBox_TagabBis.Text, Stelle)) = False Then
             Else
                 BelegsucheTitel = BelegsucheTitel & " - " & Microsoft.VisualBasic.Left(ComboBox_TagabBis.Text, Stelle)
