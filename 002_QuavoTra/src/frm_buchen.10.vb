@@ -26,8 +26,8 @@ Partial Public Class frm_buchen
 
         Dim ZahlartengleichmitFormularauswahl As Boolean = False
         ' This sentinel value makes the method ask for form and printer. The choice overwrites the
-        ' payment method's settings for this run, and the sentinel is restored after a successful
-        ' booking.
+        ' payment method's settings for this run, and the sentinel is restored when the method
+        ' ends.
         If Zahlungsarten(ZA).Formular = "Formular- und Druckerauswahl zeigen" Then
             ZahlartengleichmitFormularauswahl = True
             Druckervorwahlstring = Zahlungsarten(ZA).Drucker
@@ -36,6 +36,7 @@ Partial Public Class frm_buchen
             Zahlungsarten(ZA).Drucker = Druckervorwahlstring
             Zahlungsarten(ZA).Formular = FormularString
         End If
+        Try
 
 
         Dim zahlungszusatztext As String = ""
@@ -184,11 +185,7 @@ Partial Public Class frm_buchen
                     Exit Sub
                 End If
 
-                ' The top-up is credited and saved before any payment is taken. This is why the
-                ' payment dialog further down refuses cancellation while a top-up is present.
-                KundenInfo.Kontostand += KundenKartenAufladungVorwahl
-
-                AktualisiereKundeInDatenbank(KundenInfo.Kundennummer)
+                ' The top-up is credited and saved further down, once the payment is settled.
             Else
 
                 ' Without an active customer card, top-up (KKSUM) and point redemption (KKPUNKT)
@@ -276,8 +273,8 @@ Partial Public Class frm_buchen
 
             ' Takeaway pricing runs after the discount. A non-zero Preis6 replaces the possibly
             ' discounted price together with the tax rate. With KeinAHPreis only the tax rate
-            ' switches to Steuer6 and the price stays. Only items found in Artikelliste count
-            ' toward the new total.
+            ' switches to Steuer6 and the price stays. Items not found in Artikelliste keep their
+            ' price and still count toward the new total.
             If Zahlungsarten(ZA).AusserHaus Then
 
                 Dim summeaußerHaus As Double = 0
@@ -300,9 +297,10 @@ Partial Public Class frm_buchen
                                         End If
                                     End If
 
-                                    summeaußerHaus += TischArtikelListe(i).Preis * TischArtikelListe(i).Menge
+                                    Exit For
                                 End If
                             Next
+                            summeaußerHaus += TischArtikelListe(i).Preis * TischArtikelListe(i).Menge
                         End If
 
                     End If
@@ -343,10 +341,11 @@ AuswahlBetragerneut:
                         frm_Zahlungsterminal.TextBox_teilbetrag.Text = ""
 
                         ' With KeineUnbarEinblendung the dialog is skipped, so SummeTransfer stays
-                        ' at summe2 and BarTeilbetrag stays 0.
+                        ' at summe2 and BarTeilbetrag is the part the card cannot cover.
                         If KeineUnbarEinblendung = False Then
                             frm_Zahlungsterminal.ShowDialog()
                         Else
+                            BarTeilbetrag = summe2 - fälligerbarbetrag
                         End If
 
                         NichtAbbrechbar = True
@@ -380,8 +379,8 @@ AuswahlBetragerneut2:
                     Else
                     End If
 
-                    ' Cancelling is refused while a top-up is on the bill, because the card
-                    ' balance was already raised above. The dialog is simply shown again.
+                    ' Cancelling is refused while a top-up is on the bill. The dialog is simply
+                    ' shown again.
                     If SummeTransfer = -3333 And KundenKartenAufladungVorwahl <> 0 Then
                         MessageboxSelf("Abbruch der Zahlung bei Kundenkartenaufladung nicht erlaubt!" & vbNewLine & vbNewLine & "Lösung: Rechnung abschließen und Zahlung nachträglich stornieren.", "Abbrechen nicht möglich!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         SummeTransfer = summe2
@@ -438,7 +437,7 @@ AuswahlBetragerneut2:
 
             End If
 
-            If Zahlungsarten(ZA).GegebenRueckgeld = True And Zahlungsarten(ZA).Unbar = False Then
+            If Zahlungsarten(ZA).GegebenRueckgeld = True And (Zahlungsarten(ZA).Unbar = False Or BarTeilbetrag <> 0) Then
 
                 If Zahlungsarten(ZA).Unbar = True And BarTeilbetrag <> 0 Then
 
@@ -476,8 +475,8 @@ AuswahlBetragerneut2:
 
                 ' Merges each sub-line into its parent line: a row j whose InterneSubID equals row
                 ' i's InterneID, with the same tax rate and the same Untertisch, and that
-                ' Untertisch equals Platz. With Platz = -1 nothing merges unless Untertisch is
-                ' itself -1. Example: parent quantity 2 at 5.00 and sub-line quantity 2 at 1.00
+                ' Untertisch equals Platz. With Platz = -1 lines of every Untertisch merge.
+                ' Example: parent quantity 2 at 5.00 and sub-line quantity 2 at 1.00
                 ' give a parent at 6.00 and a sub-line at 0.00. With opposite quantities the
                 ' sub-line price is subtracted instead. The sub-line keeps its quantity, so it is
                 ' still written to Umsaetze, at price 0.
@@ -487,7 +486,7 @@ AuswahlBetragerneut2:
 
                     For junc = 1 To maxarray
 
-                        If TischArtikelListe(i).InterneID = TischArtikelListe(junc).InterneSubID And TischArtikelListe(i).Steuer = TischArtikelListe(junc).Steuer And TischArtikelListe(i).Untertisch = TischArtikelListe(junc).Untertisch And TischArtikelListe(i).Untertisch = Platz Then
+                        If TischArtikelListe(i).InterneID = TischArtikelListe(junc).InterneSubID And TischArtikelListe(i).Steuer = TischArtikelListe(junc).Steuer And TischArtikelListe(i).Untertisch = TischArtikelListe(junc).Untertisch And (Platz = -1 Or TischArtikelListe(i).Untertisch = Platz) Then
 
                             If TischArtikelListe(i).Menge = TischArtikelListe(junc).Menge Then
 
@@ -547,8 +546,8 @@ AuswahlBetragerneut2:
 
                 DruckDaten.Rechnungsnummer = rechnungsnummertemp
 
-                ' Appends one quoted, semicolon-separated line per slot of the chosen Platz, in
-                ' the system default encoding.
+                ' Appends one quoted, semicolon-separated line per used slot of the chosen Platz,
+                ' in the system default encoding.
                 Dim filename As String = IO.Path.Combine(My.Settings.HotelsoftwareSyncPfad, "HS3CASH.IN")
                 'File in Line schreiben
 
@@ -556,7 +555,7 @@ AuswahlBetragerneut2:
 
                     Dim i2 As Integer
                     For i2 = 1 To maxarray
-                        If Platz = -1 Or TischArtikelListe(i2).Untertisch = Platz Then
+                        If TischArtikelListe(i2).Menge <> 0 And (Platz = -1 Or TischArtikelListe(i2).Untertisch = Platz) Then
                             sw.WriteLine("""" & DruckDaten.ZimmerBuchungsNummer & """;""" & DruckDaten.Rechnungsnummer & """;""" & Now.ToString("dd.MM.yyyy") & """;""" & Now.ToString("HH:mm") & """;""" & TischArtikelListe(i2).Menge.ToString() & """;""" & TischArtikelListe(i2).Artikelnummer & """;""" & TischArtikelListe(i2).Bezeichnung & """;""" & TischArtikelListe(i2).Steuer.ToString() & """;""" & TischArtikelListe(i2).Preis.ToString("#0.00") & """;""" & (TischArtikelListe(i2).Menge * TischArtikelListe(i2).Preis).ToString("#0.00") & """;""" & My.Settings.Waehrungskuerzel & """;""" & BedienerIndex.ToString() & """;""" & Bediener(BedienerIndex).Name & """")
                         End If
                     Next
@@ -582,6 +581,12 @@ AuswahlBetragerneut2:
 
                 DruckDaten.Rechnungsnummer = rechnungsnummertemp
 
+            End If
+
+            ' The top-up is credited and saved once the payment is settled.
+            If KundenKartenAufladungVorwahl <> 0 Then
+                KundenInfo.Kontostand += KundenKartenAufladungVorwahl
+                AktualisiereKundeInDatenbank(KundenInfo.Kundennummer)
             End If
 
             If My.Settings.NachPersonenanzahlFragen = True Then
@@ -976,13 +981,18 @@ AuswahlBetragerneut2:
                         MyCommand.Parameters.AddWithValue("@Artikelgruppe", TischArtikelListe(i).Artikelgruppe.ToString)
 
                         Try
-                            ' Retried once after a message and 2 seconds. A second failure throws
-                            ' out of the method with the connection still open.
+                            ' Retried once after a message and 2 seconds. A second failure closes
+                            ' the connection and throws out of the method.
                             MyCommand.ExecuteNonQuery()
                         Catch
                             MsgBox("135 - Datenbank beschäftigt. Möglicherweise falsches Datums- oder Zahlenformat in Windows eingestellt. Bitte klicken Sie auf 'OK' um fortzufahren!", MsgBoxStyle.Information, "Datenbank beschäftigt")
                             Warte(2)
-                            MyCommand.ExecuteNonQuery()
+                            Try
+                                MyCommand.ExecuteNonQuery()
+                            Catch
+                                MyConnectionDatenbank.Close()
+                                Throw
+                            End Try
                         End Try
 
                     End If
@@ -1068,7 +1078,12 @@ ArtikelNochNichtdabei:
                 Catch
                     MsgBox("149 - Datenbank beschäftigt. Bitte klicken Sie auf 'OK' um fortzufahren!", MsgBoxStyle.Information, "Datenbank beschäftigt")
                     Warte(2)
-                    MyCommand.ExecuteNonQuery()
+                    Try
+                        MyCommand.ExecuteNonQuery()
+                    Catch
+                        MyConnectionDatenbank.Close()
+                        Throw
+                    End Try
                 End Try
 
 
@@ -1338,6 +1353,9 @@ ArtikelNochNichtdabei:
             End If
 
         End If
+        Finally
+            If ZahlartengleichmitFormularauswahl = True Then Zahlungsarten(ZA).Formular = "Formular- und Druckerauswahl zeigen"
+        End Try
 
     End Sub
 
