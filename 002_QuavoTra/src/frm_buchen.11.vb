@@ -147,6 +147,7 @@ Partial Public Class frm_buchen
 
         Dim i As Integer
 
+        VariablerPreisArtikelIndex = 0
         For i = 1 To MaxArtikelAnzahlLoaded
 
             If TischArtikelListe(LetzteBuchungsPosition).Artikelnummer = Artikelliste(i).Artikelnummer Then
