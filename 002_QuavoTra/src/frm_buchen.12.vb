@@ -120,6 +120,7 @@ Partial Public Class frm_buchen
         Dim objConnection As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & FlexX_Datenverzeichnis & "Protokoll.bfp; Jet OLEDB:Database Password=" & DatenbankPasswort & ";")
         objCommand = New OleDbCommand
         objConnection.Open()
+        Try
         Dim Eintrag As String = ""
 
         Dim SummeBuchung As Double = 0
@@ -162,7 +163,9 @@ Partial Public Class frm_buchen
                 objCommand.ExecuteNonQuery()
             End If
         Next
-        objConnection.Close()
+        Finally
+            objConnection.Close()
+        End Try
 
         For b = 1 To SnackPos
             Dim MengeFuerRezeptur As Double = TischArtikelListe(b).Menge - TischArtikelListe(b).MengeSchonGebucht
@@ -259,7 +262,11 @@ Partial Public Class frm_buchen
                 BefehlPDA2.Parameters.AddWithValue("@Bediener", Bediener(BedienerIndex).Name & "")
                 BefehlPDA2.Parameters.AddWithValue("@Logeintrag", MobileKennungP & "")
                 BefehlPDA2.Parameters.AddWithValue("@Ferndisplaykennung", TischArtikelListe(i).Drucker2 & "")
-                BefehlPDA2.ExecuteNonQuery()
+                Try
+                    BefehlPDA2.ExecuteNonQuery()
+                Catch
+                    MsgBox("Die Datei Ferndisplay.bfp bitte löschen - neues Format!", Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
+                End Try
             End If
         Next
         VerbindungPDA2.Close()
