@@ -573,9 +573,6 @@ Partial Public Class frm_buchen
 
         For Each sourceitem As ListViewItem In lv1.Items
             Dim newItem As ListViewItem = DirectCast(sourceitem.Clone(), ListViewItem)
-            For Each subitem As ListViewItem.ListViewSubItem In sourceitem.SubItems
-                newItem.SubItems.Add(New ListViewItem.ListViewSubItem(newItem, subitem.Text, subitem.ForeColor, subitem.BackColor, subitem.Font))
-            Next
             lv2.Items.Add(newItem)
         Next
 
