@@ -99,7 +99,7 @@ Partial Public Class frm_buchen
     'Wenn nicht genügend vorhanden ist, dann Abbruch
 
     If Zahlungsarten(ZA).Zahlungsterminal = "Kundenkarte" And (KundenInfo.KarteAktiv = False Or (KundenInfo.Kredit = False And KundenInfo.Debit = False)) Then
-      SperreTischNummer(Tischnummer, False, "")
+      SperreTischNummer(TN, False, "")
       Close()
       Return "Dieser Kunde ist nicht für die Bezahlung mit Kundenkarte berechtigt!"
     End If
@@ -109,7 +109,7 @@ Partial Public Class frm_buchen
         ' This compares against the whole table's stored Summe, not the seat or discounted amount.
         ' Example: balance 20.00 and Summe 25.00 gives -5.00, so the payment is refused.
         If KundenInfo.Kontostand - Tischliste(TN).Summe < 0 Then
-          SperreTischNummer(Tischnummer, False, "")
+          SperreTischNummer(TN, False, "")
           Close()
           Return "Kundenkontostand von " & FormatNumber(KundenInfo.Kontostand, 2) & " reicht nicht aus um die Konsumation zu bezahlen! Bitte an der Kasse aufladen!"
         End If
@@ -118,7 +118,7 @@ Partial Public Class frm_buchen
         ' Credit may go negative down to -Kredithoehe. Example: balance 10.00 and limit 50.00
         ' accept a Summe of 55.00 (-45.00) but refuse 65.00 (-55.00).
         If KundenInfo.Kontostand - Tischliste(TN).Summe < (KundenInfo.Kredithoehe * -1) Then
-          SperreTischNummer(Tischnummer, False, "")
+          SperreTischNummer(TN, False, "")
           Close()
           Return "Restkredit von " & FormatNumber(KundenInfo.Kontostand + KundenInfo.Kredithoehe, 2) & " reicht nicht aus um die Konsumation zu bezahlen! Bitte an der Kasse aufladen!"
         End If
@@ -127,6 +127,8 @@ Partial Public Class frm_buchen
     Kundenaufladung = 0
     Kundenpunkte = 0
     Kundenstempel = 0
+    Dim KontostandVorher = KundenInfo.Kontostand
+    Dim PunktestandVorher = KundenInfo.Punktestand
 
     ' KKSUM positions are balance top-ups. KKPUNKT positions are redeemed points, and their
     ' quantity counts as stamps. Both are summed over all seats.
@@ -162,7 +164,7 @@ Partial Public Class frm_buchen
       ' Top-up and point items require an active customer card, so the settlement stops before
       ' anything is booked.
       If Aufladung = True Then
-        SperreTischNummer(Tischnummer, False, "")
+        SperreTischNummer(TN, False, "")
         Close()
         Return "Keine Kundenkarte angegeben!"
       End If
@@ -206,7 +208,7 @@ Partial Public Class frm_buchen
 
     ' This runs after the discount. An article with a Preis6 replaces the already discounted price
     ' with Preis6. With KeinAHPreis only the tax changes. With Preis6 = 0, price and tax stay as
-    ' they are. Rows whose article is not in Artikelliste are left out of SummeAHBetragFrei.
+    ' they are. Rows whose article is not in Artikelliste keep price and tax and still count.
     If Zahlungsarten(ZA).AusserHaus = True Then
       'Wenn die Zahlungsart -außer Haus- aktiv ist, wird der Preis 6 (Ausser Haus) gerechnet !!!!
       Dim SummeAHBetragFrei As Double
@@ -224,9 +226,9 @@ Partial Public Class frm_buchen
                     TischArtikelListe(im).Steuer = Artikelliste(zz).Steuer6
                   End If
                 End If
-                SummeAHBetragFrei += (TischArtikelListe(im).Preis * TischArtikelListe(im).Menge)
               End If
             Next
+            SummeAHBetragFrei += (TischArtikelListe(im).Preis * TischArtikelListe(im).Menge)
           End If
         End If
       Next
@@ -257,6 +259,11 @@ Partial Public Class frm_buchen
         Case "keine Anbindung", ""
           Kartendaten = ""
         Case "ZVT-Protokoll", "CCV", "HOBEX"
+          If Kundenaufladung <> 0 Then
+            KundenInfo.Kontostand = KontostandVorher
+            AktualisiereKundeInDatenbank(KundenInfo.Kundennummer)
+          End If
+          SperreTischNummer(TN, False, "")
           Return "Terminal-Zahlungen nur an der Kasse möglich"
         Case "Kundenkarte"
           ' The deduction uses the amount after discount and takeaway pricing, and it is stored
@@ -275,10 +282,10 @@ Partial Public Class frm_buchen
         For im2 = 1 To LetzterIndex
           ' Merges an info item into its main item: a row im takes the price of any row im2 whose
           ' InterneSubID equals im's InterneID with the same tax and seat, and the seat must equal
-          ' Platz. The line total is kept. Same quantity: main 2 x 5.00 plus sub 2 x 1.50 becomes
+          ' Platz unless Platz is -1. The line total is kept. Same quantity: main 2 x 5.00 plus sub 2 x 1.50 becomes
           ' 2 x 6.50 and 0. Opposite quantity: 2 x 5.00 plus -2 x 1.50 becomes 2 x 3.50. The sums
           ' above are already taken, so they do not change.
-          If TischArtikelListe(im).InterneID = TischArtikelListe(im2).InterneSubID And TischArtikelListe(im).Steuer = TischArtikelListe(im2).Steuer And TischArtikelListe(im).Untertisch = TischArtikelListe(im2).Untertisch And TischArtikelListe(im).Untertisch = Platz Then
+          If TischArtikelListe(im).InterneID = TischArtikelListe(im2).InterneSubID And TischArtikelListe(im).Steuer = TischArtikelListe(im2).Steuer And TischArtikelListe(im).Untertisch = TischArtikelListe(im2).Untertisch And (Platz = -1 Or TischArtikelListe(im).Untertisch = Platz) Then
             If TischArtikelListe(im).Menge = TischArtikelListe(im2).Menge Then
               TischArtikelListe(im).Preis += TischArtikelListe(im2).Preis
               TischArtikelListe(im2).Preis = 0
@@ -326,8 +333,8 @@ Partial Public Class frm_buchen
       ' semicolon-separated fields. Amounts use the "#0.00" format of the current culture.
       Using outputFile As New StreamWriter(FilePath, True)
         For zz = 1 To LetzterIndex
-          If Platz = -1 Or TischArtikelListe(zz).Untertisch = Platz Then
-            outputFile.WriteLine("""" & DruckDaten.ZimmerBuchungsNummer & """;""" & DruckDaten.Rechnungsnummer & """;""" & Now.ToString("dd.MM.yyyy") & """;""" & Now.ToString("HH:mm") & """;""" & TischArtikelListe(zz).Menge.ToString & """;""" & TischArtikelListe(zz).Artikelnummer & """;""" & TischArtikelListe(zz).Bezeichnung & """;""" & TischArtikelListe(zz).Steuer.ToString & """;""" & TischArtikelListe(zz).Preis.ToString("#0.00") & """;""" & (TischArtikelListe(zz).Menge * TischArtikelListe(zz).Preis).ToString("#0.00") & """;""" & My.Settings.Waehrungskuerzel & """;""" & BedienerIndex.ToString & """;""" & Bediener(BedienerIndex).Name & """")
+          If TischArtikelListe(zz).Menge <> 0 And (Platz = -1 Or TischArtikelListe(zz).Untertisch = Platz) Then
+            outputFile.WriteLine("""" & DruckDaten.ZimmerBuchungsNummer & """;""" & DruckDaten.Rechnungsnummer & """;""" & Now.ToString("dd.MM.yyyy") & """;""" & Now.ToString("HH:mm") & """;""" & TischArtikelListe(zz).Menge.ToString & """;""" & TischArtikelListe(zz).Artikelnummer & """;""" & TischArtikelListe(zz).Bezeichnung & """;""" & TischArtikelListe(zz).Steuer.ToString & """;""" & TischArtikelListe(zz).Preis.ToString("#0.00") & """;""" & (TischArtikelListe(zz).Menge * TischArtikelListe(zz).Preis).ToString("#0.00") & """;""" & My.Settings.Waehrungskuerzel & """;""" & Tischliste(TN).BedienerIndex.ToString & """;""" & Tischliste(TN).BedienerName & """")
           End If
         Next
       End Using
@@ -353,7 +360,7 @@ Partial Public Class frm_buchen
       End If
 
       ' The customer record is saved even when no points were added.
-      AktualisiereKundeInDatenbank(Tischliste(Tischnummer).Kundennummer)
+      AktualisiereKundeInDatenbank(Tischliste(TN).Kundennummer)
     End If
 
     ' #### Rechnungseintrag in die Datenbank vornehmen
@@ -432,7 +439,7 @@ Partial Public Class frm_buchen
       EFSTA_esrMesgErr = SendEFSTA_V2(EFSTA_esrString)
     ElseIf My.Settings.EFSTA_active = True And My.Settings.EFSTA_Land = 2 Then
       'Überprüfung, ob der Tag mehr als 2 Jahre zurück liegt - dann nicht mehr verwenden.
-      If Tischliste(Tischnummer).Erstellungsdatum < Now.AddYears(-2) Then Tischliste(Tischnummer).Erstellungsdatum = Nothing
+      If Tischliste(TN).Erstellungsdatum < Now.AddYears(-2) Then Tischliste(TN).Erstellungsdatum = Nothing
 
       'EFSTA DEUTSCHLAND
       '########## EFSTA DE V2 ######################
@@ -442,12 +449,12 @@ Partial Public Class frm_buchen
       MDL_EFSTADE.EFSTA_D_ESR(1).T = EFSTA_BruttoA + EFSTA_BruttoB + EFSTA_BruttoC + EFSTA_BruttoD
       MDL_EFSTADE.EFSTA_D_ESR(1).DT = ""
       MDL_EFSTADE.EFSTA_D_ESR(1).DN = "" ' GlobalMobileID wird in Rechnungen unter Kassenstation abgehandelt
-      MDL_EFSTADE.EFSTA_D_ESR(1).Opr = BedienerIndex
-      MDL_EFSTADE.EFSTA_D_ESR(1).OprN = Bediener(BedienerIndex).Name
-      MDL_EFSTADE.EFSTA_D_ESR(1).TP = Tischnummer.ToString
+      MDL_EFSTADE.EFSTA_D_ESR(1).Opr = Tischliste(TN).BedienerIndex
+      MDL_EFSTADE.EFSTA_D_ESR(1).OprN = Tischliste(TN).BedienerName
+      MDL_EFSTADE.EFSTA_D_ESR(1).TP = TN.ToString
       MDL_EFSTADE.EFSTA_D_ESR(1).NFS = "" ' Nur bei Nullsumme nötig! Sofern es doch noch verwendet wird immer noch als Pflichtfeld --> ""
-      MDL_EFSTADE.EFSTA_D_ESR(1).D = Tischliste(Tischnummer).Erstellungsdatum
-      MDL_EFSTADE.EFSTA_D_ESR(1).D0 = Tischliste(Tischnummer).Erstellungsdatum
+      MDL_EFSTADE.EFSTA_D_ESR(1).D = Tischliste(TN).Erstellungsdatum
+      MDL_EFSTADE.EFSTA_D_ESR(1).D0 = Tischliste(TN).Erstellungsdatum
       MDL_EFSTADE.EFSTA_D_ESR(1).TID = ""
       ' Positions keep their slot number as index and PN, so unused slots stay empty in the array.
       ReDim MDL_EFSTADE.EFSTA_D_PosA(MaxArtikelAufTischEver)
@@ -494,10 +501,10 @@ Partial Public Class frm_buchen
 
       'Customer Infos
       ReDim MDL_EFSTADE.EFSTA_D_Ctm(1)
-      If Tischliste(Tischnummer).Kundenname <> "" Or Tischliste(Tischnummer).Kundennummer <> "" Then
-        MDL_EFSTADE.EFSTA_D_Ctm(1).CN = Tischliste(Tischnummer).Kundennummer
+      If Tischliste(TN).Kundenname <> "" Or Tischliste(TN).Kundennummer <> "" Then
+        MDL_EFSTADE.EFSTA_D_Ctm(1).CN = Tischliste(TN).Kundennummer
         MDL_EFSTADE.EFSTA_D_Ctm(1).Cat = "Kunde"
-        MDL_EFSTADE.EFSTA_D_Ctm(1).Nam = Tischliste(Tischnummer).Kundenname
+        MDL_EFSTADE.EFSTA_D_Ctm(1).Nam = Tischliste(TN).Kundenname
         MDL_EFSTADE.EFSTA_D_Ctm(1).Nam2 = ""
         MDL_EFSTADE.EFSTA_D_Ctm(1).Adr = ""
         MDL_EFSTADE.EFSTA_D_Ctm(1).Adr2 = ""
@@ -552,18 +559,23 @@ Partial Public Class frm_buchen
       End If
 
       EFSTA_D_TRA(1).Tag_Label(10) = "Erstbestellung:"
-      EFSTA_D_TRA(1).Tag_Value(10) = Tischliste(Tischnummer).Erstellungsdatum.ToString
+      EFSTA_D_TRA(1).Tag_Value(10) = Tischliste(TN).Erstellungsdatum.ToString
     End If
 
 
 
-    ' Only the Land 0 path sets this value. On "Error" the table is unlocked and an empty string
-    ' is returned, the same value as a completed settlement, with nothing booked.
+    ' Only the Land 0 path sets this value. On "Error" the customer record is restored, the table
+    ' is unlocked and an error text is returned, with nothing booked.
     If EFSTA_esrMesgErr = "Error" Then
       MessageboxSelf("Ein Problem bei der Verbindung zum EFSTA Fiskaldienst ist aufgetreten. Bitte starten Sie TorleVia FlexX erneut!", "EFSTA-Zugriffsproblem", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-      SperreTischNummer(Tischnummer, False, "")
+      If KundenInfo.Kundennummer <> "" Then
+        KundenInfo.Kontostand = KontostandVorher
+        KundenInfo.Punktestand = PunktestandVorher
+        AktualisiereKundeInDatenbank(KundenInfo.Kundennummer)
+      End If
+      SperreTischNummer(TN, False, "")
       ErrorLog("EFSTA Verbindung unterbrochen - PDA Sync", False)
-      Return ""
+      Return "EFSTA Verbindung unterbrochen"
     End If
 
 
@@ -635,7 +647,12 @@ Partial Public Class frm_buchen
           Catch
             MsgBox("136 - Datenbank beschäftigt. Bitte klicken Sie auf 'OK' um fortzufahren!", MsgBoxStyle.Information, "Datenbank beschäftigt")
             Warte(2)
-            Speichercommand.ExecuteNonQuery()
+            Try
+              Speichercommand.ExecuteNonQuery()
+            Catch
+              Datenbankspeicher.Close()
+              Throw
+            End Try
           End Try
         End If
       End If
@@ -668,7 +685,7 @@ Partial Public Class frm_buchen
     If Platz > 0 Then
       TmpString = " (#" & Platz.ToString & ")"
     Else
-      If Tischliste(Tischnummer).MultiTisch = True Then TmpString = " (#All)"
+      If Tischliste(TN).MultiTisch = True Then TmpString = " (#All)"
     End If
 
 
@@ -706,7 +723,12 @@ Partial Public Class frm_buchen
     Catch
       MsgBox("149 - Datenbank beschäftigt. Bitte klicken Sie auf 'OK' um fortzufahren!", MsgBoxStyle.Information, "Datenbank beschäftigt")
       Warte(2)
-      Speichercommand.ExecuteNonQuery()
+      Try
+        Speichercommand.ExecuteNonQuery()
+      Catch
+        Datenbankspeicher.Close()
+        Throw
+      End Try
     End Try
 
     Datenbankspeicher.Close()
