@@ -25,10 +25,10 @@ Partial Public Class frm_buchen
         ListView_Buchung.Columns(0).Width = 0
         ' Widths are percentages of the split value, e.g. 300 gives 45, 141, 39 and 63 pixels (96
         ' % of it in total).
-        ListView_Buchung.Columns(1).Width = (mdl_Hauptmodul.Bildschirmteilung / 100) * 15
-        ListView_Buchung.Columns(2).Width = (mdl_Hauptmodul.Bildschirmteilung / 100) * 47
-        ListView_Buchung.Columns(3).Width = (mdl_Hauptmodul.Bildschirmteilung / 100) * 13
-        ListView_Buchung.Columns(4).Width = (mdl_Hauptmodul.Bildschirmteilung / 100) * 21
+        ListView_Buchung.Columns(1).Width = (My.Settings.Bildschirmteilung / 100) * 15
+        ListView_Buchung.Columns(2).Width = (My.Settings.Bildschirmteilung / 100) * 47
+        ListView_Buchung.Columns(3).Width = (My.Settings.Bildschirmteilung / 100) * 13
+        ListView_Buchung.Columns(4).Width = (My.Settings.Bildschirmteilung / 100) * 21
 
 
         My.Settings.BuchenListViewSpalte0 = ListView_Buchung.Columns(0).Width
