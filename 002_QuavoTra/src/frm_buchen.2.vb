@@ -295,9 +295,10 @@ Partial Public Class frm_buchen
                             ' matching.
                             olecom.Parameters.AddWithValue("@Artikelnummer", Stringsuche)
                             Dim olerd As OleDbDataReader
+                            Dim gefunden As String = ""
+                            Try
                             olecon.Open()
                             olerd = olecom.ExecuteReader()
-                            Dim gefunden As String = ""
                             ' If several rows match, the last one read wins.
                             Do While olerd.Read()
                                 gefunden = olerd("Artikelnummer").ToString
@@ -326,6 +327,11 @@ Partial Public Class frm_buchen
                                 olerd2.Close()
                                 olecon.Close()
                             End If
+                            Catch ex As Exception
+                                ErrorLog(ex.Message, False)
+                            Finally
+                                olecon.Close()
+                            End Try
 
 
                             If gefunden = "" = False Then
