@@ -442,9 +442,9 @@ Partial Public Class frm_buchen
                         End If
                     End If
 
-                    ' This last assignment decides Enabled. The value set from WertEnabled above
-                    ' and the result of the permission check are both replaced by it.
-                    If Touchtasten(Tastennummer).WertEnabled = False Then
+                    ' This last assignment decides Enabled. It combines WertEnabled with the
+                    ' result of the permission check.
+                    If Touchtasten(Tastennummer).WertEnabled = False Or (Bediener(BedienerIndex).ManagerRecht = False And Bediener(BedienerIndex).Sonderberechtigung2 = False And Touchtasten(Tastennummer).ZeigeNurWennSonderberechtigung2 = True) Then
                         .Enabled = False
                     Else
                         .Enabled = True
