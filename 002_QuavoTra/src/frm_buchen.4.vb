@@ -519,9 +519,9 @@ Partial Public Class frm_buchen
 
                 ' A leading "-" gives a negative preset, e.g. "-2" gives -2.
                 If Strings.Left(ZiffernBlockInhalt, 1) <> "-" Then
-                    Vorwahlmenge = ZiffernBlockInhalt
+                    If IsNumeric(ZiffernBlockInhalt) Then Vorwahlmenge = ZiffernBlockInhalt
                 Else
-                    Vorwahlmenge = Replace(ZiffernBlockInhalt, "-", "") * -1
+                    If IsNumeric(Replace(ZiffernBlockInhalt, "-", "")) Then Vorwahlmenge = Replace(ZiffernBlockInhalt, "-", "") * -1
                 End If
         End Select
 
