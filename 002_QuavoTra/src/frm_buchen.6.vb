@@ -47,10 +47,9 @@ Partial Public Class frm_buchen
             If Artikelliste(i).Artikelnummer = Artikelnummer Then
 
                 'Gesamtpreiscehck
-                Dim GesamtPreis As Double = Artikelliste(i).Preis1 * Vorwahlmenge
+                Dim GesamtPreis As Double = Artikelliste(i).Preis1 * If(Vorwahlmenge <> 0, Vorwahlmenge, If(Menge <> 0, Menge, 1))
 
-                ' Uses Vorwahlmenge as it stands before it is defaulted from Menge. When it is
-                ' still 0 here, the product is 0 and the check passes.
+                ' Uses the quantity that will be booked: Vorwahlmenge, else Menge, else 1.
                 If GesamtPreis < -100000 Or GesamtPreis > 100000 Then
 
                     MessageboxSelf("Die gebuchte Summe befindet sich außerhalb des erlaubten Rahmens von -100.000 bis +100.000 und wird daher nicht gebucht!", "Summe zu hoch", MessageBoxButtons.OK, MessageBoxIcon.Error)
