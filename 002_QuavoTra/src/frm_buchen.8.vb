@@ -82,7 +82,7 @@ Partial Public Class frm_buchen
                         ' InterneID on the same Untertisch. They are placed directly under it, so
                         ' each main row is followed by its own sub-rows.
                         If mdl_Hauptmodul.TischArtikelListe(j).AngezeigtTemp = False And
-                            mdl_Hauptmodul.TischArtikelListe(j).Menge <> 0 And
+                            (mdl_Hauptmodul.TischArtikelListe(j).Menge <> 0 Or (My.Settings.NullMengenAusblenden = False And mdl_Hauptmodul.TischArtikelListe(j).Artikelnummer <> "")) And
                             mdl_Hauptmodul.TischArtikelListe(k).InterneID = mdl_Hauptmodul.TischArtikelListe(j).InterneSubID And
                             mdl_Hauptmodul.TischArtikelListe(k).Untertisch = mdl_Hauptmodul.TischArtikelListe(j).Untertisch Then
 
@@ -520,6 +520,7 @@ Partial Public Class frm_buchen
         ListView_Modifikatoren.Items.Clear() 'Liste leeren
         For z = 0 To Verknuepfung.Count - 1
             Verknuepfung(z) = Trim(Verknuepfung(z))
+            ArtInd2 = 0
             For i = 1 To MaxArtikelAnzahlLoaded
                 If Artikelliste(i).Artikelnummer = Verknuepfung(z) Then
                     ArtInd2 = i
