@@ -338,10 +338,9 @@ Partial Public Class frm_hauptform
         ' columns.
         Dim dingens As Integer = (Me.ClientSize.Width - My.Settings.TischButtonGroesseHilfe) / (My.Settings.TischButtonGroesseB + 2)
         ' Widens the buttons so the columns fill the space: 950 / 9 = 105.6 becomes 106. If the
-        ' column count rounded to 0, this division gives infinity and the conversion to Integer
-        ' throws an OverflowException. The client area therefore has to be wider than the margin
-        ' plus more than half a button.
-        Dim Breite As Integer = (Me.ClientSize.Width - My.Settings.TischButtonGroesseHilfe) / dingens
+        ' column count rounded to 0 or less, the configured TischButtonGroesseB is used as the
+        ' width instead.
+        Dim Breite As Integer = If(dingens > 0, (Me.ClientSize.Width - My.Settings.TischButtonGroesseHilfe) / dingens, My.Settings.TischButtonGroesseB)
         My.Settings.TischButtonBreite = Breite
         My.Settings.TischButtonHoehe = My.Settings.TischButtonGroesseH
         ' Cleared before building, so a build that does not complete leaves a size mismatch and
