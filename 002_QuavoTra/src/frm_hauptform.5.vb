@@ -125,6 +125,11 @@ Partial Public Class frm_hauptform
                                 Tischliste(Tischnummer).BedienerIndex = BedienerIndex
                                 Tischliste(Tischnummer).BedienerName = Bediener(BedienerIndex).Name
                                 SchreibeTischDatenbank(Tischnummer)
+                            Else
+                                Tischnummer = 0
+                                btn_focus.Focus()
+                                Me.Enabled = True
+                                Exit Sub
                             End If
 
                         End If
@@ -383,7 +388,11 @@ doch_wiedereinstieg:
             End If
             ' A pending re-entry table is locked for this station before the dialog reopens for
             ' it.
-            SperreTischNummer(AutomatischerWiedereinstiegTischnummer, True, "")
+            If Not SperreTischNummer(AutomatischerWiedereinstiegTischnummer, True, "") Then
+                MessageboxSelf("Dieser Tisch ist durch " & Tischliste(AutomatischerWiedereinstiegTischnummer).GesperrtDurch & " gesperrt", "Nicht möglich", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                AutomatischerWiedereinstiegTischnummer = 0
+                GoTo normal_weitermachen
+            End If
         End If
         GoTo doch_wiedereinstieg
 
@@ -594,19 +603,21 @@ normal_weitermachen:
 
         SchreibeAenderungsProtokollEintrag(1, 0, BedienerIndex, von, "Tisch umsetzen " & von.ToString & " > " & nach.ToString, "", 0)
 
-        Dim myConnection As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & IO.Path.Combine(FlexX_Datenverzeichnis, "Ferndisplay.bfp") & "; Jet OLEDB:Database Password=;")
-        Dim strsql_update As String
-        ' Jet OLEDB binds parameters by position, so the name given to AddWithValue has no effect.
-        ' The table number is an Integer and is concatenated into the SQL text.
-        strsql_update = "UPDATE Ferndisplay SET Tisch=" & nach.ToString() & " WHERE Buchungsnummer=?;"
-        Dim theAdapter As New OleDbCommand(strsql_update, myConnection)
-        ' The booking ID is read from the target, which now holds the moved order's ID.
-        theAdapter.Parameters.AddWithValue("@Buchungsnummer", Tischliste(nach).Buchungs_ID)
+        Using myConnection As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & IO.Path.Combine(FlexX_Datenverzeichnis, "Ferndisplay.bfp") & "; Jet OLEDB:Database Password=;")
+            Dim strsql_update As String
+            ' Jet OLEDB binds parameters by position, so the name given to AddWithValue has no effect.
+            ' The table number is an Integer and is concatenated into the SQL text.
+            strsql_update = "UPDATE Ferndisplay SET Tisch=" & nach.ToString() & " WHERE Buchungsnummer=?;"
+            Using theAdapter As New OleDbCommand(strsql_update, myConnection)
+                ' The booking ID is read from the target, which now holds the moved order's ID.
+                theAdapter.Parameters.AddWithValue("@Buchungsnummer", Tischliste(nach).Buchungs_ID)
 
-        theAdapter.Connection.Open()
-        Dim i As Integer = CInt(theAdapter.ExecuteScalar())
-        theAdapter.Connection.Close()
-        theAdapter.Dispose()
+                theAdapter.Connection.Open()
+                Dim i As Integer = CInt(theAdapter.ExecuteScalar())
+                theAdapter.Connection.Close()
+                theAdapter.Dispose()
+            End Using
+        End Using
 
     End Sub
 
