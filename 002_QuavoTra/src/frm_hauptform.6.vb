@@ -217,7 +217,7 @@ Partial Public Class frm_hauptform
             .Tag = ""
             .Visible = False
         End With
-        Return MaxBedienerAnzahlEver - 1
+        Return MaxBedienerAnzahlEver + 1
 
     End Function
 
@@ -289,12 +289,17 @@ Partial Public Class frm_hauptform
     Private Sub btn_KundenkarteSofortverkauf_Click(sender As Object, e As EventArgs) Handles btn_KundenkarteSofortverkauf.Click
 
         ' Finde einen freien Tisch
+        Tischnummer = 0
         For i = MaxTischAnzahlEver - 1 To 1 Step -1
             If Not Tischliste(i).belegt And Not Tischliste(i).Gesperrt And Tischliste(i).aktiv Then
                 Tischnummer = i
                 Exit For
             End If
         Next
+        If Tischnummer = 0 Then
+            MsgBox("Kein freier Tisch verfügbar")
+            Exit Sub
+        End If
 
         ' The customer is stored on the table and written to the database before the booking mask
         ' opens the table.
