@@ -122,7 +122,9 @@ Partial Public Class frm_hauptform
                 If Tischplan(A).BildDateiName <> "" And File.Exists(Tischplan(A).BildDateiName) = True Then
                     Dim thumbImage As Bitmap
                     Using NewImage As FileStream = New FileStream(Tischplan(A).BildDateiName, FileMode.Open)
-                        thumbImage = New Bitmap(NewImage)
+                        Using TempImage As New Bitmap(NewImage)
+                            thumbImage = New Bitmap(TempImage)
+                        End Using
                     End Using
                     TischplanBilder(A) = thumbImage
                 Else
