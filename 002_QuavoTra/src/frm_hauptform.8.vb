@@ -493,7 +493,7 @@ Partial Public Class frm_hauptform
     End Sub
 
     Private Sub Timer_Mergeport_Tick(sender As Object, e As EventArgs) Handles Timer_Mergeport.Tick
-        If Panel_Mergeport.Visible And Label_ArtDerMergePortBestellungen.Text = "Offene Bestellungen heute" Then Exit Sub
+        If Panel_Mergeport.Visible And Label_ArtDerMergePortBestellungen.Text.StartsWith("Bestellarchiv") Then Exit Sub
 
         ' The timer is stopped for the whole reload so no further tick runs during it. Restarting
         ' it begins a fresh interval.
