@@ -28,10 +28,27 @@ Partial Public Class frm_hauptform
 
     ''' <summary>
     ''' Books an online order onto a free table, stores the customer, bills it with Zahlart and
-    ''' confirms it to the platform. If no table is free it stops before anything is booked, but the
-    ''' UUID is already recorded and the order already confirmed by then.
+    ''' confirms it to the platform. If no table is free it stops before the UUID is recorded, the
+    ''' order confirmed or anything booked.
     ''' </summary>
     Public Sub SchreibeMergePortRechnung(OrderIndex As Integer, Zahlart As Integer)
+
+        Tischnummer = 0
+        ' Searches from the highest table down to 1. Table 0 is never picked, so 0 means no table
+        ' was found. A table counts as free when its sum is 0 and it is neither locked nor
+        ' occupied.
+        For tmpTisch = MaxTischAnzahlEver - 1 To 1 Step -1
+            If Tischliste(tmpTisch).Summe = 0 And Tischliste(tmpTisch).Gesperrt = False And Tischliste(tmpTisch).belegt = False Then
+                Tischnummer = tmpTisch
+                Exit For
+            End If
+        Next
+        If Tischnummer = 0 Then
+            Panel_Progressbar.Visible = False
+            Cursor = Cursors.Default
+            MsgBox("Kein offener Tisch verfügbar!")
+            Exit Sub
+        End If
 
         'mach einen eintrag in die mergeport erledigt datei
         Dim AlleUUIDsDateiName As String = IO.Path.Combine(FlexX_Datenverzeichnis, "onlineorderinvoices.bfp")
@@ -60,25 +77,9 @@ Partial Public Class frm_hauptform
 
         ' The ready time is now plus the configured delay plus the staff extra, shifted back by
         ' 120 minutes. With a delay of 30 and an extra of 10, that is now + 40 − 120 minutes.
-        Set_Mergeport_OrderState_V2(Mergeport_Orders(AktuelleMergePortOrder).UUID, "acceptedByPOS", Now.AddMinutes(My.Settings.MergePortVerzoegerung + MergePortZeitPlus).AddMinutes(-120))
+        Set_Mergeport_OrderState_V2(Mergeport_Orders(OrderIndex).UUID, "acceptedByPOS", Now.AddMinutes(My.Settings.MergePortVerzoegerung + MergePortZeitPlus).AddMinutes(-120))
         BODrawProgress(Panel_Progressbar, 10, Nothing, Nothing, 0, 0, "")
 
-        Tischnummer = 0
-        ' Searches from the highest table down to 1. Table 0 is never picked, so 0 means no table
-        ' was found. A table counts as free when its sum is 0 and it is neither locked nor
-        ' occupied.
-        For tmpTisch = MaxTischAnzahlEver - 1 To 1 Step -1
-            If Tischliste(tmpTisch).Summe = 0 And Tischliste(tmpTisch).Gesperrt = False And Tischliste(tmpTisch).belegt = False Then
-                Tischnummer = tmpTisch
-                Exit For
-            End If
-        Next
-        If Tischnummer = 0 Then
-            Panel_Progressbar.Visible = False
-            Cursor = Cursors.Default
-            MsgBox("Kein offener Tisch verfügbar!")
-            Exit Sub
-        End If
         LadeTischDatenbank(0)
         BODrawProgress(Panel_Progressbar, 15, Nothing, Nothing, 0, 0, "")
         ' The table stays locked while it is being filled and is unlocked again further down once
