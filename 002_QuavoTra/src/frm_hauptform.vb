@@ -28,6 +28,6 @@ Partial Public Class frm_hauptform
     ''' for the target window to handle it, so anything passed through wParam or lParam must stay
     ''' valid after the call returns. Never pass a pointer to a temporary or movable managed buffer.
     ''' </summary>
-    Public Declare Ansi Function PostMessage Lib "user32" Alias "PostMessageA" (ByVal hwnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As Long
+    Public Declare Ansi Function PostMessage Lib "user32" Alias "PostMessageA" (ByVal hwnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As Integer
 
 End Class
