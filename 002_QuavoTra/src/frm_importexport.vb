@@ -42,22 +42,9 @@ Public Class frm_importexport
 
         End If
 
-        Try
-            ' The main window's background image is released before data files are replaced. Any
-            ' error is swallowed so it never blocks the import.
-            If frm_hauptform.Visible And frm_hauptform.BackgroundImage IsNot Nothing Then frm_hauptform.BackgroundImage.Dispose()
-        Catch
-        End Try
-
         Cursor = Cursors.WaitCursor
         ' Cursor and Enabled are restored on both the error path and the success path.
         Enabled = False
-
-        ' This runs before the archive is checked, so table files are gone even if extraction
-        ' fails. The Tische folder must exist, or GetFiles throws.
-        For Each datei As String In My.Computer.FileSystem.GetFiles(Path.Combine(FlexX_Datenverzeichnis, "Tische"), FileIO.SearchOption.SearchAllSubDirectories, "*.*")
-            File.Delete(datei)
-        Next
 
         Dim DemoDateiname As String = ""
         Dim TempPath As String = Path.Combine(Path.GetTempPath(), "DemoDaten")
@@ -148,20 +135,33 @@ Public Class frm_importexport
                 My.Settings.Save()
         End Select
 
-        For Each datei As String In My.Computer.FileSystem.GetFiles(Path.Combine(FlexX_Datenverzeichnis, "Touch" & My.Settings.TouchLayout), FileIO.SearchOption.SearchAllSubDirectories, "Touch*.bfpdat")
-            File.Delete(datei)
-        Next
-
-        ' Touch*.bfpdat does not match names starting with PDATouch, so they need their own pass.
-        ' Only the folder of the current TouchLayout is cleared.
-        For Each datei As String In My.Computer.FileSystem.GetFiles(Path.Combine(FlexX_Datenverzeichnis, "Touch" & My.Settings.TouchLayout), FileIO.SearchOption.SearchAllSubDirectories, "PDATouch*.bfpdat")
-            File.Delete(datei)
-        Next
-
         Try
             ' The archive is unpacked to a temp folder first, then copied over the data folder
             ' with overwrite on.
             System.IO.Compression.ZipFile.ExtractToDirectory(Path.Combine(FlexX_Datenverzeichnis, "Download", DemoDateiname), TempPath)
+            Try
+                ' The main window's background image is released before data files are replaced, so
+                ' only after the archive was unpacked. Any error is swallowed so it never blocks the import.
+                If frm_hauptform.Visible And frm_hauptform.BackgroundImage IsNot Nothing Then frm_hauptform.BackgroundImage.Dispose() : frm_hauptform.BackgroundImage = Nothing
+            Catch
+            End Try
+
+            ' Table files are cleared only after the archive was unpacked. The Tische folder must
+            ' exist, or GetFiles throws.
+            For Each datei As String In My.Computer.FileSystem.GetFiles(Path.Combine(FlexX_Datenverzeichnis, "Tische"), FileIO.SearchOption.SearchAllSubDirectories, "*.*")
+                File.Delete(datei)
+            Next
+
+            For Each datei As String In My.Computer.FileSystem.GetFiles(Path.Combine(FlexX_Datenverzeichnis, "Touch" & My.Settings.TouchLayout), FileIO.SearchOption.SearchAllSubDirectories, "Touch*.bfpdat")
+                File.Delete(datei)
+            Next
+
+            ' Touch*.bfpdat does not match names starting with PDATouch, so they need their own pass.
+            ' Only the folder of the current TouchLayout is cleared.
+            For Each datei As String In My.Computer.FileSystem.GetFiles(Path.Combine(FlexX_Datenverzeichnis, "Touch" & My.Settings.TouchLayout), FileIO.SearchOption.SearchAllSubDirectories, "PDATouch*.bfpdat")
+                File.Delete(datei)
+            Next
+
             mdl_AllgemeineFunktionen.DirectoryCopy(TempPath, FlexX_Datenverzeichnis, True)
 
             If Directory.Exists(TempPath) Then Directory.Delete(TempPath, True)
