@@ -230,7 +230,7 @@ Public Class frm_kassenbuch
                     zeile.SubItems.Add(monatsanzahl.ToString + " Belege")
                     zeile.SubItems.Add("1")
 
-                    If monatsanzahl < 0 Then
+                    If monatsumme < 0 Then
                         zeile.SubItems.Add("0,00")
                         zeile.SubItems.Add(FormatNumber(CDbl(monatsumme), 2))
 
@@ -275,7 +275,7 @@ Public Class frm_kassenbuch
                     zeile.SubItems.Add(monatsanzahl.ToString + " Belege")
                     zeile.SubItems.Add("1")
 
-                    If monatsanzahl < 0 Then
+                    If monatsumme < 0 Then
                         zeile.SubItems.Add("0,00")
                         zeile.SubItems.Add(FormatNumber(CDbl(monatsumme), 2))
 
@@ -340,7 +340,7 @@ Public Class frm_kassenbuch
             zeile.SubItems.Add(monatsanzahl.ToString + " Belege")
             zeile.SubItems.Add("1")
 
-            If monatsanzahl < 0 Then
+            If monatsumme < 0 Then
                 zeile.SubItems.Add("0,00")
                 zeile.SubItems.Add(FormatNumber(CDbl(monatsumme), 2))
 
@@ -416,6 +416,7 @@ Public Class frm_kassenbuch
             SaldoAlt = B_DBReader("Saldo") & ""
             id = B_DBReader("ID")
         End While
+        B_DBReader.Close()
 
         ' id is the highest existing ID plus one. On an empty table the loop never runs, so id
         ' becomes 1 and SaldoAlt stays 0. This id is passed to the signing calls as the entry
