@@ -62,9 +62,8 @@ Public Class frm_rechnungsnachdruck
 
 
             ZahlartString = listview_rechnungen.Items(Marker).SubItems(7).Text
-            ' Replace turns every "#" into "*", not just the trailing one. Only the combo prefill
-            ' below uses this converted name, because the preview and the print reread the raw
-            ' column 7.
+            ' Replace turns every "#" into "*", not just the trailing one. The preview and the
+            ' print reread column 7 and apply the same conversion.
             If ZahlartString.EndsWith("#") Then
                 ZahlartString = ZahlartString.Replace("#", "*")
             End If
@@ -279,8 +278,10 @@ Public Class frm_rechnungsnachdruck
 
         End If
 
-        ' Same fallback as in the selection handler, but on the raw column text without the "#"
-        ' conversion.
+        If ZahlartString.EndsWith("#") Then
+            ZahlartString = ZahlartString.Replace("#", "*")
+        End If
+        ' Same fallback as in the selection handler, after the same "#" conversion.
         If ZahlartString = "" Or ZahlartString = "Barabschluss ohne Druck" Then
             ZahlartString = "BAR Rechnung"
         End If
@@ -386,7 +387,7 @@ Public Class frm_rechnungsnachdruck
                     .DruckArtikel(ArtikelCounter).Artikelbezeichnung = DBLeser.Item("Bezeichnung")
 
 
-                    If Trim(.DruckArtikel(ArtikelCounter).Artikelbezeichnung = "") Then .DruckArtikel(ArtikelCounter).Artikelbezeichnung = "-"
+                    If Trim(.DruckArtikel(ArtikelCounter).Artikelbezeichnung) = "" Then .DruckArtikel(ArtikelCounter).Artikelbezeichnung = "-"
                     .DruckArtikel(ArtikelCounter).Artikelnummer = DBLeser.Item("PLU")
                     .DruckArtikel(ArtikelCounter).Menge = DBLeser.Item("Menge")
 
@@ -642,6 +643,9 @@ Public Class frm_rechnungsnachdruck
 
         End If
 
+        If ZahlartString.EndsWith("#") Then
+            ZahlartString = ZahlartString.Replace("#", "*")
+        End If
         If ZahlartString = "" Or ZahlartString = "Barabschluss ohne Druck" Then
             ZahlartString = "BAR Rechnung"
         End If
@@ -734,7 +738,7 @@ Public Class frm_rechnungsnachdruck
                     .DruckArtikel(ArtikelCounter).Artikelbezeichnung = DBLeser.Item("Bezeichnung")
 
 
-                    If Trim(.DruckArtikel(ArtikelCounter).Artikelbezeichnung = "") Then .DruckArtikel(ArtikelCounter).Artikelbezeichnung = "-"
+                    If Trim(.DruckArtikel(ArtikelCounter).Artikelbezeichnung) = "" Then .DruckArtikel(ArtikelCounter).Artikelbezeichnung = "-"
                     .DruckArtikel(ArtikelCounter).Artikelnummer = DBLeser.Item("PLU")
                     .DruckArtikel(ArtikelCounter).Menge = DBLeser.Item("Menge")
 
