@@ -89,7 +89,7 @@ Private Sub btn_verlassen_Click(sender As Object, e As EventArgs) Handles btn_ve
     Dim conn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & System.IO.Path.Combine(FlexX_Datenverzeichnis, "Ferndisplay.bfp") & "; Jet OLEDB:Database Password=;")
     conn.Open()
     ' Removes remote-display rows that are no longer visible and are older than one day.
-    Dim querystring As String = "DELETE * FROM Ferndisplay WHERE NichtMehrSichtbar=True AND Datum < #" & CDate(Now().AddDays(-1)).ToString("yyyy-MM-dd HH:mm : ss") & "#;"
+    Dim querystring As String = "DELETE * FROM Ferndisplay WHERE NichtMehrSichtbar=True AND Datum < #" & CDate(Now().AddDays(-1)).ToString("yyyy-MM-dd HH:mm:ss") & "#;"
     Dim cmd As New OleDbCommand(querystring, conn)
     cmd.ExecuteNonQuery()
     conn.Close()
@@ -444,6 +444,9 @@ End Sub
     End Sub
 
     Private Sub ComboBox_Datenbank_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles ComboBox_Datenbank.SelectionChangeCommitted
+        If ArtDesTagesabschlusses = 2 Then
+            BefuelleComboMitTagesabschluessen(ComboBox_Nachdruck, ComboBox_Datenbank.Text, False, False)
+        End If
         RadioAuswahl()
     End Sub
 
@@ -473,7 +476,7 @@ End Sub
 
         If ArtDesTagesabschlusses = 0 Then
             ' Protokolleintrag
-            mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, GlobalGesamtBerichtsSumme, BedienerIndex, 0, "Zwischenbericht " & TagesabschlussTage(1).Startdatum.ToString() & " - " & TagesabschlussTage(1).Enddatum.ToString(), 0, 0)
+            mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, GlobalGesamtBerichtsSumme, BedienerIndex, 0, "Zwischenbericht " & Me.ErsteRechnungTagAb.ToString() & " - " & LetzteRechnungTagAb.ToString(), 0, 0)
         ElseIf ArtDesTagesabschlusses = 1 Then
             mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, GlobalGesamtBerichtsSumme, BedienerIndex, 0, "Tagesabschluss Vorschau " & ComboBox_nachtraeglich.Text, 0, 0)
         Else
@@ -589,13 +592,14 @@ End Sub
             ZeigePDF(System.IO.Path.Combine(mdl_Hauptmodul.FlexX_Datenverzeichnis, "PDF", "Tagesabschluss_" & AktuelleTagesabschlussnummer.ToString() & ".pdf"), Me.Report)
 
             ' Tagesabschluss verbuchen, Rückgabe ist die Gesamtsumme
+            Dim AbgeschlossenerTag As TageFuerAbschluss = TagesabschlussTage(1)
             Dim AnzahlRechnungen As Double = VerbucheTagesabschluss()
 
             ' With EFSTA active and country 2, the log entry also carries the TSE Z-number.
             If My.Settings.EFSTA_active = True And My.Settings.EFSTA_Land = 2 Then
-                mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, AnzahlRechnungen, BedienerIndex, 0, "Tagesabschluss PDF " & TagesabschlussTage(1).Startdatum.ToString() & " - " & TagesabschlussTage(1).Enddatum.ToString() & " / TSE-Z-Nummer: " & EFSTA_D_TRA(1).ZI, AktuelleTagesabschlussnummer, 0)
+                mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, AnzahlRechnungen, BedienerIndex, 0, "Tagesabschluss PDF " & AbgeschlossenerTag.Startdatum.ToString() & " - " & AbgeschlossenerTag.Enddatum.ToString() & " / TSE-Z-Nummer: " & EFSTA_D_TRA(1).ZI, AktuelleTagesabschlussnummer, 0)
             Else
-                mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, AnzahlRechnungen, BedienerIndex, 0, "Tagesabschluss PDF " & TagesabschlussTage(1).Startdatum.ToString() & " - " & TagesabschlussTage(1).Enddatum.ToString(), AktuelleTagesabschlussnummer, 0)
+                mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, AnzahlRechnungen, BedienerIndex, 0, "Tagesabschluss PDF " & AbgeschlossenerTag.Startdatum.ToString() & " - " & AbgeschlossenerTag.Enddatum.ToString(), AktuelleTagesabschlussnummer, 0)
             End If
 
             Me.Enabled = True
@@ -685,12 +689,13 @@ End Sub
             Report.PrintDoc(False)
 
             ' Tagesabschluss verbuchen, Rückgabe ist die Gesamtsumme
+            Dim AbgeschlossenerTag As TageFuerAbschluss = TagesabschlussTage(1)
             Dim Rechnungen As Double = VerbucheTagesabschluss()
 
             If My.Settings.EFSTA_active = True And My.Settings.EFSTA_Land = 2 Then
-                mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, Rechnungen, BedienerIndex, 0, "Tagesabschluss BON " & TagesabschlussTage(1).Startdatum.ToString() & " - " & TagesabschlussTage(1).Enddatum.ToString() & " / TSE-Z-Nummer: " & EFSTA_D_TRA(1).ZI, AktuelleTagesabschlussnummer, 0)
+                mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, Rechnungen, BedienerIndex, 0, "Tagesabschluss BON " & AbgeschlossenerTag.Startdatum.ToString() & " - " & AbgeschlossenerTag.Enddatum.ToString() & " / TSE-Z-Nummer: " & EFSTA_D_TRA(1).ZI, AktuelleTagesabschlussnummer, 0)
             Else
-                mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, Rechnungen, BedienerIndex, 0, "Tagesabschluss BON " & TagesabschlussTage(1).Startdatum.ToString() & " - " & TagesabschlussTage(1).Enddatum.ToString(), AktuelleTagesabschlussnummer, 0)
+                mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, Rechnungen, BedienerIndex, 0, "Tagesabschluss BON " & AbgeschlossenerTag.Startdatum.ToString() & " - " & AbgeschlossenerTag.Enddatum.ToString(), AktuelleTagesabschlussnummer, 0)
             End If
 
             Me.Enabled = True
@@ -772,12 +777,13 @@ End Sub
             Report.PrintDoc(False)
 
             ' Tagesabschluss verbuchen, Rückgabe ist die Gesamtsumme
+            Dim AbgeschlossenerTag As TageFuerAbschluss = TagesabschlussTage(1)
             Dim Rechnungen As Double = VerbucheTagesabschluss()
 
             If My.Settings.EFSTA_active = True And My.Settings.EFSTA_Land = 2 Then
-                mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, Rechnungen, BedienerIndex, 0, "Tagesabschluss A4 " & TagesabschlussTage(1).Startdatum.ToString() & " - " & TagesabschlussTage(1).Enddatum.ToString() & " / TSE-Z-Nummer: " & EFSTA_D_TRA(1).ZI, AktuelleTagesabschlussnummer, 0)
+                mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, Rechnungen, BedienerIndex, 0, "Tagesabschluss A4 " & AbgeschlossenerTag.Startdatum.ToString() & " - " & AbgeschlossenerTag.Enddatum.ToString() & " / TSE-Z-Nummer: " & EFSTA_D_TRA(1).ZI, AktuelleTagesabschlussnummer, 0)
             Else
-                mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, Rechnungen, BedienerIndex, 0, "Tagesabschluss A4 " & TagesabschlussTage(1).Startdatum.ToString() & " - " & TagesabschlussTage(1).Enddatum.ToString(), AktuelleTagesabschlussnummer, 0)
+                mdl_Datenbank.SchreibeAenderungsProtokollEintrag(1, Rechnungen, BedienerIndex, 0, "Tagesabschluss A4 " & AbgeschlossenerTag.Startdatum.ToString() & " - " & AbgeschlossenerTag.Enddatum.ToString(), AktuelleTagesabschlussnummer, 0)
             End If
 
             Me.Enabled = True
@@ -796,7 +802,7 @@ End Sub
         Me.Cursor = Cursors.WaitCursor
         Application.DoEvents()
 
-        TagesabschlussDruck(Report, panel_vorschau, Backup_TagabNummer, Backup_StartTAZeit, Backup_EndTaZeit, CheckBox_Bondrucker.Checked, Backup_Titel, ComboBox_Datenbank.Text, ComboBox_drucker.Text, "", 0)
+        TagesabschlussDruck(Report, panel_vorschau, Backup_TagabNummer, Backup_StartTAZeit, Backup_EndTaZeit, CheckBox_Bondrucker.Checked, Backup_Titel, ComboBox_Datenbank.Text, ComboBox_drucker.Text, ComboBox_Mitarbeiter.Text, ComboBox_Mitarbeiter.SelectedIndex)
 
         Me.Cursor = Cursors.Default
 
@@ -1289,7 +1295,7 @@ End Sub
         Dim Berichtspfad As String
         ' The file name carries the short date, so several reports on one day overwrite each
         ' other.
-        Berichtspfad = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Bericht_vom_" & FormatDateTime(Now, DateFormat.ShortDate) & ".pdf")
+        Berichtspfad = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Bericht_vom_" & FormatDateTime(Now, DateFormat.ShortDate).Replace("/", "-") & ".pdf")
         ' Report als PDF Datei speichern und anhängen
         Report.WriteDoc(Berichtspfad)
         If File.Exists(Berichtspfad) = True Then attachments(1) = Berichtspfad
