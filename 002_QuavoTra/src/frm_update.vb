@@ -43,6 +43,10 @@ Public Class frm_update
     End Sub
 
     Private Sub client_DownloadCompleted(sender As Object, e As AsyncCompletedEventArgs)
+        If e.Cancelled OrElse e.Error IsNot Nothing Then
+            MessageBox.Show("Ein Fehler ist aufgetreten." & vbNewLine & "Möglicherweise keine Internetverbindung vorhanden.", "Updatefehler", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            GoTo beenden
+        End If
         BODrawProgress(Panel_Progressbar, 100, Color.GreenYellow, Color.YellowGreen, 12, 0, "starten")
         Dim pfad As String
         pfad = System.IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "_QuavoTraSetup.exe")
@@ -63,6 +67,7 @@ Public Class frm_update
 
         End Try
 
+beenden:
         My.Settings.nichtbeendet = False
         My.Settings.Save()
         End
