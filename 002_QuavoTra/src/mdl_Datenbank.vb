@@ -249,7 +249,9 @@ Module mdl_Datenbank
         DB_Command.Parameters.AddWithValue("?", RezepturArtikelnummer & "")
         ArtikelDB_Connection.Open()
         Dim Reader As OleDbDataReader = DB_Command.ExecuteReader
-        If Not Reader.HasRows Then
+        Dim RezepturVorhanden As Boolean = Reader.HasRows
+        Reader.Close()
+        If Not RezepturVorhanden Then
             'Artikel existiert nicht er kann generell erstellt werden, egal ob der Artikel für 
             'verschiedene oder gemeinsame Kunden bestimmt ist.
 
@@ -697,6 +699,8 @@ Module mdl_Datenbank
             Reader.Close()
             Connection.Close()
         Catch ex As Exception
+            If Reader IsNot Nothing Then Reader.Close()
+            Connection.Close()
             MessageboxSelf("Fehler in der User.bfp Datenbank: " & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         End Try
     End Sub
@@ -1344,6 +1348,7 @@ Module mdl_Datenbank
 
         MyCmd = New OleDbCommand(Sqlabfrage, MyCon)
         MyCmd.ExecuteNonQuery()
+        MyCon.Close()
     End Sub
 
     Public Function GetLastRechNr(Optional ByVal DatenbankDatei As String = "Umsaetze.bfp") As Long
@@ -1640,21 +1645,21 @@ Module mdl_Datenbank
 
         Select Case Lager
             Case 1
-                If Menge > 0 Then
+                If Menge >= 0 Then
                     DBSQLString = "UPDATE Artikel SET Lager1 = Lager1 + " & Mengenstring & " WHERE Artikelnummer=?"
                 Else
                     DBSQLString = "UPDATE Artikel SET Lager1 = Lager1 " & Mengenstring & " WHERE Artikelnummer=?"
                 End If
 
             Case 2
-                If Menge > 0 Then
+                If Menge >= 0 Then
                     DBSQLString = "UPDATE Artikel SET Lager2 = Lager2 + " & Mengenstring & " WHERE Artikelnummer=?"
                 Else
                     DBSQLString = "UPDATE Artikel SET Lager2 = Lager2 " & Mengenstring & " WHERE Artikelnummer=?"
                 End If
 
             Case 3
-                If Menge > 0 Then
+                If Menge >= 0 Then
                     DBSQLString = "UPDATE Artikel SET Lager3 = Lager3 + " & Mengenstring & " WHERE Artikelnummer=?"
                 Else
                     DBSQLString = "UPDATE Artikel SET Lager3 = Lager3 " & Mengenstring & " WHERE Artikelnummer=?"
@@ -1698,7 +1703,12 @@ Module mdl_Datenbank
         Catch ex As Exception
             ErrorLog("200 - Änderungsprotokoll-Datenbank beschäftigt. Bitte klicken Sie auf 'OK' um fortzufahren! " & ex.Message, False)
             Warte(2)
-            MyCommand.ExecuteNonQuery()
+            Try
+                MyCommand.ExecuteNonQuery()
+            Catch
+                MyConnection.Close()
+                Throw
+            End Try
         End Try
 
         MyConnection.Close()
@@ -1897,6 +1907,7 @@ Module mdl_Datenbank
         Do While MyReader.Read = True
             AktSaldoKasse = MyReader("Saldo") & ""
         Loop
+        MyReader.Close()
 
         AktSaldoKasse = AktSaldoKasse + SummeEingang
         AktSaldoKasse = AktSaldoKasse - SummeAusgang
@@ -1911,7 +1922,12 @@ Module mdl_Datenbank
         Catch
             MsgBox("200 - Kassenbuch-Datenbank beschäftigt. Bitte klicken Sie auf 'OK' um fortzufahren!", vbInformation, "Datenbank beschäftigt")
             Warte(2)
-            MyCommand.ExecuteNonQuery()
+            Try
+                MyCommand.ExecuteNonQuery()
+            Catch
+                MyConnection.Close()
+                Throw
+            End Try
         End Try
 
 
