@@ -38,7 +38,7 @@ Module mdl_EFSTA
             ' Close the Stream object.
             dataStream.Close()
             ' Get the response.
-            Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
+            Using response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
             ' HttpWebRequest.GetResponse throws on 4xx/5xx statuses, so those end in the Catch
             ' with ER002. This Else only sees other non-200 answers.
             If response.StatusCode = HttpStatusCode.OK Then
@@ -90,6 +90,7 @@ Module mdl_EFSTA
                 EFSTA_TRAC_UserMessage = ""
                 Return "ERROR"
             End If
+            End Using
         Catch ex As Exception
             ' Muss da stehen bleiben, weil sonst auch bei funktionstüchtigem EFSTA State immer der Fehler angezeigt wird.
             My.Settings.EFSTA_STATE_AnzahlAusgefallen += 1
@@ -272,8 +273,8 @@ Module mdl_EFSTA
         Dim strVon As String = Format(CDate(EVon), "yyyy-MM-dd") ' 2019-01-01
         Dim strBis As String = Format(Now, "yyyy-MM-dd")
 
-        If IsNothing(EBis) Then
-            strBis = Now
+        If EBis = Nothing Then
+            strBis = "&till=" & Format(Now, "yyyy-MM-dd")
         Else
             ' strBis carries the "&till=" query fragment and is appended directly to the URL, e.g.
             ' from=2019-01-01&till=2019-12-31.
@@ -291,7 +292,7 @@ Module mdl_EFSTA
 
             ' Der aktuelle Export kommt im Format als .zip und mit einem Zeitstempel im Dateinamen zurück.
             ' Also sollen Dateiname und Endung daraus ermittelt werden.
-            Dim webResponse As HttpWebResponse = req.GetResponse()
+            Using webResponse As HttpWebResponse = req.GetResponse()
             ' The match is exact, so a content type with parameters such as a charset falls to
             ' ".json".
             Select Case webResponse.ContentType
@@ -335,12 +336,13 @@ Module mdl_EFSTA
             responseData.Close()
             webResponse.Close()
             arrFileBytes = (ms.ToArray)
+            End Using
         Catch ex As Exception
             MessageboxSelf("Fehler beim Exportieren der JSON Daten: " & ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            ' On failure an empty array is still written, which yields a 0-byte file and the size
-            ' warning below.
+            ' After a failed download nothing is written, so an earlier export stays in place.
             Dim ms As MemoryStream = New MemoryStream()
             arrFileBytes = (ms.ToArray)
+            Exit Sub
         End Try
 
         ' Write the response content to the JSON file.
