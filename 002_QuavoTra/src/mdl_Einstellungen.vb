@@ -61,7 +61,7 @@ Module mdl_Einstellungen
                     Case "System.Int32"
                         My.Settings.Item(Werte(1)) = CInt(Werte(2))
                     Case "System.Double"
-                        My.Settings.Item(Werte(1)) = CDbl(Werte(2))
+                        My.Settings.Item(Werte(1)) = Double.Parse(Werte(2), System.Globalization.CultureInfo.InvariantCulture)
                     Case "System.Drawing.Color"
                         My.Settings.Item(Werte(1)) = Color.FromArgb(CInt(Werte(2)))
                 End Select
