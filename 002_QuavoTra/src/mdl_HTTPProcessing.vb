@@ -306,7 +306,7 @@ Module MDL_HTTPProcessing
     For i As Integer = 1 To 200 Step 2
 
       RS = ""
-      TischListe &= "</tr>"
+      TischListe &= "<tr>"
 
       Select Case SmartTischliste(i).Status
         Case 0
@@ -347,7 +347,7 @@ Module MDL_HTTPProcessing
 
   Function TischUmsetzen(ByVal user As Integer, ByVal QuellTisch As Integer, ByVal Zieltisch As Integer) As Boolean
 
-    If QuellTisch = Zieltisch Or QuellTisch < 1 Or QuellTisch > 200 Or Zieltisch < 1 Or QuellTisch > 200 Then
+    If QuellTisch = Zieltisch Or QuellTisch < 1 Or QuellTisch > 200 Or Zieltisch < 1 Or Zieltisch > 200 Then
       Return False
     End If
 
@@ -399,7 +399,9 @@ Module MDL_HTTPProcessing
         objCommand.CommandText = "SELECT TOP 20 * FROM Rechnungen ORDER by Rechnungsnummer DESC"
 
         Con.Open()
-        Dim rs As OleDbDataReader = objCommand.ExecuteReader
+        Dim rs As OleDbDataReader = Nothing
+        Try
+        rs = objCommand.ExecuteReader
 
         While rs.Read = True
             SmartRechnungsNachdruck(ZK).Rechnungsnummer = rs.Item("Rechnungsnummer")
@@ -410,7 +412,10 @@ Module MDL_HTTPProcessing
             ZK += 1
         End While
         rs.Close()
+        Finally
+        If rs IsNot Nothing Then rs.Close()
         Con.Close()
+        End Try
     End Sub
 
   Function DruckeHTMLRechnung(ByVal user As Integer, ByVal Rechnungsnummer As Long, ByVal htmlstring As String) As String
@@ -432,7 +437,9 @@ Module MDL_HTTPProcessing
     objCommand.CommandText = "SELECT * FROM Rechnungen WHERE Rechnungsnummer=" & Rechnungsnummer.ToString
     Con.Open()
 
-    Dim rs As OleDbDataReader = objCommand.ExecuteReader
+    Dim rs As OleDbDataReader = Nothing
+    Try
+    rs = objCommand.ExecuteReader
 
     While rs.Read = True
       FIX = rs.Item("Pruefsumme").ToString
@@ -457,7 +464,10 @@ Module MDL_HTTPProcessing
       RechnungsStackForHTML(XK).Rechnungsnummer = Rechnungsnummer : RechnungsStackForHTML(XK).Datum = rs.Item("Datum") : RechnungsStackForHTML(XK).Menge = rs.Item("Menge") : RechnungsStackForHTML(XK).Artikelnummer = rs.Item("PLU") : RechnungsStackForHTML(XK).Artikelbezeichnung = rs.Item("Bezeichnung").ToString : RechnungsStackForHTML(XK).Preis = rs.Item("Verkaufspreis") : RechnungsStackForHTML(XK).SteuerDesArtikels = rs.Item("Steuer") : RechnungsStackForHTML(XK).Tisch = rs.Item("Tisch") : RechnungsStackForHTML(XK).FiskalQRCode = QR : RechnungsStackForHTML(XK).FiskalText = FIX : RechnungsStackForHTML(XK).IsChild = False : XK += 1
     Loop
     rs.Close()
+    Finally
+    If rs IsNot Nothing Then rs.Close()
     Con.Close()
+    End Try
 
     htmlstring = htmlstring.Replace("#KOPFTEXT#", RTFTexteFuerRechnungen(0).Replace(vbNewLine, "<br>"))
     htmlstring = htmlstring.Replace("#RECHNUNGSBEZEICHNUNG#", ZAHLART)
