@@ -229,9 +229,9 @@ Partial Public Module mdl_Hauptmodul
         ' The file name is appended without Path.Combine, so FlexX_Datenverzeichnis must end with
         ' a path separator. DruckFormulare.bfpdat uses Path.Combine, which adds a missing
         ' separator. FileMode.Create replaces any existing file completely.
-        Dim fs As New FileStream(FlexX_Datenverzeichnis & "Zahlungsarten.bfpdat", FileMode.Create, FileAccess.Write)
-        Call Serialize(fs, Zahlungsarten)
-        fs.Dispose()
+        Using fs As New FileStream(FlexX_Datenverzeichnis & "Zahlungsarten.bfpdat", FileMode.Create, FileAccess.Write)
+            Call Serialize(fs, Zahlungsarten)
+        End Using
     End Sub
     Public Sub LadeZahlungsarten()
         Dim t As Integer
@@ -383,7 +383,7 @@ Partial Public Module mdl_Hauptmodul
 
             Zahlungsarten(8).Bezeichnung = "Auf Zimmer"
             Zahlungsarten(8).Drucker = "Standard"
-            Zahlungsarten(8).Formular = DruckFormular(5).Bezeichnung & " " & DruckFormular(4).IndividuelleBezeichnung
+            Zahlungsarten(8).Formular = DruckFormular(5).Bezeichnung & " " & DruckFormular(5).IndividuelleBezeichnung
             Zahlungsarten(8).Exemplare = 2
             Zahlungsarten(8).BeschriftungAmBon = "Zimmer"
             Zahlungsarten(8).Prefix = "Zimmerrechnung"
@@ -425,8 +425,11 @@ Partial Public Module mdl_Hauptmodul
             fs = New FileStream(FlexX_Datenverzeichnis & "Zahlungsarten.bfpdat", FileMode.Open, FileAccess.Read)
             ' The whole array is replaced by the file contents, so once the file exists, the
             ' defaults above are never applied again.
-            Zahlungsarten = Deserialize(Of ZahlungsartenStructure())(fs)
-            fs.Dispose()
+            Try
+                Zahlungsarten = Deserialize(Of ZahlungsartenStructure())(fs)
+            Finally
+                fs.Dispose()
+            End Try
 
         End If
     End Sub
@@ -471,8 +474,11 @@ Partial Public Module mdl_Hauptmodul
             Call SpeicherePreisEbenen()
         Else
             fs = New FileStream(FlexX_Datenverzeichnis & "Preisebenen.bfpdat", FileMode.Open, FileAccess.Read)
-            Preisebenen = Deserialize(Of PreisebenenStructure())(fs)
-            fs.Dispose()
+            Try
+                Preisebenen = Deserialize(Of PreisebenenStructure())(fs)
+            Finally
+                fs.Dispose()
+            End Try
 
         End If
     End Sub
@@ -621,8 +627,11 @@ Partial Public Module mdl_Hauptmodul
             Call SpeichereDruckFormulare()
         Else
             fs = New FileStream(Path.Combine(FlexX_Datenverzeichnis, "DruckFormulare.bfpdat"), FileMode.Open, FileAccess.Read)
-            DruckFormular = Deserialize(Of DruckFormularStructure())(fs)
-            fs.Dispose()
+            Try
+                DruckFormular = Deserialize(Of DruckFormularStructure())(fs)
+            Finally
+                fs.Dispose()
+            End Try
             ' Runs only when the file is loaded, never on first creation. On first creation every
             ' form already gets Kassenkennung True, so both paths end the same. This change stays
             ' in memory and reaches the file only through a later SpeichereDruckFormulare call.
