@@ -364,12 +364,12 @@ START_TryToOpenTablefile:
             Try
 
 
-                Dim dateiIn As IO.FileStream = New FileStream(imPfad, FileMode.Open, FileAccess.Read)
+                Using dateiIn As IO.FileStream = New FileStream(imPfad, FileMode.Open, FileAccess.Read)
 
                 ' This replaces the ReDim'd list with the stored array, so its length is whatever
                 ' was last saved.
                 HilfsTischArtikelListe = Deserialize(Of TischArtikelStructure())(dateiIn)
-                dateiIn.Dispose()
+                End Using
 
 
             Catch ex As Exception
