@@ -64,8 +64,11 @@ Partial Public Module mdl_Hauptmodul
 
         'Quelltisch laden:
         objStreamReader = New FileStream(Combine(mdl_Hauptmodul.FlexX_Datenverzeichnis, "Tische", CStr(QuellTisch) & ".bfpdat"), FileMode.Open, FileAccess.Read)
-        QuellTischArtikel = Deserialize(Of TischArtikelStructure())(objStreamReader)
-        objStreamReader.Dispose()
+        Try
+            QuellTischArtikel = Deserialize(Of TischArtikelStructure())(objStreamReader)
+        Finally
+            objStreamReader.Dispose()
+        End Try
 
         'Anzahl der Artikel ermitteln
         For i = 1 To 1000
@@ -81,8 +84,11 @@ Partial Public Module mdl_Hauptmodul
         If System.IO.File.Exists(Combine(mdl_Hauptmodul.FlexX_Datenverzeichnis, "Tische", CStr(ZielTisch) & ".bfpdat")) Then
 
             objStreamReader = New FileStream(Combine(mdl_Hauptmodul.FlexX_Datenverzeichnis, "Tische", CStr(ZielTisch) & ".bfpdat"), FileMode.Open, FileAccess.Read)
-            ZielTischArtikel = Deserialize(Of TischArtikelStructure())(objStreamReader)
-            objStreamReader.Dispose()
+            Try
+                ZielTischArtikel = Deserialize(Of TischArtikelStructure())(objStreamReader)
+            Finally
+                objStreamReader.Dispose()
+            End Try
 
             'Anzahl der Artikel ermitteln
             For i = 1 To 1000
@@ -127,6 +133,9 @@ Partial Public Module mdl_Hauptmodul
             If VonPDA = False Then
                 MsgBox("Zieltisch ist gesperrt")
             End If
+            Tischliste(QuellTisch).Gesperrt = False
+            Tischliste(QuellTisch).GesperrtDurch = ""
+            SchreibeTischDatenbank(QuellTisch)
             Exit Sub
         End If
 
