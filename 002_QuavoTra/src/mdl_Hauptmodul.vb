@@ -804,8 +804,8 @@ neuversuch:
         ExportSettings("")
 
         ' The periodic export runs only for the till instance, not for the cash book, remote
-        ' display or PDA sync.
-        If My.Settings.ExportModus = 2 And My.Settings.ExportPfad <> "" And InstanzIstKassenbuch = False And Ferndisplaymode = False And PDASync = False Then
+        ' display, PDA sync or Smart Sync.
+        If My.Settings.ExportModus = 2 And My.Settings.ExportPfad <> "" And InstanzIstKassenbuch = False And Ferndisplaymode = False And PDASync = False And SMARTSync = False Then
             FRM_DateiExportFortschritt.Show()
             FRM_DateiExportFortschritt.Label_Ausgabe.Text = "Erstelle Export-Ordner ..."
             FRM_DateiExportFortschritt.Label_Ausgabe.Refresh()
