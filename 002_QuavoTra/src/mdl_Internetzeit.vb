@@ -61,8 +61,9 @@ Module mdl_Internetzeit
         ' connection, which is what lets ReadToEnd return.
         Try
             ' Connect to the time server on port 13
-            Dim reader As New System.IO.StreamReader( _
-                        (New TcpClient(host, 13)).GetStream(), System.Text.Encoding.Default)
+            Using client As New TcpClient(host, 13)
+            Using reader As New System.IO.StreamReader( _
+                        client.GetStream(), System.Text.Encoding.Default)
 
             ' Record the current system time when the data is received
             timestamp = DateTime.UtcNow
@@ -70,6 +71,8 @@ Module mdl_Internetzeit
             ' Read the response from the socket
             nistResponse = reader.ReadToEnd()
             reader.Close()
+            End Using
+            End Using
             ' If no data was received return an invalid date
             If Trim(nistResponse) = "" Then Return Nothing
 
@@ -138,7 +141,7 @@ Module mdl_Internetzeit
             Return New DateTime(YR, MTH, DAY, HR, MIN, SEC)
 
         Catch x As Exception
-            Return Date.Now
+            Return Nothing
         End Try
 
     End Function
