@@ -54,6 +54,7 @@ Module mdl_Upload
             ' The error text also says the shop system may not be licensed or set up.
             Call MessageboxSelf(ex.Message & vbNewLine & vbNewLine & "Oder Shopsystem noch nicht lizenziert oder noch nicht für Sie eingerichtet!", "Upload Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             ' The file is closed on failure as well, so it is not left open.
+            _FtpWebRequest.Abort()
             _FileStream.Close()
             _FileStream.Dispose()
             Return False
