@@ -215,6 +215,10 @@ Public Class DiensteTests
                           Sub(fd)
                               Assert.True(File.Exists(CStr(fd.ListView1.Items(0).SubItems(2).Tag)))
                               Assert.Equal(6, fd.ListView1.Items.Count)
+                              ' Die Notiz antippen streicht sie; die fünf Bildzeilen halten den Bon nicht offen
+                              fd.ListView1.Items(0).Selected = True
+                              GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(fd.ListView1, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                              Assert.Equal(True, Kasse.Abfrage("Ferndisplay.bfp", "SELECT NichtMehrSichtbar FROM Ferndisplay WHERE Buchungsnummer='B-4716'"))
                           End Sub)
     End Sub
 
