@@ -267,6 +267,33 @@ Public Class KasseZahlungTests
         Assert.Equal(5.0, CDbl(Rechnung("SummeUnbar")), 2)
     End Sub
 
+    ' Kartenaufladung bar bezahlt, beim Wechselgeld abgebrochen: das Guthaben bleibt, wie es war.
+    <Fact>
+    Public Sub KartenaufladungAbgebrochenLaesstGuthaben()
+        Bereit()
+        TischBelegen(26, 1)
+        TischArtikelListe(1).Artikelnummer = "KKSUM" : TischArtikelListe(1).Preis = 20
+        SpeichereTischInhalt(26)
+        KundenInfo = New KundenStructure With {.Kundennummer = "K26", .Nachname = "Lade", .KarteAktiv = True, .Debit = True, .Kontostand = 10}
+        AktualisiereKundeInDatenbank("K26")
+        Tischliste(26).Kundennummer = "K26"
+        Dialoge.Beantworte("frm_GegebenRueckgeld", Sub(f) Klicke(f, "btn_abbrechen"))
+        Bezahle(3, 26, Sub(z) Zahlungsarten(z).GegebenRueckgeld = True)
+        AutomatischerWiedereinstiegTischnummer = 0
+        Assert.Equal(10.0, CDbl(Kasse.Abfrage("Gast.bfp", "SELECT Kontostand FROM Gast WHERE Kundennummer = 'K26'")), 2)
+    End Sub
+
+    ' Außer Haus: eine Zeile, deren Artikel nicht (mehr) im Artikelstamm steht, zählt mit ihrem Preis zur Rechnung.
+    <Fact>
+    Public Sub AusserHausMitUnbekanntemArtikel()
+        Bereit()
+        TischBelegen(27, 1, 2)
+        TischArtikelListe(2).Artikelnummer = "X27"
+        SpeichereTischInhalt(27)
+        Bezahle(3, 27, Sub(z) Zahlungsarten(z).AusserHaus = True)
+        Assert.Equal(6.4, CDbl(Rechnung("SummeBar")), 2)
+    End Sub
+
     <Fact>
     Public Sub AufZimmerBuchenSchreibtHS3CASH()
         Bereit()
