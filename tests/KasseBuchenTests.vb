@@ -490,6 +490,25 @@ Public Class KasseBuchenTests
         Assert.False(Tischliste(75).belegt)
     End Sub
 
+    ' Rechnung für den Tisch eines anderen Bedieners: "Nicht Ihr Tisch" mit Nein rechnet nicht ab.
+    <Fact>
+    Public Sub FremderTischNichtAbgerechnetBeiNein()
+        ArtikelTaste("1", "Cola")
+        Anmelden("111")
+        ImTisch(85, Sub(f)
+                        Taste(f, "Cola")
+                        Taste(f, "FERTIG")
+                    End Sub)
+        Anmelden()
+        Funktion(Haupt.Button_Funktionen_Rechnung)
+        Dialoge.Klicke("Button_No")
+        TischKlick(85)
+        Funktion(Haupt.Button_Funktionen_Rechnung) ' die Kasse wartet danach weiter auf einen Tisch: wie der Bediener abbrechen
+        Assert.Equal(0.0, Zahl("Umsaetze.bfp", "SELECT COUNT(*) FROM Rechnungen WHERE Tisch = 85"))
+        LadeTischDatenbank(85)
+        Assert.True(Tischliste(85).belegt)
+    End Sub
+
     <Fact>
     Public Sub NachdruckBerichteUndArbeitszeit()
         Anmelden()
