@@ -238,6 +238,7 @@ Module mdl_TCP
             _FileStream.Dispose()
         Catch ex As Exception ' Catch any errors 
             Call MessageboxSelf(ex.Message, "Upload Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            _FtpWebRequest.Abort()
             Return False
         End Try
         Return True
