@@ -121,6 +121,21 @@ Public Class WartungTests
         Assert.Equal(0, CInt(Kasse.AbfrageIn(daten, "Artikel.bfp", "SELECT COUNT(*) FROM Artikel WHERE Steuer1 IN (10, 20)")))
     End Sub
 
+    ' Ein Demodatensatz ohne Archiv im Download-Ordner (Dienstleistung.zip fehlt): der Import bricht ab, das Touch-Layout bleibt.
+    <Fact>
+    Public Sub DemodatenImport_OhneArchiv_LaesstTouchLayoutStehen()
+        If IstKind() Then
+            Using f As New frm_importexport
+                f.Show()
+                BestaetigeMitCode()
+                Klick(f.Button_Dienstleistung)
+            End Using
+            Return
+        End If
+        Dim daten = ImKindprozess(NameOf(DemodatenImport_OhneArchiv_LaesstTouchLayoutStehen))
+        Assert.NotEmpty(Directory.GetFiles(Path.Combine(daten, "Touch"), "Touch*.bfpdat"))
+    End Sub
+
     ' Der erste Start (Kasse.ErsterStart: leerer Datenordner, kein Artikel.bfp, frm_importexport "Restaurant"): die
     ' Funktionsebene 28 bekommt die Preisebenen des Datenordners, die Einstellungen werden gespeichert.
     <Fact>
