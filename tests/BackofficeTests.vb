@@ -398,6 +398,30 @@ Public Class BackofficeTests
         End Try
     End Sub
 
+    ' Eine andere Station löscht zwischen Öffnen und Speichern einen Artikel: der geänderte Preis gehört trotzdem zu 8872.
+    <Fact>
+    Public Sub Mehrfachbearbeitung_nach_Loeschen_eines_Artikels()
+        Kasse.Starte()
+        LadeArtikelDatenbank(0, "")
+        Dim frei = MaxArtikelAnzahlLoaded
+        Artikelliste(frei) = New ArtikelStructure With {.Artikelnummer = "8871", .Artikelbezeichnung = "Test A", .Preis1 = 5}
+        Artikelliste(frei + 1) = New ArtikelStructure With {.Artikelnummer = "8872", .Artikelbezeichnung = "Test B", .Preis1 = 6}
+        AktualisiereArtikelInDatenbank(frei) : AktualisiereArtikelInDatenbank(frei + 1)
+        Try
+            ImBackoffice(Sub(bo) bo.ToolStripMenuItem5.PerformClick(), "FRM_ArtikelMehrfachbearbeitung",
+                         Sub(f)
+                             Dim m = CType(f, FRM_ArtikelMehrfachbearbeitung)
+                             LoescheArtikelAusDerDatenbank("8871")
+                             m.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "8872").Cells(3).Value = 7.7
+                             m.btn_Speichern.PerformClick()
+                         End Sub)
+            Assert.Equal(7.7, CDbl(Kasse.Abfrage("Artikel.bfp", "SELECT Preis1 FROM Artikel WHERE Artikelnummer=?", "8872")))
+        Finally
+            LoescheArtikelAusDerDatenbank("8871") : LoescheArtikelAusDerDatenbank("8872")
+            LadeArtikelDatenbank(0, "")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Artikelimport_aus_CSV_legt_Artikel_an()
         Kasse.Starte()
