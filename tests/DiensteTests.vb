@@ -141,6 +141,26 @@ Public Class DiensteTests
                      End Sub)
     End Sub
 
+    ' "Drucker löschen" leert auch den Tischbereich der Druckerumleitung; beim nächsten Öffnen bleibt er leer
+    <Fact>
+    Public Sub Pda_DruckerLoeschenLeertTischbereich()
+        Kasse.Starte()
+        Dim pdaKonfig = F.frm_PDA
+        pdaKonfig.Show()
+        pdaKonfig.ComboBox_DeviceID.SelectedIndex = 3
+        pdaKonfig.TextBox_vontisch.Text = "5"
+        pdaKonfig.TextBox_bistisch.Text = "10"
+        BackofficeTests.Ereignis(pdaKonfig.TextBox_vontisch, "OnLostFocus", EventArgs.Empty)
+        BackofficeTests.Ereignis(pdaKonfig.TextBox_bistisch, "OnLostFocus", EventArgs.Empty)
+        pdaKonfig.btn_druckerloeschen.PerformClick()
+        pdaKonfig.btn_verlassen.PerformClick()
+        pdaKonfig = F.frm_PDA
+        pdaKonfig.Show()
+        pdaKonfig.ComboBox_DeviceID.SelectedIndex = 3
+        Assert.Equal({"0", "0"}, {pdaKonfig.TextBox_vontisch.Text, pdaKonfig.TextBox_bistisch.Text})
+        pdaKonfig.Close()
+    End Sub
+
     <Fact>
     Public Sub Pda_TischplanInBearbeitungUndLagerstand()
         MitPdaServer(Sub()
