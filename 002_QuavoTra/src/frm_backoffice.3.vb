@@ -67,6 +67,7 @@ Partial Public Class frm_backoffice
 
             If Not Directory.Exists(TmpRootPath) Then Directory.CreateDirectory(TmpRootPath)
 
+            Try
             Dim Pfad As String()
             Pfad = Directory.GetFiles(My.Settings.FlexX_Datenverzeichnis, "*.*", SearchOption.AllDirectories)
             Dim Eintrag2 As String = ""
@@ -118,7 +119,7 @@ Partial Public Class frm_backoffice
             End If
             ' The name holds only the machine name and the short date. A second backup on the same
             ' machine and day replaces the first.
-            Dim ZielDateiname = "FlexX_Sicherung_" & Environment.MachineName & "_" & Now.ToShortDateString & ".zip"
+            Dim ZielDateiname = "FlexX_Sicherung_" & Environment.MachineName & "_" & Now.ToShortDateString.Replace("/", "-") & ".zip"
 #Disable Warning BC42016 ' Conversion from "Double" to "String".
             lbl_Sicherungstext.Text += vbCrLf & "Sicherung von " & FormatNumber(SpeicherMenge / 1024 / 1024, 2) & " MB wird durchgeführt ..."
 #Enable Warning BC42016 ' Conversion from "Double" to "String".
@@ -136,6 +137,9 @@ Partial Public Class frm_backoffice
                 ProgressBar_Sicherung.Value = 100
                 SchreibeAenderungsProtokollEintrag(0, 0, 0, 0, "Datensicherung " & ZielDateiname, "", 0)
                 Warte(2)
+            Catch ex As Exception
+                MessageboxSelf("Es ist ein Problem bei der Datensicherung aufgetreten:" & vbCrLf & vbCrLf & ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            End Try
             Catch ex As Exception
                 MessageboxSelf("Es ist ein Problem bei der Datensicherung aufgetreten:" & vbCrLf & vbCrLf & ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End Try
