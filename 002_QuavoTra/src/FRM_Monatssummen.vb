@@ -478,7 +478,7 @@ Public Class FRM_Monatssummen
         ' Only slot 1 is filled, and slot 0 stays empty.
         Dim Anhaenge(10) As String
 
-        Dim FilenameTEMP As String = IO.Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Perioden Kontroll Liste_" & FormatDateTime(Now, DateFormat.ShortDate) & ".pdf")
+        Dim FilenameTEMP As String = IO.Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Perioden Kontroll Liste_" & FormatDateTime(Now, DateFormat.ShortDate).Replace("/", "-") & ".pdf")
         Report.WriteDoc(FilenameTEMP)
         If File.Exists(FilenameTEMP) Then
             Anhaenge(1) = FilenameTEMP
