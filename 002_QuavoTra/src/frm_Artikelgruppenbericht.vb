@@ -541,7 +541,7 @@ Public Class frm_Artikelgruppenbericht
         Dim Datei(10) As String                                                     'ein leeres, mehrelementiges Array anlegen
         ' The file name holds the current short date, so several sends on one day overwrite the
         ' same file.
-        Dim TempVerzeichnis As String = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Artikelgruppenbericht_" & FormatDateTime(Now, DateFormat.ShortDate) & ".pdf")
+        Dim TempVerzeichnis As String = Path.Combine(My.Settings.FlexX_Datenverzeichnis, "Temp", "Artikelgruppenbericht_" & FormatDateTime(Now, DateFormat.ShortDate).Replace("/", "-") & ".pdf")
         Report.WriteDoc(TempVerzeichnis)                                    'PDF nochmals in das temporäre Verzeichnis schreiben. Damit haben wir immer die aktuelle Version
         If File.Exists(TempVerzeichnis) Then
             ' Only slot 1 is ever filled. If the file was not written, Datei holds no file at all.
