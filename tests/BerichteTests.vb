@@ -215,6 +215,20 @@ Public Class BerichteTests
         Assert.Contains(Dialoge.Meldungen, Function(m) m.Contains("KEIN TAGESABSCHLUSS"))
     End Sub
 
+    ' Zwei offene Buchungstage: das Protokoll nennt den abgeschlossenen (ältesten) Tag, nicht den danach noch offenen
+    <Fact>
+    Public Sub Tagesabschluss_protokolliert_den_abgeschlossenen_Tag()
+        Verkaufe(3, "5")
+        Abschluss()
+        Dim alt = Verkaufe(3, "5")
+        Verkaufe(3, "5")
+        Dim beginn = Today.AddDays(-3).AddHours(12)
+        Kasse.Abfrage("Umsaetze.bfp", "UPDATE Rechnungen SET Datum = ? WHERE Rechnungsnummer = ?", beginn, alt)
+        Dim nr = Abschluss()
+        Assert.Equal("Tagesabschluss PDF " & beginn.ToString() & " - " & Today.AddDays(-2).AddHours(5).ToString(),
+                     CStr(Kasse.Abfrage("Protokoll.bfp", "SELECT Logeintrag FROM Protokoll WHERE Logeintrag LIKE 'Tagesabschluss PDF %' AND Buchungsnummer = ?", nr.ToString)))
+    End Sub
+
     <Fact>
     Public Sub Tagesabschluss_Nachdruck_liest_den_gespeicherten_Abschluss()
         Verkaufe(3, "5")
@@ -508,6 +522,20 @@ Public Class BerichteTests
         ' ohne freigeschaltetes Kassenbuch ist der Text als Demo gekennzeichnet
         Assert.Contains("Blumen Eigenbeleg DEMOVERSION", beleg)
         Assert.Contains("Markt", beleg)
+    End Sub
+
+    ' Zusammengefasste Kassenbelege eines Tages mit Entnahmeüberhang stehen im Abgang
+    <Fact>
+    Public Sub Kassenbuch_zusammengefasst_zeigt_Entnahme_im_Abgang()
+        Bereit()
+        SchreibeKassenbuchEintrag(0, 1000, "Entnahme Bank", "", Bediener(1).Name)
+        Dim f As frm_kassenbuch = Nothing
+        MitEinstellungen(Sub() f = Zeige(Forms.frm_kassenbuch), "KassenbuchZusammenfassen", True)
+        Dim zeile = f.listview_kassenbuch.Items.Cast(Of ListViewItem).Last().SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray
+        f.Close()
+        Assert.StartsWith("Kassenbelege vom ", zeile(2))
+        Assert.Equal("0,00", zeile(5))
+        Assert.StartsWith("-", zeile(6))
     End Sub
 
     <Fact>
