@@ -59,6 +59,21 @@ Public Class BackofficeTests
         Assert.Equal("Terrasse 151", Kasse.Abfrage("Tische.bfp", "SELECT NameBildschirm FROM Tische WHERE ID=151"))
     End Sub
 
+    ' Mit Strg gewählte, nicht benachbarte Tische: der Bereich reicht bis zum zuletzt gewählten Tisch.
+    <Fact>
+    Public Sub Tischsetup_Bereich_aus_nicht_benachbarter_Auswahl()
+        ImBackoffice(Sub(bo) bo.btn_Tische.PerformClick(), "frm_TischSetup",
+                     Sub(f)
+                         Dim lv = CType(Feld(f, "listview_tische"), ListView)
+                         lv.Items(159).Selected = True
+                         lv.Items(163).Selected = True
+                         Feld(f, "TextBox_Prefix").Text = "Garten"
+                         Dialoge.Klicke("Button_Yes")
+                         CType(Feld(f, "btn_TischeSetPfefix"), Button).PerformClick()
+                     End Sub)
+        Assert.Equal("Garten 164", Kasse.Abfrage("Tische.bfp", "SELECT NameBildschirm FROM Tische WHERE ID=164"))
+    End Sub
+
     <Fact>
     Public Sub GrafischerTischplan_speichert_Element_und_Bild()
         ImBackoffice(Sub(bo) bo.btn_grafischerTischplan.PerformClick(), "frm_GrafischerTischplan",
@@ -606,6 +621,20 @@ Public Class BackofficeTests
             e.DualDisplayStandardtext1 = textVorher
             e.DualDisplayAktiv = False
         End Try
+    End Sub
+
+    ' Leeres Intervall verlassen: der gespeicherte Wert bleibt.
+    <Fact>
+    Public Sub Kundenmonitor_leeres_Intervall_behaelt_Wert()
+        Kasse.Starte()
+        Dim vorher = Kasse.Einstellungen.DualDisplayIntervall
+        ImBackoffice(Sub(bo) bo.KundenmonitorWerbemonitorToolStripMenuItem.PerformClick(), "frm_KundenmonitorKonfig",
+                     Sub(f)
+                         Dim k = CType(f, frm_KundenmonitorKonfig)
+                         k.ComboBox_Intervall.Text = ""
+                         Ereignis(k.ComboBox_Intervall, "OnLostFocus", EventArgs.Empty)
+                     End Sub)
+        Assert.Equal(vorher, Kasse.Einstellungen.DualDisplayIntervall)
     End Sub
 
     <Fact>
