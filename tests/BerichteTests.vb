@@ -484,6 +484,18 @@ Public Class BerichteTests
         Forms.frm_buchen.Abrechnung(2, tisch)
     End Sub
 
+    ' Eine vertippte negative Tischnummer wird wie 0 mit Meldung abgelehnt.
+    <Fact>
+    Public Sub Gutschrift_auf_negative_Tischnummer_wird_abgelehnt()
+        Bereit()
+        Dim f = Zeige(Forms.frm_Gutschrift)
+        Feld(f, "TextBox_Rechnungsnummer").Text = "1"
+        Feld(f, "ComboBox_Tischnummer").Text = "-1"
+        Klick(f, "btn_RechnungDrucken")
+        f.Close()
+        Assert.Contains(Dialoge.Meldungen, Function(m) m.Contains("nicht numerisch oder < 1"))
+    End Sub
+
     <Fact>
     Public Sub Offene_Posten_als_bezahlt_markieren()
         Bereit()
