@@ -59,6 +59,21 @@ Public Class BackofficeTests
         Assert.Equal("Terrasse 151", Kasse.Abfrage("Tische.bfp", "SELECT NameBildschirm FROM Tische WHERE ID=151"))
     End Sub
 
+    ' Mit Strg gewählte, nicht benachbarte Tische: der Bereich reicht bis zum zuletzt gewählten Tisch.
+    <Fact>
+    Public Sub Tischsetup_Bereich_aus_nicht_benachbarter_Auswahl()
+        ImBackoffice(Sub(bo) bo.btn_Tische.PerformClick(), "frm_TischSetup",
+                     Sub(f)
+                         Dim lv = CType(Feld(f, "listview_tische"), ListView)
+                         lv.Items(159).Selected = True
+                         lv.Items(163).Selected = True
+                         Feld(f, "TextBox_Prefix").Text = "Garten"
+                         Dialoge.Klicke("Button_Yes")
+                         CType(Feld(f, "btn_TischeSetPfefix"), Button).PerformClick()
+                     End Sub)
+        Assert.Equal("Garten 164", Kasse.Abfrage("Tische.bfp", "SELECT NameBildschirm FROM Tische WHERE ID=164"))
+    End Sub
+
     <Fact>
     Public Sub GrafischerTischplan_speichert_Element_und_Bild()
         ImBackoffice(Sub(bo) bo.btn_grafischerTischplan.PerformClick(), "frm_GrafischerTischplan",
@@ -398,6 +413,30 @@ Public Class BackofficeTests
         End Try
     End Sub
 
+    ' Eine andere Station löscht zwischen Öffnen und Speichern einen Artikel: der geänderte Preis gehört trotzdem zu 8872.
+    <Fact>
+    Public Sub Mehrfachbearbeitung_nach_Loeschen_eines_Artikels()
+        Kasse.Starte()
+        LadeArtikelDatenbank(0, "")
+        Dim frei = MaxArtikelAnzahlLoaded
+        Artikelliste(frei) = New ArtikelStructure With {.Artikelnummer = "8871", .Artikelbezeichnung = "Test A", .Preis1 = 5}
+        Artikelliste(frei + 1) = New ArtikelStructure With {.Artikelnummer = "8872", .Artikelbezeichnung = "Test B", .Preis1 = 6}
+        AktualisiereArtikelInDatenbank(frei) : AktualisiereArtikelInDatenbank(frei + 1)
+        Try
+            ImBackoffice(Sub(bo) bo.ToolStripMenuItem5.PerformClick(), "FRM_ArtikelMehrfachbearbeitung",
+                         Sub(f)
+                             Dim m = CType(f, FRM_ArtikelMehrfachbearbeitung)
+                             LoescheArtikelAusDerDatenbank("8871")
+                             m.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "8872").Cells(3).Value = 7.7
+                             m.btn_Speichern.PerformClick()
+                         End Sub)
+            Assert.Equal(7.7, CDbl(Kasse.Abfrage("Artikel.bfp", "SELECT Preis1 FROM Artikel WHERE Artikelnummer=?", "8872")))
+        Finally
+            LoescheArtikelAusDerDatenbank("8871") : LoescheArtikelAusDerDatenbank("8872")
+            LadeArtikelDatenbank(0, "")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Artikelimport_aus_CSV_legt_Artikel_an()
         Kasse.Starte()
@@ -582,6 +621,20 @@ Public Class BackofficeTests
             e.DualDisplayStandardtext1 = textVorher
             e.DualDisplayAktiv = False
         End Try
+    End Sub
+
+    ' Leeres Intervall verlassen: der gespeicherte Wert bleibt.
+    <Fact>
+    Public Sub Kundenmonitor_leeres_Intervall_behaelt_Wert()
+        Kasse.Starte()
+        Dim vorher = Kasse.Einstellungen.DualDisplayIntervall
+        ImBackoffice(Sub(bo) bo.KundenmonitorWerbemonitorToolStripMenuItem.PerformClick(), "frm_KundenmonitorKonfig",
+                     Sub(f)
+                         Dim k = CType(f, frm_KundenmonitorKonfig)
+                         k.ComboBox_Intervall.Text = ""
+                         Ereignis(k.ComboBox_Intervall, "OnLostFocus", EventArgs.Empty)
+                     End Sub)
+        Assert.Equal(vorher, Kasse.Einstellungen.DualDisplayIntervall)
     End Sub
 
     <Fact>

@@ -141,6 +141,26 @@ Public Class DiensteTests
                      End Sub)
     End Sub
 
+    ' "Drucker löschen" leert auch den Tischbereich der Druckerumleitung; beim nächsten Öffnen bleibt er leer
+    <Fact>
+    Public Sub Pda_DruckerLoeschenLeertTischbereich()
+        Kasse.Starte()
+        Dim pdaKonfig = F.frm_PDA
+        pdaKonfig.Show()
+        pdaKonfig.ComboBox_DeviceID.SelectedIndex = 3
+        pdaKonfig.TextBox_vontisch.Text = "5"
+        pdaKonfig.TextBox_bistisch.Text = "10"
+        BackofficeTests.Ereignis(pdaKonfig.TextBox_vontisch, "OnLostFocus", EventArgs.Empty)
+        BackofficeTests.Ereignis(pdaKonfig.TextBox_bistisch, "OnLostFocus", EventArgs.Empty)
+        pdaKonfig.btn_druckerloeschen.PerformClick()
+        pdaKonfig.btn_verlassen.PerformClick()
+        pdaKonfig = F.frm_PDA
+        pdaKonfig.Show()
+        pdaKonfig.ComboBox_DeviceID.SelectedIndex = 3
+        Assert.Equal({"0", "0"}, {pdaKonfig.TextBox_vontisch.Text, pdaKonfig.TextBox_bistisch.Text})
+        pdaKonfig.Close()
+    End Sub
+
     <Fact>
     Public Sub Pda_TischplanInBearbeitungUndLagerstand()
         MitPdaServer(Sub()
@@ -215,6 +235,10 @@ Public Class DiensteTests
                           Sub(fd)
                               Assert.True(File.Exists(CStr(fd.ListView1.Items(0).SubItems(2).Tag)))
                               Assert.Equal(6, fd.ListView1.Items.Count)
+                              ' Die Notiz antippen streicht sie; die fünf Bildzeilen halten den Bon nicht offen
+                              fd.ListView1.Items(0).Selected = True
+                              GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(fd.ListView1, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                              Assert.Equal(True, Kasse.Abfrage("Ferndisplay.bfp", "SELECT NichtMehrSichtbar FROM Ferndisplay WHERE Buchungsnummer='B-4716'"))
                           End Sub)
     End Sub
 
