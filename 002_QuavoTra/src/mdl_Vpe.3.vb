@@ -174,7 +174,7 @@ Partial Module mdl_vpe
             End With
         End If
 
-        If Rechnungsdaten.ZimmerBuchungsNummer <> "" And Zahlungsarten(G_FormularIndex).Infoprint <> True Then
+        If Rechnungsdaten.ZimmerBuchungsNummer <> "" And Zahlungsarten(GlobalerZahlungsartIndex).Infoprint <> True Then
             RenderHoehe += 0.6
             Report.TextAlignment = VpeProfessional.TextAlignment.Center
             ' The room line is placed at the fixed height 6, but RenderHoehe is still advanced by
@@ -552,7 +552,7 @@ Partial Module mdl_vpe
 
                         If DruckFormular(G_FormularIndex).Artikelnummern = True Then
                             Report.TextAlignment = VpeProfessional.TextAlignment.Left
-                            Report.WriteBox(Spalte, RenderHoehe, Breite, VpeControl.VFREE, Rechnungsdaten.DruckArtikel(X).Artikelnummer)
+                            Report.WriteBox(Spalte + 1.5, RenderHoehe, Breite, VpeControl.VFREE, Rechnungsdaten.DruckArtikel(X).Artikelnummer)
                         End If
 
                         Report.TextAlignment = VpeProfessional.TextAlignment.Left
@@ -593,8 +593,18 @@ Partial Module mdl_vpe
                             Report.WriteBox(Spalte + 1.5, RenderHoehe, Breite, VpeControl.VFREE, "PLU")
                             Report.WriteBox(Spalte + 3, RenderHoehe, Breite, VpeControl.VFREE, "Artikelbezeichnung")
                             Report.TextAlignment = VpeProfessional.TextAlignment.Right
-                            Report.WriteBox(Spalte, RenderHoehe, Breite, VpeControl.VFREE, "Gesamt")
-                            Report.WriteBox(Spalte, RenderHoehe, Breite - 3, VpeControl.VFREE, "Einzel")
+                            If DruckFormular(G_FormularIndex).Einzelpreise = True Then
+                                If My.Settings.NettoAufRechnung = True Then
+                                    Report.WriteBox(Spalte, RenderHoehe, Breite - 3, VpeControl.VFREE, "Einzel netto")
+                                Else
+                                    Report.WriteBox(Spalte, RenderHoehe, Breite - 3, VpeControl.VFREE, "Einzel")
+                                End If
+                            End If
+                            If My.Settings.NettoAufRechnung = True Then
+                                Report.WriteBox(Spalte, RenderHoehe, Breite, VpeControl.VFREE, "Gesamt netto")
+                            Else
+                                Report.WriteBox(Spalte, RenderHoehe, Breite, VpeControl.VFREE, "Gesamt")
+                            End If
                             Report.WriteBox(Spalte, RenderHoehe, Breite - 6, VpeControl.VFREE, "Steuer")
                             RenderHoehe += Report.nHeight
                             RenderHoehe += 0.1
@@ -927,7 +937,9 @@ Partial Module mdl_vpe
                 Report.TextAlignment = VpeProfessional.TextAlignment.Left
                 Report.WriteBox(Spalte, RenderHoehe, 19, VpeControl.VFREE, fiskaltext)
                 RenderHoehe += Report.nHeight
-                Report.SetFont(Report.Font.Name, CInt(Report.Font.Size + 2))
+                If My.Settings.EFSTAD_CompactBon Then
+                    Report.SetFont(Report.Font.Name, CInt(Report.Font.Size + 2))
+                End If
             End If
         End If
 
