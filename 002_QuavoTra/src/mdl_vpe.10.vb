@@ -162,7 +162,7 @@ Partial Module mdl_vpe
 
         End If
 
-        If Rechnungsdaten.ZimmerBuchungsNummer <> "" And Zahlungsarten(FormularIndex).Infoprint = False Then
+        If Rechnungsdaten.ZimmerBuchungsNummer <> "" And Zahlungsarten(GlobalerZahlungsartIndex).Infoprint = False Then
             RenderHoehe += 0.6
             Report.TextAlignment = TextAlignment.Center
             Report.WriteBox(0, RenderHoehe, 10, VFREE, "Zimmerbuchung: " & Rechnungsdaten.ZimmerGast & " (" & Rechnungsdaten.ZimmerBuchungsNummer & ")")
@@ -517,7 +517,7 @@ Partial Module mdl_vpe
                                     If DruckFormular(FormularIndex).Steuerflags = True Then
                                         Report.TextAlignment = TextAlignment.Right
                                         Report.WriteBox(4.2, RenderHoehe, 7.8, VFREE, Rechnungsdaten.DruckArtikel(i2).Steuer.ToString & "%")
-                                        TextbreiteArtikel = 6.7
+                                        TextbreiteArtikel = 4.7
                                     End If
 
                                     'Gutscheine ausblenden
@@ -949,7 +949,7 @@ naechster3:
                 Report.TextAlignment = TextAlignment.Left
                 Report.WriteBox(0, RenderHoehe, 10, VFREE, GanzeFiskalnummer)
                 RenderHoehe += Report.nHeight
-                Report.SetFont(Report.Font.Name, Report.Font.Size + 2)
+                If My.Settings.EFSTAD_CompactBon = True Then Report.SetFont(Report.Font.Name, Report.Font.Size + 2)
             End If
         End If
 
