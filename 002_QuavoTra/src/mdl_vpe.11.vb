@@ -114,29 +114,34 @@ Partial Module mdl_vpe
         Stornoliste.TextBold = False
         Stornoliste.TextAlignment = TextAlignment.Left
 
-        Do While Protokollleser.Read
-            ' CDate throws on a null Datum, so every row with Eintragart 11 in the period needs a
-            ' date.
-            Stornoliste.WriteBox(0, RenderHoehe, 7.2, VpeControl.VFREE, CDate(Protokollleser("Datum")).ToShortDateString & " " & CDate(Protokollleser("Datum")).ToShortTimeString & ": " & Protokollleser("Menge").ToString & "x " & Protokollleser("Bezeichnung").ToString & " " & Protokollleser("Bediener").ToString)
-            RenderHoehe += Stornoliste.nHeight
+        Try
+            Do While Protokollleser.Read
+                ' CDate throws on a null Datum, so every row with Eintragart 11 in the period needs a
+                ' date.
+                Stornoliste.WriteBox(0, RenderHoehe, 7.2, VpeControl.VFREE, CDate(Protokollleser("Datum")).ToShortDateString & " " & CDate(Protokollleser("Datum")).ToShortTimeString & ": " & Protokollleser("Menge").ToString & "x " & Protokollleser("Bezeichnung").ToString & " " & Protokollleser("Bediener").ToString)
+                RenderHoehe += Stornoliste.nHeight
 
-            ' After 150 units the page is ended. A note naming the next page goes at the bottom,
-            ' and a note naming the previous page goes at the top of the new one.
-            If RenderHoehe > 150 Then
-                StornolistenSeitenzahl += 1
-                RenderHoehe += 1
-                Stornoliste.WriteBox(0, RenderHoehe, 7.2, VpeControl.VFREE, " ------ Fortsetzung auf der Seite " & StornolistenSeitenzahl.ToString & " ------")
-                Stornoliste.PageBreak()
-                RenderHoehe = 1
-                Stornoliste.WriteBox(0, RenderHoehe, 7.2, VpeControl.VFREE, " ------ Fortsetzung von Seite " & (StornolistenSeitenzahl - 1).ToString & " ------")
-                ' This is set to 2.5 rather than 1 so the first entry on the new page starts below
-                ' the "Fortsetzung von Seite" line.
-                RenderHoehe = 2.5
-            End If
-        Loop
-
-        Protokollleser.Close()
-        Protokollverbindung.Close()
+                ' After 150 units the page is ended. A note naming the next page goes at the bottom,
+                ' and a note naming the previous page goes at the top of the new one.
+                If RenderHoehe > 150 Then
+                    StornolistenSeitenzahl += 1
+                    RenderHoehe += 1
+                    Stornoliste.WriteBox(0, RenderHoehe, 7.2, VpeControl.VFREE, " ------ Fortsetzung auf der Seite " & StornolistenSeitenzahl.ToString & " ------")
+                    Stornoliste.PageBreak()
+                    RenderHoehe = 1
+                    Stornoliste.WriteBox(0, RenderHoehe, 7.2, VpeControl.VFREE, " ------ Fortsetzung von Seite " & (StornolistenSeitenzahl - 1).ToString & " ------")
+                    ' This is set to 2.5 rather than 1 so the first entry on the new page starts below
+                    ' the "Fortsetzung von Seite" line.
+                    RenderHoehe = 2.5
+                End If
+            Loop
+        Catch
+            Stornoliste.CloseDoc()
+            Throw
+        Finally
+            Protokollleser.Close()
+            Protokollverbindung.Close()
+        End Try
 
         RenderHoehe += 1
         Stornoliste.SetFont("Arial", 10)
@@ -315,6 +320,7 @@ Partial Module mdl_vpe
         BelegHoehe += 0.1
 
         KEigenbeleg.PrintDoc(True)
+        KEigenbeleg.CloseDoc()
     End Sub
 
     ''' <summary>
