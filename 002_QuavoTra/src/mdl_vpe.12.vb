@@ -248,6 +248,8 @@ Partial Module mdl_vpe
         Next
 
         VPE1.PrintDoc(False)
+        VPE1.CloseDoc()
+        VPE1.Dispose()
 
     End Sub
 
