@@ -133,7 +133,7 @@ Partial Module mdl_vpe
                 Report.TextItalic = .Italic
             End With
         End If
-        If Rechnungsdaten.ZimmerBuchungsNummer <> "" And Zahlungsarten(AktuellerFormularindex).Infoprint = False Then
+        If Rechnungsdaten.ZimmerBuchungsNummer <> "" And Zahlungsarten(GlobalerZahlungsartIndex).Infoprint = False Then
             RenderHoehe = RenderHoehe + 0.6
             Report.TextAlignment = IDEALSoftware.VpeProfessional.TextAlignment.Center
             Report.WriteBox(LinkeSpalte, 6, MitteSpalte, VpeControl.VFREE, "Zimmerbuchung: " + Rechnungsdaten.ZimmerGast + " (" + Rechnungsdaten.ZimmerBuchungsNummer + ")")
@@ -452,9 +452,11 @@ Partial Module mdl_vpe
                                     Report.WriteBox(LinkeSpalte + 1.5, RenderHoehe, MitteSpalte, VpeControl.VFREE, "PLU")
                                     Report.WriteBox(LinkeSpalte + 3, RenderHoehe, MitteSpalte, VpeControl.VFREE, "Artikelbezeichnung")
                                     Report.TextAlignment = IDEALSoftware.VpeProfessional.TextAlignment.Right
-                                    Report.WriteBox(LinkeSpalte, RenderHoehe, MitteSpalte, VpeControl.VFREE, "Gesamt")
-                                    Report.WriteBox(LinkeSpalte, RenderHoehe, MitteSpalte - 3, VpeControl.VFREE, "Einzel")
-                                    Report.WriteBox(LinkeSpalte, RenderHoehe, MitteSpalte - 6, VpeControl.VFREE, "Steuer")
+                                    If My.Settings.NettoAufRechnung = True Then
+                                        Report.WriteBox(LinkeSpalte, RenderHoehe, MitteSpalte, VpeControl.VFREE, "Gesamt netto")
+                                    Else
+                                        Report.WriteBox(LinkeSpalte, RenderHoehe, MitteSpalte, VpeControl.VFREE, "Gesamt")
+                                    End If
                                     RenderHoehe = RenderHoehe + Report.nHeight
                                     'Tabellenueberschrift ende 
                                     RenderHoehe = RenderHoehe + 0.1
@@ -557,8 +559,8 @@ Partial Module mdl_vpe
             Dim Steuerindex As Integer
             For Steuerindex = 1 To 100
                 If Not SteuersatzSammlung(Steuerindex).Bezeichnung = "" Then
-                    If RenderHoehe > 24 Then
-                        SchreibeA4Footer(Report, AktuellerFormularindex, Rechnungsdaten)
+                    If RenderHoehe > FussZeilenstart Then
+                        SchreibeA5Footer(Report, AktuellerFormularindex, Rechnungsdaten)
                         Report.PageBreak()
                         RenderHoehe = 5
                     End If
@@ -717,7 +719,7 @@ Partial Module mdl_vpe
         End If
 
         If DruckFormular(AktuellerFormularindex).Zimmerbuchunstext = True Then
-            If RenderHoehe > 27 Then
+            If RenderHoehe > FussZeilenstart Then
                 SchreibeA5Footer(Report, AktuellerFormularindex, Rechnungsdaten)
                 Report.PageBreak()
                 RenderHoehe = 5
@@ -805,7 +807,7 @@ Partial Module mdl_vpe
                 Report.TextAlignment = IDEALSoftware.VpeProfessional.TextAlignment.Left
                 Report.WriteBox(LinkeSpalte, RenderHoehe, LinkeSpalte + 11, VpeControl.VFREE, FiskalTEXT)
                 RenderHoehe = RenderHoehe + Report.nHeight
-                Report.SetFont(Report.Font.Name, Report.Font.Size + 2)
+                If My.Settings.EFSTAD_CompactBon Then Report.SetFont(Report.Font.Name, Report.Font.Size + 2)
             End If
         End If
 
