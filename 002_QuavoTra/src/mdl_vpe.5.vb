@@ -160,7 +160,7 @@ Partial Module mdl_vpe
 
 
             'Zimmerbuchung ausgeben
-            If Not Rechnungsdaten.ZimmerBuchungsNummer = "" And Not (Zahlungsarten(Formularindex).Infoprint = True) Then
+            If Not Rechnungsdaten.ZimmerBuchungsNummer = "" And Not (Zahlungsarten(GlobalerZahlungsartIndex).Infoprint = True) Then
                 RenderHoehe += 0.6
                 Report.TextAlignment = TextAlignment.Center
                 Report.WriteBox(0, RenderHoehe, 7.2, VPEControl.VFREE, "Zimmerbuchung: " & Rechnungsdaten.ZimmerGast & " (" & Rechnungsdaten.ZimmerBuchungsNummer & ")")
@@ -995,7 +995,9 @@ Partial Module mdl_vpe
                     Report.TextAlignment = TextAlignment.Left
                     Report.WriteBox(0, RenderHoehe, 7.2, VPEControl.VFREE, fiscaltext)
                     RenderHoehe += Report.nHeight
-                    Report.SetFont(Report.Font.Name, Report.Font.Size + 2)
+                    If My.Settings.EFSTAD_CompactBon Then
+                        Report.SetFont(Report.Font.Name, Report.Font.Size + 2)
+                    End If
                 End If
 
             End If
