@@ -580,7 +580,7 @@ Partial Module mdl_vpe
         VPEReport.PageHeight = RenderHoehe + 1
 
         '-------------------------Skalierung------------------------------
-        VPEReport.PrintScale = DruckerHardware(AktuellerBelegDruckerIndex).Skalierung / 100
+        VPEReport.PrintScale = DruckerHardware(index).Skalierung / 100
 
 
         '--------------------------  Preview und Print  ------------------
