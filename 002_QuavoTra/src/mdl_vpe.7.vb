@@ -622,6 +622,11 @@ Partial Module mdl_vpe
                         Next
                     End If
 
+                    If PayloadString <> "" Then
+                        VPEReport.WriteBox(XOffset, RenderHoehe, 19, IDEALSoftware.VpeProfessional.VpeControl.VFREE, PayloadString)
+                        RenderHoehe += VPEReport.nHeight + 0.4
+                    End If
+
                     EFSTA_TRAC_ResultRC = ""
                     EFSTA_TRAC_Link = ""
                     ' After the TSE close the code is cleared, and the QR block further down is
