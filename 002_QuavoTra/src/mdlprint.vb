@@ -77,8 +77,11 @@ Module mdlprint
         documentInfo.pDataType = "RAW"
 
         Try
-            OpenPrinter(printerName, hPrinter, Nothing)
-            StartDocPrinter(hPrinter, 1, documentInfo)
+            If Not OpenPrinter(printerName, hPrinter, Nothing) Then Return False
+            If Not StartDocPrinter(hPrinter, 1, documentInfo) Then
+                ClosePrinter(hPrinter)
+                Return False
+            End If
             StartPagePrinter(hPrinter)
             WritePrinter(hPrinter, unmanagedBytes, DRUCKERCODELAENGE, bytesWritten)
             EndPagePrinter(hPrinter)
@@ -133,13 +136,20 @@ Module mdlprint
                     ' Restores normal error handling, so errors from WriteLine and Close reach the
                     ' caller.
                     On Error GoTo 0
-                    ' WriteLine appends the port's NewLine text after these two characters.
-                    Kassenlade_SerialPort.WriteLine(Convert.ToChar(7) & Convert.ToChar(13))
-                    Kassenlade_SerialPort.Close()
+                    SchreibeKassenlade(Kassenlade_SerialPort)
                 End If
             Case Else
                 Exit Sub
         End Select
+    End Sub
+
+    Private Sub SchreibeKassenlade(ByVal port As SerialPort)
+        Try
+            ' WriteLine appends the port's NewLine text after these two characters.
+            port.WriteLine(Convert.ToChar(7) & Convert.ToChar(13))
+        Finally
+            port.Close()
+        End Try
     End Sub
 
     'spielt das Signal für den Alarm über die Rj11-Buchse über den Piepser im Drucker ein
