@@ -186,6 +186,24 @@ Public Class KasseZahlungTests
         Assert.Equal(6.4, CDbl(Rechnung("SummeBar")), 2)
     End Sub
 
+    ' A4 und A5 netto, ein Artikel mit 49 Unterartikeln: jede Seite wiederholt den Kopf der ersten; auf A5 gehen die
+    ' Steuerzeilen am Seitenende auf eine neue Seite.
+    <Fact>
+    Public Sub RechnungMitUnterartikelnUeberMehrereSeiten()
+        Bereit()
+        For Each f In {10, 15}
+            TischBelegen(28, Enumerable.Repeat(2, 50).ToArray)
+            TischArtikelListe(1).InterneID = 1
+            For i = 2 To 50 : TischArtikelListe(i).InterneSubID = 1 : Next
+            SpeichereTischInhalt(28)
+            Dim t0 = Now
+            BerichteTests.MitEinstellungen(Sub() Bezahle(3, 28, Sub(z) Zahlungsarten(z).Formular = DruckFormular(f).Bezeichnung), "NettoAufRechnung", True)
+            Dim beleg = Gedruckt(t0)
+            Assert.Single(beleg.Split(CChar(vbLf)).Where(Function(z) z.Contains("Artikelbezeichnung")).Distinct)
+            If f = 15 Then Assert.Matches(">>\s+=+\s+20% MwSt von", beleg)
+        Next
+    End Sub
+
     <Fact>
     Public Sub WechselgeldRechner()
         Bereit()
