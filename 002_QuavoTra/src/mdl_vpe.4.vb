@@ -765,7 +765,7 @@ Public Sub GeneriereRechnungsdruckBON58(ByVal Report As VpeControl, ByVal Formul
 			Report.TextAlignment = TextAlignment.Left
 			Report.WriteBox(0, RenderHoehe, 4.8, VpeControl.VFREE, Fiscs)
 			RenderHoehe = RenderHoehe + Report.nHeight
-			Report.SetFont(Report.Font.Name, Report.Font.Size + 2)
+			If My.Settings.EFSTAD_CompactBon Then Report.SetFont(Report.Font.Name, Report.Font.Size + 2)
 		End If
 
 	End If
