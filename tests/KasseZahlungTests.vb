@@ -323,7 +323,10 @@ Public Class KasseZahlungTests
                                                 CType(f.Controls.Find("listview_Zimmer", True)(0), ListView).Items(0).Selected = True
                                                 Klicke(f, "btn_buchen")
                                             End Sub)
-        BerichteTests.MitEinstellungen(Sub() Bezahle(8, 10), "HotelsoftwareSyncPfad", ordner, "Hotelsoftwareanbindung", True)
+        ' Mit dem Formular "80mm Bon 1" (Index 1 = Zahlart Infobeleg) zählt der Infobeleg-Schalter der Zahlart "Auf Zimmer".
+        Dim t0 = Now
+        BerichteTests.MitEinstellungen(Sub() Bezahle(8, 10, Sub(z) Zahlungsarten(z).Formular = Zahlungsarten(1).Formular), "HotelsoftwareSyncPfad", ordner, "Hotelsoftwareanbindung", True)
+        Assert.Contains("Zimmerbuchung: Erika Gast (4711)", Gedruckt(t0))
         Dim zeilen = File.ReadAllLines(Path.Combine(ordner, "HS3CASH.IN"), Encoding.Default)
         Assert.Equal(2, zeilen.Length)
         Assert.StartsWith("""4711"";""" & DruckDaten.Rechnungsnummer & """;", zeilen(0))
