@@ -675,7 +675,7 @@ Public Class KasseZahlungTests
     End Sub
 
     ' DE-Tagesabschluss: läuft das TSE-Zertifikat in weniger als drei Monaten ab, warnt die Kasse, schreibt es ins
-    ' Protokoll und auf den Abschluss; der Abschluss wird als Z-Beleg signiert.
+    ' Protokoll und auf den Abschluss; der Abschluss wird als Z-Beleg signiert, die Tags der TSE stehen darauf.
     <Fact>
     Public Sub TseAblaufWarnungImTagesabschluss()
         Bereit()
@@ -683,7 +683,8 @@ Public Class KasseZahlungTests
         Bezahle(3, 24)
         Dim ablauf = Now.Date.AddMonths(1)
         Dim anfragen As New List(Of String), nr = 0
-        Dim efr = EfrDienst(anfragen, Function(a) If(a.StartsWith("/control/tse"), "<tseA><tse><Serial>S1</Serial><Expiry>" & ablauf.ToString("yyyy-MM-dd") & "</Expiry></tse></tseA>", Nothing))
+        Dim efr = EfrDienst(anfragen, Function(a) If(a.StartsWith("/control/tse"), "<tseA><tse><Serial>S1</Serial><Expiry>" & ablauf.ToString("yyyy-MM-dd") & "</Expiry></tse></tseA>",
+                                            If(a.Contains("NFS='Z'"), "<TraC><Result RC=""OK""/><Fis TID=""DE-TID-9""><Tag Label=""Signatur:"" Value=""SIG-Z-1""/></Fis></TraC>", Nothing)))
         Try
             BerichteTests.MitEinstellungen(Sub() nr = BerichteTests.Abschluss(), "D_6", True, "EFSTA_active", True, "EFSTA_Land", 2, "EFSTAD_KassennummerTL", "K1", "EFSTAD_KassennummerTT", "T1")
         Finally
@@ -692,7 +693,9 @@ Public Class KasseZahlungTests
         Dim hinweis = "TSE läuft am " & ablauf.ToString("dd. MMMM yyyy") & " ab"
         Assert.Contains(Dialoge.Meldungen, Function(m) m.Contains("Ihre " & hinweis))
         Assert.Equal(1L, CLng(Kasse.Abfrage("Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "Hinweis " & hinweis)))
-        Assert.Contains("## TSE läuft ab: " & ablauf.ToString("dd. MMMM yyyy") & " ##", BerichteTests.PdfText(Kasse.Daten & "PDF/Tagesabschluss_" & nr & ".pdf"))
+        Dim pdf = BerichteTests.PdfText(Kasse.Daten & "PDF/Tagesabschluss_" & nr & ".pdf")
+        Assert.Contains("## TSE läuft ab: " & ablauf.ToString("dd. MMMM yyyy") & " ##", pdf)
+        Assert.Contains("Signatur: SIG-Z-1", pdf)
         Assert.Contains(anfragen, Function(a) a.Contains("NFS='Z'"))
     End Sub
 
