@@ -186,6 +186,24 @@ Public Class KasseZahlungTests
         Assert.Equal(6.4, CDbl(Rechnung("SummeBar")), 2)
     End Sub
 
+    ' A4 und A5 netto, ein Artikel mit 49 Unterartikeln: jede Seite wiederholt den Kopf der ersten; auf A5 gehen die
+    ' Steuerzeilen am Seitenende auf eine neue Seite.
+    <Fact>
+    Public Sub RechnungMitUnterartikelnUeberMehrereSeiten()
+        Bereit()
+        For Each f In {10, 15}
+            TischBelegen(28, Enumerable.Repeat(2, 50).ToArray)
+            TischArtikelListe(1).InterneID = 1
+            For i = 2 To 50 : TischArtikelListe(i).InterneSubID = 1 : Next
+            SpeichereTischInhalt(28)
+            Dim t0 = Now
+            BerichteTests.MitEinstellungen(Sub() Bezahle(3, 28, Sub(z) Zahlungsarten(z).Formular = DruckFormular(f).Bezeichnung), "NettoAufRechnung", True)
+            Dim beleg = Gedruckt(t0)
+            Assert.Single(beleg.Split(CChar(vbLf)).Where(Function(z) z.Contains("Artikelbezeichnung")).Distinct)
+            If f = 15 Then Assert.Matches(">>\s+=+\s+20% MwSt von", beleg)
+        Next
+    End Sub
+
     <Fact>
     Public Sub WechselgeldRechner()
         Bereit()
@@ -305,7 +323,10 @@ Public Class KasseZahlungTests
                                                 CType(f.Controls.Find("listview_Zimmer", True)(0), ListView).Items(0).Selected = True
                                                 Klicke(f, "btn_buchen")
                                             End Sub)
-        BerichteTests.MitEinstellungen(Sub() Bezahle(8, 10), "HotelsoftwareSyncPfad", ordner, "Hotelsoftwareanbindung", True)
+        ' Mit dem Formular "80mm Bon 1" (Index 1 = Zahlart Infobeleg) zählt der Infobeleg-Schalter der Zahlart "Auf Zimmer".
+        Dim t0 = Now
+        BerichteTests.MitEinstellungen(Sub() Bezahle(8, 10, Sub(z) Zahlungsarten(z).Formular = Zahlungsarten(1).Formular), "HotelsoftwareSyncPfad", ordner, "Hotelsoftwareanbindung", True)
+        Assert.Contains("Zimmerbuchung: Erika Gast (4711)", Gedruckt(t0))
         Dim zeilen = File.ReadAllLines(Path.Combine(ordner, "HS3CASH.IN"), Encoding.Default)
         Assert.Equal(2, zeilen.Length)
         Assert.StartsWith("""4711"";""" & DruckDaten.Rechnungsnummer & """;", zeilen(0))
@@ -654,7 +675,7 @@ Public Class KasseZahlungTests
     End Sub
 
     ' DE-Tagesabschluss: läuft das TSE-Zertifikat in weniger als drei Monaten ab, warnt die Kasse, schreibt es ins
-    ' Protokoll und auf den Abschluss; der Abschluss wird als Z-Beleg signiert.
+    ' Protokoll und auf den Abschluss; der Abschluss wird als Z-Beleg signiert, die Tags der TSE stehen darauf.
     <Fact>
     Public Sub TseAblaufWarnungImTagesabschluss()
         Bereit()
@@ -662,7 +683,8 @@ Public Class KasseZahlungTests
         Bezahle(3, 24)
         Dim ablauf = Now.Date.AddMonths(1)
         Dim anfragen As New List(Of String), nr = 0
-        Dim efr = EfrDienst(anfragen, Function(a) If(a.StartsWith("/control/tse"), "<tseA><tse><Serial>S1</Serial><Expiry>" & ablauf.ToString("yyyy-MM-dd") & "</Expiry></tse></tseA>", Nothing))
+        Dim efr = EfrDienst(anfragen, Function(a) If(a.StartsWith("/control/tse"), "<tseA><tse><Serial>S1</Serial><Expiry>" & ablauf.ToString("yyyy-MM-dd") & "</Expiry></tse></tseA>",
+                                            If(a.Contains("NFS='Z'"), "<TraC><Result RC=""OK""/><Fis TID=""DE-TID-9""><Tag Label=""Signatur:"" Value=""SIG-Z-1""/></Fis></TraC>", Nothing)))
         Try
             BerichteTests.MitEinstellungen(Sub() nr = BerichteTests.Abschluss(), "D_6", True, "EFSTA_active", True, "EFSTA_Land", 2, "EFSTAD_KassennummerTL", "K1", "EFSTAD_KassennummerTT", "T1")
         Finally
@@ -671,7 +693,9 @@ Public Class KasseZahlungTests
         Dim hinweis = "TSE läuft am " & ablauf.ToString("dd. MMMM yyyy") & " ab"
         Assert.Contains(Dialoge.Meldungen, Function(m) m.Contains("Ihre " & hinweis))
         Assert.Equal(1L, CLng(Kasse.Abfrage("Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "Hinweis " & hinweis)))
-        Assert.Contains("## TSE läuft ab: " & ablauf.ToString("dd. MMMM yyyy") & " ##", BerichteTests.PdfText(Kasse.Daten & "PDF/Tagesabschluss_" & nr & ".pdf"))
+        Dim pdf = BerichteTests.PdfText(Kasse.Daten & "PDF/Tagesabschluss_" & nr & ".pdf")
+        Assert.Contains("## TSE läuft ab: " & ablauf.ToString("dd. MMMM yyyy") & " ##", pdf)
+        Assert.Contains("Signatur: SIG-Z-1", pdf)
         Assert.Contains(anfragen, Function(a) a.Contains("NFS='Z'"))
     End Sub
 
