@@ -459,7 +459,7 @@ Public Class BackofficeTests
         End Try
     End Sub
 
-    ' Kein Menü des Programms öffnet frm_Kundenimport (JOBS.md); der Test bedient das Fenster selbst.
+    ' Kein Menü des Programms öffnet frm_Kundenimport; der Test bedient das Fenster selbst.
     <Fact>
     Public Sub Kundenimport_aus_CSV_fuegt_Kunden_an()
         Kasse.Starte()

@@ -145,7 +145,7 @@ Public Class KasseBuchenTests
         knopf.PerformClick()
     End Sub
 
-    ' issue 11: der Start der Kasse (Sub main zeigt frm_hauptform) - anmelden und Tisch 1 öffnen.
+    ' Der Start der Kasse (Sub main zeigt frm_hauptform) - anmelden und Tisch 1 öffnen.
     <Fact>
     Public Sub AnmeldenUndTisch1Oeffnen()
         Anmelden("100")

@@ -4,7 +4,7 @@ Imports System.Text
 Imports System.Threading
 Imports QuavoTra
 
-' Bezahlen und Rechnung (JOBS.md Teil 002 Abschnitte 4, 13, 14): die Zahlarten über die Abrechnung der Buchungsmaske,
+' Bezahlen und Rechnung: die Zahlarten über die Abrechnung der Buchungsmaske,
 ' Fiskalsignatur über den EFSTA-Dienst und das Kassenbuch.
 Public Class KasseZahlungTests
 

@@ -14,7 +14,7 @@ Public Class RegelnTests
         Return CDbl(Kasse.Abfrage(datei, sql, werte))
     End Function
 
-#Region "Jet-SQL über die Datenbankroutinen (issue 4)"
+#Region "Jet-SQL über die Datenbankroutinen"
 
     ' Wie Jet legt das Öffnen einer fehlenden Datei nichts an: die File.Exists-Prüfungen des Programms entscheiden.
     <Fact>
@@ -188,11 +188,11 @@ Public Class RegelnTests
 
 #End Region
 
-#Region "Allgemeine Funktionen (issue 7)"
+#Region "Allgemeine Funktionen"
 
     ' Fünf-Rappen-Rundung am Bon über RoundCorrect: 1,5 x 3,05 = 4,575 wird kaufmännisch auf 4,60 gerundet, auch wenn
     ' die Gleitkommazahl knapp darunter liegt (4,57499..); nicht 4,55. Der Beleg wird über den VPE-Ersatz als lesbarer
-    ' Text gedruckt (issue 5).
+    ' Text gedruckt.
     <Fact>
     Public Sub Bon_FuenfRappenRundungKaufmaennischUndLesbarGedruckt()
         Dim rundung = Kasse.Einstellungen.FuenfRappenRundung
@@ -285,7 +285,7 @@ Public Class RegelnTests
 
 #End Region
 
-#Region "Geräte-Ersatz (issue 5)"
+#Region "Geräte-Ersatz"
 
     ' Ohne Leser meldet das Fingerprint-Fenster, dass kein Leser angeschlossen ist, und läuft weiter. Die Meldung schließt
     ' ein Zeitgeber dieses Threads (laufen andere UI-Threads, etwa der PDA-Server, tickt der von Dialoge nicht immer hier).
