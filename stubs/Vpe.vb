@@ -8,7 +8,7 @@ Imports System.Text
 
 Namespace Global.IDEALSoftware.VpeProfessional
 
-    ' The enums sit in a module: mdl_vpe.10.vb imports both the namespace and VpeControl, and a module's names rank
+    ' The enums sit in a module: mdl_vpe.RechnungBon112.vb imports both the namespace and VpeControl, and a module's names rank
     ' below the VpeControl properties of the same name there, so TextAlignment.Left is not ambiguous.
     Public Module VpeAufzaehlungen
         Public Enum TextAlignment
