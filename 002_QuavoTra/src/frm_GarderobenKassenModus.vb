@@ -2,7 +2,7 @@ Option Compare Text
 
 ''' <summary>
 ''' Garderoben-/Ticketkasse: Garderobentextandrucken schaltet den Text GarderobenText auf jedem Bon ein (BonErstellen,
-''' mdl_vpe.6.vb) und den Tischnamen statt "Tisch: Nr." auf Bon und Rechnung (mdl_vpe.4/5/10.vb).
+''' mdl_vpe.InternerBeleg.vb) und den Tischnamen statt "Tisch: Nr." auf Bon und Rechnung (mdl_vpe.RechnungBon58/RechnungBon80/RechnungBon112.vb).
 ''' </summary>
 Public Class frm_GarderobenKassenModus
 

@@ -28,7 +28,7 @@ Partial Public Module mdl_Hauptmodul
     Public GlobalRegistUrl As String
     Public InstallierterProzessor As String
 
-    'Hintergrundprozesse (DoWork in mdl_Hauptmodul.6.vb)
+    'Hintergrundprozesse (DoWork in mdl_Hauptmodul.ArtikelDruckStrukturen.vb)
     Public WithEvents BGW_USB As New System.ComponentModel.BackgroundWorker
     Public WithEvents BGW_Touchbeep As New System.ComponentModel.BackgroundWorker
     Public WithEvents BGW_AdminLog As New System.ComponentModel.BackgroundWorker
