@@ -49,7 +49,7 @@ Public Class RegelnTests
         Assert.Equal(letzte + 2, GetLastRechNr())
     End Sub
 
-    ' frm_buchen.10 schreibt alle Werte der Rechnung als Text im deutschen Format ("1,5", "14.12.2026 13:35:41");
+    ' frm_buchen.Abrechnung.vb schreibt alle Werte der Rechnung als Text im deutschen Format ("1,5", "14.12.2026 13:35:41");
     ' sie müssen als Zahl und Datum in der Datenbank stehen, sonst stimmen Summen und Datumsbereiche nicht.
     <Fact>
     Public Sub Rechnung_DeutscheZahlenUndDatenStehenAlsZahlUndDatum()

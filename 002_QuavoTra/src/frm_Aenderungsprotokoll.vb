@@ -3,7 +3,7 @@ Option Compare Text
 Imports System.Data.OleDb
 
 ''' <summary>
-''' Zeigt die Einträge der Protokoll.bfp (SchreibeAenderungsProtokollEintrag, Bonierungen und Stornos aus frm_buchen.12.vb)
+''' Zeigt die Einträge der Protokoll.bfp (SchreibeAenderungsProtokollEintrag, Bonierungen und Stornos aus frm_buchen.NeueArtikelVerarbeiten.vb)
 ''' für einen Zeitraum, wahlweise nach einem Suchtext gefiltert; Liste drucken und als CSV exportieren.
 ''' </summary>
 Public Class frm_Aenderungsprotokoll

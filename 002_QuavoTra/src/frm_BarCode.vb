@@ -1,7 +1,7 @@
 Option Compare Text
 
 ''' <summary>
-''' Präfixe der selbst codierten EAN-13-Barcodes, die frm_buchen_KeyUp (frm_buchen.2.vb) beim Scannen auswertet:
+''' Präfixe der selbst codierten EAN-13-Barcodes, die frm_buchen_KeyUp (frm_buchen.Tastatureingaben.vb) beim Scannen auswertet:
 ''' Preis (Stelle 8-12 in Cent), Gewicht (in Gramm) und Menge (in Stück).
 ''' </summary>
 Public Class frm_BarCode

@@ -4,7 +4,7 @@ Imports System.Data.OleDb
 
 ''' <summary>
 ''' Mitarbeiter-Bonierbericht: alle Bonierungen (Eintragart 10) und Stornos (Eintragart 11), die NeueArtikelVerarbeiten
-''' (frm_buchen.12.vb) in die Protokoll.bfp schreibt, für einen Zeitraum und einen oder alle Mitarbeiter.
+''' (frm_buchen.NeueArtikelVerarbeiten.vb) in die Protokoll.bfp schreibt, für einen Zeitraum und einen oder alle Mitarbeiter.
 ''' </summary>
 Public Class frm_bonierbericht
 
