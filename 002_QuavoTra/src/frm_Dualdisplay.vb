@@ -31,7 +31,7 @@ Public Class frm_Dualdisplay
     Public Sub LoescheBuchungen()
         Dim Schrift As Font
         Try
-            Schrift = New Font(My.Settings.DualDisplaySchriftart, CSng(My.Settings.DualDisplaySchriftgroesse))
+            Schrift = New Font(My.Settings.DualDisplaySchriftart, My.Settings.DualDisplaySchriftgroesse)
         Catch
             Schrift = Font
         End Try
@@ -53,7 +53,7 @@ Public Class frm_Dualdisplay
             Next
         End If
         BildNr = 0
-        Timer_Slideshow.Interval = Math.Max(1000, CInt(Val(My.Settings.DualDisplayIntervall)))
+        Timer_Slideshow.Interval = Math.Max(1000, My.Settings.DualDisplayIntervall)
         Timer_Slideshow.Enabled = Bilder.Count > 1
         ZeigeBild()
     End Sub
