@@ -137,7 +137,7 @@ Public Class FRM_Archive
         ' Progress step per merge half. Every selected archive except the first (or every one, if the
         ' combined archive already exists) needs two steps (sales lines, then invoices). Example: 3
         ' selected with no combined archive gives 100 \ ((3 - 1) * 2) = 25.
-        Dim i As Integer = CInt(100 \ ((ListView_Archive.SelectedItems.Count - If(IO.File.Exists(IO.Path.Combine(FlexX_Datenverzeichnis, "Umsaetze_Gesamtarchiv.bfp")), 0, 1)) * 2))
+        Dim i As Integer = 100 \ ((ListView_Archive.SelectedItems.Count - If(IO.File.Exists(IO.Path.Combine(FlexX_Datenverzeichnis, "Umsaetze_Gesamtarchiv.bfp")), 0, 1)) * 2)
         Dim läufer As Integer = 0
         BODrawProgress(Panel_Progressbar, läufer, Nothing, Nothing, 0, 0, "")
         Application.DoEvents()
