@@ -57,7 +57,7 @@ Public Class FRM_ArtikelMehrfachbearbeitung
             ' above may return other articles or another order than Load did.
             Dim Zeile As DataGridViewRow = Nothing
             For Each r As DataGridViewRow In DataGridView1.Rows
-                If CStr(r.Cells(0).Value) = CStr(Artikelliste(i).Artikelnummer) Then
+                If CStr(r.Cells(0).Value) = Artikelliste(i).Artikelnummer Then
                     Zeile = r
                     Exit For
                 End If
