@@ -89,7 +89,7 @@ Private Sub btn_verlassen_Click(sender As Object, e As EventArgs) Handles btn_ve
     Dim conn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & System.IO.Path.Combine(FlexX_Datenverzeichnis, "Ferndisplay.bfp") & "; Jet OLEDB:Database Password=;")
     conn.Open()
     ' Removes remote-display rows that are no longer visible and are older than one day.
-    Dim querystring As String = "DELETE * FROM Ferndisplay WHERE NichtMehrSichtbar=True AND Datum < #" & CDate(Now().AddDays(-1)).ToString("yyyy-MM-dd HH:mm:ss") & "#;"
+    Dim querystring As String = "DELETE * FROM Ferndisplay WHERE NichtMehrSichtbar=True AND Datum < #" & Now().AddDays(-1).ToString("yyyy-MM-dd HH:mm:ss") & "#;"
     Dim cmd As New OleDbCommand(querystring, conn)
     cmd.ExecuteNonQuery()
     conn.Close()
