@@ -391,7 +391,7 @@ Public Class BerichteTests
         Verkaufe(3, "12", "12")
         Dim f = Zeige(Forms.frm_GrafischeAuswertung)
         Dim chart = CType(Feld(f, "Chart_Umsatz"), DataVisualization.Charting.Chart)
-        Assert.Contains(chart.Series("Umsätze").Points.Cast(Of DataVisualization.Charting.DataPoint), Function(p) CStr(p.AxisLabel).StartsWith("Apfelstrudel"))
+        Assert.Contains(chart.Series("Umsätze").Points, Function(p) p.AxisLabel.StartsWith("Apfelstrudel"))
         f.Close()
     End Sub
 
@@ -753,7 +753,7 @@ Public Class BerichteTests
         BedienerIndex = 1
         Dim f = Zeige(Forms.frm_Zeiterfassung)
         Feld(f, "ComboBox_bediener").Text = Bediener(4).Name
-        CType(f, frm_Zeiterfassung).ZeigeZeiterfassungsZeiten()
+        f.ZeigeZeiterfassungsZeiten()
         Dim liste = CType(Feld(f, "listview_Zeiterfassung"), ListView)
         liste.Items(0).Selected = True
         CType(Feld(f, "DateTimePicker_von"), DateTimePicker).Value = CType(Feld(f, "DateTimePicker_bis"), DateTimePicker).Value.AddMinutes(-150)
@@ -765,7 +765,7 @@ Public Class BerichteTests
         ' CSV-Export in einen gewählten Ordner; danach öffnet er den Ordner im Explorer, ein Windows-Programm: das scheitert hier
         Dim ziel = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "Zeiten_" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(ziel)
-        CType(f, frm_Zeiterfassung).FolderBrowserDialog1.SelectedPath = ziel
+        f.FolderBrowserDialog1.SelectedPath = ziel
         Dialoge.Beantworte("DialogForm", Sub(d) CType(d.AcceptButton, Button).PerformClick())
         Assert.Throws(Of ComponentModel.Win32Exception)(Sub() Klick(f, "btn_export"))
         f.Close()
