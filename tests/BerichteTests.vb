@@ -458,7 +458,6 @@ Public Class BerichteTests
         Assert.Equal(-1.0, TischArtikelListe(1).Menge)
         Assert.Equal("(aus Rechnung " & nr & ")", TischArtikelListe(1).Zusatztext)
         ' den Tisch wie die Kasse wieder leeren (Abrechnung der Gutschrift)
-        Dim drucker = Zahlungsarten(2).Drucker
         Forms.frm_buchen.Abrechnung(2, tisch)
     End Sub
 
