@@ -87,8 +87,8 @@ Public Class BackofficeTests
                          tp.btn_speichern.PerformClick()
                      End Sub)
         Assert.True(File.Exists(Kasse.Daten & "Touch/Tischplan5.png"))
-        Dim tp2 As New frm_GrafischerTischplan
-        tp2.TischplanElementeLaden(5)
+        Dim editor As New frm_GrafischerTischplan
+        editor.TischplanElementeLaden(5)
         Assert.Contains(TischplanElemente, Function(el) el.Aktiv AndAlso el.Tischnummer = 12)
         TischplanLaden()
         Assert.EndsWith("Tischplan5.png", Tischplan(5).BildDateiName)
