@@ -4,7 +4,7 @@ Imports System.Xml.Linq
 Imports QuavoTra
 
 ' Einrichtung und Wartung (Datensicherung, Wiederherstellung, Rücksetzen, Import, Update), Hintergrunddienste und
-' die Lizenzprüfungen, soweit diese Jobs sie brauchen. Jobs, die mit End enden, laufen in einem Kindprozess:
+' die Lizenzprüfungen, soweit diese Aufgaben sie brauchen. Aufgaben, die mit End enden, laufen in einem Kindprozess:
 ' der Test startet sich selbst (xunit-Konsole, nur diese Methode) und prüft danach den Datenordner des Kindes.
 Public Class WartungTests
 
@@ -13,7 +13,7 @@ Public Class WartungTests
         Dim meldung = Environment.GetEnvironmentVariable("WARTUNG_KIND")
         If meldung Is Nothing Then Return False
         Kindmeldung = meldung
-        ' Ein Job hat das Programm neu gestartet (Application.Restart startet dieselbe Befehlszeile): nur melden.
+        ' Eine Aufgabe hat das Programm neu gestartet (Application.Restart startet dieselbe Befehlszeile): nur melden.
         If File.Exists(meldung) Then File.WriteAllText(meldung & ".neustart", "") : Environment.Exit(0)
         Kasse.Starte()
         Dialoge.Beantworte("(keines)", Nothing)   ' startet die Uhr, die unerwartete Meldungen schließt
