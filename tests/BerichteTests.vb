@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports QuavoTra
 
-' Berichte, Abschlüsse, Lager und Zeiterfassung : jede Aufgabe über das Formular, das der
+' Berichte, Abschlüsse, Lager und Zeiterfassung: jede Aufgabe über das Formular, das der
 ' Menüpunkt öffnet, und dessen Knöpfe; Umsätze entstehen über den Rechnungsweg der Kasse.
 Public Class BerichteTests
 

@@ -50,7 +50,7 @@ Friend NotInheritable Class PdaServer
         Return If(IO.File.Exists(datei), IO.File.ReadAllText(datei), "")
     End Function
 
-    ' Ein Auftrag an den Kassenbediener im Kindprozess (z.B. "rufen": die Glocke im PDA-Fenster); wartet auf die Erledigung
+    ' Ein Auftrag an den Kassenbediener im Kindprozess (z.B. "rufen": die Glocke im PDA-Fenster); ob er erledigt ist, sagt Erledigt
     Public Shared Function Auftrag(name As String) As Boolean
         IO.File.WriteAllText(IO.Path.Combine(Heim, name), "")
         Return True
