@@ -662,9 +662,9 @@ Public Class IxvaZaTests
     Public Sub Manager_TischeEntsperren_Verbindungstest()
         PdaServer.Starte()
         Einstellungen(PdaServer.Port)
-        ' Ein zweites Handgerät (DEVICE02) sperrt Tisch 47 an der Kasse
+        ' Ein zweites Handgerät (DEVICE02) sperrt Tisch 47 an der Kasse; die Kasse antwortet, bevor sie die Sperre schreibt
         mdl_AllgemeineFunktionen.TCPSenden("#DEVICE02|CMD_LOCKTABLE|USER=1|TABLE=47|VALUE=1|#")
-        Assert.True(PdaServer.Gesperrt(47))
+        Assert.True(Dialoge.WarteBis(Function() PdaServer.Gesperrt(47)))
         Dim ausgabe = "", aktuell = ""
         Dim b As New Bedienung
         b.Anmelden("100") _
