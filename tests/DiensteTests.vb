@@ -184,7 +184,7 @@ Public Class DiensteTests
 
     ' ---------------------------------------------------------------- Küchendisplay (Startart "ferndisplay")
 
-    ' Ein Küchenbon, wie ihn die Kasse beim Senden schreibt (frm_buchen.NeueArtikelVerarbeiten.vb NeueArtikelVerarbeiten)
+    ' Ein Küchenbon, wie ihn die Kasse beim Senden schreibt (frm_buchen.NeueArtikelVerarbeiten)
     Private Shared Sub SchreibeBon(tisch As Integer, buchung As String, artikel As String, Optional kennung As String = "Ferndisplay 1", Optional logeintrag As String = "")
         Kasse.Abfrage("Ferndisplay.bfp", "INSERT INTO Ferndisplay (Datum, Checkindatum, FertigDatum, PLU, Bezeichnung, Menge, Preis, Speisenfolge, InterneID, InterneSubID, Tisch, Untertisch, Bediener, Logeintrag, Buchungsnummer, Ferndisplaykennung, Ausgestrichen, NichtMehrSichtbar, Ausgabenummer) values (?,?,?,'1',?,2,'9,5','',1,-1,?,0,'Anna',?,?,?,False,False,0)", Now, Now, Now, artikel, tisch, logeintrag, buchung, kennung)
     End Sub
