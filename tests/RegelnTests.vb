@@ -270,6 +270,20 @@ Public Class RegelnTests
         End Try
     End Sub
 
+    ' Leere Zeilen einer Tischbuchung fallen heraus, auch zwei hintereinander; die Unterzeile zeigt danach auf die neue
+    ' Stelle ihres Artikels, und Hauptzeilen (-1) bleiben Hauptzeilen.
+    <Fact>
+    Public Sub Tischbuchung_LeereZeilenFallenHerausUnterzeileBleibtAmArtikel()
+        ReDim HilfsTischArtikelListe(0 To MaxArtikelAufTischEver)
+        Dim zeilen = {("Cola", -1), ("", 0), ("", 0), ("Pizza", -1), ("ohne Zwiebel", 4), ("Bier", -1)}
+        For i = 0 To 5
+            HilfsTischArtikelListe(i + 1) = New TischArtikelStructure With {.Bezeichnung = zeilen(i).Item1, .InterneSubID = zeilen(i).Item2, .InterneID = i + 1}
+        Next
+        EntferneLeereStellenAusTischbuchung(6)
+        Assert.Equal({"Cola", "Pizza", "ohne Zwiebel", "Bier", ""}, Enumerable.Range(1, 5).Select(Function(i) HilfsTischArtikelListe(i).Bezeichnung & ""))
+        Assert.Equal({-1, -1, 2, -1}, Enumerable.Range(1, 4).Select(Function(i) HilfsTischArtikelListe(i).InterneSubID))
+    End Sub
+
     ' Die Bedienerauswahl (Berichte, Tagesabschluss) kommt aus User.bfp: Eintrag i ist Bediener i, denn die Berichte
     ' filtern mit SelectedIndex als Bedienernummer.
     <Fact>

@@ -163,13 +163,13 @@ Partial Module mdl_Hauptmodul
         Dim SuchZaehler As Integer
         Dim InterneID As Integer
 
-        For Zaehler = 1 To LetzterGefundenerArtikel
+        For Zaehler = LetzterGefundenerArtikel To 1 Step -1
             If HilfsTischArtikelListe(Zaehler).Bezeichnung = "" Then
                 InterneID = HilfsTischArtikelListe(Zaehler).InterneID
                 'Hier Zeilen repositionieren
                 For SuchZaehler = Zaehler To LetzterGefundenerArtikel + 1
-                    For CounterZweiterDurchgang = SuchZaehler To LetzterGefundenerArtikel + 1
-                        If Not (HilfsTischArtikelListe(CounterZweiterDurchgang).InterneSubID = HilfsTischArtikelListe(CounterZweiterDurchgang).InterneID) Then HilfsTischArtikelListe(CounterZweiterDurchgang).InterneSubID -= 1
+                    For CounterZweiterDurchgang = SuchZaehler + 1 To SuchZaehler + 1 ' nur die Zeile, die jetzt eine Stelle nachrückt
+                        If HilfsTischArtikelListe(CounterZweiterDurchgang).InterneSubID > Zaehler Then HilfsTischArtikelListe(CounterZweiterDurchgang).InterneSubID -= 1
                     Next
                     HilfsTischArtikelListe(SuchZaehler) = HilfsTischArtikelListe(SuchZaehler + 1)
                 Next
