@@ -221,7 +221,7 @@ Partial Public Class frm_PDAFlexXTasten
                 Touchfeld -= 1
             End If
             If My.Settings.MobileIsSmart = True Then
-                RoundButton(CType(eineTaste, Button), PDAFlexXTasten(basisfeld + Touchfeld).Tastenbeschriftung, "")
+                RoundButton(CType(eineTaste, Button), eineTaste.Text, "")
             End If
         Next
     End Sub
