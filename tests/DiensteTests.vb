@@ -351,6 +351,22 @@ Public Class DiensteTests
                      End Sub)
     End Sub
 
+    ' Ein Bedienername mit Apostroph: die Bedienerliste bleibt gültiges JSON und trägt den Namen unverändert.
+    <Fact>
+    Public Sub SmartSync_BedienernameMitApostroph()
+        Kasse.Starte()
+        Abfrage("User.bfp", "UPDATE bediener SET Name=? WHERE ID=2", "Fr. Maria O'Neill")
+        Try
+            MitSmartSync(Sub()
+                             Dim liste = Newtonsoft.Json.Linq.JObject.Parse(Smart("getusers.cmd"))("var_userlist")
+                             Assert.Contains(liste, Function(b) b("var_username").ToString = "Fr. Maria O'Neill")
+                         End Sub)
+        Finally
+            Abfrage("User.bfp", "UPDATE bediener SET Name=? WHERE ID=2", "Fr. Maria Muster")
+            LadeBedienerDatenbank("")
+        End Try
+    End Sub
+
     ' ---------------------------------------------------------------- Handelskasse (Handelskassenmodus 3)
 
     <Fact>

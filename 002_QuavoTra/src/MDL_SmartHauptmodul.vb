@@ -244,11 +244,11 @@ Module MDL_SmartHauptmodul
                                 num3 = 0
                             End If
                             itemlist = itemlist + vbCrLf + "{'var_touchindex' : '" + x.ToString + "'," _
-                                               + " 'var_touchname' : '" + PDAFlexXTasten(x).Tastenbeschriftung + "'," _
+                                               + " 'var_touchname' : '" + SmartJsonText(PDAFlexXTasten(x).Tastenbeschriftung) + "'," _
                                                + " 'var_touchamount' : '" + PDAFlexXTasten(x).Menge.ToString + "'," _
-                                               + " 'var_touchplu' : '" + PDAFlexXTasten(x).Artikelnummer + "'," _
+                                               + " 'var_touchplu' : '" + SmartJsonText(PDAFlexXTasten(x).Artikelnummer) + "'," _
                                                + " 'var_touchart' : '" + PDAFlexXTasten(x).Funktionsart.ToString + "'," _
-                                               + " 'var_touchsubart' : '" + PDAFlexXTasten(x).Funktionsunterart + "'," _
+                                               + " 'var_touchsubart' : '" + SmartJsonText(PDAFlexXTasten(x).Funktionsunterart) + "'," _
                                                + " 'var_touchlayer' : '" + PDAFlexXTasten(x).Zielebene.ToString + "'," _
                                                + " 'var_touchmanageronly' : '" + PDAFlexXTasten(x).nurManager.ToString + "'," _
                                                + " 'var_touchsonderberechtigung2' : '" + PDAFlexXTasten(x).nurSonderberechtigung2.ToString + "'," _
@@ -309,19 +309,19 @@ Module MDL_SmartHauptmodul
                         Folgeartikeloptional = Folgeartikeloptional.Replace(",}", "}")
                         Folgeartikelfix = Folgeartikelfix.Replace(",}", "}")
                         itemlist = itemlist + vbCrLf + "{'var_itemindex' : '" + x.ToString + "'," _
-                                           + " 'var_itemplu' : '" + Artikelliste(x).Artikelnummer + "'," _
-                                           + " 'var_itemname' : '" + Artikelliste(x).Artikelbezeichnung + "'," _
-                                           + " 'var_itemextratext' : '" + Artikelliste(x).Zusatztext + "'," _
-                                           + " 'var_itemgroup' : '" + Artikelliste(x).Artikelgruppe + "'," _
-                                           + " 'var_itemmenu' : '" + Artikelliste(x).Speisenfolge + "'," _
+                                           + " 'var_itemplu' : '" + SmartJsonText(Artikelliste(x).Artikelnummer) + "'," _
+                                           + " 'var_itemname' : '" + SmartJsonText(Artikelliste(x).Artikelbezeichnung) + "'," _
+                                           + " 'var_itemextratext' : '" + SmartJsonText(Artikelliste(x).Zusatztext) + "'," _
+                                           + " 'var_itemgroup' : '" + SmartJsonText(Artikelliste(x).Artikelgruppe) + "'," _
+                                           + " 'var_itemmenu' : '" + SmartJsonText(Artikelliste(x).Speisenfolge) + "'," _
                                            + " 'var_itemtax' : '" + Artikelliste(x).Steuer1.ToString + "'," _
-                                           + " 'var_itemprinter1' : '" + Artikelliste(x).Bondrucker1 + "'," _
-                                           + " 'var_itemprinter2' : '" + Artikelliste(x).Bondrucker2 + "'," _
+                                           + " 'var_itemprinter1' : '" + SmartJsonText(Artikelliste(x).Bondrucker1) + "'," _
+                                           + " 'var_itemprinter2' : '" + SmartJsonText(Artikelliste(x).Bondrucker2) + "'," _
                                            + " 'var_itemismodifyer' : '" + Artikelliste(x).Modifikator.ToString + "'," _
                                            + " 'var_itemprice' : '" + Artikelliste(x).Preis1.ToString + "'," _
                                            + " 'var_folgeartikelkeinpopup' : '" + Artikelliste(x).NurFolgeArtikel.ToString + "'," _
-                                           + " 'var_folgeartikeloptional' : '" + Folgeartikeloptional + "'," _
-                                           + " 'var_folgeartikelfix' : '" + Folgeartikelfix + "'},"
+                                           + " 'var_folgeartikeloptional' : '" + SmartJsonText(Folgeartikeloptional) + "'," _
+                                           + " 'var_folgeartikelfix' : '" + SmartJsonText(Folgeartikelfix) + "'},"
 
                     Next
 
@@ -348,7 +348,7 @@ Module MDL_SmartHauptmodul
                     For x = 1 To MaxBedienerAnzahlEver
                         If Bediener(x).Name <> "" And Bediener(x).gesperrt = False Then
                             userlist = userlist + vbCrLf + "{'var_userindex' : '" + Bediener(x).Benutzer_ID.ToString + "'," _
-                                               + " 'var_username' : '" + Bediener(x).Name + "'," _
+                                               + " 'var_username' : '" + SmartJsonText(Bediener(x).Name) + "'," _
                                                + " 'var_auth_cancellation' : '" + Bediener(x).StornoRecht.ToString + "'," _
                                                + " 'var_auth_manager' : '" + Bediener(x).ManagerRecht.ToString + "'},"
                         End If
@@ -378,7 +378,7 @@ Module MDL_SmartHauptmodul
                     For x = 2 To MaxZahlungsartenAnzahl
                         If Zahlungsarten(x).Bezeichnung <> "" Then
                             zahlungsartlist = zahlungsartlist + vbCrLf + "{'var_paymentmethod' : '" + x.ToString + "'," _
-                                               + " 'var_paymentmethod_name' : '" + Zahlungsarten(x).Bezeichnung + "'},"
+                                               + " 'var_paymentmethod_name' : '" + SmartJsonText(Zahlungsarten(x).Bezeichnung) + "'},"
                         End If
                     Next
 
@@ -424,7 +424,7 @@ Module MDL_SmartHauptmodul
                         For x = 1 To MaxTischAnzahlEver
                             If Tischliste(x).aktiv = True Then
                                 tischlist = tischlist + vbCrLf + "{'var_tablenumber' : '" + x.ToString + "'," _
-                                                   + " 'var_tablename' : '" + Tischliste(x).NameBildschirm + "'," _
+                                                   + " 'var_tablename' : '" + SmartJsonText(Tischliste(x).NameBildschirm) + "'," _
                                                    + " 'var_tableuser' : '" + Tischliste(x).BedienerIndex.ToString + "'," _
                                                    + " 'var_tablesum' : '" + FormatNumber(Tischliste(x).Summe, 2) + "'," _
                                                    + " 'var_tablelock' : '" + Tischliste(x).Gesperrt.ToString + "'},"
@@ -436,7 +436,7 @@ Module MDL_SmartHauptmodul
                                  + " 'status' : 'success'," _
                                  + " 'port' : '" + V_Port.ToString + "'," _
                                  + " 'command' : 'gettable.cmd'," _
-                                 + " 'var_user' : '" + Benutzernummer.ToString + "', 'var_username' : '" + BenutzerName + "'," _
+                                 + " 'var_user' : '" + Benutzernummer.ToString + "', 'var_username' : '" + SmartJsonText(BenutzerName) + "'," _
                                  + " 'duration' : '" + Now.Subtract(ReturnZeitvor).TotalSeconds.ToString + " seconds'"
                         Reply = "{" + tischcount + ", 'var_tablelist' : " + "[" + tischlist + "]" + "}"
 
@@ -468,19 +468,19 @@ Module MDL_SmartHauptmodul
                                 For x = 1 To MaxArtikelAufTischEver
                                     If TischArtikelListe(x).Bezeichnung <> "" And TischArtikelListe(x).Menge <> 0 Then
                                         itemlist = itemlist + vbCrLf + "{'var_itemindex' : '" + x.ToString + "'," _
-                                                        + " 'var_itemplu' : '" + TischArtikelListe(x).Artikelnummer + "'," _
-                                                        + " 'var_itemname' : '" + TischArtikelListe(x).Bezeichnung + "'," _
-                                                        + " 'var_itemextratext' : '" + TischArtikelListe(x).Zusatztext + "'," _
+                                                        + " 'var_itemplu' : '" + SmartJsonText(TischArtikelListe(x).Artikelnummer) + "'," _
+                                                        + " 'var_itemname' : '" + SmartJsonText(TischArtikelListe(x).Bezeichnung) + "'," _
+                                                        + " 'var_itemextratext' : '" + SmartJsonText(TischArtikelListe(x).Zusatztext) + "'," _
                                                         + " 'var_itemquantity' : '" + TischArtikelListe(x).Menge.ToString + "'," _
-                                                        + " 'var_itemgroup' : '" + TischArtikelListe(x).Artikelgruppe + "'," _
+                                                        + " 'var_itemgroup' : '" + SmartJsonText(TischArtikelListe(x).Artikelgruppe) + "'," _
                                                         + " 'var_iteminternalid' : '" + TischArtikelListe(x).InterneID.ToString + "'," _
                                                         + " 'var_iteminternalsubid' : '" + TischArtikelListe(x).InterneSubID.ToString + "'," _
-                                                        + " 'var_itemmenu' : '" + TischArtikelListe(x).Speisenfolge + "'," _
+                                                        + " 'var_itemmenu' : '" + SmartJsonText(TischArtikelListe(x).Speisenfolge) + "'," _
                                                         + " 'var_itemtax' : '" + TischArtikelListe(x).Steuer.ToString + "'," _
                                                         + " 'var_itemsubtable' : '" + TischArtikelListe(x).Untertisch.ToString + "'," _
                                                         + " 'var_itemquantybooked' : '" + TischArtikelListe(x).MengeSchonGebucht.ToString + "'," _
-                                                        + " 'var_itemprinter1' : '" + TischArtikelListe(x).Drucker1 + "'," _
-                                                        + " 'var_itemprinter2' : '" + TischArtikelListe(x).Drucker2 + "'," _
+                                                        + " 'var_itemprinter1' : '" + SmartJsonText(TischArtikelListe(x).Drucker1) + "'," _
+                                                        + " 'var_itemprinter2' : '" + SmartJsonText(TischArtikelListe(x).Drucker2) + "'," _
                                                         + " 'var_itemisinfoitem' : '" + TischArtikelListe(x).IstNormalInfoartikel.ToString + "'," _
                                                         + " 'var_itemismodifyer' : '" + TischArtikelListe(x).Modifyer.ToString + "'," _
                                                         + " 'var_itemnormaltax' : '" + TischArtikelListe(x).Normalsteuer.ToString + "'," _
@@ -493,8 +493,8 @@ Module MDL_SmartHauptmodul
                                          + " 'status' : 'success'," _
                                          + " 'port' : '" + V_Port.ToString + "'," _
                                          + " 'command' : 'gettablecontent.cmd'," _
-                                         + " 'var_user' : '" + Benutzernummer.ToString + "', 'var_username' : '" + BenutzerName + "'," _
-                                         + " 'var_table' : '" + TischNummer.ToString + "','var_tableissuenumber' : '" + Tischliste(TischNummer).Ausgabenummer.ToString + "', 'var_tablebookingid' : '" + Tischliste(TischNummer).Buchungs_ID + "', 'var_tableuserindex' : '" + Tischliste(TischNummer).BedienerIndex.ToString + "', 'var_tableusername' : '" + Tischliste(TischNummer).BedienerName + "', 'var_tablecustomername' : '" + Tischliste(TischNummer).Kundenname + "', 'var_tablecustomernumber' : '" + Tischliste(TischNummer).Kundennummer + "', 'var_tableregularcustomernumber' : '" + Tischliste(TischNummer).StammgastKundennummer + "', 'var_tablescreenname' : '" + Tischliste(TischNummer).NameBildschirm + "'," _
+                                         + " 'var_user' : '" + Benutzernummer.ToString + "', 'var_username' : '" + SmartJsonText(BenutzerName) + "'," _
+                                         + " 'var_table' : '" + TischNummer.ToString + "','var_tableissuenumber' : '" + Tischliste(TischNummer).Ausgabenummer.ToString + "', 'var_tablebookingid' : '" + SmartJsonText(Tischliste(TischNummer).Buchungs_ID) + "', 'var_tableuserindex' : '" + Tischliste(TischNummer).BedienerIndex.ToString + "', 'var_tableusername' : '" + SmartJsonText(Tischliste(TischNummer).BedienerName) + "', 'var_tablecustomername' : '" + SmartJsonText(Tischliste(TischNummer).Kundenname) + "', 'var_tablecustomernumber' : '" + SmartJsonText(Tischliste(TischNummer).Kundennummer) + "', 'var_tableregularcustomernumber' : '" + SmartJsonText(Tischliste(TischNummer).StammgastKundennummer) + "', 'var_tablescreenname' : '" + SmartJsonText(Tischliste(TischNummer).NameBildschirm) + "'," _
                                          + " 'duration' : '" + Now.Subtract(ReturnZeitvor).TotalSeconds.ToString + " seconds'"
                                 If itemlist.Length > 0 Then itemlist = itemlist.Remove(itemlist.Length - 1)
                                 Reply = "{" + itemcount + ", 'var_tablecontent' : " + "[" + itemlist + "]" + "}"
@@ -529,7 +529,7 @@ Module MDL_SmartHauptmodul
                                      + " 'status' : 'success'," _
                                      + " 'port' : '" + V_Port.ToString + "'," _
                                      + " 'command' : 'sendtablecontent.cmd'," _
-                                     + " 'var_user' : '" + Benutzernummer.ToString + "', 'var_username' : '" + BenutzerName + "'," _
+                                     + " 'var_user' : '" + Benutzernummer.ToString + "', 'var_username' : '" + SmartJsonText(BenutzerName) + "'," _
                                      + " 'var_table' : '" + TischNummer.ToString + "'," _
                                      + " 'duration' : '" + Now.Subtract(ReturnZeitvor).TotalSeconds.ToString + " seconds'}"
 
@@ -550,7 +550,7 @@ Module MDL_SmartHauptmodul
                                  + " 'status' : 'success'," _
                                  + " 'port' : '" + V_Port.ToString + "'," _
                                  + " 'command' : 'cancel.cmd'," _
-                                 + " 'var_user' : '" + Benutzernummer.ToString + "', 'var_username' : '" + BenutzerName + "'," _
+                                 + " 'var_user' : '" + Benutzernummer.ToString + "', 'var_username' : '" + SmartJsonText(BenutzerName) + "'," _
                                  + " 'var_table' : '" + TischNummer.ToString + "'," _
                                  + " 'duration' : '" + Now.Subtract(ReturnZeitvor).TotalSeconds.ToString + " seconds'}"
 
@@ -650,6 +650,13 @@ Antwortausgabe:
 
         Return Reply
 
+    End Function
+
+    ' Text for inside a JSON string, escaped by Newtonsoft.Json. An apostrophe is written as \u0027 so that
+    ' Replace("'", Chr(34)) at Antwortausgabe does not turn it into a quote.
+    Private Function SmartJsonText(Text As String) As String
+        Dim Json As String = Newtonsoft.Json.JsonConvert.ToString(Text)
+        Return Json.Substring(1, Json.Length - 2).Replace("'", "\u0027")
     End Function
 
     Public Sub StarteWebserver()
