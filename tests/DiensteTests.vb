@@ -469,6 +469,18 @@ Public Class DiensteTests
         End Try
     End Sub
 
+    ' Eine Bestellliste des Lieferdienstes: ein Block ohne Inhalt kommt als null, ein Text enthält "null".
+    <Fact>
+    Public Sub Lieferservice_BestelllisteMitNullwerten()
+        Kasse.Starte()
+        Mergeport_Auswerten_AllOrders("{""orders"":[{""id"":""b-null-1"",""orderId"":""4711"",""notes"":null,""pickupInfo"":null," &
+                                      """deliveryInfo"":{""lastName"":""Berger"",""email"":""anna@nullacht.at""}," &
+                                      """items"":[{""sortIndex"":0,""orderItemName"":""Pizza"",""relativeQuantity"":1,""singlePrice"":{""amount"":990}}]}]}")
+        Assert.Equal(1, GlobalAnzahlMergePortBestellungen)
+        Assert.Equal("anna@nullacht.at", Mergeport_Orders(0).Email)
+        Assert.Equal("Pizza", Mergeport_Items(0, 0).Artikelbezeichnung)
+    End Sub
+
     <Fact>
     Public Sub Onlineshop_WixArtikelexport()
         Kasse.Starte()

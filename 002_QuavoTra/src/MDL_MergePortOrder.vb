@@ -120,12 +120,10 @@ Module MDL_MergePortOrder
             Neu = JsonConvert.DeserializeObject(Of CLS_MergePortOrder.StartkeyWrapper)(JsonString)
             GlobalStartKey = Neu?.startKey?.ToString()
 
-            ' Every literal null in the text becomes 0 from here on, so missing strings arrive as
-            ' "0" and are blanked by the "0" checks in Mergeport_VerarbeiteBestellung. The start
-            ' key is read before this step so that a null key stays Nothing rather than becoming
-            ' "0".
-            JsonString = JsonString.Replace("null", "0")
-            NeuWrap = JsonConvert.DeserializeObject(Of CLS_MergePortOrder.OrderWrapper)(JsonString)
+            ' Null values are skipped here, so their members keep their defaults: strings and
+            ' objects stay Nothing, numbers 0 and flags False. Text that merely contains "null"
+            ' is left as it is.
+            NeuWrap = JsonConvert.DeserializeObject(Of CLS_MergePortOrder.OrderWrapper)(JsonString, New JsonSerializerSettings With {.NullValueHandling = NullValueHandling.Ignore})
 
             Neu2 = NeuWrap.Orders
 
@@ -202,8 +200,7 @@ Module MDL_MergePortOrder
 
         Mergeport_Orders(Index).UUID = CStr(Bestellung?.id?.ToString())
 
-        ' This keeps the whole order as JSON. In the list path it is taken after null values were
-        ' turned into 0.
+        ' This keeps the whole order as JSON.
         Mergeport_Orders(Index).JSON = JsonConvert.SerializeObject(Bestellung)
 
         Mergeport_Orders(Index).OrderID = CStr(Bestellung?.orderId?.ToString())
@@ -231,7 +228,7 @@ Module MDL_MergePortOrder
             Mergeport_Orders(Index).Formatted = Bestellung?.deliveryInfo?.formatted?.ToString()
             Mergeport_Orders(Index).Vorname = Bestellung?.deliveryInfo?.firstName?.ToString()
             TMP = Bestellung?.deliveryInfo?.middleName?.ToString()
-            ' "0" stands for a null value after the replacement in the list path.
+            ' A value of "0" is blanked.
             If TMP = "0" Then TMP = ""
             Mergeport_Orders(Index).Vorname = Mergeport_Orders(Index).Vorname & " " & TMP
             Mergeport_Orders(Index).Vorname = Trim(Mergeport_Orders(Index).Vorname)
