@@ -481,6 +481,23 @@ Public Class DiensteTests
         Assert.Equal("Pizza", Mergeport_Items(0, 0).Artikelbezeichnung)
     End Sub
 
+    ' Der Status einer Bestellung, während der Lieferdienst nicht erreichbar ist: der Fehler steht in der Antwort.
+    <Fact>
+    Public Sub Lieferservice_StatusOhneVerbindungMeldetFehler()
+        Kasse.Starte()
+        Dim url = Einstellungen.MergePortURL
+        Dim frei As New TcpListener(IPAddress.Loopback, 0)
+        frei.Start()
+        Einstellungen.MergePortURL = "http://127.0.0.1:" & CType(frei.LocalEndpoint, IPEndPoint).Port & "/v4/pos/orders"
+        frei.Stop()
+        Try
+            Set_Mergeport_OrderState_V2("b-1", OrderState.acceptedByPOS)
+            Assert.True(Dialoge.WarteBis(Function() Global_Mergeport_Response <> ""))
+        Finally
+            Einstellungen.MergePortURL = url
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Onlineshop_WixArtikelexport()
         Kasse.Starte()

@@ -455,22 +455,28 @@ Module MDL_MergePortOrder
 
     Public Async Sub Get_Mergeport_SingelOrder_V2(OrderID As String)
 
-        Using HTC As New HttpClient()
+        Try
 
-            Global_Mergeport_Response = ""
+            Using HTC As New HttpClient()
 
-            ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
+                Global_Mergeport_Response = ""
 
-            HTC.DefaultRequestHeaders.Accept.Clear()
-            HTC.DefaultRequestHeaders.Add("ContentType", "application/json")
-            HTC.DefaultRequestHeaders.Add("Authorization", My.Settings.MergePortAPI)
-            HTC.Timeout = New TimeSpan(0, 0, 5)
+                ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
-            Dim Neu As String = Await HTC.GetStringAsync(New Uri(My.Settings.MergePortURL & "/" & OrderID))
+                HTC.DefaultRequestHeaders.Accept.Clear()
+                HTC.DefaultRequestHeaders.Add("ContentType", "application/json")
+                HTC.DefaultRequestHeaders.Add("Authorization", My.Settings.MergePortAPI)
+                HTC.Timeout = New TimeSpan(0, 0, 5)
 
-            Global_Mergeport_Response = Neu
+                Dim Neu As String = Await HTC.GetStringAsync(New Uri(My.Settings.MergePortURL & "/" & OrderID))
 
-        End Using
+                Global_Mergeport_Response = Neu
+
+            End Using
+
+        Catch ex As Exception
+            Global_Mergeport_Response = ex.Message
+        End Try
 
     End Sub
 
@@ -505,19 +511,25 @@ Module MDL_MergePortOrder
 
         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
-        Using HTC As New HttpClient()
-            HTC.DefaultRequestHeaders.Accept.Clear()
-            HTC.DefaultRequestHeaders.Add("ContentType", "application/json")
-            HTC.DefaultRequestHeaders.Add("Authorization", My.Settings.MergePortAPI)
-            ' The request goes out as a POST that carries the method override header naming PATCH.
-            HTC.DefaultRequestHeaders.Add("X-Http-Method-Override", "PATCH")
-            HTC.Timeout = New TimeSpan(0, 0, 5)
+        Try
 
-            HTC_Content = New StringContent(Neu, Encoding.UTF8, "application/json")
-            Dim Ergebnis As HttpResponseMessage = Await HTC.PostAsync(New Uri(My.Settings.MergePortURL & "/" & OrderID), HTC_Content)
-            Global_Mergeport_Response = Await Ergebnis.Content.ReadAsStringAsync
+            Using HTC As New HttpClient()
+                HTC.DefaultRequestHeaders.Accept.Clear()
+                HTC.DefaultRequestHeaders.Add("ContentType", "application/json")
+                HTC.DefaultRequestHeaders.Add("Authorization", My.Settings.MergePortAPI)
+                ' The request goes out as a POST that carries the method override header naming PATCH.
+                HTC.DefaultRequestHeaders.Add("X-Http-Method-Override", "PATCH")
+                HTC.Timeout = New TimeSpan(0, 0, 5)
 
-        End Using
+                HTC_Content = New StringContent(Neu, Encoding.UTF8, "application/json")
+                Dim Ergebnis As HttpResponseMessage = Await HTC.PostAsync(New Uri(My.Settings.MergePortURL & "/" & OrderID), HTC_Content)
+                Global_Mergeport_Response = Await Ergebnis.Content.ReadAsStringAsync
+
+            End Using
+
+        Catch ex As Exception
+            Global_Mergeport_Response = ex.Message
+        End Try
 
 
     End Sub
