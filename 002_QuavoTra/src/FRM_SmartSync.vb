@@ -140,10 +140,13 @@ Public Class FRM_SmartSync
         Dim filePath As String = "c:/QuavoTra/SmartWSRV/wsrv.zip"
 
 
-        ' Only top-level files are deleted. Subdirectories from an earlier extraction remain, and
+        ' Files and subdirectories from an earlier extraction are deleted, because
         ' ExtractToDirectory throws if an entry's target file already exists.
         For Each f In System.IO.Directory.GetFiles("c:/QuavoTra/SmartWSRV")
             System.IO.File.Delete(f)
+        Next
+        For Each d In System.IO.Directory.GetDirectories("c:/QuavoTra/SmartWSRV")
+            System.IO.Directory.Delete(d, True)
         Next
 
         System.IO.File.WriteAllBytes(filePath, My.Resources.wsrv)
