@@ -477,15 +477,22 @@ Public Class IxvaZaTests
     End Sub
 
     ' Setup: Server, Port, Geräte-ID und Optionen eingeben; Test speichert sie in der Datei neben dem Programm und
-    ' prüft die Verbindung zum PDA-Server der Kasse (CONNECTIONTEST)
+    ' prüft die Verbindung zum PDA-Server der Kasse (CONNECTIONTEST). Ein leerer oder zu großer Port wird gemeldet
+    ' und ändert nichts
     <Fact>
     Public Sub Setup_SpeichertEinstellungenUndTestetDieVerbindung()
         PdaServer.Starte()
         Einstellungen(FreierPort())
-        Dim status = ""
+        Dim status = "", falsch As New List(Of String)
         Dim b As New Bedienung
         b.Klick("frm_Hauptform", "btn_setup") _
-         .Tippe("frm_Setup", "TextBox_Servername", "127.0.0.1") _
+         .Tippe("frm_Setup", "TextBox_Servername", "kasse2")
+        For Each port In {"", "70000"}
+            b.Tippe("frm_Setup", "TextBox_Portnummer", port) _
+             .Klick("frm_Setup", "btn_Test") _
+             .Dann(Function() Bereit("frm_Setup"), Sub() falsch.Add(Bedienung.Element("frm_Setup", "lbl_status").Text & " " & mdl_Hauptmodul.ProgrammSettings.Serveradresse))
+        Next
+        b.Tippe("frm_Setup", "TextBox_Servername", "127.0.0.1") _
          .Tippe("frm_Setup", "TextBox_Portnummer", PdaServer.Port.ToString) _
          .Tippe("frm_Setup", "ComboBox_DeviceID", "DEVICE01") _
          .Dann(Function() Bereit("frm_Setup"), Sub() CType(Bedienung.Element("frm_Setup", "CheckBox_verbindeautomatisch"), CheckBox).Checked = True) _
@@ -494,6 +501,7 @@ Public Class IxvaZaTests
          .Klick("frm_Setup", "btn_beenden")
         b.Ausfuehren()
         Assert.StartsWith("Verbindungsstatus: OK" & vbNewLine & "Dauer: ", status)
+        Assert.Equal({vbNewLine & "Portnummer ungültig! 127.0.0.1", vbNewLine & "Portnummer ungültig! 127.0.0.1"}, falsch)
         Dim datei = IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frm_Hauptform).Assembly.Location), "IxvaZa.einstellungen"))
         Assert.Contains("Serveradresse=127.0.0.1", datei)
         Assert.Contains("Portnummer=" & PdaServer.Port, datei)

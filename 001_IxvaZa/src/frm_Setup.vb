@@ -25,9 +25,17 @@ Public Class frm_Setup
 
         lbl_status.TextAlign = ContentAlignment.TopCenter
 
+        ' The port must be a number the connection accepts (0 to 65535); otherwise nothing is changed.
+        Dim Portnummer As Integer
+        If Not Integer.TryParse(Me.TextBox_Portnummer.Text, Portnummer) OrElse Portnummer < 0 OrElse Portnummer > 65535 Then
+            lbl_status.Text = vbNewLine & "Portnummer ungültig!"
+            lbl_status.BackColor = Color.OrangeRed
+            lbl_status.ForeColor = Color.White
+            Exit Sub
+        End If
+
         ProgrammSettings.Serveradresse = Me.TextBox_Servername.Text
-        ' CInt throws on empty or non-numeric text, and by then Serveradresse is already changed.
-        ProgrammSettings.Portnummer = CInt(Me.TextBox_Portnummer.Text)
+        ProgrammSettings.Portnummer = Portnummer
 
         ' Only the length is checked, so any 8-character text is kept and anything else becomes
         ' DEVICE01.
