@@ -961,7 +961,8 @@ Public Class IxvaZaTests
     End Sub
 
     ' Lagerstand auf der Taste: "Kaffee" fragt vor dem Buchen den Lagerstand an der Kasse ab (GETLAGERSTAND) und zeigt ihn;
-    ' bei 0 zeigt die Taste "(aus)", gebucht wird trotzdem
+    ' bei 0 zeigt die Taste "(aus)", gebucht wird trotzdem; ist die Kasse nicht erreichbar, kommt die Fehlermeldung und die
+    ' Taste bleibt, wie sie war
     <Fact>
     Public Sub Lagerstand_AufDerTaste()
         PdaServer.Starte()
@@ -973,11 +974,17 @@ Public Class IxvaZaTests
          .KlickText("frm_buchen", "Kaffee (noch 7)") _
          .Dann(Function() Bereit("frm_buchen"), Sub() PdaServer.Abfrage("Artikel.bfp", "UPDATE Artikel SET Lager1 = 0 WHERE Artikelnummer = '5'")) _
          .KlickText("frm_buchen", "Kaffee (noch 7)") _
-         .Dann(Function() Bedienung.MitText("frm_buchen", "Kaffee (aus)") IsNot Nothing, Sub() liste.AddRange(CType(Bedienung.Element("frm_buchen", "ListBox_Buchung"), ListBox).Items.Cast(Of String))) _
+         .Dann(Function() Bedienung.MitText("frm_buchen", "Kaffee (aus)") IsNot Nothing, Sub()
+                                                                                          liste.AddRange(CType(Bedienung.Element("frm_buchen", "ListBox_Buchung"), ListBox).Items.Cast(Of String))
+                                                                                          mdl_Hauptmodul.ProgrammSettings.Portnummer = FreierPort()
+                                                                                      End Sub) _
+         .KlickText("frm_buchen", "Kaffee (aus)") _
+         .Meldung() _
+         .Dann(Function() Bedienung.MitText("frm_buchen", "Kaffee (aus)") IsNot Nothing, Sub() mdl_Hauptmodul.ProgrammSettings.Portnummer = PdaServer.Port) _
          .Klick("frm_buchen", "btn_menue").Klick("frm_buchen", "btn_abbrechen") _
          .Klick("frm_Tischuebersicht", "btn_menue").Klick("frm_Tischuebersicht", "btn_abmelden")
         b.Ausfuehren()
-        Assert.Empty(b.Meldungen)
+        Assert.Equal({"Kasse ist nicht erreichbar"}, b.Meldungen)
         Assert.Contains("GESAMTSUMME: 9,60", liste.Last)
     End Sub
 

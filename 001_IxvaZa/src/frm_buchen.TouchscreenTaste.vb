@@ -82,10 +82,12 @@ Partial Public Class frm_buchen
                     If Artikelliste(i).Artikelnummer = PDAFlexXTasten(Nr).Artikelnummer Then
                         AktuelleArtikelnummer = Artikelliste(i).Artikelnummer
                         AktuelleArtikelbezeichnung = Artikelliste(i).Artikelbezeichnung
-                        ' Stock is read before booking. Zero or less shows "(aus)".
+                        ' Stock is read before booking. Zero or less shows "(aus)"; an error is shown and the key is left as it is.
                         If Artikelliste(i).LagerstandAufTaste Then
-                            Dim lagerstand As Double = GetLagerStand(PDAFlexXTasten(Nr).Artikelnummer)
-                            If lagerstand <= 0 Then
+                            Dim lagerstand As String = GetLagerStand(PDAFlexXTasten(Nr).Artikelnummer)
+                            If Not IsNumeric(lagerstand) Then
+                                MsgBox(lagerstand)
+                            ElseIf CDbl(lagerstand) <= 0 Then
                                 CType(sender, Control).Text = PDAFlexXTasten(Nr).Tastenbeschriftung & " (aus)"
                             Else
                                 CType(sender, Control).Text = PDAFlexXTasten(Nr).Tastenbeschriftung & " (noch " & lagerstand.ToString & ")"

@@ -759,7 +759,8 @@ Module mdl_AllgemeineFunktionen
 
 
     '   Übermittelt einen Befehl zur Kasse, die den Lagerstand des Artikels auslesen und zurücksenden soll
-    Public Function GetLagerStand(ByVal ArtNr As String) As Double
+    '   Gibt den Lagerstand als Text zurück, bei einem Fehler die Fehlermeldung
+    Public Function GetLagerStand(ByVal ArtNr As String) As String
 
         Dim EmpfangsString As String
         Dim BefehlsString As String = ""
