@@ -382,6 +382,8 @@ TAGABSCHLUSS_NEU: TagabNeustart = 0
 
             File.Delete(Path.Combine(FlexX_Datenverzeichnis, "Gast.bfp"))
             SchreibeAenderungsProtokollEintrag(0, 0, BedienerIndex, 0, "Kundendaten gelöscht", "", 0)
+        Else
+            Exit Sub
         End If
 
         Dim KundenDatenbankPfad = Path.Combine(FlexX_Datenverzeichnis, "Gast.bfp")
