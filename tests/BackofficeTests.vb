@@ -74,6 +74,26 @@ Public Class BackofficeTests
         Assert.Equal("Garten 164", Kasse.Abfrage("Tische.bfp", "SELECT NameBildschirm FROM Tische WHERE ID=164"))
     End Sub
 
+    ' Tische 1 bis 2 deaktivieren: Tisch 1 bleibt aktiv wie im Einzelformular, Tisch 2 wird inaktiv; danach wieder aktiv.
+    <Fact>
+    Public Sub Tischsetup_deaktivieren_laesst_Tisch1_aktiv()
+        Dim aktiv = Function(id As Integer) CBool(Kasse.Abfrage("Tische.bfp", "SELECT aktiv FROM Tische WHERE ID=" & id))
+        ImBackoffice(Sub(bo) bo.btn_Tische.PerformClick(), "frm_TischSetup",
+                     Sub(f)
+                         Feld(f, "TextBox_ErsterTisch").Text = "1"
+                         Feld(f, "TextBox_LetzterTisch").Text = "2"
+                         Try
+                             Dialoge.Klicke("Button_Yes")
+                             CType(Feld(f, "btn_TischeInAktiv"), Button).PerformClick()
+                             Assert.True(aktiv(1))
+                             Assert.False(aktiv(2))
+                         Finally
+                             Dialoge.Klicke("Button_Yes")
+                             CType(Feld(f, "btn_TischeAktiv"), Button).PerformClick()
+                         End Try
+                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub GrafischerTischplan_speichert_Element_und_Bild()
         ImBackoffice(Sub(bo) bo.btn_grafischerTischplan.PerformClick(), "frm_GrafischerTischplan",

@@ -195,7 +195,7 @@ Public Class frm_TischSetup
         Dim tisch_bis_int As Integer = CInt(TextBox_LetzterTisch.Text)
         tisch_bis_int = CInt(TextBox_LetzterTisch.Text)
         For i = tisch_von_int To tisch_bis_int
-            Tischliste(i).aktiv = False
+            If i <> 1 Then Tischliste(i).aktiv = False
         Next
         SchreibeTischDatenbankRange(tisch_von_int, tisch_bis_int, "", TempTischStruct)
         ZeigeTischeInListview()
