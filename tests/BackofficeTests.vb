@@ -94,6 +94,26 @@ Public Class BackofficeTests
                      End Sub)
     End Sub
 
+    ' Das Tagesende mit der Pfeiltaste aus der Liste wählen (Backoffice-Menü): die gewählte Stunde wird gespeichert.
+    <Fact>
+    Public Sub Tagesende_mit_Pfeiltaste_gewaehlt_wird_gespeichert()
+        Kasse.Starte()
+        Dim tagesende = Kasse.Einstellungen.TagesEnde
+        Try
+            ImBackoffice(Sub(bo) bo.TagesbeginnTagesendeÄndernToolStripMenuItem.PerformClick(), "FRM_BuchungsTagBeginnt",
+                         Sub(f)
+                             Dim b = CType(f, FRM_BuchungsTagBeginnt)
+                             b.ComboBox_Tagesende.SelectedItem = "06:00"
+                             Ereignis(b.ComboBox_Tagesende, "OnKeyUp", New KeyEventArgs(Keys.Down))
+                             b.btn_festlegen.PerformClick()
+                         End Sub)
+            Assert.Equal("06:00", Kasse.Einstellungen.TagesEnde)
+        Finally
+            Kasse.Einstellungen.TagesEnde = tagesende
+            TagabNeustart = False
+        End Try
+    End Sub
+
     <Fact>
     Public Sub GrafischerTischplan_speichert_Element_und_Bild()
         ImBackoffice(Sub(bo) bo.btn_grafischerTischplan.PerformClick(), "frm_GrafischerTischplan",

@@ -10,7 +10,13 @@ Public Class FRM_BuchungsTagBeginnt
     End Sub
 
     Private Sub ComboBox_Tagesende_KeyUp(sender As Object, e As KeyEventArgs) Handles ComboBox_Tagesende.KeyUp
-        ' Any key release resets the text to 00:00, replacing typed hours.
+        ' Typed text is reset to 00:00, so only an hour from the list is kept. Keys that pick from
+        ' the list or move the focus leave the chosen hour.
+        Select Case e.KeyCode
+            Case Keys.Enter, Keys.Tab, Keys.Escape, Keys.Up, Keys.Down, Keys.Left, Keys.Right,
+                 Keys.Home, Keys.End, Keys.PageUp, Keys.PageDown, Keys.ShiftKey, Keys.ControlKey, Keys.Menu
+                Exit Sub
+        End Select
         ComboBox_Tagesende.Text = "00:00"
 
     End Sub
