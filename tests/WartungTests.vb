@@ -105,6 +105,31 @@ Public Class WartungTests
         End Try
     End Sub
 
+    ' Eine gesperrte Datei im Datenordner: die Sicherung meldet den Fehler, und das Backoffice ist wieder bedienbar.
+    <Fact>
+    Public Sub Datensicherung_GesperrteDateiMeldetFehlerUndGibtDasFormularFrei()
+        Kasse.Starte()
+        Dim ziel = Path.Combine(Path.GetTempPath(), "sicherung_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(ziel)
+        Dim vorher = Kasse.Einstellungen.DatensicherungsPfad
+        Kasse.Einstellungen.DatensicherungsPfad = ziel
+        Dim gesperrt = Path.Combine(Kasse.Daten, "gesperrt.txt")
+        File.WriteAllText(gesperrt, "x")
+        Try
+            Using sperre As New FileStream(gesperrt, FileMode.Open, FileAccess.ReadWrite, FileShare.None), f As New frm_backoffice
+                Dialoge.Beantworte("DialogForm", Sub(d) CType(d.AcceptButton, Button).PerformClick())
+                f.DatensicherungDurchführenToolStripMenuItem_Click(Nothing, EventArgs.Empty)
+                Assert.True(f.Enabled)
+                Assert.False(f.Panel_Sicherung.Visible)
+            End Using
+            Assert.Contains(Dialoge.Meldungen, Function(m) m.StartsWith("Es ist ein Problem bei der Datensicherung aufgetreten:"))
+        Finally
+            Kasse.Einstellungen.DatensicherungsPfad = vorher
+            File.Delete(gesperrt)
+            Directory.Delete(ziel, True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DemodatenImport_Deutschland_SetztDeutscheSteuersaetze()
         If IstKind() Then
