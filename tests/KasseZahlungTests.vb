@@ -426,10 +426,10 @@ Public Class KasseZahlungTests
 
     ' Abrechnung mit aktivem EFSTA (Land 0 = AT, 2 = DE); die Ergebnisse der Signatur bleiben danach nicht stehen
     ' (auch nicht die TSE-Transaktion früherer DE-Tests, die eine Kasse in AT nie hätte).
-    Private Shared Sub BezahleMitEfsta(land As Integer, tn As Integer)
+    Private Shared Sub BezahleMitEfsta(land As Integer, tn As Integer, Optional za As Integer = 3, Optional anpassen As Action(Of Integer) = Nothing)
         EFSTA_D_TRA(1).TID = ""
         Try
-            BerichteTests.MitEinstellungen(Sub() Bezahle(3, tn), "EFSTA_active", True, "EFSTA_Land", land, "EFSTA_STATE_AnzahlAusgefallen", 0)
+            BerichteTests.MitEinstellungen(Sub() Bezahle(za, tn, anpassen), "EFSTA_active", True, "EFSTA_Land", land, "EFSTA_STATE_AnzahlAusgefallen", 0)
         Finally
             EFSTA_TRAC_Link = "" : EFSTA_TRAC_Label = "" : EFSTA_TRAC_Code = ""
         End Try
@@ -495,14 +495,22 @@ Public Class KasseZahlungTests
         Assert.Matches("TID='DE-TID-7' T='50' NFS='TRANSFER'>\s*<PosA><Pos PN='1' Dsc='DEMO Von Bank DEMO' Amt='50'", anfragen(1))
     End Sub
 
+    ' Ist der EFSTA-Dienst nicht erreichbar, ist die Karte schon belastet: Meldung, die Rechnung wird trotzdem gebucht,
+    ' mit "Sicherheitseinrichtung ausgefallen" als Prüfsumme, und der Tisch wird frei.
     <Fact>
-    Public Sub EfstaNichtErreichbarBuchtNichts()
+    Public Sub EfstaNichtErreichbarNachKartenzahlungBuchtMitVermerk()
         Bereit()
         TischBelegen(16, 1, 2)
-        BezahleMitEfsta(0, 16)
+        Dialoge.Beantworte("frm_Zahlungsterminal", Sub(f) Klicke(f, "btn_teilbetrag"))
+        Try
+            BezahleMitEfsta(0, 16, 5, Sub(z) Zahlungsarten(z).Zahlungsterminal = "ZVT-Protokoll")
+        Finally
+            LadeZVTEinstellungen()
+        End Try
         Assert.Contains(Dialoge.Meldungen, Function(m) m.Contains("Verbindung zum EFSTA Fiskaldienst"))
-        Assert.Equal(0L, CLng(Kasse.Abfrage("Umsaetze.bfp", "SELECT COUNT(*) FROM Rechnungen WHERE Rechnungsnummer = ?", DruckDaten.Rechnungsnummer)))
-        Assert.True(Tischliste(16).belegt)
+        Assert.Equal(6.4, CDbl(Rechnung("SummeUnbar")), 2)
+        Assert.Equal("Sicherheitseinrichtung ausgefallen", Rechnung("Pruefsumme"))
+        Assert.False(Tischliste(16).belegt)
     End Sub
 
     ' Start im Kassenbuchmodus (Sub main: frm_kassenbuch.ShowDialog): Anmeldung, ein Eingang und ein Ausgang.

@@ -874,16 +874,13 @@ AuswahlBetragerneut2:
 
             End If
 
-            ' Only the EFSTA_Land 0 path sets "Error". The table is unlocked and nothing is
-            ' written to the sales database, although an invoice number has already been drawn.
+            ' Only the EFSTA_Land 0 path sets "Error". The payment is already taken here, so, as
+            ' on a TSE warning above, only a message and a log entry follow and the bill is still
+            ' booked, with "Sicherheitseinrichtung ausgefallen" from SendEFSTA_V2 as check value.
             If EFSTA_Ausgabetext = "Error" Then
                 MessageboxSelf("Ein Problem bei der Verbindung zum EFSTA Fiskaldienst ist aufgetreten. Bitte starten Sie TorleVia FlexX erneut!", "EFSTA-Zugriffsproblem", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                SperreTischNummer(Tischnummer, False, "")
-                AutomatischerWiedereinstiegTischnummer = 0
-                Close()
                 ErrorLog("EFSTA Verbindung unterbrochen - Kasse", False)
-
-            Else
+            End If
 
                 If Me.Visible = True Then
                     textbox_statusmeldungen.Text = "Speichere Rechnungspositionen ..."
@@ -1349,8 +1346,6 @@ ArtikelNochNichtdabei:
                 EFSTA_D_TRA = New EFSTA_D_TRA_Structure(1) {}
 
                 If ZahlartengleichmitFormularauswahl = True Then Zahlungsarten(ZA).Formular = "Formular- und Druckerauswahl zeigen"
-
-            End If
 
         End If
         Finally
