@@ -458,7 +458,15 @@ Public Class BerichteTests
         Assert.Equal(-1.0, TischArtikelListe(1).Menge)
         Assert.Equal("(aus Rechnung " & nr & ")", TischArtikelListe(1).Zusatztext)
         ' den Tisch wie die Kasse wieder leeren (Abrechnung der Gutschrift)
+        Dim buchung = Tischliste(tisch).Buchungs_ID
         Forms.frm_buchen.Abrechnung(2, tisch)
+        ' deren Buchungsnummer (Tisch unter 1000: 13 bis 15 Zeichen) gescannt ergibt die Rechnungsnummer der Gutschrift
+        f = Zeige(Forms.frm_Gutschrift)
+        Dim eingabe = CType(Feld(f, "TextBox_Rechnungsnummer"), TextBox)
+        eingabe.Text = buchung
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(eingabe, {New KeyEventArgs(Keys.Enter)})
+        f.Close()
+        Assert.Equal(GetLastRechNr("Umsaetze.bfp").ToString, eingabe.Text)
     End Sub
 
     <Fact>

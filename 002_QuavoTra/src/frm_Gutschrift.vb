@@ -146,9 +146,10 @@ Public Class frm_Gutschrift
     End Sub
 
     Private Sub TextBox_Rechnungsnummer_KeyUp(sender As Object, e As KeyEventArgs) Handles TextBox_Rechnungsnummer.KeyUp
-        ' Enter with more than 15 characters is taken as a scanned booking number, not an invoice
-        ' number. The text is compared as a string against Buchungsnummer.
-        If e.KeyCode = Keys.Enter And TextBox_Rechnungsnummer.Text.Length > 15 Then
+        ' Enter with more than 12 characters is taken as a scanned booking number, not an invoice
+        ' number: 12 time stamp digits and the table number, e.g. 13 characters for table 7.
+        ' The text is compared as a string against Buchungsnummer.
+        If e.KeyCode = Keys.Enter And TextBox_Rechnungsnummer.Text.Length > 12 Then
             '// Barcode vermutlich, checken.
             Dim SucheRechnung As String = ""
             Dim strang As String = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Path.Combine(FlexX_Datenverzeichnis, "Umsaetze.bfp") & "; Jet OLEDB:Database Password=" & DatenbankPasswort & ";"
