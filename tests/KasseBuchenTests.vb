@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports QuavoTra
 
 ' Kasse (002): Hauptschirm frm_hauptform (Anmelden, Tische, Funktionen) und Buchungsmaske frm_buchen,
-' jeweils über die Tasten, die ein Bediener drückt. Tische 1, 2, 61 bis 85 und der
+' jeweils über die Tasten, die ein Bediener drückt. Tische 1, 2, 61 bis 86 und der
 ' höchste freie (Sofortverkauf) gehören diesen Tests.
 Public Class KasseBuchenTests
     Private Shared ReadOnly Property Haupt As frm_hauptform
@@ -365,6 +365,28 @@ Public Class KasseBuchenTests
         Assert.Contains("Punkte: 100", titel)
         Assert.Equal(20.0, Zahl("Protokoll.bfp", "SELECT Summe FROM Protokoll WHERE Tisch = 68 AND PLU = 'KKSUM'"))
         Assert.Equal(-5.0, Zahl("Protokoll.bfp", "SELECT Summe FROM Protokoll WHERE Tisch = 68 AND PLU = 'KKPUNKT'"))
+    End Sub
+
+    ' Eine Kundenkarte ohne Preisebene, eingelesen nach einer Preisänderung von Hand: die Meldung sagt, die Preise
+    ' bleiben unverändert, und der geänderte Preis bleibt.
+    <Fact>
+    Public Sub KundenkarteOhnePreisebeneLaesstGeaendertenPreis()
+        Kunde("4804")
+        ArtikelTaste("1", "Cola")
+        Anmelden()
+        Dim preis = 0.0
+        ImTisch(86, Sub(f)
+                        Taste(f, "Cola")
+                        Dialoge.Beantworte("frm_Preiseingabe", Sub(p)
+                                                                   CType(p, frm_Preiseingabe).textbox_preis.Text = "3,00"
+                                                                   CType(p, frm_Preiseingabe).btn_ok.PerformClick()
+                                                               End Sub)
+                        Taste(f, "Preis ändern")
+                        Tippe(f, "K4804")
+                        preis = TischArtikelListe(1).Preis
+                    End Sub)
+        Assert.Contains(Dialoge.Meldungen, Function(m) m.Contains("Die Preise bleiben also unverändert"))
+        Assert.Equal(3.0, preis, 2)
     End Sub
 
     <Fact>

@@ -105,11 +105,12 @@ Partial Public Class frm_buchen
         End If
 
         'Falls Kunde eines der folgenden Merkmale aufweist:
-        If FlagManuelleAenderungDanebenSchon = True And (KundenInfo.Kundennummer = "" Or KundenInfo.Preisebene < 1) Then
+        If FlagManuelleAenderungDanebenSchon = True And KundenInfo.Kundennummer = "" Then
 
-            ' Reached only when manual changes exist and there is no customer level; the happy
-            ' hour level is used instead. When IstGeradeHappyHour returns 0, the loop below still
-            ' runs and resets eligible rows to Normalpreis.
+            ' Reached only when manual changes exist and no customer is attached, as after
+            ' "Kundeninfo entfernen" has asked to reset them; the happy hour level is used
+            ' instead. When IstGeradeHappyHour returns 0, the loop below still runs and resets
+            ' eligible rows to Normalpreis.
             FlagIndividuellerPreisIstAnzuwendenAufGast = True
             AktuellePreisebene = IstGeradeHappyHour() 'Happy-Hour Preisebene überprüfen, falls definiert und aktiv. Gibt sonst "0" zurück. bei Erfolg Nummer der Preisespalte.
 
