@@ -317,7 +317,8 @@ Public Class KasseBuchenTests
     Public Sub AllergikerSucheUndArtikelinfo()
         ArtikelTaste("12", "Strudel")
         Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET AllergeneInfo = ? WHERE Artikelnummer = '12'", "Ei, Milch oder Laktose")
-        Dim liste As String() = Nothing
+        Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET AllergeneInfo = ? WHERE Artikelnummer = '10'", "Sellerie")
+        Dim liste As String() = Nothing, leer As String() = Nothing
         Try
             Anmelden()
             ImTisch(67, Sub(f)
@@ -327,17 +328,24 @@ Public Class KasseBuchenTests
                             Taste(f, "Allergiker Artikelsuche")
                             f.ComboBox_Allergen1.SelectedItem = "Ei"
                             liste = f.ListView_Allergiker.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+                            ' ein geleertes Feld statt "--" filtert ebenso nichts
+                            f.ComboBox_Allergen1.SelectedItem = "--"
+                            f.ComboBox_Allergen2.Text = ""
+                            f.ComboBox_Allergen1.SelectedItem = "Ei"
+                            leer = f.ListView_Allergiker.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
                             f.ListView_Allergiker.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "11").Selected = True
                             f.btn_allergikerbuchen.PerformClick()
                             f.btn_allergikerabbrechen.PerformClick()
                             Taste(f, "FERTIG")
                         End Sub)
         Finally
-            Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET AllergeneInfo = '' WHERE Artikelnummer = '12'")
+            Kasse.Abfrage("Artikel.bfp", "UPDATE Artikel SET AllergeneInfo = '' WHERE Artikelnummer = '12' OR Artikelnummer = '10'")
         End Try
         Assert.Contains(Dialoge.Meldungen, Function(m) m.StartsWith("Artikelinformation zu Apfelstrudel") AndAlso m.Contains("Allergene: Ei, Milch oder Laktose"))
         Assert.DoesNotContain("12", liste)
         Assert.Contains("11", liste)
+        Assert.Contains("10", liste)
+        Assert.Equal(liste, leer)
         Assert.Equal(1.0, Zahl("Protokoll.bfp", "SELECT SUM(Menge) FROM Protokoll WHERE Tisch = 67 AND PLU = '11'"))
     End Sub
 

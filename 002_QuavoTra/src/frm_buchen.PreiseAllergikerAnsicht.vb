@@ -354,15 +354,15 @@ Partial Public Class frm_buchen
         ListView_Allergiker.GridLines = False
 
 
-        ' InStr finds an empty search text in any non-empty string, so while one of the four combo
-        ' boxes is blank, every article with a non-empty AllergeneInfo is filtered out.
-        ' CompareMethod.Text makes the match case-insensitive. When the box is checked, articles
-        ' with an empty AllergeneInfo are hidden as well; unchecked, they are listed.
+        ' InStr finds an empty search text in any non-empty string, so a blank combo box is
+        ' skipped: like "--", it filters nothing. CompareMethod.Text makes the match
+        ' case-insensitive. When the box is checked, articles with an empty AllergeneInfo are
+        ' hidden as well; unchecked, they are listed.
         If CheckBox_Allergikerleer.Checked = True Then
             'Alle ohne Verunreinigung durchlaufen:
             For bzu = 1 To MaxArtikelAnzahlLoaded
                 'Falls MaxArtikel.. nicht hinhaut dann 4999
-                If Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen1.Text, CompareMethod.Text) <> 0 And Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen2.Text, CompareMethod.Text) <> 0 And Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen3.Text, CompareMethod.Text) <> 0 And Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen4.Text, CompareMethod.Text) <> 0 And Not Artikelliste(bzu).AllergeneInfo = "" Then
+                If (ComboBox_Allergen1.Text = "" Or Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen1.Text, CompareMethod.Text) <> 0) And (ComboBox_Allergen2.Text = "" Or Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen2.Text, CompareMethod.Text) <> 0) And (ComboBox_Allergen3.Text = "" Or Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen3.Text, CompareMethod.Text) <> 0) And (ComboBox_Allergen4.Text = "" Or Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen4.Text, CompareMethod.Text) <> 0) And Not Artikelliste(bzu).AllergeneInfo = "" Then
                     Dim ListviewEintrag As ListViewItem = ListView_Allergiker.Items.Add(Artikelliste(bzu).Artikelnummer)
                     ListviewEintrag.UseItemStyleForSubItems = False
                     ListviewEintrag.SubItems.Add(Artikelliste(bzu).Artikelbezeichnung)
@@ -376,7 +376,7 @@ Partial Public Class frm_buchen
 
             For bzu = 1 To MaxArtikelAnzahlLoaded
                 'Falls MaxArtikel.. nicht hinhaut dann 4999
-                If Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen1.Text, CompareMethod.Text) <> 0 And Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen2.Text, CompareMethod.Text) <> 0 And Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen3.Text, CompareMethod.Text) <> 0 And Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen4.Text, CompareMethod.Text) <> 0 Then
+                If (ComboBox_Allergen1.Text = "" Or Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen1.Text, CompareMethod.Text) <> 0) And (ComboBox_Allergen2.Text = "" Or Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen2.Text, CompareMethod.Text) <> 0) And (ComboBox_Allergen3.Text = "" Or Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen3.Text, CompareMethod.Text) <> 0) And (ComboBox_Allergen4.Text = "" Or Not InStr(Artikelliste(bzu).AllergeneInfo, ComboBox_Allergen4.Text, CompareMethod.Text) <> 0) Then
                     Dim ListviewEintrag As ListViewItem = ListView_Allergiker.Items.Add(Artikelliste(bzu).Artikelnummer)
                     ListviewEintrag.UseItemStyleForSubItems = False
                     ListviewEintrag.SubItems.Add(Artikelliste(bzu).Artikelbezeichnung)
