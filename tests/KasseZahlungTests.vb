@@ -501,6 +501,7 @@ Public Class KasseZahlungTests
     Public Sub EfstaNichtErreichbarNachKartenzahlungBuchtMitVermerk()
         Bereit()
         TischBelegen(16, 1, 2)
+        GlobalSummeKundenkarte = 0 ' wie beim Öffnen der Buchungsmaske: kein Kartenguthaben eines früheren Tests als Barvorwahl
         Dialoge.Beantworte("frm_Zahlungsterminal", Sub(f) Klicke(f, "btn_teilbetrag"))
         Try
             BezahleMitEfsta(0, 16, 5, Sub(z) Zahlungsarten(z).Zahlungsterminal = "ZVT-Protokoll")
