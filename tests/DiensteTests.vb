@@ -479,6 +479,9 @@ Public Class DiensteTests
         Assert.Equal(1, GlobalAnzahlMergePortBestellungen)
         Assert.Equal("anna@nullacht.at", Mergeport_Orders(0).Email)
         Assert.Equal("Pizza", Mergeport_Items(0, 0).Artikelbezeichnung)
+        ' eine einzelne Bestellung (ohne "orders"-Liste) ohne Lieferzeit
+        Mergeport_Auswerten_AllOrders("{""id"":""b-null-2"",""orderId"":""4712"",""lastModifyDate"":null,""deliveryInfo"":{""deliveryTime"":null},""items"":[]}")
+        Assert.Equal("4712", Mergeport_Orders(0).OrderID)
     End Sub
 
     ' Der Status einer Bestellung, während der Lieferdienst nicht erreichbar ist: der Fehler steht in der Antwort.

@@ -8,8 +8,8 @@ Public Class CLS_MergePortOrder
         ''' </summary>
         Public Property country As Object
         ''' <summary>
-        ''' DateTime is not nullable, so a JSON null here makes deserialization fail, and a missing
-        ''' key leaves DateTime.MinValue.
+        ''' DateTime is not nullable. The orders are read with null values skipped, so a JSON null,
+        ''' like a missing key, leaves DateTime.MinValue.
         ''' </summary>
         Public Property deliveryTime As DateTime
         Public Property apt As Object
@@ -112,7 +112,7 @@ Public Class CLS_MergePortOrder
     Public Class Order
         Public Property deliveryInfo As DeliveryInfo
         ''' <summary>
-        ''' The same DateTime rule applies: a null fails and a missing key leaves DateTime.MinValue.
+        ''' The same DateTime rule applies: a null or a missing key leaves DateTime.MinValue.
         ''' </summary>
         Public Property lastModifyDate As DateTime
         Public Property orderReference As String

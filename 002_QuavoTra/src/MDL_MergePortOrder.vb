@@ -186,7 +186,7 @@ Module MDL_MergePortOrder
 
     Public Sub Mergeport_Auswerten_SingleOrders(JsonString As String)
         Dim Neu As CLS_MergePortOrder.Order
-        Neu = JsonConvert.DeserializeObject(Of CLS_MergePortOrder.Order)(JsonString)
+        Neu = JsonConvert.DeserializeObject(Of CLS_MergePortOrder.Order)(JsonString, New JsonSerializerSettings With {.NullValueHandling = NullValueHandling.Ignore})
         Mergeport_VerarbeiteBestellung(Neu, 0)
     End Sub
 
