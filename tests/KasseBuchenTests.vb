@@ -60,6 +60,15 @@ Public Class KasseBuchenTests
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Alle(x)))
     End Function
 
+    ' "Preis ändern" gibt der zuletzt gebuchten Zeile den Preis von Hand.
+    Private Shared Sub PreisAendern(f As Control, preis As String)
+        Dialoge.Beantworte("frm_Preiseingabe", Sub(p)
+                                                   CType(p, frm_Preiseingabe).textbox_preis.Text = preis
+                                                   CType(p, frm_Preiseingabe).btn_ok.PerformClick()
+                                               End Sub)
+        Taste(f, "Preis ändern")
+    End Sub
+
     ' Tippt an der Tastatur (Scanner) und schließt mit Enter ab.
     Private Shared Sub Tippe(f As Form, text As String)
         Dim art = BindingFlags.NonPublic Or BindingFlags.Instance
@@ -242,11 +251,7 @@ Public Class KasseBuchenTests
                             f.btn_Plus1Stueck.PerformClick()
                             If Not block Then f.btn_zahlenblock.PerformClick()
                             f.btn_storno.PerformClick()
-                            Dialoge.Beantworte("frm_Preiseingabe", Sub(p)
-                                                                       CType(p, frm_Preiseingabe).textbox_preis.Text = "3,00"
-                                                                       CType(p, frm_Preiseingabe).btn_ok.PerformClick()
-                                                                   End Sub)
-                            Taste(f, "Preis ändern")
+                            PreisAendern(f, "3,00")
                             Taste(f, "Schnitzel")
                             f.btn_modifizieren.PerformClick()
                             f.btn_ohne.PerformClick()
@@ -385,11 +390,7 @@ Public Class KasseBuchenTests
         Dim preis = 0.0
         ImTisch(86, Sub(f)
                         Taste(f, "Cola")
-                        Dialoge.Beantworte("frm_Preiseingabe", Sub(p)
-                                                                   CType(p, frm_Preiseingabe).textbox_preis.Text = "3,00"
-                                                                   CType(p, frm_Preiseingabe).btn_ok.PerformClick()
-                                                               End Sub)
-                        Taste(f, "Preis ändern")
+                        PreisAendern(f, "3,00")
                         Tippe(f, "K4804")
                         preis = TischArtikelListe(1).Preis
                     End Sub)

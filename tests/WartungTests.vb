@@ -80,9 +80,9 @@ Public Class WartungTests
         Return s
     End Function
 
-    <Fact>
-    Public Sub Datensicherung_SchreibtZipMitDenDatenbanken()
-        Kasse.Starte()
+    ' Die Datensicherung aus dem Backoffice-Menü in einen frischen Zielordner; pruefe sieht das noch offene Backoffice
+    ' und den Zielordner.
+    Private Shared Sub Sichere(pruefe As Action(Of frm_backoffice, String))
         Dim ziel = Path.Combine(Path.GetTempPath(), "sicherung_" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(ziel)
         Dim vorher = Kasse.Einstellungen.DatensicherungsPfad
@@ -91,42 +91,44 @@ Public Class WartungTests
             Using f As New frm_backoffice
                 Dialoge.Beantworte("DialogForm", Sub(d) CType(d.AcceptButton, Button).PerformClick())
                 f.DatensicherungDurchführenToolStripMenuItem_Click(Nothing, EventArgs.Empty)
+                pruefe(f, ziel)
             End Using
-            Dim zip = Directory.GetFiles(ziel, "FlexX_Sicherung_*.zip").Single()
-            Dim inhalt = Path.Combine(ziel, "inhalt")
-            ZipFile.ExtractToDirectory(zip, inhalt)
-            For Each datei In {"Artikel.bfp", "Umsaetze.bfp", "Tische/Ordnermarkierung.txt"}
-                Assert.True(File.Exists(Path.Combine(inhalt, datei)), datei)
-            Next
-            Assert.Equal(1, CInt(Kasse.Abfrage("Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "Datensicherung " & Path.GetFileName(zip))))
         Finally
             Kasse.Einstellungen.DatensicherungsPfad = vorher
             Directory.Delete(ziel, True)
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Datensicherung_SchreibtZipMitDenDatenbanken()
+        Kasse.Starte()
+        Sichere(Sub(f, ziel)
+                    Dim zip = Directory.GetFiles(ziel, "FlexX_Sicherung_*.zip").Single()
+                    Dim inhalt = Path.Combine(ziel, "inhalt")
+                    ZipFile.ExtractToDirectory(zip, inhalt)
+                    For Each datei In {"Artikel.bfp", "Umsaetze.bfp", "Tische/Ordnermarkierung.txt"}
+                        Assert.True(File.Exists(Path.Combine(inhalt, datei)), datei)
+                    Next
+                    Assert.Equal(1, CInt(Kasse.Abfrage("Protokoll.bfp", "SELECT COUNT(*) FROM Protokoll WHERE Logeintrag = ?", "Datensicherung " & Path.GetFileName(zip))))
+                End Sub)
+    End Sub
+
     ' Eine gesperrte Datei im Datenordner: die Sicherung meldet den Fehler, und das Backoffice ist wieder bedienbar.
     <Fact>
     Public Sub Datensicherung_GesperrteDateiMeldetFehlerUndGibtDasFormularFrei()
         Kasse.Starte()
-        Dim ziel = Path.Combine(Path.GetTempPath(), "sicherung_" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(ziel)
-        Dim vorher = Kasse.Einstellungen.DatensicherungsPfad
-        Kasse.Einstellungen.DatensicherungsPfad = ziel
         Dim gesperrt = Path.Combine(Kasse.Daten, "gesperrt.txt")
         File.WriteAllText(gesperrt, "x")
         Try
-            Using sperre As New FileStream(gesperrt, FileMode.Open, FileAccess.ReadWrite, FileShare.None), f As New frm_backoffice
-                Dialoge.Beantworte("DialogForm", Sub(d) CType(d.AcceptButton, Button).PerformClick())
-                f.DatensicherungDurchführenToolStripMenuItem_Click(Nothing, EventArgs.Empty)
-                Assert.True(f.Enabled)
-                Assert.False(f.Panel_Sicherung.Visible)
+            Using sperre As New FileStream(gesperrt, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                Sichere(Sub(f, ziel)
+                            Assert.True(f.Enabled)
+                            Assert.False(f.Panel_Sicherung.Visible)
+                        End Sub)
             End Using
             Assert.Contains(Dialoge.Meldungen, Function(m) m.StartsWith("Es ist ein Problem bei der Datensicherung aufgetreten:"))
         Finally
-            Kasse.Einstellungen.DatensicherungsPfad = vorher
             File.Delete(gesperrt)
-            Directory.Delete(ziel, True)
         End Try
     End Sub
 
