@@ -232,11 +232,7 @@ Partial Public Class frm_FlexXTasten
 
     Private Sub ComboBox_Zielbereich_KeyUp(sender As Object, e As KeyEventArgs) Handles ComboBox_Zielbereich.KeyUp
         ' Fires on key releases, except navigation, confirm and modifier keys.
-        Select Case e.KeyCode
-            Case Keys.Enter, Keys.Tab, Keys.Escape, Keys.Up, Keys.Down, Keys.Left, Keys.Right,
-                 Keys.Home, Keys.End, Keys.PageUp, Keys.PageDown, Keys.ShiftKey, Keys.ControlKey, Keys.Menu
-                Exit Sub
-        End Select
+        If IstAuswahlTaste(e.KeyCode) Then Exit Sub
         MsgBox("Bitte nur auswählen, nicht manuell eingeben!")
     End Sub
 

@@ -70,6 +70,17 @@ Public Module mdl_AllgemeineFunktionen
         Fenster.ShowDialog()
     End Sub
 
+    ''' <summary>Tasten, mit denen man in einer Auswahlbox wählt oder sie verlässt (Navigation, Bestätigen, Umschalt/Strg/Alt),
+    ''' im Unterschied zu eingetipptem Text.</summary>
+    Public Function IstAuswahlTaste(ByVal Taste As Keys) As Boolean
+        Select Case Taste
+            Case Keys.Enter, Keys.Tab, Keys.Escape, Keys.Up, Keys.Down, Keys.Left, Keys.Right,
+                 Keys.Home, Keys.End, Keys.PageUp, Keys.PageDown, Keys.ShiftKey, Keys.ControlKey, Keys.Menu
+                Return True
+        End Select
+        Return False
+    End Function
+
 #End Region
 
 #Region "Logs"
