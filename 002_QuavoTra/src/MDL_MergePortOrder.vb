@@ -15,6 +15,8 @@ Module MDL_MergePortOrder
     Public GlobalAnzahlMergePortBestellungen As Integer
     Public GlobalStartKey As String
     Public VerarbeiteteBestellungen As New List(Of String)
+    ' Orders, in a list or alone, are read with null values skipped, so a null keeps the member's default.
+    Private ReadOnly OhneNullwerte As New JsonSerializerSettings With {.NullValueHandling = NullValueHandling.Ignore}
 
     ''' <summary>
     ''' The first index is the order slot and the second is the item or cost row within that order.
@@ -123,7 +125,7 @@ Module MDL_MergePortOrder
             ' Null values are skipped here, so their members keep their defaults: strings and
             ' objects stay Nothing, numbers 0 and flags False. Text that merely contains "null"
             ' is left as it is.
-            NeuWrap = JsonConvert.DeserializeObject(Of CLS_MergePortOrder.OrderWrapper)(JsonString, New JsonSerializerSettings With {.NullValueHandling = NullValueHandling.Ignore})
+            NeuWrap = JsonConvert.DeserializeObject(Of CLS_MergePortOrder.OrderWrapper)(JsonString, OhneNullwerte)
 
             Neu2 = NeuWrap.Orders
 
@@ -186,7 +188,7 @@ Module MDL_MergePortOrder
 
     Public Sub Mergeport_Auswerten_SingleOrders(JsonString As String)
         Dim Neu As CLS_MergePortOrder.Order
-        Neu = JsonConvert.DeserializeObject(Of CLS_MergePortOrder.Order)(JsonString, New JsonSerializerSettings With {.NullValueHandling = NullValueHandling.Ignore})
+        Neu = JsonConvert.DeserializeObject(Of CLS_MergePortOrder.Order)(JsonString, OhneNullwerte)
         Mergeport_VerarbeiteBestellung(Neu, 0)
     End Sub
 
