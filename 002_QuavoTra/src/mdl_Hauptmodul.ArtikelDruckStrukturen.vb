@@ -168,9 +168,8 @@ Partial Module mdl_Hauptmodul
                 InterneID = HilfsTischArtikelListe(Zaehler).InterneID
                 'Hier Zeilen repositionieren
                 For SuchZaehler = Zaehler To LetzterGefundenerArtikel + 1
-                    For CounterZweiterDurchgang = SuchZaehler + 1 To SuchZaehler + 1 ' nur die Zeile, die jetzt eine Stelle nachrückt
-                        If HilfsTischArtikelListe(CounterZweiterDurchgang).InterneSubID > Zaehler Then HilfsTischArtikelListe(CounterZweiterDurchgang).InterneSubID -= 1
-                    Next
+                    ' nur die Zeile, die jetzt eine Stelle nachrückt, und nur wenn ihr Artikel hinter der leeren Zeile stand
+                    If HilfsTischArtikelListe(SuchZaehler + 1).InterneSubID > Zaehler Then HilfsTischArtikelListe(SuchZaehler + 1).InterneSubID -= 1
                     HilfsTischArtikelListe(SuchZaehler) = HilfsTischArtikelListe(SuchZaehler + 1)
                 Next
             End If
